@@ -1,0 +1,3 @@
+Public Class [Lib]
+
+End Class

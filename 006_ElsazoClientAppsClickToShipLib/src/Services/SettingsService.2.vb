@@ -1,0 +1,42 @@
+Imports Elsazo.ClientApps.Lib.Framework
+Imports Elsazo.ClientApps.ClicktoShip.DBs.AddressBookEntities
+Imports Elsazo.ClientApps.ClicktoShip.DBs
+
+Namespace Services
+
+    Public Class SettingsService
+
+        ''' <summary>
+        ''' Reads one value from System_Settings, which every query here treats as a single-row
+        ''' table; the UPDATEs on it have no WHERE clause.
+        ''' </summary>
+        Public Shared Function GetSystemVersion() As Integer
+            Using DB As New DBMain(False)
+                Dim returnvalue As Integer = 0
+                returnvalue = DB.DB.ExecuteScalar("SELECT Program_Version FROM System_Settings")
+                Return returnvalue
+            End Using
+        End Function
+
+        Public Shared Function GetOSVersion() As String
+            Return My.Computer.Info.OSFullName
+        End Function
+
+        Public Shared Function GetAddressBookDB() As Elsazo.ClientApps.ClicktoShip.DBs.AddressBookEntities.AddressBookDB
+            Using DB As New DBs.DBMain(False)
+                ' CInt throws if the setting is null, and First below throws
+                ' InvalidOperationException when no AddressBookDB row has this ID.
+                Dim getDB As Integer = CInt(DB.DB.ExecuteScalar("SELECT Default_Address_Book FROM System_Settings"))
+
+                Dim returnValue As DBs.AddressBookEntities.AddressBookDB
+                ' Loads every address book row and filters them in memory.
+                returnValue = (From RightDB In DB.DB.SelectAll(Of DBs.AddressBookEntities.AddressBookDB)
+                               Where RightDB.ID = getDB).First
+
+                Return returnValue
+            End Using
+        End Function
+
+    End Class
+
+End Namespace

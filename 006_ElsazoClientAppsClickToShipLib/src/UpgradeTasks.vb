@@ -1,0 +1,5 @@
+Imports Elsazo.ClientApps.ClicktoShip.DBs
+
+Public Class UpgradeTasks
+
+End Class

@@ -1,0 +1,40 @@
+Imports System.Runtime.Serialization
+Imports Elsazo.ClientApps.Lib.Framework
+
+Namespace DataEntities
+<DataContract>
+<TableInfo("UpgradeTasks", "ID", True)>
+Public Class UpgradeTaskRecord
+  Private _ComponentSize As Integer
+
+  <DataMember>
+  Public Property ID As Integer
+  <DataMember>
+  Public Property ComponentGuid As Guid
+  <DataMember>
+  Public Property Status As Integer
+  <DataMember>
+  Public Property CurrentVersion As Integer
+  <DataMember>
+  Public Property AvailableVersion As Integer
+  <DataMember>
+  Public Property ComponentType As Integer
+  <DataMember>
+  Public Property ComponentName As String
+  ''' <summary>
+  ''' The value is stored in an Integer field. Anything above 2,147,483,647 or below
+  ''' Integer.MinValue makes the setter throw OverflowException.
+  ''' </summary>
+  <DataMember>
+  Public Property ComponentSize As Long
+    Get
+      Return _ComponentSize
+    End Get
+    Set(value As Long)
+      _ComponentSize = CInt(value)
+    End Set
+  End Property
+  <DataMember>
+  Public Property FileHash As String
+End Class
+End Namespace

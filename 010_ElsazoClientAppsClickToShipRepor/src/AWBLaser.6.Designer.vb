@@ -1,0 +1,4 @@
+Partial Class AWBLaser
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class AWBLaserA5
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,6 @@
+Imports Microsoft.VisualBasic
+Partial Class AWBLaserA5
+
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class AWBLaser_ATH
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class AWBLaser_DAM
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

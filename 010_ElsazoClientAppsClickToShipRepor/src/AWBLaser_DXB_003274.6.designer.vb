@@ -1,0 +1,4 @@
+Partial Class AWBLaser_DXB_003274
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class AWBLaser_DXB_24000
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

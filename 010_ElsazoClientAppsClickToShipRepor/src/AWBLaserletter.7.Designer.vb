@@ -1,0 +1,4 @@
+Partial Class AWBLaserletter
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

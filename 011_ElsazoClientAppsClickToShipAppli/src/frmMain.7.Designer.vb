@@ -1,0 +1,56 @@
+Partial Class frmMain
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Private WithEvents colLogModifiedBy As DevExpress.XtraGrid.Columns.GridColumn
+    Private WithEvents colLogCreatedBy As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colcrdWaybillNumber As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdShipperName As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdShipperContact As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdShipperCity As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdShipperState As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdShipperPostCode As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdShipperDepartment As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdShipperAddress As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdShipperCountry As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdShipperPhone1 As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdRecipientName As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdRecipientContact As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdRecipientAddress As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdRecipientCity As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdRecipientState As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdRecipientPostCode As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdRecipientCountry As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdShipperReference As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdRecipientReference As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdRecipientPhone As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdRecipientShortCode As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdWaybillReference As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdWaybillPaymentMethod As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdWaybillProductGroup As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdWaybillProductType As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdWaybillNumberOfPieces As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdWaybillGoodsDescription As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdWaybillWeight As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents colcrdWaybillWeightUnit As DevExpress.XtraGrid.Columns.LayoutViewColumn
+    Friend WithEvents bbiShipmentLogTrack As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiShipmentLogPreviewWaybill As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiShipmentLogPreviewManifest As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiShipmentLogCommercialInvoice As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiShipmentLogPrintList As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiShipmentLogExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgShipmentLogShipments As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgShipmentLogExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiShipmentLogRefreshView As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgShipmentLogSearch As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents beiShipmentLogSearchBy As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents beiShipmentLogSearchByEdit As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents beiShipmentLogSearchFor As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents beiShipmentLogSearchForEdit As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents beiShipmentLogPeriod As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents beiShipmentLogPeriodEdit As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents beiShipmentLogPeriodFromDate As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents beiShipmentLogPeriodFromDateEdit As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents beiShipmentLogPeriodToDate As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents beiShipmentLogPeriodToDateEdit As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents bbiShipmentLogSearch As DevExpress.XtraBars.BarButtonItem
+End Class

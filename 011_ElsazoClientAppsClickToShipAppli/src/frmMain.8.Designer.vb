@@ -1,0 +1,54 @@
+Partial Class frmMain
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents bbiShipmentLogClearSearch As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents layoutViewField_LayoutViewColumn1 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_19 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_1 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_2 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_11 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_8 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_3 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_4 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_5 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_6 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_7 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_18 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_9 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_10 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_12 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_13 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_14 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_15 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_16 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_17 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_28 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_20 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_21 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_22 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_23 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_24 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_25 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_26 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents layoutViewField_LayoutViewColumn1_27 As DevExpress.XtraGrid.Views.Layout.LayoutViewField
+    Friend WithEvents LayoutViewCard1 As DevExpress.XtraGrid.Views.Layout.LayoutViewCard
+    Friend WithEvents item1 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents item2 As DevExpress.XtraLayout.SimpleSeparator
+    Friend WithEvents item3 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents item4 As DevExpress.XtraLayout.SimpleSeparator
+    Friend WithEvents item5 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents rpTracking As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgTracking As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiTrackingStart As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiTrackingRemoveEntry As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiTrackingExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgTrackingRecords As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpPickups As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents bbiPickupsCreate As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPickupsCancel As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgPickups As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiPickupsRecordsExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPickupsCurrentViewRefresh As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgPickupRecords As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bgwPickupsRecords As System.ComponentModel.BackgroundWorker
+End Class

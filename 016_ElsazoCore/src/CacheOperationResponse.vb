@@ -1,0 +1,4 @@
+Public Class CacheOperationResponse
+    Public Property Value() As Object
+    Public Property CacheOperationResult() As CacheOperationResult
+End Class

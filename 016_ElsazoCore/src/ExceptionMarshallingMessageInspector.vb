@@ -1,0 +1,72 @@
+Imports System.ServiceModel.Dispatcher
+Imports System.ServiceModel.Channels
+Imports System.IO
+Imports System.Xml
+Imports System.Runtime.Serialization
+
+''' <summary>
+''' Client message inspector which unpacks a fault and throws it in the client
+''' </summary>
+Public Class ExceptionMarshallingMessageInspector
+    Implements IClientMessageInspector
+
+#Region "Implementations"
+
+    Public Sub AfterReceiveReply(ByRef reply As System.ServiceModel.Channels.Message, correlationState As Object) Implements System.ServiceModel.Dispatcher.IClientMessageInspector.AfterReceiveReply
+        If reply.IsFault Then
+            ' Fault messages can only be read once. Create a buffer to enable multiple reads
+            Dim buffer = reply.CreateBufferedCopy(Int32.MaxValue)
+            Dim faultMessage = buffer.CreateMessage()
+
+            ' Return a copy of the original message
+            reply = buffer.CreateMessage()
+
+            Dim e = DirectCast(ReadFaultDetail(faultMessage), Exception)
+            If e Is Nothing Then
+                ' If we didn't get an exception, throw a generic exception
+                Throw New Exception
+            Else
+                Throw e
+            End If
+        End If
+    End Sub
+
+    Public Function BeforeSendRequest(ByRef request As System.ServiceModel.Channels.Message, channel As System.ServiceModel.IClientChannel) As Object Implements System.ServiceModel.Dispatcher.IClientMessageInspector.BeforeSendRequest
+        Return Nothing
+    End Function
+
+#End Region
+
+#Region "Helper Functions"
+
+    Private Shared Function ReadFaultDetail(reply As System.ServiceModel.Channels.Message) As Object
+        Try
+            Dim sb As New System.Text.StringBuilder
+            Using reader = reply.GetReaderAtBodyContents()
+                While reader.Read()
+                    sb.AppendLine(reader.Value)
+                    If reader.NodeType = XmlNodeType.Element And String.Compare(reader.LocalName, "Detail", True) = 0 Then
+                        Exit While
+                    End If
+                End While
+
+                ' Fail early if we didn't find a valid fault
+                If reader.NodeType <> XmlNodeType.Element Or String.Compare(reader.LocalName, "Detail", True) <> 0 Then
+                    Throw New Exception("Unable to find 'Detail' node in fault. " & sb.ToString)
+                End If
+
+                ' Move to the fault data and read using the NDC serializer
+                If Not reader.Read Then Return Nothing
+                Return (New NetDataContractSerializer()).ReadObject(reader)
+            End Using
+
+        Catch ex As FileNotFoundException
+            ' Test environments may throw this if there is a different
+            ' version of the exception in a GAC'd assembly
+            Throw New InaccessibleExceptionTypeException
+        End Try
+    End Function
+
+#End Region
+
+End Class

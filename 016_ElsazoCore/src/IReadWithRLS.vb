@@ -1,0 +1,27 @@
+Imports System.ServiceModel
+Imports System.Collections.Generic
+
+<Obsolete("This is obsolete. build your own read operations"), _
+  ServiceContract()> _
+Public Interface IReadWithRLS(Of TEntity)
+
+  ''' <summary>
+  ''' Returns a dataset representing the object with the specified key
+  ''' </summary>
+  ''' <param name="KeyName">Name of the key</param>
+  ''' <param name="KeyValue">Value of the key</param>
+  <OperationContract()> _
+      Function GetOneByKeyWithRLS(ByVal KeyName As String, ByVal KeyValue As Object) As TEntity
+
+
+  ''' <summary>
+  ''' Returns a dataset representing a collection of objects 
+  ''' </summary>
+  ''' <param name="SearchInput">Search parameters</param>
+  ''' <param name="PageSize">Number of records returned per page</param>
+  ''' <param name="PageIndex">Page index. If Nothing, returns all records</param>
+  ''' <param name="RecordCount">Number of rows that satisfies the search parameters</param>
+  <OperationContract()> _
+      Function SearchWithRLS(ByVal SearchInput As SearchOptions, Optional ByVal PageSize As Integer = 0, Optional ByVal PageIndex As Integer = 0, Optional ByRef RecordCount As Integer = 0) As List(Of TEntity)
+
+End Interface

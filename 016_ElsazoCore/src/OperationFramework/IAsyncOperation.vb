@@ -1,0 +1,60 @@
+Imports System.Threading.Tasks
+Namespace OperationFramework
+	''' <summary>
+	''' Interface for an Asynchronous Operation
+	''' </summary>
+	Public Interface IAsyncOperation
+
+		''' <summary>
+		''' if set True an instance of a logger is passed in for use inside an operation
+		''' </summary>
+		Property Logger() As ILogger
+
+		''' <summary>
+		''' this field is used by the management console to show the status while running the operation
+		''' NOTE: if you populate this in EndExecute the managment console will not be able to show 
+		''' that it is currently running
+		''' </summary>
+		Property ExecutionStatus() As String
+
+		''' <summary>
+		''' while the operation is executing this contains information about the current call stack context
+		''' </summary>
+		Property CallContext() As CallContext
+
+		''' <summary>
+		''' Starts Operation execution.
+		''' </summary>
+		Function Execute(Optional ByVal ExceptionsOption As ExceptionsOption = ExceptionsOption.ThrowAndLog) As System.Threading.Tasks.Task
+
+	End Interface
+
+	''' <summary>
+	''' Interface for an Asynchronous Operation
+	''' </summary>
+	Public Interface IAsyncOperation(Of TData)
+
+		''' <summary>
+		''' if set True an instance of a logger is passed in for use inside an operation
+		''' </summary>
+		Property Logger() As ILogger
+
+		''' <summary>
+		''' this field is used by the management console to show the status while running the operation
+		''' NOTE: if you populate this in EndExecute the managment console will not be able to show 
+		''' that it is currently running
+		''' </summary>
+		Property ExecutionStatus() As String
+
+		''' <summary>
+		''' while the operation is executing this contains information about the current call stack context
+		''' </summary>
+		Property CallContext() As CallContext
+
+		''' <summary>
+		''' Starts Operation execution.
+		''' </summary>
+		Function Execute(ByVal Data As TData, Optional ByVal ExceptionsOption As ExceptionsOption = ExceptionsOption.ThrowAndLog) As System.Threading.Tasks.Task
+
+	End Interface
+End Namespace

@@ -1,0 +1,7 @@
+Imports System.Runtime.Serialization
+
+<DataContract()> _
+Public Enum SearchMatchType
+	<EnumMember()> MatchAll
+	<EnumMember()> MatchAny
+End Enum
