@@ -61,3 +61,28 @@ Public Class CallResponse(Of T)
         Me.ResultObject = ResultObject
     End Sub
 End Class
+
+''' <summary>
+''' The same response without a result object.
+''' </summary>
+<DataContract()> _
+Public Class CallResponse
+    <DataMember()> _
+    Public Description As String = ""
+    <DataMember()> _
+    Public Result As Boolean
+    <DataMember()> _
+    Public Status As Integer
+    <DataMember()> _
+    Public AdditionalData As String = ""
+
+    Public Sub New()
+    End Sub
+
+    Public Sub New(ByVal Result As Boolean, Optional ByVal Status As Integer = 0, Optional ByVal Description As String = "", Optional ByVal AdditionalData As String = "")
+        Me.Result = Result
+        Me.Status = Status
+        Me.Description = Description
+        Me.AdditionalData = AdditionalData
+    End Sub
+End Class

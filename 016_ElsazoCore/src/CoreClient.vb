@@ -24,6 +24,7 @@ Public Class CoreClientConfig
         Inproc  'Direct method call to instance of ServiceImplementationType
         Wcf
         Messaging
+        Endpoint    'Wcf at the address configured under RegistryKey, or else under the contract's full name
     End Enum
 
     Public Sub New()
@@ -147,6 +148,10 @@ Partial Public Class CoreClient(Of TContract As Class)
                 Else
                     Throw New MissingFieldException("Registry key or Uri must be present for WCF implementation.")
                 End If
+            Case CoreClientConfig.ImplementationOptions.Endpoint
+                CreateByConfig(New CoreClientConfig(CoreClientConfig.ImplementationOptions.Wcf) With {
+                    .RegistryKey = If(String.IsNullOrWhiteSpace(Configuration.RegistryKey), GetType(TContract).FullName, Configuration.RegistryKey),
+                    .Binding = Configuration.Binding}, CallContext)
             Case CoreClientConfig.ImplementationOptions.Inproc
                 If Configuration.ServiceType Is Nothing Then
                     Throw New ArgumentNullException("ServiceType")

@@ -5,8 +5,8 @@ Imports System.Runtime.Serialization
 Public Class OrderByOptions
     <DataContract()> _
     Public Enum Order
-        <EnumMember()> ASC = 1
-        <EnumMember()> DEC
+        <EnumMember()> Ascending = 1
+        <EnumMember()> Descending
     End Enum
 
     <DataMember()> _

@@ -111,8 +111,8 @@ Public Class SecurePageTransfer
 
         ' Sign the value with a MAC computed from the key.
         MACTDES.Key = HashMD5.ComputeHash(UTF8.GetBytes(key))
-        ReturnString = Convert.ToBase64String(UTF8.GetBytes(value))
-        ReturnString = ReturnString & "-" & Convert.ToBase64String(MACTDES.ComputeHash(UTF8.GetBytes(value)))
+        ReturnString = System.Convert.ToBase64String(UTF8.GetBytes(value))
+        ReturnString = ReturnString & "-" & System.Convert.ToBase64String(MACTDES.ComputeHash(UTF8.GetBytes(value)))
 
         Return ReturnString
     End Function
@@ -135,9 +135,9 @@ Public Class SecurePageTransfer
         MACTDES.Key = HashMD5.ComputeHash(UTF8.GetBytes(key))
 
         Try
-            DecodeString = UTF8.GetString(Convert.FromBase64String(value.Split("-")(0)))
+            DecodeString = UTF8.GetString(System.Convert.FromBase64String(value.Split("-")(0)))
             Dim sPassedToken As String = Replace(value.Split("-")(1), " ", "+")
-            DecodeCheckString = Convert.ToBase64String(MACTDES.ComputeHash(UTF8.GetBytes(DecodeString)))
+            DecodeCheckString = System.Convert.ToBase64String(MACTDES.ComputeHash(UTF8.GetBytes(DecodeString)))
             If Not FixedTimeEquals(sPassedToken, DecodeCheckString) Then
                 Throw New System.Exception
             End If

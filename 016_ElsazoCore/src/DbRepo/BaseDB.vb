@@ -546,6 +546,10 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
                         strWhere = String.Format(strWhere & " ({0} like @{1}) AND ", columnName, p.ParameterName)
                         p.Value = "%" & so.FilterFor & "%"
                         cmd.Parameters.Add(p)
+                    Case FilterByOptions.FilterOperatorOptions.EndsWith
+                        strWhere = String.Format(strWhere & " ({0} like @{1}) AND ", columnName, p.ParameterName)
+                        p.Value = "%" & so.FilterFor
+                        cmd.Parameters.Add(p)
                     ' The value must be exactly a List(Of T). Its items are written into the SQL
                     ' text, not passed as parameters. Strings and Guids are quoted with embedded
                     ' quotes doubled, so List(Of String) {"a", "O'x"} gives "('a','O''x')". Other
@@ -590,7 +594,7 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
                 ' Accepts either a property name or a column name. A name matching neither throws
                 ' ArgumentException.
                 Dim orderColumnName = Me.GetOrderColumnName(EntityType, oo.MemberName)
-                strOrderBy = strOrderBy & String.Format(" {0} {1},", orderColumnName, oo.SortOrder)
+                strOrderBy = strOrderBy & String.Format(" {0} {1},", orderColumnName, If(oo.SortOrder = OrderByOptions.Order.Descending, "DESC", "ASC"))
             Next
 
             strOrderBy = strOrderBy.Remove(strOrderBy.Length - 1)

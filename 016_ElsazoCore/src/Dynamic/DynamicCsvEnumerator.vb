@@ -17,6 +17,7 @@ Namespace Dynamic
 
         Private _TextFieldParser As TextFieldParser
         Private _FieldNames As Dictionary(Of String, Integer) = Nothing
+        Private _CurrentRow As DynamicCsvObject = Nothing
 
         Private _FileContents As String = String.Empty
         Private _HasHeader As Boolean = False
