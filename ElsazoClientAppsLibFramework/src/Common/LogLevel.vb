@@ -1,0 +1,8 @@
+Namespace Common.Enumerations
+
+    Public Enum LogLevel
+        Info
+        [Error]
+    End Enum
+
+End Namespace
