@@ -325,11 +325,11 @@ Partial Public Class CompanyHelper
 
                     Case ReturnAllowedCompaniesAs.Code
 
-                        result.Conditions.Add(New SearchCondition(New FilterByOptions(random_member, FilterByOptions.FilterOperatorOptions.In, entities.EntityCodes.ToArray)))
+                        result.Conditions.Add(New SearchCondition(New FilterByOptions(random_member, FilterByOptions.FilterOperatorOptions.EqualsToList, entities.EntityCodes.ToArray)))
 
                     Case ReturnAllowedCompaniesAs.Id
 
-                        result.Conditions.Add(New SearchCondition(New FilterByOptions(random_member, FilterByOptions.FilterOperatorOptions.In, entities.EntityIds.ToArray)))
+                        result.Conditions.Add(New SearchCondition(New FilterByOptions(random_member, FilterByOptions.FilterOperatorOptions.EqualsToList, entities.EntityIds.ToArray)))
 
                     ' This is reached only for a value outside the enum, and only when at least
                     ' one member is given.
@@ -653,11 +653,11 @@ Partial Public Class CompanyHelper
 
                     Case ReturnAllowedCompaniesAs.Code
 
-                        result.Conditions.Add(New SearchCondition(New FilterByOptions(random_member, FilterByOptions.FilterOperatorOptions.In, entities.EntityCodes.ToArray)))
+                        result.Conditions.Add(New SearchCondition(New FilterByOptions(random_member, FilterByOptions.FilterOperatorOptions.EqualsToList, entities.EntityCodes.ToArray)))
 
                     Case ReturnAllowedCompaniesAs.Id
 
-                        result.Conditions.Add(New SearchCondition(New FilterByOptions(random_member, FilterByOptions.FilterOperatorOptions.In, entities.EntityIds.ToArray)))
+                        result.Conditions.Add(New SearchCondition(New FilterByOptions(random_member, FilterByOptions.FilterOperatorOptions.EqualsToList, entities.EntityIds.ToArray)))
 
                     Case Else
 

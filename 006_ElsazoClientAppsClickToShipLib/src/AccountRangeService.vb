@@ -149,11 +149,11 @@ Public Class AccountRangeService
             DisposeDB = True
         End If
         Dim SearchOptions As New SearchOptions
-        SearchOptions.FilterOptions.Add(New FilterByOptions("AccountID", FilterByOptions.FilterOperatorOptions.Equal, AccountID))
-        SearchOptions.FilterOptions.Add(New FilterByOptions("ProductGroup", FilterByOptions.FilterOperatorOptions.Equal, ProductGroup))
-        SearchOptions.FilterOptions.Add(New FilterByOptions("RangeType", FilterByOptions.FilterOperatorOptions.Equal, RangeType))
-        SearchOptions.FilterOptions.Add(New FilterByOptions("Active", FilterByOptions.FilterOperatorOptions.Equal, Active))
-        SearchOptions.OrderOptions.Add(New OrderByOptions("ID", OrderByOptions.Order.DESC))
+        SearchOptions.FilterOptions.Add(New FilterByOptions("AccountID", FilterByOptions.FilterOperatorOptions.EqualsTo, AccountID))
+        SearchOptions.FilterOptions.Add(New FilterByOptions("ProductGroup", FilterByOptions.FilterOperatorOptions.EqualsTo, ProductGroup))
+        SearchOptions.FilterOptions.Add(New FilterByOptions("RangeType", FilterByOptions.FilterOperatorOptions.EqualsTo, RangeType))
+        SearchOptions.FilterOptions.Add(New FilterByOptions("Active", FilterByOptions.FilterOperatorOptions.EqualsTo, Active))
+        SearchOptions.OrderOptions.Add(New OrderByOptions("ID", OrderByOptions.Order.Descending))
         Dim AccountRangesCol As List(Of AccountRangeRecord) = DB.DB.SelectAll(Of AccountRangeRecord)(SearchOptions)
         If AccountRangesCol IsNot Nothing AndAlso AccountRangesCol.Count > 0 Then
             AccountRangeRecord = AccountRangesCol.FirstOrDefault(

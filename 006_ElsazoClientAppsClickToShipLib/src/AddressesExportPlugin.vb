@@ -16,7 +16,7 @@ Public Class AddressesExportPlugin
         Dim sOptions As New SearchOptions
         ' Restricts the search to rows whose ID is in the given list. The order of IDs is not
         ' carried into the result.
-        sOptions.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.IsOneOf, IDs))
+        sOptions.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.EqualsToList, IDs))
 
         ExportPluginHelper.Export(Of AddressBookFlatRecord)(AddressBookService.SearchAddressBookFlatRecords(sOptions), FullExportTemplateRecord, ColumnsHeaders)
 

@@ -12,8 +12,8 @@ Public Class PickupsExportPlugin : Implements IExportPlugin
         Dim PickupRecords As List(Of PickupRecord) = PickupService.SearchPickupRecords(
                 New SearchOptions With {.FilterOptions =
                    New List(Of FilterByOptions) From {
-                        New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.EqualsAnyOf, IDs),
-                        New FilterByOptions("DefaultPickup", FilterByOptions.FilterOperatorOptions.Equals, False)
+                        New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.EqualsToList, IDs),
+                        New FilterByOptions("DefaultPickup", FilterByOptions.FilterOperatorOptions.EqualsTo, False)
                                                        }})
 
         ExportPluginHelper.Export(PickupRecords, FullExportTemplateRecord, ColumnsHeaders)

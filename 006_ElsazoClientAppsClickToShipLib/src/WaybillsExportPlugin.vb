@@ -11,7 +11,7 @@ Public Class WaybillsExportPlugin : Implements IExportPlugin
         ' the template.
         Dim Records As List(Of WaybillRecord) = WaybillService.SearchWaybillRecords(New SearchOptions() With {
             .FilterOptions = New List(Of FilterByOptions) From {
-                New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.EqualsAnyOf, IDs)}})
+                New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.EqualsToList, IDs)}})
 
 
         ExportPluginHelper.Export(Records, FullExportTemplateRecord, ColumnsHeaders)

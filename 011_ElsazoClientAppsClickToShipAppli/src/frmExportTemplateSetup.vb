@@ -47,7 +47,7 @@ Public Class frmExportTemplateSetup
         Dim _ExportFields As List(Of ExportFieldDefinitionRecord) = Nothing
         Dim _SearchOptions As New SearchOptions()
         ' Limits the definitions to the export type set through ExportType.
-        _SearchOptions.FilterOptions.Add(New FilterByOptions("ExportTypeID", FilterByOptions.FilterOperatorOptions.EqualTo, CInt(_ExportType)))
+        _SearchOptions.FilterOptions.Add(New FilterByOptions("ExportTypeID", FilterByOptions.FilterOperatorOptions.EqualsTo, CInt(_ExportType)))
         _ExportFields = ExportService.SearchExportFieldDefinitions(_SearchOptions)
         Return _ExportFields
     End Function

@@ -377,8 +377,8 @@ Partial Public Class frmMain
         Dim _SearchFilter = New Elsazo.ClientApps.Lib.Framework.SearchOptions
         ' This looks up only the payers' own accounts that allow manual waybill-number entry. If
         ' any comes back, the whole duplication is refused, not just the affected rows.
-        _SearchFilter.FilterOptions.Add(New FilterByOptions("Number", FilterByOptions.FilterOperatorOptions.InList, _AccNumbers.Select(Function(o) o.AccountNumber).Distinct().ToList()))
-        _SearchFilter.FilterOptions.Add(New FilterByOptions("AllowManualAWBNumberEntry", FilterByOptions.FilterOperatorOptions.Equal, True))
+        _SearchFilter.FilterOptions.Add(New FilterByOptions("Number", FilterByOptions.FilterOperatorOptions.EqualsToList, _AccNumbers.Select(Function(o) o.AccountNumber).Distinct().ToList()))
+        _SearchFilter.FilterOptions.Add(New FilterByOptions("AllowManualAWBNumberEntry", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
         Dim _Accounts = AccountService.GetAllAccountRecords(_SearchFilter)
         If _Accounts IsNot Nothing AndAlso _Accounts.Count > 0 Then
 

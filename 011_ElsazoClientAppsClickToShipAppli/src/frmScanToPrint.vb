@@ -303,14 +303,14 @@ Public Class frmScanToPrint
     ''' </summary>
     Private Function ScanToPrintKeyExist() As Boolean
         Dim options As New SearchOptions
-        options.FilterOptions.Add(New FilterByOptions("ScanToPrintKey", FilterByOptions.FilterOperatorOptions.Equals, txtValue.Text.Trim))
+        options.FilterOptions.Add(New FilterByOptions("ScanToPrintKey", FilterByOptions.FilterOperatorOptions.EqualsTo, txtValue.Text.Trim))
         Return WaybillService.SearchWaybillRecords(options).Count > 0
     End Function
     Private Sub PerformClickToShipSource()
         ValidationProvider1.SetError(txtValue, String.Empty)
         ' In ClickToShip mode SelectedValue is a FieldName from _ScanToPrintFields (see
         ' rbClickToShip_CheckedChanged). The scanned value is matched with Equals on that field.
-        Dim waybills As List(Of WaybillRecord) = WaybillService.SearchWaybillRecords(New SearchOptions With {.FilterOptions = New FilterByOptions() {New FilterByOptions(cmbConditions.SelectedValue.ToString, FilterByOptions.FilterOperatorOptions.Equals, GetSearchValue)}.ToList})
+        Dim waybills As List(Of WaybillRecord) = WaybillService.SearchWaybillRecords(New SearchOptions With {.FilterOptions = New FilterByOptions() {New FilterByOptions(cmbConditions.SelectedValue.ToString, FilterByOptions.FilterOperatorOptions.EqualsTo, GetSearchValue)}.ToList})
         Dim total As Integer = waybills.Count
         If total = 0 Then
             txtValue.Text = String.Empty

@@ -42,8 +42,8 @@ Public Class frmStock
         Dim accountsWithRanges As List(Of AccountRecord) = accounts.FindAll(Function(o) (o.RangeTypeEXP = Enums.WaybillRangeType.Account OrElse o.RangeTypeDOM = Enums.WaybillRangeType.Account))
         For Each account As AccountRecord In accountsWithRanges
             Dim so As New SearchOptions()
-            so.FilterOptions.Add(New FilterByOptions("AccountID", FilterByOptions.FilterOperatorOptions.Equals, account.ID))
-            so.FilterOptions.Add(New FilterByOptions("Active", FilterByOptions.FilterOperatorOptions.Equals, True))
+            so.FilterOptions.Add(New FilterByOptions("AccountID", FilterByOptions.FilterOperatorOptions.EqualsTo, account.ID))
+            so.FilterOptions.Add(New FilterByOptions("Active", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
 
             Dim accountRangesAll As List(Of AccountRangeRecord) = AccountRangeService.GetAll(so, Nothing)
 

@@ -78,10 +78,10 @@ Friend Class PGetNonServiceableCities
                     Dim condition As New Elsazo.Core.SearchCondition
                     Dim orders As New List(Of Elsazo.Core.OrderByOptions)
                     orders.Add(New Elsazo.Core.OrderByOptions("CountryCode", Elsazo.Core.OrderByOptions.Order.Ascending))
-                    Dim filter As Elsazo.Core.FilterByOptions = New Elsazo.Core.FilterByOptions("CountryCode", FilterByOptions.FilterOperatorOptions.Equals, countryCode)
+                    Dim filter As Elsazo.Core.FilterByOptions = New Elsazo.Core.FilterByOptions("CountryCode", FilterByOptions.FilterOperatorOptions.EqualsTo, countryCode)
                     condition.Criteria.Add(filter)
 
-                    filter = New Elsazo.Core.FilterByOptions("Serviceable", FilterByOptions.FilterOperatorOptions.Equals, False)
+                    filter = New Elsazo.Core.FilterByOptions("Serviceable", FilterByOptions.FilterOperatorOptions.EqualsTo, False)
                     condition.Criteria.Add(filter)
 
                     query.Conditions.Add(condition)

@@ -72,11 +72,11 @@ Friend Class PGetAccountsShieldServices
               CompanyRecords = D.GetEntities(AccountsShieldServices.AccountCountryCode)
             End Using
             With Options.FilterOptions
-              .Add(New FilterByOptions("AccountNo", FilterByOptions.FilterOperatorOptions.IsEqualTo, AccountsShieldServices.AccountNumber))
+              .Add(New FilterByOptions("AccountNo", FilterByOptions.FilterOperatorOptions.EqualsTo, AccountsShieldServices.AccountNumber))
               ' Only non-numeric company codes for the account's country are used as the entity
               ' filter.
-              .Add(New FilterByOptions("EntityCode", FilterByOptions.FilterOperatorOptions.IsContainedIn, CompanyRecords.Where(Function(o) Not IsNumeric(o.Code)).Select(Function(o) o.Code).ToList()))
-              .Add(New FilterByOptions("Deleted", FilterByOptions.FilterOperatorOptions.IsEqualTo, False))
+              .Add(New FilterByOptions("EntityCode", FilterByOptions.FilterOperatorOptions.EqualsToList, CompanyRecords.Where(Function(o) Not IsNumeric(o.Code)).Select(Function(o) o.Code).ToList()))
+              .Add(New FilterByOptions("Deleted", FilterByOptions.FilterOperatorOptions.EqualsTo, False))
             End With
             AccountResponse = SalesForceHelper.GetAccount(Options)
             ' Three separate messages: no response, service errors joined with commas, and no
@@ -146,10 +146,10 @@ Friend Class PGetAccountsShieldServices
   Private Function GetCustomerProperty(Service As CoreClient(Of ICustomerService), CustomerID As Integer, ProductGroup As String, PropertyCode As String, Value As String) As CustomerProperty
     Dim Options As New SearchOptions()
     With Options
-      .FilterOptions.Add(New FilterByOptions("CustomerID", FilterByOptions.FilterOperatorOptions.IsEqualTo, CustomerID))
-      .FilterOptions.Add(New FilterByOptions("ProductGroup", FilterByOptions.FilterOperatorOptions.IsEqualTo, ProductGroup))
-      .FilterOptions.Add(New FilterByOptions("PropertyCode", FilterByOptions.FilterOperatorOptions.IsEqualTo, PropertyCode))
-      .FilterOptions.Add(New FilterByOptions("Value", FilterByOptions.FilterOperatorOptions.IsEqualTo, Value))
+      .FilterOptions.Add(New FilterByOptions("CustomerID", FilterByOptions.FilterOperatorOptions.EqualsTo, CustomerID))
+      .FilterOptions.Add(New FilterByOptions("ProductGroup", FilterByOptions.FilterOperatorOptions.EqualsTo, ProductGroup))
+      .FilterOptions.Add(New FilterByOptions("PropertyCode", FilterByOptions.FilterOperatorOptions.EqualsTo, PropertyCode))
+      .FilterOptions.Add(New FilterByOptions("Value", FilterByOptions.FilterOperatorOptions.EqualsTo, Value))
     End With
     Return Service.Instance.SearchCustomerProperties(Options, 0, 0, Nothing).FirstOrDefault()
   End Function

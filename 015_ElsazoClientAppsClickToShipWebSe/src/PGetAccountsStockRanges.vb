@@ -60,24 +60,24 @@ Friend Class PGetAccountsStockRanges
                     Dim SearchOptions As New Elsazo.Core.SearchOptions
 
                     SearchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("CustomerNo",
-                                                                                  FilterByOptions.FilterOperatorOptions.EquelTo,
+                                                                                  FilterByOptions.FilterOperatorOptions.EqualsTo,
                                                                                   Account.Number))
                     SearchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("Entity",
-                                                                                  FilterByOptions.FilterOperatorOptions.EquelTo,
+                                                                                  FilterByOptions.FilterOperatorOptions.EqualsTo,
                                                                                   Account.Entity))
                     SearchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("RangeType",
-                                                                                  FilterByOptions.FilterOperatorOptions.EquelTo,
+                                                                                  FilterByOptions.FilterOperatorOptions.EqualsTo,
                                                                                   1))
                     SearchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("ProductGroup",
-                                                                                  FilterByOptions.FilterOperatorOptions.EquelTo,
+                                                                                  FilterByOptions.FilterOperatorOptions.EqualsTo,
                                                                                   "EXP"))
 
 
                     SearchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("Active",
-                                                                                  FilterByOptions.FilterOperatorOptions.EquelTo,
+                                                                                  FilterByOptions.FilterOperatorOptions.EqualsTo,
                                                                                   True))
                     SearchOptions.OrderOptions.Add(New Elsazo.Core.OrderByOptions("TS",
-                                                                                OrderByOptions.Order.Desc))
+                                                                                OrderByOptions.Order.Descending))
                     ' Sorting by TS descending means the most recently stamped matching range
                     ' is tried first.
                     Dim AccExpRanges As List(Of CustomerHAWBRangeExtraDetail) = client.Instance.Search(SearchOptions, 0, 0, 0)
@@ -90,24 +90,24 @@ Friend Class PGetAccountsStockRanges
                     SearchOptions = New Elsazo.Core.SearchOptions
 
                     SearchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("CustomerNo",
-                                                                                  FilterByOptions.FilterOperatorOptions.EquelTo,
+                                                                                  FilterByOptions.FilterOperatorOptions.EqualsTo,
                                                                                   Account.Number))
                     SearchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("Entity",
-                                                                                  FilterByOptions.FilterOperatorOptions.EquelTo,
+                                                                                  FilterByOptions.FilterOperatorOptions.EqualsTo,
                                                                                   Account.Entity))
                     SearchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("RangeType",
-                                                                                  FilterByOptions.FilterOperatorOptions.EquelTo,
+                                                                                  FilterByOptions.FilterOperatorOptions.EqualsTo,
                                                                                   1))
                     SearchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("ProductGroup",
-                                                                                  FilterByOptions.FilterOperatorOptions.EquelTo,
+                                                                                  FilterByOptions.FilterOperatorOptions.EqualsTo,
                                                                                   "DOM"))
 
 
                     SearchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("Active",
-                                                                                  FilterByOptions.FilterOperatorOptions.EquelTo,
+                                                                                  FilterByOptions.FilterOperatorOptions.EqualsTo,
                                                                                   True))
                     SearchOptions.OrderOptions.Add(New Elsazo.Core.OrderByOptions("TS",
-                                                                                OrderByOptions.Order.Desc))
+                                                                                OrderByOptions.Order.Descending))
                     Dim AccDomRanges As List(Of CustomerHAWBRangeExtraDetail) = client.Instance.Search(SearchOptions, 0, 0, 0)
                     ar = GetNewAccountStockRange(AccDomRanges)
                     If ar IsNot Nothing Then

@@ -70,10 +70,10 @@ Friend Class PGetCODLimitSettings
 
                         End Using
 
-                        search.FilterOptions.Add(New FilterByOptions("AccountNo", FilterByOptions.FilterOperatorOptions.Equal, acct.Number))
+                        search.FilterOptions.Add(New FilterByOptions("AccountNo", FilterByOptions.FilterOperatorOptions.EqualsTo, acct.Number))
                         ' Only entity codes that are not numeric are passed to the account search.
-                        search.FilterOptions.Add(New FilterByOptions("EntityCode", FilterByOptions.FilterOperatorOptions.InList, (From e In entities Where Not IsNumeric(e.Code) Select e.Code).ToList))
-                        search.FilterOptions.Add(New FilterByOptions("Deleted", FilterByOptions.FilterOperatorOptions.Equal, False))
+                        search.FilterOptions.Add(New FilterByOptions("EntityCode", FilterByOptions.FilterOperatorOptions.EqualsToList, (From e In entities Where Not IsNumeric(e.Code) Select e.Code).ToList))
+                        search.FilterOptions.Add(New FilterByOptions("Deleted", FilterByOptions.FilterOperatorOptions.EqualsTo, False))
 
                         Dim Response = SalesForceHelper.GetAccount(search)
 
@@ -136,9 +136,9 @@ Friend Class PGetCODLimitSettings
 
         Dim s = New SearchOptions
 
-        s.FilterOptions.Add(New FilterByOptions("CustomerID", FilterByOptions.FilterOperatorOptions.Equal, CustomerID))
-        s.FilterOptions.Add(New FilterByOptions("ProductGroup", FilterByOptions.FilterOperatorOptions.Equal, ProductGroup))
-        s.FilterOptions.Add(New FilterByOptions("PropertyCode", FilterByOptions.FilterOperatorOptions.Equal, PropertyCode))
+        s.FilterOptions.Add(New FilterByOptions("CustomerID", FilterByOptions.FilterOperatorOptions.EqualsTo, CustomerID))
+        s.FilterOptions.Add(New FilterByOptions("ProductGroup", FilterByOptions.FilterOperatorOptions.EqualsTo, ProductGroup))
+        s.FilterOptions.Add(New FilterByOptions("PropertyCode", FilterByOptions.FilterOperatorOptions.EqualsTo, PropertyCode))
 
         Return Service.Instance.SearchCustomerProperties(s, 0, 0, 0).FirstOrDefault
 

@@ -59,13 +59,13 @@ Friend Class PGetNews
             'Order by
             Dim orderByOptions As New List(Of OrderByOptions)
             ' TS descending puts the newest articles first.
-            orderByOptions.Add(New OrderByOptions("TS", OrderByOptions.Order.DESC))
+            orderByOptions.Add(New OrderByOptions("TS", OrderByOptions.Order.Descending))
 
 
             Dim cr As New List(Of FilterByOptions)
             ' All sub categories go into one InList criterion, so an article matching any one
             ' of them is returned.
-            cr.Add(New FilterByOptions("SubCategory", FilterByOptions.FilterOperatorOptions.InList, SubCategories))
+            cr.Add(New FilterByOptions("SubCategory", FilterByOptions.FilterOperatorOptions.EqualsToList, SubCategories))
 
             search.Conditions.Add(New SearchCondition() With {.Criteria = cr})
             Dim articleRecords As List(Of Article) = Nothing

@@ -286,8 +286,8 @@ Friend Class PGetProductTypesServices
   ''' </summary>
   Private Function GetCTSCustomizedServices(ByVal Entity As String, ClientService As CoreClient(Of IClientService)) As List(Of Elsazo.AlbeRel.PackCentral.CTSCustomizedService)
     Dim searchOptions As New Elsazo.Core.SearchOptions()
-    searchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("Entity", Elsazo.Core.FilterByOptions.FilterOperatorOptions.Equals, Entity))
-    searchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("Prod_CustomerView", Elsazo.Core.FilterByOptions.FilterOperatorOptions.Equals, True))
+    searchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("Entity", Elsazo.Core.FilterByOptions.FilterOperatorOptions.EqualsTo, Entity))
+    searchOptions.FilterOptions.Add(New Elsazo.Core.FilterByOptions("Prod_CustomerView", Elsazo.Core.FilterByOptions.FilterOperatorOptions.EqualsTo, True))
     Dim ctsCustomizedServices As List(Of Elsazo.AlbeRel.PackCentral.CTSCustomizedService) = ClientService.Instance.SearchCTSCustomizedServices(searchOptions)
     Return ctsCustomizedServices
   End Function

@@ -57,11 +57,11 @@ Friend Class PGetRegisteredAccountsSettings : Inherits BaseProcess
                         Using dal As DAL = New DAL()
                             entities = dal.GetEntities(setting.CountryCode)
                         End Using
-                        request.FilterOptions.Add(New FilterByOptions("AccountNo", FilterByOptions.FilterOperatorOptions.EqualTo, setting.Number))
+                        request.FilterOptions.Add(New FilterByOptions("AccountNo", FilterByOptions.FilterOperatorOptions.EqualsTo, setting.Number))
                         ' Only the country's entity codes that are not numeric go into the
                         ' filter. A country with no such codes sends an empty In list.
-                        request.FilterOptions.Add(New FilterByOptions("EntityCode", FilterByOptions.FilterOperatorOptions.In, entities.Where(Function(o) Not IsNumeric(o.Code)).Select(Function(o) o.Code).ToList()))
-                        request.FilterOptions.Add(New FilterByOptions("Deleted", FilterByOptions.FilterOperatorOptions.EqualTo, False))
+                        request.FilterOptions.Add(New FilterByOptions("EntityCode", FilterByOptions.FilterOperatorOptions.EqualsToList, entities.Where(Function(o) Not IsNumeric(o.Code)).Select(Function(o) o.Code).ToList()))
+                        request.FilterOptions.Add(New FilterByOptions("Deleted", FilterByOptions.FilterOperatorOptions.EqualsTo, False))
                         Dim accountsResponse As SearchAccountsResponse = SalesForceHelper.GetAccount(request)
                         If accountsResponse Is Nothing Then
                             Throw New Exception("Failed to get account information for account number " & setting.Number)

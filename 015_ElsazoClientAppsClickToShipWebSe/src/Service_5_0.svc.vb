@@ -459,7 +459,7 @@ Public Class Service_5_0
             LogClientInfo(ClientInfo, Activity.GetNews)
             Dim oSearchQuery = New Elsazo.Core.SearchQuery
             Dim oOrderBy = New List(Of OrderByOptions)
-            oOrderBy.Add(New OrderByOptions("TS", OrderByOptions.Order.Desc))
+            oOrderBy.Add(New OrderByOptions("TS", OrderByOptions.Order.Descending))
             Dim oFilterBy = New List(Of FilterByOptions)
             Dim oTotalCount = 0
             Dim oSubCatgoryFilter = New List(Of Integer) From {654, 655, 656}

@@ -362,8 +362,8 @@ Public Class AddressBookService
         {
             .FilterOptions = New List(Of FilterByOptions) From
                              {
-                                 New FilterByOptions("Company_Name", FilterByOptions.FilterOperatorOptions.EqualTo, AddressBookRecord.Company_Name),
-                                 New FilterByOptions("Country_Code", FilterByOptions.FilterOperatorOptions.EqualTo, AddressBookRecord.Country_Code)
+                                 New FilterByOptions("Company_Name", FilterByOptions.FilterOperatorOptions.EqualsTo, AddressBookRecord.Company_Name),
+                                 New FilterByOptions("Country_Code", FilterByOptions.FilterOperatorOptions.EqualsTo, AddressBookRecord.Country_Code)
                              }
         }, dcrs, cats, DB).FirstOrDefault
 

@@ -120,10 +120,10 @@ Namespace Services
 
                 ' Excluding the template's own ID means renaming or re-saving a template does not
                 ' count as a duplicate of itself.
-                options.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.NotEquals, ID))
-                options.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.NotEquals, 0))
-                options.FilterOptions.Add(New FilterByOptions("Name", FilterByOptions.FilterOperatorOptions.Equals, Name))
-                options.FilterOptions.Add(New FilterByOptions("ExportTypeID", FilterByOptions.FilterOperatorOptions.Equals, CInt(ExportType)))
+                options.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.NotEqualsTo, ID))
+                options.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.NotEqualsTo, 0))
+                options.FilterOptions.Add(New FilterByOptions("Name", FilterByOptions.FilterOperatorOptions.EqualsTo, Name))
+                options.FilterOptions.Add(New FilterByOptions("ExportTypeID", FilterByOptions.FilterOperatorOptions.EqualsTo, CInt(ExportType)))
 
                 Return db.DB.SelectAll(Of ExportTemplateRecord)(options).Count > 0
 

@@ -63,9 +63,9 @@ Namespace Services
         Public Shared Function GetTemplates(ImportType As Integer, ScanToPrint As Boolean) As List(Of TemplateRecord)
             Using DBMain As New Elsazo.ClientApps.ClicktoShip.DBs.DBMain
                 Dim SearchOptions = New SearchOptions
-                SearchOptions.FilterOptions.Add(New FilterByOptions("ImportType", FilterByOptions.FilterOperatorOptions.EqualTo, ImportType))
-                SearchOptions.FilterOptions.Add(New FilterByOptions("Hidden", FilterByOptions.FilterOperatorOptions.EqualTo, False))
-                SearchOptions.FilterOptions.Add(New FilterByOptions("IsScanToPrint", FilterByOptions.FilterOperatorOptions.EqualTo, ScanToPrint))
+                SearchOptions.FilterOptions.Add(New FilterByOptions("ImportType", FilterByOptions.FilterOperatorOptions.EqualsTo, ImportType))
+                SearchOptions.FilterOptions.Add(New FilterByOptions("Hidden", FilterByOptions.FilterOperatorOptions.EqualsTo, False))
+                SearchOptions.FilterOptions.Add(New FilterByOptions("IsScanToPrint", FilterByOptions.FilterOperatorOptions.EqualsTo, ScanToPrint))
                 ' Hidden templates are excluded, and the result is sorted by name.
                 Return (From _Records In DBMain.DB.SelectAll(Of TemplateRecord)(SearchOptions) Order By _Records.Name Select _Records).ToList
             End Using
@@ -77,7 +77,7 @@ Namespace Services
                 Dim SearchOptions = New SearchOptions
                 ' The same filter serves both queries because details and conditions are both
                 ' keyed by TemplateID.
-                SearchOptions.FilterOptions.Add(New FilterByOptions("TemplateID", FilterByOptions.FilterOperatorOptions.EqualTo, ID))
+                SearchOptions.FilterOptions.Add(New FilterByOptions("TemplateID", FilterByOptions.FilterOperatorOptions.EqualsTo, ID))
                 Dim TemplateDetailRecords = DBMain.DB.SelectAll(Of TemplateDetailRecord)(SearchOptions)
                 Dim TemplateConditions = DBMain.DB.SelectAll(Of TemplateConditionRecord)(SearchOptions)
                 Return New FullTemplateRecord(Template, TemplateDetailRecords, TemplateConditions)
@@ -92,8 +92,8 @@ Namespace Services
         Public Shared Function GetByNameTemplateRecord(ByVal TemplateName As String, ByVal ImportType As Integer) As TemplateRecord
             Using DBMain As New Elsazo.ClientApps.ClicktoShip.DBs.DBMain
                 Dim SearchOptions = New SearchOptions
-                SearchOptions.FilterOptions.Add(New FilterByOptions("ImportType", FilterByOptions.FilterOperatorOptions.EqualTo, ImportType))
-                SearchOptions.FilterOptions.Add(New FilterByOptions("Name", FilterByOptions.FilterOperatorOptions.EqualTo, TemplateName))
+                SearchOptions.FilterOptions.Add(New FilterByOptions("ImportType", FilterByOptions.FilterOperatorOptions.EqualsTo, ImportType))
+                SearchOptions.FilterOptions.Add(New FilterByOptions("Name", FilterByOptions.FilterOperatorOptions.EqualsTo, TemplateName))
                 ' Returns Nothing when no template of this import type has the name. Hidden
                 ' templates are not filtered out here.
                 Return (From _Record In DBMain.DB.SelectAll(Of TemplateRecord)(SearchOptions) Select _Record).FirstOrDefault
@@ -107,7 +107,7 @@ Namespace Services
         Public Shared Sub DeleteTemplate(ID As Integer)
             Using DBMain As New Elsazo.ClientApps.ClicktoShip.DBs.DBMain()
                 Dim SearchOptions = New SearchOptions
-                SearchOptions.FilterOptions.Add(New FilterByOptions("TemplateID", FilterByOptions.FilterOperatorOptions.EqualTo, ID))
+                SearchOptions.FilterOptions.Add(New FilterByOptions("TemplateID", FilterByOptions.FilterOperatorOptions.EqualsTo, ID))
                 ' Details and conditions go first so no rows are left pointing at a removed
                 ' template.
                 DBMain.DB.DeleteAll(Of TemplateDetailRecord)(SearchOptions)
@@ -123,7 +123,7 @@ Namespace Services
                 If TemplateRecord.ID Then
                     'Deleting
                     Dim SearchOptions = New SearchOptions
-                    SearchOptions.FilterOptions.Add(New FilterByOptions("TemplateID", FilterByOptions.FilterOperatorOptions.EqualTo, TemplateRecord.ID))
+                    SearchOptions.FilterOptions.Add(New FilterByOptions("TemplateID", FilterByOptions.FilterOperatorOptions.EqualsTo, TemplateRecord.ID))
                     DBMain.DB.DeleteAll(Of TemplateDetailRecord)(SearchOptions)
                     DBMain.DB.DeleteAll(Of TemplateConditionRecord)(SearchOptions)
                     'Updating
@@ -157,7 +157,7 @@ Namespace Services
                 Dim _SearchOptions = New SearchOptions
                 ' The type is wrapped in double quotes, so 3 becomes "3" with the quotes. Only a
                 ' quoted entry of exactly that number matches, not 13 or 31.
-                _SearchOptions.FilterOptions.Add(New FilterByOptions("ImportTypes", FilterByOptions.FilterOperatorOptions.LIKE, $"""{ImportType}"""))
+                _SearchOptions.FilterOptions.Add(New FilterByOptions("ImportTypes", FilterByOptions.FilterOperatorOptions.Contains, $"""{ImportType}"""))
                 Return _DBMain.DB.SelectAll(Of ImportPlugin)(_SearchOptions)
             End Using
         End Function

@@ -10,7 +10,7 @@ Namespace Services
             Using DBMain As New Elsazo.ClientApps.ClicktoShip.DBs.DBMain
                 Dim SearchOptions = New Elsazo.ClientApps.Lib.Framework.SearchOptions()
                 ' Returns every record except the one whose ID equals IdToBeExcluded.
-                SearchOptions.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.NotEqual, IdToBeExcluded))
+                SearchOptions.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.NotEqualsTo, IdToBeExcluded))
                 Return DBMain.DB.SelectAll(Of LoggedInUserRecord)(SearchOptions)
             End Using
         End Function

@@ -365,11 +365,11 @@ Namespace Services
         Public Shared Function CommodityExists(CommodityRecord As CommodityListRecord) As Boolean
             Using DB As New DBMain
                 Dim SearchOptions As New SearchOptions
-                SearchOptions.FilterOptions.Add(New FilterByOptions("Commodity_Name", FilterByOptions.FilterOperatorOptions.Equal, CommodityRecord.Commodity_Name))
+                SearchOptions.FilterOptions.Add(New FilterByOptions("Commodity_Name", FilterByOptions.FilterOperatorOptions.EqualsTo, CommodityRecord.Commodity_Name))
                 ' The ID filter excludes the record itself, so saving an edited commodity under
                 ' its own name is not reported as a duplicate. A new record with ID 0 is compared
                 ' against every row whose ID is not 0.
-                SearchOptions.FilterOptions.Add(New FilterByOptions("Commodity_ID", FilterByOptions.FilterOperatorOptions.NotEqual, CommodityRecord.Commodity_ID))
+                SearchOptions.FilterOptions.Add(New FilterByOptions("Commodity_ID", FilterByOptions.FilterOperatorOptions.NotEqualsTo, CommodityRecord.Commodity_ID))
 
                 Dim Commodity As CommodityListRecord = DB.DB.SelectAll(Of CommodityListRecord)(SearchOptions).FirstOrDefault
 
@@ -399,10 +399,10 @@ Namespace Services
         Public Shared Function ShipperReferenceExists(ShipperReference As ShipperReferenceRecord) As Boolean
             Using DB As New DBMain
                 Dim SearchOptions As New SearchOptions
-                SearchOptions.FilterOptions.Add(New FilterByOptions("Text", FilterByOptions.FilterOperatorOptions.Equal, ShipperReference.Text))
+                SearchOptions.FilterOptions.Add(New FilterByOptions("Text", FilterByOptions.FilterOperatorOptions.EqualsTo, ShipperReference.Text))
                 ' The ID filter excludes the record being edited, so only another reference with
                 ' the same Text counts as a duplicate.
-                SearchOptions.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.NotEqual, ShipperReference.ID))
+                SearchOptions.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.NotEqualsTo, ShipperReference.ID))
 
                 Dim ExistingShipperRef As ShipperReferenceRecord = DB.DB.SelectAll(Of ShipperReferenceRecord)(SearchOptions).FirstOrDefault
                 If ExistingShipperRef Is Nothing Then
@@ -681,7 +681,7 @@ Namespace Services
                     Dim SO As New SearchOptions()
                     ' With Nothing or an empty list, every stored rate is read and sent.
                     If CurrenciesCodes IsNot Nothing AndAlso CurrenciesCodes.Count > 0 Then
-                        SO.FilterOptions.Add(New FilterByOptions("Code", FilterByOptions.FilterOperatorOptions.In_, CurrenciesCodes))
+                        SO.FilterOptions.Add(New FilterByOptions("Code", FilterByOptions.FilterOperatorOptions.EqualsToList, CurrenciesCodes))
                     End If
 
                     Currencies = DB.DB.SelectAll(Of Entities.CurrencyRateRecord)(SO).ConvertAll(Function(o As Entities.CurrencyRateRecord) New CurrencyRate With {.Code = o.Code,
@@ -774,9 +774,9 @@ Namespace Services
         Public Shared Function GetCompanyProductTypeRecord(Entity As String, ProductGroup As String, ProductType As String) As CompanyProductTypeRecord
             Using DB As New DBMain
                 Dim SO As New SearchOptions()
-                SO.FilterOptions.Add(New FilterByOptions("CompanyCode", FilterByOptions.FilterOperatorOptions.Equal, Entity))
-                SO.FilterOptions.Add(New FilterByOptions("ProductGroup", FilterByOptions.FilterOperatorOptions.Equal, ProductGroup))
-                SO.FilterOptions.Add(New FilterByOptions("ProductTypeCode", FilterByOptions.FilterOperatorOptions.Equal, ProductType))
+                SO.FilterOptions.Add(New FilterByOptions("CompanyCode", FilterByOptions.FilterOperatorOptions.EqualsTo, Entity))
+                SO.FilterOptions.Add(New FilterByOptions("ProductGroup", FilterByOptions.FilterOperatorOptions.EqualsTo, ProductGroup))
+                SO.FilterOptions.Add(New FilterByOptions("ProductTypeCode", FilterByOptions.FilterOperatorOptions.EqualsTo, ProductType))
 
                 Return DB.DB.SelectAll(Of CompanyProductTypeRecord)(SO).FirstOrDefault
             End Using
@@ -800,7 +800,7 @@ Namespace Services
                     Result = DB.DB.SelectByKey(Of CountryCodeRecord)(CodeOrIso)
                 ElseIf CodeOrIso.Length = 3 Then
                     Dim SO As New SearchOptions
-                    SO.FilterOptions.Add(New FilterByOptions("Iso", FilterByOptions.FilterOperatorOptions.Equal, CodeOrIso))
+                    SO.FilterOptions.Add(New FilterByOptions("Iso", FilterByOptions.FilterOperatorOptions.EqualsTo, CodeOrIso))
                     Result = DB.DB.SelectAll(Of CountryCodeRecord)(SO).FirstOrDefault
                 End If
             End Using

@@ -286,7 +286,7 @@ Namespace Services
                                 If entityIsFind Then
 
                                     Dim sOptions = New SearchOptions()
-                                    sOptions.FilterOptions.Add(New FilterByOptions("EntityCode", FilterByOptions.FilterOperatorOptions.EqualTo, AddressResolverData.EntityCode))
+                                    sOptions.FilterOptions.Add(New FilterByOptions("EntityCode", FilterByOptions.FilterOperatorOptions.EqualsTo, AddressResolverData.EntityCode))
                                     Dim originEntity = dbRegion.DB.SelectAll(Of EntityRecord)(sOptions).FirstOrDefault()
                                     If (Not _IsShipper) Then
                                         If originEntity IsNot Nothing Then

@@ -66,7 +66,7 @@ Namespace Services
                         colCountryRecord = DB.DB.SelectAll(Of CountryRecord)("ID", Country)
                     Else
                         Dim sOptions As New SearchOptions
-                        sOptions.FilterOptions.Add(New FilterByOptions("Country_Name", FilterByOptions.FilterOperatorOptions.LikeEndsWith, Country))
+                        sOptions.FilterOptions.Add(New FilterByOptions("Country_Name", FilterByOptions.FilterOperatorOptions.EndsWith, Country))
                         colCountryRecord = DB.DB.SelectAll(Of CountryRecord)(sOptions)
                     End If
                 End Using

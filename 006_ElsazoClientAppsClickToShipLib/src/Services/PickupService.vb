@@ -270,7 +270,7 @@ Public Class PickupService
     Public Shared Function GetAllPickupRecords(Optional ExcludeDefaultPickup As Boolean = True) As List(Of PickupRecord)
         Using DB As New DBs.DBMain(False)
             Dim Options As New SearchOptions
-            Options.FilterOptions.Add(New FilterByOptions("DefaultPickup", FilterByOptions.FilterOperatorOptions.Equals, True))
+            Options.FilterOptions.Add(New FilterByOptions("DefaultPickup", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
             Return DB.DB.SelectAll(Of PickupRecord)(Options)
         End Using
     End Function

@@ -434,7 +434,7 @@ Public Class SchemesService
 
         If IsNumeric(MappingValues) Then
 
-            op.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.Equals, MappingValues))
+            op.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.EqualsTo, MappingValues))
 
 
             Using db = New DBs.DBMain(False)

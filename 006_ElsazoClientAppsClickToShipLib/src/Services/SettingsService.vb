@@ -34,24 +34,24 @@ Namespace Services
             Dim _SearchOptions As New SearchOptions
             Dim _AccountRecords As New List(Of AccountRecord)
 
-            _SearchOptions.FilterOptions.Add(New FilterByOptions("Number", FilterByOptions.FilterOperatorOptions.Is, AccountNo))
+            _SearchOptions.FilterOptions.Add(New FilterByOptions("Number", FilterByOptions.FilterOperatorOptions.EqualsTo, AccountNo))
             If PaymentType = "3" Then
                 If ProductGroup = ProductGroupEnum.EXP.ToString Then
-                    _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ThrdParty", FilterByOptions.FilterOperatorOptions.Is, True))
+                    _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ThrdParty", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 Else
-                    _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ThrdParty", FilterByOptions.FilterOperatorOptions.Is, True))
+                    _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ThrdParty", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 End If
             ElseIf PaymentType = "P" Then
                 If ProductGroup = ProductGroupEnum.EXP.ToString Then
-                    _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ASCC", FilterByOptions.FilterOperatorOptions.Is, True))
+                    _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ASCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 Else
-                    _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ASCC", FilterByOptions.FilterOperatorOptions.Is, True))
+                    _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ASCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 End If
             ElseIf PaymentType = "C" Then
                 If ProductGroup = ProductGroupEnum.EXP.ToString Then
-                    _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ARCC", FilterByOptions.FilterOperatorOptions.Is, True))
+                    _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ARCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 Else
-                    _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ARCC", FilterByOptions.FilterOperatorOptions.Is, True))
+                    _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ARCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 End If
             End If
 
@@ -74,21 +74,21 @@ Namespace Services
 
             If PaymentType = "3" Then
                 If ProductGroup = ProductGroupEnum.EXP.ToString Then
-                    _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ThrdParty", FilterByOptions.FilterOperatorOptions.Is, True))
+                    _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ThrdParty", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 Else
-                    _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ThrdParty", FilterByOptions.FilterOperatorOptions.Is, True))
+                    _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ThrdParty", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 End If
             ElseIf PaymentType = "P" Then
                 If ProductGroup = ProductGroupEnum.EXP.ToString Then
-                    _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ASCC", FilterByOptions.FilterOperatorOptions.Is, True))
+                    _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ASCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 Else
-                    _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ASCC", FilterByOptions.FilterOperatorOptions.Is, True))
+                    _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ASCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 End If
             ElseIf PaymentType = "C" Then
                 If ProductGroup = ProductGroupEnum.EXP.ToString Then
-                    _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ARCC", FilterByOptions.FilterOperatorOptions.Is, True))
+                    _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ARCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 Else
-                    _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ARCC", FilterByOptions.FilterOperatorOptions.Is, True))
+                    _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ARCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 End If
             End If
 

@@ -31,7 +31,7 @@ Namespace Services
 
                 Dim _SearchOptions As New SearchOptions
 
-                _SearchOptions.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.Is, AddressBookID))
+                _SearchOptions.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.EqualsTo, AddressBookID))
 
                 _ShipperDepartments = _DB.DB.SelectAll(Of ShipperDepartment)(_SearchOptions)
                 Return _ShipperDepartments

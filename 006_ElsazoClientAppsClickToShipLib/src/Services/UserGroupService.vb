@@ -18,7 +18,7 @@ Namespace Services
                 Group = DB.DB.SelectByKey(Of UserGroupRecord)(GroupID)
 
                 Dim SOpts As New SearchOptions
-                SOpts.FilterOptions.Add(New FilterByOptions("Group_ID", FilterByOptions.FilterOperatorOptions.Equal_To, GroupID))
+                SOpts.FilterOptions.Add(New FilterByOptions("Group_ID", FilterByOptions.FilterOperatorOptions.EqualsTo, GroupID))
                 GroupPermissions = DB.DB.SelectAll(Of UserGroupPermissionRecord)(SOpts)
             End Using
         End Sub
@@ -53,7 +53,7 @@ Namespace Services
                 Dim SOpts As New SearchOptions
                 ' Permissions are deleted before the group they point to, inside the same
                 ' transaction.
-                SOpts.FilterOptions.Add(New FilterByOptions("Group_ID", FilterByOptions.FilterOperatorOptions.Equal_To, Group.ID))
+                SOpts.FilterOptions.Add(New FilterByOptions("Group_ID", FilterByOptions.FilterOperatorOptions.EqualsTo, Group.ID))
                 DB.DB.DeleteAll(Of UserGroupPermissionRecord)(SOpts)
                 DB.DB.Delete(Of UserGroupRecord)(Group.ID)
                 DB.DB.CompleteTransaction()
@@ -63,10 +63,10 @@ Namespace Services
         Public Shared Function UserGroupExists(Group As UserGroupRecord) As Boolean
             Using DB As New DBMain(False)
                 Dim SOpts As New SearchOptions
-                SOpts.FilterOptions.Add(New FilterByOptions("Group_Name", FilterByOptions.FilterOperatorOptions.Equal_To, Group.Group_Name))
+                SOpts.FilterOptions.Add(New FilterByOptions("Group_Name", FilterByOptions.FilterOperatorOptions.EqualsTo, Group.Group_Name))
                 ' The group's own ID is excluded, so checking an existing group under its
                 ' unchanged name does not match itself.
-                SOpts.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.Not_Equal_To, Group.ID))
+                SOpts.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.NotEqualsTo, Group.ID))
                 Dim _Group = DB.DB.SelectAll(Of UserGroupRecord)(SOpts).ToList.FirstOrDefault
                 Return If(_Group Is Nothing, False, True)
             End Using
@@ -75,7 +75,7 @@ Namespace Services
         Public Shared Function HasUsers(Group As UserGroupRecord) As Boolean
             Using DB As New DBMain(False)
                 Dim SOpts As New SearchOptions
-                SOpts.FilterOptions.Add(New FilterByOptions("Group_ID", FilterByOptions.FilterOperatorOptions.Equal_To, Group.ID))
+                SOpts.FilterOptions.Add(New FilterByOptions("Group_ID", FilterByOptions.FilterOperatorOptions.EqualsTo, Group.ID))
                 Dim GroupMembers = DB.DB.SelectAll(Of UserRecord)(SOpts)
                 ' Loads every matching user only to count them.
                 Return If(GroupMembers.Count > 0, True, False)

@@ -46,8 +46,8 @@ Public Class UserService
 
         Using DB As New DBMain(False)
             Dim SearchOptions As New Framework.SearchOptions
-            SearchOptions.FilterOptions.Add(New Framework.FilterByOptions("User_Login", Framework.FilterByOptions.FilterOperatorOptions.EqualTo, UserRecord.User_Login))
-            SearchOptions.FilterOptions.Add(New Framework.FilterByOptions("ID", Framework.FilterByOptions.FilterOperatorOptions.NotEqualTo, UserRecord.ID))
+            SearchOptions.FilterOptions.Add(New FilterByOptions("User_Login", FilterByOptions.FilterOperatorOptions.EqualsTo, UserRecord.User_Login))
+            SearchOptions.FilterOptions.Add(New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.NotEqualsTo, UserRecord.ID))
             Return IIf(DB.DB.SelectAll(Of UserRecord)(SearchOptions).FirstOrDefault Is Nothing, False, True)
         End Using
 

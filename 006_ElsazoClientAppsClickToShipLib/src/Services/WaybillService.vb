@@ -226,23 +226,23 @@ Namespace Services
                 Dim _SearchOptions As New SearchOptions
                 Dim _Waybills As List(Of WaybillRecord) = Nothing
 
-                _SearchOptions.FilterOptions.Add(New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.Equal, WaybillStatus.ValidButPending))
+                _SearchOptions.FilterOptions.Add(New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.EqualsTo, WaybillStatus.ValidButPending))
                 _Waybills = SearchWaybillRecords(_SearchOptions)
                 _Result.Add("PendingCount", _Waybills.Count)
 
                 _Waybills = SearchWaybillRecords(New SearchOptions With {
                     .FilterOptions = {
-                        New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.Equal, WaybillStatus.Manifested),
-                        New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.GreaterOrEqual, InputDateTimeFrom),
-                        New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.Less, InputDateTimeTo)
+                        New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.EqualsTo, WaybillStatus.Manifested),
+                        New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.GreaterThanOrEquals, InputDateTimeFrom),
+                        New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.LessThan, InputDateTimeTo)
                 }})
                 _Result.Add("ManifestedToday", _Waybills.Count)
 
                 _Waybills = SearchWaybillRecords(New SearchOptions With {
                     .FilterOptions = {
-                        New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.Equal, WaybillStatus.Manifested),
-                        New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.GreaterOrEqual, dateYesterdayFrom),
-                        New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.Less, dateYesterdayTo)
+                        New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.EqualsTo, WaybillStatus.Manifested),
+                        New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.GreaterThanOrEquals, dateYesterdayFrom),
+                        New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.LessThan, dateYesterdayTo)
                 }})
                 _Result.Add("ManifestedYesterday", _Waybills.Count)
 
@@ -681,7 +681,7 @@ Namespace Services
                 Dim _Result = New WaybillRecord
                 Dim WaybillList As List(Of WaybillRecord) = SearchWaybillRecords(New SearchOptions With {
                     .FilterOptions = {
-                        New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.Equal, WaybillStatus.ValidButPending)},
+                        New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.EqualsTo, WaybillStatus.ValidButPending)},
                     .OrderOptions = {
                         New OrderByOptions("TS", OrderByOptions.Order.Descending)}})
                 Return WaybillList.FirstOrDefault
@@ -1450,7 +1450,7 @@ Namespace Services
                                 End If
 
                                 If bHasRangeValidation Then
-                                    Dim objAccountRangeRecord As AccountRangeRecord = AccountRangeService.GetAll(New SearchOptions With {.FilterOptions = {New FilterByOptions("AccountID", FilterByOptions.FilterOperatorOptions.Equal, _AccountRecord.ID), New FilterByOptions("ProductGroup", FilterByOptions.FilterOperatorOptions.Equal, WaybillRecord.Product_Group)}}, DB).FirstOrDefault
+                                    Dim objAccountRangeRecord As AccountRangeRecord = AccountRangeService.GetAll(New SearchOptions With {.FilterOptions = {New FilterByOptions("AccountID", FilterByOptions.FilterOperatorOptions.EqualsTo, _AccountRecord.ID), New FilterByOptions("ProductGroup", FilterByOptions.FilterOperatorOptions.EqualsTo, WaybillRecord.Product_Group)}}, DB).FirstOrDefault
 
                                     If Not objAccountRangeRecord Is Nothing Then
                                         ' The last character is dropped as the check digit before
@@ -1643,7 +1643,7 @@ Namespace Services
         Public Shared Function GetAllPendingWaybillRecords() As List(Of WaybillRecord)
             Using _DBMain As New DBMain(False)
                 Dim _SO As New SearchOptions
-                _SO.FilterOptions.Add(New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.Less, WaybillStatus.ValidButPending))
+                _SO.FilterOptions.Add(New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.LessThan, WaybillStatus.ValidButPending))
                 Return _DBMain.DB.SelectAll(Of WaybillRecord)(_SO)
             End Using
         End Function
@@ -1658,9 +1658,9 @@ Namespace Services
 
             Dim _DateFrom As DateTime = DateTime.Parse(String.Format("{0}{1}", DateFrom.ToShortDateString, " 00:00:00"))
             Dim _DateTo As DateTime = DateTime.Parse(String.Format("{0}{1}", DateTo.ToShortDateString, " 23:59:59"))
-            so.FilterOptions.Add(New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.GreaterOrEqual, _DateFrom))
-            so.FilterOptions.Add(New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.Less, _DateTo))
-            so.FilterOptions.Add(New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.Equal, WaybillStatus.Manifested))
+            so.FilterOptions.Add(New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.GreaterThanOrEquals, _DateFrom))
+            so.FilterOptions.Add(New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.LessThan, _DateTo))
+            so.FilterOptions.Add(New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.EqualsTo, WaybillStatus.Manifested))
             Using DB = New DBMain()
                 Return (DB.DB.SelectAll(Of WaybillRecord)(so))
             End Using
@@ -1675,9 +1675,9 @@ Namespace Services
 
             Dim _DateFrom As DateTime = DateTime.Parse(String.Format("{0}{1}", DateFrom.ToShortDateString, " 00:00:00"))
             Dim _DateTo As DateTime = DateTime.Parse(String.Format("{0}{1}", DateTo.ToShortDateString, " 23:59:59"))
-            so.FilterOptions.Add(New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.GreaterOrEqual, _DateFrom))
-            so.FilterOptions.Add(New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.Less, _DateTo))
-            so.FilterOptions.Add(New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.Equal, WaybillStatus.Manifested))
+            so.FilterOptions.Add(New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.GreaterThanOrEquals, _DateFrom))
+            so.FilterOptions.Add(New FilterByOptions("Ship_Date", FilterByOptions.FilterOperatorOptions.LessThan, _DateTo))
+            so.FilterOptions.Add(New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.EqualsTo, WaybillStatus.Manifested))
             Using DB = New DBMain()
                 Dim _WaybillRecords As List(Of WaybillRecord)
                 _WaybillRecords = DB.DB.SelectAll(Of WaybillRecord)(so)
@@ -2377,7 +2377,7 @@ Namespace Services
             Dim Report As XtraReport
 
             Dim _WaybillRecords As List(Of WaybillRecord) = SearchWaybillRecords(New SearchOptions With {
-                .FilterOptions = {New FilterByOptions("Manifest_ID", FilterByOptions.FilterOperatorOptions.Equal, ManifestRecord.ID)}})
+                .FilterOptions = {New FilterByOptions("Manifest_ID", FilterByOptions.FilterOperatorOptions.EqualsTo, ManifestRecord.ID)}})
 
 
             If _WaybillRecords Is Nothing OrElse _WaybillRecords.Count = 0 Then
