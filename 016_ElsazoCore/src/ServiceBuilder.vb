@@ -139,6 +139,11 @@ Public Class ServiceBuilder
     Public Shared Sub ConfigureMaxItemsInObjectGraph(ByVal Contract As ContractDescription)
         For Each op In Contract.Operations
             Dim behavior As DataContractSerializerOperationBehavior = op.Behaviors.Find(Of DataContractSerializerOperationBehavior)()
+            ' Mono's description of a client contract has no serializer behavior until one is added.
+            If behavior Is Nothing Then
+                behavior = New DataContractSerializerOperationBehavior(op)
+                op.Behaviors.Add(behavior)
+            End If
             behavior.MaxItemsInObjectGraph = Integer.MaxValue
             behavior.IgnoreExtensionDataObject = True
         Next
