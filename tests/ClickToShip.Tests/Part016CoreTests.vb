@@ -59,6 +59,10 @@ Public Class Part016CoreTests
             Using client As New CoreClient(Of IQMSubscriber)(GetType(IQMSubscriber).FullName)
                 Assert.Equal("7:hello", client.Instance.Dispatch(7, Guid.NewGuid(), "hello"))
             End Using
+            ' 008's way: a config naming only the Endpoint implementation finds the same key.
+            Using client As New CoreClient(Of IQMSubscriber)(New CoreClientConfig(CoreClientConfig.ImplementationOptions.Endpoint))
+                Assert.Equal("8:again", client.Instance.Dispatch(8, Guid.NewGuid(), "again"))
+            End Using
             host.Close()
         End Using
 
