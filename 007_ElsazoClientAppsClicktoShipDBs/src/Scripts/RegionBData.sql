@@ -1,0 +1,39 @@
+-- Rows of region B (United Kingdom, Turkey) for the local RegionB.dat file only: the server copy of a region
+-- is loaded from that file. IDENTITY keys are left to the engine, so rows get 1, 2, 3... in order.
+INSERT INTO ServiceArea (AreaName, AreaDescription) VALUES ('LON', 'London area')
+$
+INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (1, 'LON', 'LON', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'DLV', 1, 'CODS', 'London area')
+$
+INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (1, 'LON', 'LON', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'PKP', 1, 'CODS', 'London area')
+$
+INSERT INTO ServiceArea (AreaName, AreaDescription) VALUES ('IST', 'Istanbul area')
+$
+INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'IST', 'IST', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'DLV', 1, 'CODS', 'Istanbul area')
+$
+INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'IST', 'IST', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'PKP', 1, 'CODS', 'Istanbul area')
+$
+INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (3, 'GB', 'LON', 'PDX,PPX,ONP', 'CODS', 'CODS')
+$
+INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('LON', 'LON')
+$
+INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (4, 'TR', 'IST', 'PDX,PPX,ONP', 'CODS', 'CODS')
+$
+INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('IST', 'IST')
+$
+INSERT INTO Cities (Name, CountryCode, StateID) VALUES ('London', 'GB', NULL)
+$
+INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('GB', 1, 1, 'SW1A', '1AA', '1ZZ', '', 'LON')
+$
+INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('GB', 1, 1, 'EC1A', '1AA', '1ZZ', '', 'LON')
+$
+INSERT INTO Cities (Name, CountryCode, StateID) VALUES ('Manchester', 'GB', NULL)
+$
+INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('GB', 2, 1, 'M1', '1AA', '9ZZ', '', 'LON')
+$
+INSERT INTO Cities (Name, CountryCode, StateID) VALUES ('Istanbul', 'TR', NULL)
+$
+INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('TR', 3, 2, '', '34000', '34999', '', 'IST')
+$
+INSERT INTO Cities (Name, CountryCode, StateID) VALUES ('Ankara', 'TR', NULL)
+$
+INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('TR', 4, 2, '', '06000', '06999', '', 'IST')
