@@ -1,0 +1,96 @@
+' Stand-in for the Z.ExtensionMethods library: the extension members 006 and 011 call.
+Namespace Z.ExtensionMethods
+
+    Public Module Extensions
+
+        <Extension>
+        Public Function IsNotNull(Of T)(Value As T) As Boolean
+            Return Value IsNot Nothing
+        End Function
+
+        <Extension>
+        Public Function IsNullOrEmpty(Value As String) As Boolean
+            Return String.IsNullOrEmpty(Value)
+        End Function
+
+        <Extension>
+        Public Function IsNotNullOrEmpty(Value As String) As Boolean
+            Return Not String.IsNullOrEmpty(Value)
+        End Function
+
+        ''' <summary>
+        ''' True for the empty string only; Nothing is not empty.
+        ''' </summary>
+        <Extension>
+        Public Function IsEmpty(Value As String) As Boolean
+            Return Value IsNot Nothing AndAlso Value.Length = 0
+        End Function
+
+        ''' <summary>
+        ''' True when the text is one or more digits and nothing else.
+        ''' </summary>
+        <Extension>
+        Public Function IsNumeric(Value As String) As Boolean
+            Return Not String.IsNullOrEmpty(Value) AndAlso Value.All(Function(C) Char.IsDigit(C))
+        End Function
+
+        <Extension>
+        Public Function IsValidEmail(Value As String) As Boolean
+            Return Value IsNot Nothing AndAlso Regex.IsMatch(Value, "^[^@\s]+@[^@\s]+\.[^@\s]+$")
+        End Function
+
+        <Extension>
+        Public Function [In](Of T)(Value As T, ParamArray Values As T()) As Boolean
+            Return Array.IndexOf(Values, Value) >= 0
+        End Function
+
+        ''' <summary>
+        ''' The last Length characters, or the whole text when it is shorter.
+        ''' </summary>
+        <Extension>
+        Public Function RightSafe(Value As String, Length As Integer) As String
+            Return Value.Substring(Math.Max(0, Value.Length - Length))
+        End Function
+
+        <Extension>
+        Public Function ToSingle(Value As String) As Single
+            Return Convert.ToSingle(Value)
+        End Function
+
+        <Extension>
+        Public Function ToDateTime(Value As String) As DateTime
+            Return Convert.ToDateTime(Value)
+        End Function
+
+        ''' <summary>
+        ''' The text's UTF-8 bytes in Base64.
+        ''' </summary>
+        <Extension>
+        Public Function EncodeBase64(Value As String) As String
+            Return Convert.ToBase64String(Encoding.UTF8.GetBytes(Value))
+        End Function
+
+        <Extension>
+        Public Function DecodeBase64(Value As String) As String
+            Return Encoding.UTF8.GetString(Convert.FromBase64String(Value))
+        End Function
+
+        <Extension>
+        Public Function SerializeJson(Of T)(Value As T) As String
+            Dim Serializer As New DataContractJsonSerializer(Value.GetType())
+            Using Stream As New MemoryStream()
+                Serializer.WriteObject(Stream, Value)
+                Return Encoding.UTF8.GetString(Stream.ToArray())
+            End Using
+        End Function
+
+        <Extension>
+        Public Function ToXmlDocument(Value As String) As XmlDocument
+            Dim Document As New XmlDocument()
+            Document.LoadXml(Value)
+            Return Document
+        End Function
+
+    End Module
+
+End Namespace
