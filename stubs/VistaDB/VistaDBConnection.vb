@@ -1,4 +1,4 @@
-' Stand-in for VistaDB's VistaDBConnection: opens the database file with SQLite (Mono.Data.Sqlite).
+' Stand-in for VistaDB's VistaDBConnection: opens the database file with SQLite (Mono.Data.Sqlite); passwords are accepted and not applied, as SQLite here has no encryption.
 
 Namespace VistaDB.Provider
 

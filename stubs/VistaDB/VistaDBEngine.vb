@@ -1,4 +1,4 @@
-' Stand-in for VistaDB's VistaDBEngine and its DDA tools: pack, repair and open SQLite files.
+' Stand-in for VistaDB's VistaDBEngine and its DDA tools: pack (VACUUM), repair and open SQLite files; passwords are accepted and not applied, as SQLite here has no encryption.
 Namespace VistaDB.DDA
 
     Public Interface IVistaDBOperationCallbackStatus
