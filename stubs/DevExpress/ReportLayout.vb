@@ -39,9 +39,10 @@ Namespace DevExpress.XtraReports.UI
 
         Friend Shared Sub Build(report As XtraReport)
             report.Pages.Clear()
-            Using surface As New Bitmap(1, 1), g = Graphics.FromImage(surface)
-                g.PageUnit = GraphicsUnit.Inch
-                g.PageScale = 0.01F
+            ' Text is measured on a 100 dpi surface, where a pixel is a hundredth of an inch.
+            Using surface As New Bitmap(1, 1)
+                surface.SetResolution(100, 100)
+                Dim g = Graphics.FromImage(surface)
                 Dim layout As New ReportLayout(report, g)
                 Dim rows = report.DataRows()
                 report.CurrentRow = If(rows.Count > 0, rows(0), Nothing)
@@ -52,6 +53,7 @@ Namespace DevExpress.XtraReports.UI
                 Next
                 If layout._Page Is Nothing Then layout.NewPage()
                 layout.FinishPage()
+                g.Dispose()
             End Using
         End Sub
 
@@ -125,16 +127,19 @@ Namespace DevExpress.XtraReports.UI
 
             height = band.HeightF
             Dim placed As New Dictionary(Of XRControl, XtraPrinting.VisualBrick)
-            Dim grown As New List(Of KeyValuePair(Of Single, Single)) ' original bottom, shift below it
+            ' A control that grows pushes down the controls below it that share its horizontal span.
+            Dim grown As New List(Of RectangleF) ' the grown control's design rectangle, with Height as the shift below it
             For Each control In band.Controls.OrderBy(Function(c) c.LocationFloat.Y)
                 If Not control.OnBeforePrint() Then Continue For
                 Dim snapshot = control.Snapshot(band)
+                Dim left = control.LocationFloat.X
+                Dim right = left + control.SizeF.Width
                 Dim top = control.LocationFloat.Y
-                Dim shift = grown.Where(Function(g) g.Key <= top).Select(Function(g) g.Value).DefaultIfEmpty(0).Max()
+                Dim shift = grown.Where(Function(g) g.Y <= top AndAlso g.Left < right AndAlso g.Right > left).Select(Function(g) g.Height).DefaultIfEmpty(0).Max()
                 Dim controlHeight = control.SizeF.Height
                 If control.CanGrow Then controlHeight = Math.Max(controlHeight, snapshot.ContentHeight(_Graphics))
-                If controlHeight > control.SizeF.Height Then grown.Add(New KeyValuePair(Of Single, Single)(top + control.SizeF.Height, shift + controlHeight - control.SizeF.Height))
-                Dim brick As New ControlBrick(snapshot, New RectangleF(control.LocationFloat.X, top + shift, control.SizeF.Width, controlHeight))
+                If controlHeight > control.SizeF.Height Then grown.Add(New RectangleF(left, top + control.SizeF.Height, control.SizeF.Width, shift + controlHeight - control.SizeF.Height))
+                Dim brick As New ControlBrick(snapshot, New RectangleF(left, top + shift, control.SizeF.Width, controlHeight))
                 placed(control) = brick
                 height = Math.Max(height, brick.Rect.Bottom)
             Next

@@ -19,9 +19,7 @@ Namespace DevExpress.XtraPrinting
                 Dim index = 0
                 AddHandler document.PrintPage,
                     Sub(sender As Object, e As Printing.PrintPageEventArgs)
-                        e.Graphics.PageUnit = GraphicsUnit.Inch
-                        e.Graphics.PageScale = 0.01F
-                        ' The surface starts at the printable area; the pages start at the paper's edge.
+                        ' A printer's surface is in hundredths of an inch (GraphicsUnit.Display); it starts at the printable area; the pages start at the paper's edge.
                         e.Graphics.TranslateTransform(-e.PageSettings.HardMarginX, -e.PageSettings.HardMarginY)
                         Pages(index).Draw(e.Graphics)
                         index += 1
@@ -117,17 +115,22 @@ Namespace DevExpress.XtraPrinting
             End Using
         End Sub
 
-        ''' <summary>A page drawn on a white bitmap at the given resolution.</summary>
-        Private Shared Function Render(page As Page, dpi As Single) As Bitmap
+        ''' <summary>
+        ''' A page drawn on a white bitmap at the given resolution. The bitmap draws at 100 dpi, so that
+        ''' a pixel is a hundredth of an inch, scaled up to the resolution (libgdiplus ignores PageScale
+        ''' for shapes).
+        ''' </summary>
+        Friend Shared Function Render(page As Page, dpi As Single) As Bitmap
             Dim image As New Bitmap(CInt(page.Width * dpi / 100), CInt(page.Height * dpi / 100))
-            image.SetResolution(dpi, dpi)
+            image.SetResolution(100, 100)
             Using g = Graphics.FromImage(image)
                 g.Clear(Color.White)
-                g.PageUnit = GraphicsUnit.Inch
-                g.PageScale = 0.01F
+                g.PageUnit = GraphicsUnit.Pixel
+                g.ScaleTransform(dpi / 100, dpi / 100)
                 g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
                 page.Draw(g)
             End Using
+            image.SetResolution(dpi, dpi)
             Return image
         End Function
 

@@ -131,11 +131,20 @@ Namespace DevExpress.XtraReports.UI
             End Using
         End Sub
 
+        ''' <summary>
+        ''' The height the text needs. A line that shows in part still prints, so a control needs more
+        ''' than its own height only for lines it cannot show at all.
+        ''' </summary>
         Friend Function TextHeight(g As Graphics, value As String) As Single
             If String.IsNullOrEmpty(value) Then Return 0
+            Dim inner = Padding.Deflate(New RectangleF(PointF.Empty, SizeF))
+            Dim needed As Single
             Using format = TextFormat()
-                Return g.MeasureString(value, Font, New SizeF(Padding.Deflate(New RectangleF(PointF.Empty, SizeF)).Width, 100000), format).Height + Padding.Vertical()
+                needed = g.MeasureString(value, Font, New SizeF(inner.Width, 100000), format).Height
             End Using
+            Dim line = Font.GetHeight(g)
+            If needed <= Math.Ceiling(inner.Height / line) * line Then Return SizeF.Height
+            Return needed + Padding.Vertical()
         End Function
 
         Private Function TextFormat() As StringFormat
