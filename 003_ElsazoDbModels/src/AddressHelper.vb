@@ -7,7 +7,7 @@ Imports Elsazo.DbModels.SysData
 ''' Sync and async members repeat the same queries and rules and must be changed together. The
 ''' SysDataModel is supplied by the caller and is never disposed here.
 ''' </summary>
-Public Class AddressHelper
+Partial Public Class AddressHelper
     Dim _dal As SysDataModel
 
     Sub New(SysDataDal As SysDataModel)

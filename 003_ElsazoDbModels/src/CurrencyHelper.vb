@@ -11,7 +11,7 @@ Public Class CurrencyHelper
     ''' <summary>
     ''' All queries run through this model, and the class never disposes it.
     ''' </summary>
-    Sub New(SysDataDal As DbModels.SysData.SysDataModel)
+    Sub New(SysDataDal As SysDataModel)
         _dal = SysDataDal
     End Sub
 
@@ -81,7 +81,7 @@ Public Class CurrencyHelper
 
             ' With no matching company, both company lookups are skipped and only global rates
             ' are searched.
-            If CompanyHelper(_dal).TryGetCompany(CompanyCodeOrId, pCompany) Then
+            If _dal.CompanyHelper().TryGetCompany(CompanyCodeOrId, pCompany) Then
 
                 'Lets go backwards and get a rate specific to this company
                 CompanyId = pCompany.Id
@@ -125,7 +125,7 @@ Public Class CurrencyHelper
 
             ' The window runs from midnight of the day before RateDate up to RateDate itself.
             ' RateDate at 15:00 on day D searches day D-1 00:00 through day D 15:00.
-            If CompanyHelper(_dal).TryGetCompany(CompanyCodeOrId, pCompany) Then
+            If _dal.CompanyHelper().TryGetCompany(CompanyCodeOrId, pCompany) Then
 
                 'Lets go backwards and get a rate specific to this company
                 CompanyId = pCompany.Id
@@ -207,7 +207,7 @@ Public Class CurrencyHelper
         Dim TodayD As Date = RateDate.AddDays(-1).Date
 
         ' ResultObject is read only when Result is True.
-        Dim CallResponse = Await CompanyHelper(_dal).TryGetCompanyAsync(CompanyCodeOrId)
+        Dim CallResponse = Await _dal.CompanyHelper().TryGetCompanyAsync(CompanyCodeOrId)
 
         If CallResponse.Result = True Then
 
