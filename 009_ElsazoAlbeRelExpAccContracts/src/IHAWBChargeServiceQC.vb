@@ -13,7 +13,7 @@ Public Interface IHAWBChargeServiceQC
     ''' overloads.
     ''' </summary>
     <OperationContract(IsOneWay:=True, Name:="ProcessHAWBChargeRecord")> _
-    Sub ProcessHAWBCharge(ByVal ChargeRecord As DataTypes.HAWBCharge)
+    Sub ProcessHAWBCharge(ByVal ChargeRecord As HAWBCharge)
 
     <OperationContract(IsOneWay:=True, Name:="ProcessHAWBChargeByHAWBrecord")> _
     Sub ProcessHAWBCharge(ByVal HAWB As Tracking.Contracts.Shipment, ByVal Route As String, Optional ByVal RefreshCharge As Boolean = False, Optional Linehauler As String = "")

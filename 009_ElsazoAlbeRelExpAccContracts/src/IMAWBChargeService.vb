@@ -49,10 +49,10 @@ Public Interface IMAWBChargeService
     Function MarkMAWBInvoicesAsTransfered(ByVal InvoicesIDs As String) As CallResponse
 
     <OperationContract()> _
-    Function GetSettlementSession(ByVal guid As Guid) As Entities.MAWBChargesSessionDto
+    Function GetSettlementSession(ByVal guid As Guid) As MAWBChargesSessionDto
 
     <OperationContract()> _
-    Function SettleMAWBCharges(ByVal MAWBsChargesSessionDto As Entities.MAWBChargesSessionDto) As String
+    Function SettleMAWBCharges(ByVal MAWBsChargesSessionDto As MAWBChargesSessionDto) As String
 
     <OperationContract()> _
     Function Exclude(ByVal mawbId As Integer, ByVal guid As Guid) As String

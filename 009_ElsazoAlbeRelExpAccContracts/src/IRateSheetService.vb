@@ -24,7 +24,7 @@ Public Interface IRateSheetService
     ''' Retyieves Entity Rate Sheets data based on the provided criteria.
     ''' </summary>    
     <OperationContract()> _
-    Function SearchEntitiesDiscounts(ByVal SearchInput As SearchOptions, Optional ByVal PageSize As Integer = Nothing, Optional ByVal PageIndex As Integer = Nothing, Optional ByRef RecordCount As Integer = Nothing) As List(Of DataTypes.EntityDiscount)
+    Function SearchEntitiesDiscounts(ByVal SearchInput As SearchOptions, Optional ByVal PageSize As Integer = Nothing, Optional ByVal PageIndex As Integer = Nothing, Optional ByRef RecordCount As Integer = Nothing) As List(Of EntityDiscount)
 
 
 End Interface
