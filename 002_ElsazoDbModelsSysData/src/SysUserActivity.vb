@@ -1,5 +1,5 @@
 Public Class SysUserActivity
-    Property Id As Integer
+    Property Id As Long
     Property UserId As Integer
     ''' <summary>
     ''' A Byte, so activity type ids range from 0 to 255.
