@@ -44,11 +44,11 @@ Public Class frmBuildIndexesProgress
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
 
-        Me._RegionFiles.Add(DBFileEnum.CN_Nozzle)
+        Me._RegionFiles.Add(DBFileEnum.RegionADB)
         ' The bar maximum comes from this list, so adding a region file here adds a step.
-        Me._RegionFiles.Add(DBFileEnum.CN_USDB)
-        Me._RegionFiles.Add(DBFileEnum.CN_IND)
-        Me._RegionFiles.Add(DBFileEnum.CN_CDN)
+        Me._RegionFiles.Add(DBFileEnum.RegionBDB)
+        Me._RegionFiles.Add(DBFileEnum.RegionCDB)
+        Me._RegionFiles.Add(DBFileEnum.RegionDDB)
 
         ' The handler is created on the UI thread, so completion reports are posted there.
         Me._ProgressHandler = New Progress(Of DBFileEnum)(AddressOf Me.ReportProgress)

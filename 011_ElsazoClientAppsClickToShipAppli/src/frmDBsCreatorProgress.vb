@@ -45,35 +45,35 @@ Public Class frmDBsCreatorProgress
             ' Progress is reported only after each file has been created, so the bar reaches 1 of
             ' 8 once RegionA exists. If one file fails, the rest are not created, and files
             ' already created remain.
-            CreateDB(DBFileEnum.AdminRegionA, _DBFilesPath)
+            CreateDB(DBFileEnum.RegionADB, _DBFilesPath)
             _ProgressStatement = String.Format(_ProgressText, "RegionA")
             bgMain.ReportProgress(0, "RegionA")
 
-            CreateDB(DBFileEnum.AdminRegionB, _DBFilesPath)
+            CreateDB(DBFileEnum.RegionBDB, _DBFilesPath)
             _ProgressStatement = String.Format(_ProgressText, "RegionB")
             bgMain.ReportProgress(0, "RegionB")
 
-            CreateDB(DBFileEnum.AdminRegionC, _DBFilesPath)
+            CreateDB(DBFileEnum.RegionCDB, _DBFilesPath)
             _ProgressStatement = String.Format(_ProgressText, "RegionC")
             bgMain.ReportProgress(0, "RegionC")
 
-            CreateDB(DBFileEnum.AdminRegionD, _DBFilesPath)
+            CreateDB(DBFileEnum.RegionDDB, _DBFilesPath)
             _ProgressStatement = String.Format(_ProgressText, "RegionD")
             bgMain.ReportProgress(0, "RegionD")
 
-            CreateDB(DBFileEnum.Main, _DBFilesPath)
+            CreateDB(DBFileEnum.MainDB, _DBFilesPath)
             _ProgressStatement = String.Format(_ProgressText, "Main")
             bgMain.ReportProgress(0, "Main")
 
-            CreateDB(DBFileEnum.Global, _DBFilesPath)
+            CreateDB(DBFileEnum.GlobalDB, _DBFilesPath)
             _ProgressStatement = String.Format(_ProgressText, "Global")
             bgMain.ReportProgress(0, "Global")
 
-            CreateDB(DBFileEnum.Local, _DBFilesPath)
+            CreateDB(DBFileEnum.LocalDB, _DBFilesPath)
             _ProgressStatement = String.Format(_ProgressText, "Local")
             bgMain.ReportProgress(0, "Local")
 
-            CreateDB(DBFileEnum.AddressBook, _DBFilesPath)
+            CreateDB(DBFileEnum.AddressbookDB, _DBFilesPath)
             _ProgressStatement = String.Format(_ProgressText, "AddressBook")
             bgMain.ReportProgress(0, "AddressBook")
 

@@ -25,14 +25,14 @@ Public Class frmDatabaseConfiguration
                 DBConnectionInformation.Location = txtFolderPath.Text.Trim()
                 DBConnectionInformation.Password = String.Empty
                 DBConnectionInformation.UserName = String.Empty
-                DBConnectionInformation.AuthenticationMode = AuthenticationEnum.Integrated
+                DBConnectionInformation.AuthenticationMode = AuthenticationEnum.Windows
             End If
             If rbSQLServer.Checked Then
                 DBConnectionInformation.CurrentEngine = DBProvider.SQLServer
 
                 DBConnectionInformation.Location = txtServerName.Text.Trim()
                 If rbIntegratedSecurity.Checked Then
-                    DBConnectionInformation.AuthenticationMode = AuthenticationEnum.Integrated
+                    DBConnectionInformation.AuthenticationMode = AuthenticationEnum.Windows
                 End If
                 If rbSQLServerSecurity.Checked Then
                     DBConnectionInformation.AuthenticationMode = AuthenticationEnum.SqlServer

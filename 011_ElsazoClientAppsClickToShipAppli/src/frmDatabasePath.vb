@@ -12,9 +12,9 @@ Public Class frmDatabasePath
         ValidationProvider1.AddHandlers()
 
         Select Case DBSettingsService.GetDBConnectionInformation().CurrentEngine
-            Case Enums.DBProvider.ODBC
+            Case Enums.DBProvider.VistaDB
                 lblDBLocation.Text = "Database Folder Path"
-            Case Enums.DBProvider.SQL
+            Case Enums.DBProvider.SQLServer
 
                 lblDBLocation.Text = "SQL Server Host Name"
                 ' A host name is not a folder, so browsing is turned off.

@@ -499,8 +499,8 @@ Partial Public Class frmMain
 
         LoggedInUsersService.Save(LoggedInUserRecord)
 
-        ' Backup, restore and compact stay enabled for every engine except Sqlite.
-        If DBSettingsService.GetDBConnectionInformation().CurrentEngine = DBProvider.Sqlite Then
+        ' Backup, restore and compact stay enabled for every engine except SQL Server.
+        If DBSettingsService.GetDBConnectionInformation().CurrentEngine = DBProvider.SQLServer Then
             bbiSettingsDBBackup.Enabled = False
             bbiSettingsDBRestore.Enabled = False
             bbiSettingsDBCompact.Enabled = False

@@ -38,14 +38,14 @@ Public Class frmRepairDatabaseProgress
             ' Reported before the repair so the status names the database about to be repaired.
             bgMain.ReportProgress(0, Nothing)
 
-            DBActionsService.FixDatabase(Enums.DBFileEnum.Main)
+            DBActionsService.FixDatabase(Enums.DBFileEnum.MainDB)
 
             _ProgressStatement = String.Format(_ProgressText, "AddressBook")
 
             bgMain.ReportProgress(0, Nothing)
 
             ' Reached only when the Main repair succeeded. A failure there skips AddressBook.
-            DBActionsService.FixDatabase(Enums.DBFileEnum.AddressBook)
+            DBActionsService.FixDatabase(Enums.DBFileEnum.AddressbookDB)
 
             e.Result = Nothing
 

@@ -15,13 +15,13 @@ Namespace Services
             Dim strDBRegion As String = String.Empty
 
             Select Case DBFile
-                Case DBFileEnum.Region_A
+                Case DBFileEnum.RegionADB
                     strDBRegion = "A"
-                Case DBFileEnum.Region_B
+                Case DBFileEnum.RegionBDB
                     strDBRegion = "B"
-                Case DBFileEnum.Region_C
+                Case DBFileEnum.RegionCDB
                     strDBRegion = "C"
-                Case DBFileEnum.Region_D
+                Case DBFileEnum.RegionDDB
                     strDBRegion = "D"
             End Select
 

@@ -133,7 +133,7 @@ Namespace Services
             Cmd.Connection = Connection
             Cmd.CommandTimeout = 0
 
-            For Each Command In _Commands
+            For Each Command As String In _Commands
                 Cmd.CommandText = Command
                 Cmd.ExecuteNonQuery()
             Next
@@ -177,7 +177,7 @@ Namespace Services
                 ' No column mappings are set, so columns match by position and the local and
                 ' server column order must agree. This copy keeps the default timeout and takes no
                 ' table lock.
-                Dim _BulkCopy As New SqlBulkCopy(DB.DB.Connection)
+                Dim _BulkCopy As New SqlBulkCopy(CType(DB.DB.Connection, SqlConnection))
 
                 _BulkCopy.DestinationTableName = "Currencies"
                 _BulkCopy.WriteToServer(_Currencies)

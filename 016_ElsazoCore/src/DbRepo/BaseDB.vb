@@ -722,9 +722,9 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
     ''' <summary>
     ''' Builds a map from reader column index to property index once per reader, matching names
     ''' case-insensitively, with the first matching property winning. Columns with no matching
-    ''' property are ignored. NULL values leave the property at its default. SetValue needs the
-    ''' reader's value type to be assignable to the property, so an Int64 column cannot fill an
-    ''' Integer property. The reader is closed before returning.
+    ''' property are ignored. NULL values leave the property at its default. Each value is
+    ''' converted to the property's type (an Int64 column fills an Integer property, an Int32 an
+    ''' enum). The reader is closed before returning.
     ''' </summary>
     Private Function BindReaderToEntity(Of TEntity As {New})(ByVal DataReader As IDataReader) As List(Of TEntity)
 
@@ -748,7 +748,7 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
                 If Not DataReader.IsDBNull(i) Then
                     Dim Prop As Integer
                     If nameMap.TryGetValue(i, Prop) Then
-                        properties(Prop).SetValue(rec, DataReader(i), Nothing)
+                        properties(Prop).SetValue(rec, ToPropertyType(DataReader(i), properties(Prop).PropertyType), Nothing)
                     End If
                 End If
             Next
@@ -758,6 +758,23 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
         DataReader.Close()
 
         Return lst
+
+    End Function
+
+    ''' <summary>
+    ''' A value of another type than the property's (or its Nullable's) is converted to it.
+    ''' </summary>
+    Private Shared Function ToPropertyType(ByVal Value As Object, ByVal PropertyType As Type) As Object
+
+        Dim TargetType As Type = If(Nullable.GetUnderlyingType(PropertyType), PropertyType)
+
+        If TargetType.IsInstanceOfType(Value) Then
+            Return Value
+        ElseIf TargetType.IsEnum Then
+            Return [Enum].ToObject(TargetType, Value)
+        Else
+            Return Convert.ChangeType(Value, TargetType, Globalization.CultureInfo.InvariantCulture)
+        End If
 
     End Function
 
