@@ -35,3 +35,9 @@ $
 INSERT INTO Cities (Name, CountryCode, StateID) VALUES ('Abu Dhabi', 'AE', NULL)
 $
 INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('AE', 4, 2, '', '', '', '', 'DXB')
+$
+-- The post-code indexes of the local file only: the upgrade from below 6006 drops and rebuilds
+-- them on VistaDB, and on SQL Server creates them, so the server copy starts without them.
+CREATE INDEX IX_PostCodeFrom ON PostCodes (PostCodeFrom)
+$
+CREATE INDEX IX_PostCodeTo ON PostCodes (PostCodeTo)

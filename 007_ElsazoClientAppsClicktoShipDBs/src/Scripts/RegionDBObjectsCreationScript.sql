@@ -14,10 +14,6 @@ CREATE TABLE ServiceAreaDetails (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, Serv
 $
 CREATE TABLE PostCodes (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, CountryCode char(2) NOT NULL, CityID int NOT NULL, ServiceAreaID int NOT NULL, PostCodePrefix varchar(10) NULL, PostCodeFrom varchar(10) NULL, PostCodeTo varchar(10) NULL, PostCodeSufix varchar(10) NULL, LocationCode varchar(10) NULL)
 $
-CREATE INDEX IX_PostCodeFrom ON PostCodes (PostCodeFrom)
-$
-CREATE INDEX IX_PostCodeTo ON PostCodes (PostCodeTo)
-$
 CREATE TABLE Entities (ID int NOT NULL PRIMARY KEY, CountryCode char(2) NOT NULL, EntityCode varchar(10) NOT NULL, AllowedIncomingServices varchar(255) NOT NULL, AllowedIncomingEXPAdditionalServices varchar(255) NULL, AllowedIncomingDOMAdditionalServices varchar(255) NULL)
 $
 CREATE TABLE EntitiesLocations (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, EntityCode varchar(10) NOT NULL, LocationCode varchar(10) NOT NULL)
