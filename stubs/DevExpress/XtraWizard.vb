@@ -1,0 +1,255 @@
+' Stands in for DevExpress XtraWizard: a wizard of pages with Back, Next/Finish and Cancel buttons.
+Namespace DevExpress.XtraWizard
+
+    Public Enum WizardStyle
+        Wizard97
+        WizardAero
+    End Enum
+
+    Public Enum Direction
+        Forward
+        Backward
+    End Enum
+
+    ''' <summary>A page of a wizard: a panel filled with the page's controls.</summary>
+    Public Class BaseWizardPage
+        Inherits Panel
+
+        Public Property AllowNext As Boolean = True
+        Public Property AllowBack As Boolean = True
+        Public Property AllowCancel As Boolean = True
+        Public Property AllowFinish As Boolean = True
+        Public Property DescriptionText As String = String.Empty
+
+        Public Sub New()
+            Dock = DockStyle.Fill
+        End Sub
+    End Class
+
+    Public Class WizardPage
+        Inherits BaseWizardPage
+    End Class
+
+    Public Class WelcomeWizardPage
+        Inherits BaseWizardPage
+
+        Public Property IntroductionText As String = String.Empty
+        Public Property ProceedText As String = String.Empty
+    End Class
+
+    Public Class CompletionWizardPage
+        Inherits BaseWizardPage
+
+        Public Property FinishText As String = String.Empty
+        Public Property ProceedText As String = String.Empty
+    End Class
+
+    Public Class WizardPageChangingEventArgs
+        Inherits CancelEventArgs
+
+        Public Sub New(prevPage As BaseWizardPage, page As BaseWizardPage, direction As Direction)
+            Me.PrevPage = prevPage
+            Me.Page = page
+            Me.Direction = direction
+        End Sub
+
+        Public ReadOnly Property PrevPage As BaseWizardPage
+        ''' <summary>The page being moved to; a handler may set another.</summary>
+        Public Property Page As BaseWizardPage
+        Public ReadOnly Property Direction As Direction
+    End Class
+
+    Public Delegate Sub WizardPageChangingEventHandler(sender As Object, e As WizardPageChangingEventArgs)
+
+    Public Class WizardPageChangedEventArgs
+        Inherits EventArgs
+
+        Public Sub New(prevPage As BaseWizardPage, page As BaseWizardPage, direction As Direction)
+            Me.PrevPage = prevPage
+            Me.Page = page
+            Me.Direction = direction
+        End Sub
+
+        Public ReadOnly Property PrevPage As BaseWizardPage
+        Public ReadOnly Property Page As BaseWizardPage
+        Public ReadOnly Property Direction As Direction
+    End Class
+
+    Public Delegate Sub WizardPageChangedEventHandler(sender As Object, e As WizardPageChangedEventArgs)
+
+    Public Class WizardPageCollection
+        Inherits System.Collections.ObjectModel.Collection(Of BaseWizardPage)
+
+        Private ReadOnly _Wizard As WizardControl
+
+        Friend Sub New(wizard As WizardControl)
+            _Wizard = wizard
+        End Sub
+
+        Public Sub AddRange(pages As BaseWizardPage())
+            For Each p As BaseWizardPage In pages
+                Add(p)
+            Next
+        End Sub
+
+        Protected Overrides Sub InsertItem(index As Integer, item As BaseWizardPage)
+            MyBase.InsertItem(index, item)
+            If item.Parent IsNot _Wizard Then _Wizard.Controls.Add(item)
+            _Wizard.ShowPage()
+        End Sub
+
+        Protected Overrides Sub RemoveItem(index As Integer)
+            Dim page As BaseWizardPage = Me(index)
+            MyBase.RemoveItem(index)
+            page.Visible = False
+            _Wizard.ShowPage()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' A wizard: shows one page at a time under a title; Next asks SelectedPageChanging (which may
+    ''' cancel or redirect the move), Finish asks FinishClick and closes the form with OK, Cancel
+    ''' asks CancelClick and closes it with Cancel.
+    ''' </summary>
+    Public Class WizardControl
+        Inherits Control
+        Implements ISupportInitialize
+
+        Private ReadOnly _Title As New Label() With {.Dock = DockStyle.Top, .Height = 48, .Padding = New Padding(8, 4, 8, 4), .Font = New Font(SystemFonts.DefaultFont.FontFamily, 11.0F, FontStyle.Bold)}
+        Private ReadOnly _Buttons As New FlowLayoutPanel() With {.Dock = DockStyle.Bottom, .Height = 40, .FlowDirection = FlowDirection.RightToLeft, .Padding = New Padding(6)}
+        Private ReadOnly _Cancel As New Button() With {.AutoSize = True}
+        Private ReadOnly _Next As New Button() With {.AutoSize = True}
+        Private ReadOnly _Back As New Button() With {.AutoSize = True}
+        Private _SelectedPage As BaseWizardPage
+
+        Public ReadOnly Property Pages As WizardPageCollection
+        Public Property WizardStyle As WizardStyle
+        Public Property Image As Image
+        Public Property NextText As String = "&Next >"
+        Public Property PreviousText As String = "< &Back"
+        Public Property FinishText As String = "&Finish"
+        Public Property CancelText As String = "Cancel"
+
+        Public Event SelectedPageChanging As WizardPageChangingEventHandler
+        Public Event SelectedPageChanged As WizardPageChangedEventHandler
+        Public Event FinishClick As CancelEventHandler
+        Public Event CancelClick As CancelEventHandler
+        Public Event NextClick As EventHandler
+        Public Event PrevClick As EventHandler
+
+        Public Sub New()
+            Pages = New WizardPageCollection(Me)
+            Dock = DockStyle.Fill
+            _Buttons.Controls.AddRange(New Control() {_Cancel, _Next, _Back})
+            Controls.Add(_Title)
+            Controls.Add(_Buttons)
+            AddHandler _Next.Click, Sub(s, e) OnNext()
+            AddHandler _Back.Click, Sub(s, e) OnBack()
+            AddHandler _Cancel.Click, Sub(s, e) OnCancel()
+        End Sub
+
+        Public Property SelectedPage As BaseWizardPage
+            Get
+                Return _SelectedPage
+            End Get
+            Set(value As BaseWizardPage)
+                _SelectedPage = value
+                ShowPage()
+            End Set
+        End Property
+
+        Public Property SelectedPageIndex As Integer
+            Get
+                Return Pages.IndexOf(_SelectedPage)
+            End Get
+            Set(value As Integer)
+                If value >= 0 AndAlso value < Pages.Count Then SelectedPage = Pages(value)
+            End Set
+        End Property
+
+        Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
+            MyBase.OnControlAdded(e)
+            If TypeOf e.Control Is BaseWizardPage Then
+                e.Control.Dock = DockStyle.Fill
+                e.Control.BringToFront()
+                ShowPage()
+            End If
+        End Sub
+
+        Protected Overrides Sub OnCausesValidationChanged(e As EventArgs)
+            MyBase.OnCausesValidationChanged(e)
+            _Next.CausesValidation = CausesValidation
+            _Back.CausesValidation = False
+            _Cancel.CausesValidation = False
+        End Sub
+
+        ''' <summary>Shows the selected page (the first page when none is) and the buttons it allows.</summary>
+        Friend Sub ShowPage()
+            If _SelectedPage Is Nothing OrElse Not Pages.Contains(_SelectedPage) Then _SelectedPage = Pages.FirstOrDefault()
+            For Each c As Control In Controls
+                If TypeOf c Is BaseWizardPage Then c.Visible = c Is _SelectedPage
+            Next
+            Dim page As BaseWizardPage = _SelectedPage
+            Dim index As Integer = Pages.IndexOf(page)
+            Dim isLast As Boolean = index = Pages.Count - 1
+            _Title.Text = If(page Is Nothing, Text, page.Text & If(String.IsNullOrEmpty(page.DescriptionText), String.Empty, Environment.NewLine & page.DescriptionText))
+            If page IsNot Nothing AndAlso String.IsNullOrEmpty(page.Text) Then _Title.Text = Text
+            _Back.Text = PreviousText
+            _Next.Text = If(isLast, FinishText, NextText)
+            _Cancel.Text = CancelText
+            _Back.Enabled = page IsNot Nothing AndAlso index > 0 AndAlso page.AllowBack
+            _Next.Enabled = page IsNot Nothing AndAlso If(isLast, page.AllowFinish, page.AllowNext)
+            _Cancel.Enabled = page Is Nothing OrElse page.AllowCancel
+        End Sub
+
+        Private Sub MoveTo(target As BaseWizardPage, direction As Direction)
+            Dim prev As BaseWizardPage = _SelectedPage
+            Dim e As New WizardPageChangingEventArgs(prev, target, direction)
+            RaiseEvent SelectedPageChanging(Me, e)
+            If e.Cancel OrElse e.Page Is Nothing Then Return
+            _SelectedPage = e.Page
+            ShowPage()
+            RaiseEvent SelectedPageChanged(Me, New WizardPageChangedEventArgs(prev, e.Page, direction))
+        End Sub
+
+        Private Sub OnNext()
+            Dim index As Integer = Pages.IndexOf(_SelectedPage)
+            If index = Pages.Count - 1 Then
+                Dim e As New CancelEventArgs()
+                RaiseEvent FinishClick(Me, e)
+                If Not e.Cancel Then CloseForm(DialogResult.OK)
+                Return
+            End If
+            RaiseEvent NextClick(Me, EventArgs.Empty)
+            If index >= 0 Then MoveTo(Pages(index + 1), Direction.Forward)
+        End Sub
+
+        Private Sub OnBack()
+            Dim index As Integer = Pages.IndexOf(_SelectedPage)
+            RaiseEvent PrevClick(Me, EventArgs.Empty)
+            If index > 0 Then MoveTo(Pages(index - 1), Direction.Backward)
+        End Sub
+
+        Private Sub OnCancel()
+            Dim e As New CancelEventArgs()
+            RaiseEvent CancelClick(Me, e)
+            If Not e.Cancel Then CloseForm(DialogResult.Cancel)
+        End Sub
+
+        Private Sub CloseForm(result As DialogResult)
+            Dim f As Form = FindForm()
+            If f Is Nothing Then Return
+            f.DialogResult = result
+            f.Close()
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            OnCausesValidationChanged(EventArgs.Empty)
+            ShowPage()
+        End Sub
+    End Class
+
+End Namespace
