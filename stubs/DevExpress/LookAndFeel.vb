@@ -4,7 +4,6 @@ Namespace DevExpress.LookAndFeel
     ''' <summary>The look chosen for the application: only the skin name, which the forms store and compare.</summary>
     Public Class UserLookAndFeel
         Public Property SkinName As String = DevExpress.Skins.SkinManager.DefaultSkinName
-        Public Property UseDefaultLookAndFeel As Boolean = True
 
         Public ReadOnly Property ActiveSkinName As String
             Get

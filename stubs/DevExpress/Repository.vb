@@ -14,16 +14,11 @@ Namespace DevExpress.XtraEditors.Repository
         Private _ReadOnly As Boolean
 
         Public Property Name As String = String.Empty
-        Public Property AutoHeight As Boolean = True
         Public Property AllowFocused As Boolean = True
-        Public Property NullText As String = String.Empty
         Public Property Tag As Object
         Public Property ValidateOnEnterKey As Boolean
         Public Property AccessibleName As String
         Public ReadOnly Property Appearance As New Utils.AppearanceObject()
-        Public ReadOnly Property AppearanceReadOnly As New Utils.AppearanceObject()
-        Public ReadOnly Property AppearanceFocused As New Utils.AppearanceObject()
-        Public ReadOnly Property AppearanceDisabled As New Utils.AppearanceObject()
         Public ReadOnly Property DisplayFormat As New Utils.FormatInfo()
         Public ReadOnly Property EditFormat As New Utils.FormatInfo()
         Public ReadOnly Property Buttons As New Controls.EditorButtonCollection()
@@ -55,8 +50,8 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         ''' <summary>Asks the handlers whether a value may change; False when one cancels it.</summary>
-        Friend Function RaiseEditValueChanging(editor As Object, oldValue As Object, newValue As Object) As Boolean
-            Dim e As New Controls.ChangingEventArgs(oldValue, newValue)
+        Friend Function RaiseEditValueChanging(editor As Object, newValue As Object) As Boolean
+            Dim e As New Controls.ChangingEventArgs(newValue)
             RaiseEvent EditValueChanging(editor, e)
             Return Not e.Cancel
         End Function
@@ -74,9 +69,7 @@ Namespace DevExpress.XtraEditors.Repository
 
         ''' <summary>The text shown for a value when no editor is open.</summary>
         Friend Overridable Function GetDisplayText(value As Object) As String
-            Dim text As String = DisplayFormat.GetDisplayText(value)
-            If text.Length = 0 Then Return NullText
-            Return text
+            Return DisplayFormat.GetDisplayText(value)
         End Function
 
         ''' <summary>How a grid cell shows the value: as text, as a check box or as a picture.</summary>
@@ -98,7 +91,6 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public Property MaxLength As Integer
         Public Property CharacterCasing As CharacterCasing = CharacterCasing.Normal
-        Public Property PasswordChar As Char
         Public Property NullValuePrompt As String = String.Empty
         Public Property NullValuePromptShowForEmptyValue As Boolean
         Public ReadOnly Property Mask As New Mask.MaskProperties()
@@ -127,17 +119,10 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemHyperLinkEdit
         Inherits RepositoryItemTextEdit
-
-        Public Property SingleClick As Boolean
     End Class
 
     Public Class RepositoryItemSpinEdit
         Inherits RepositoryItemButtonEdit
-
-        Public Property MinValue As Decimal
-        Public Property MaxValue As Decimal
-        Public Property IsFloatValue As Boolean = True
-        Public Property Increment As Decimal = 1D
 
         Friend Overrides Function CreateEditor() As Control
             Return New SpinEdit(Me)
@@ -149,8 +134,6 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public ReadOnly Property CalendarTimeProperties As New RepositoryItemTextEdit()
         Public Property AllowNullInput As Utils.DefaultBoolean = Utils.DefaultBoolean.Default
-        Public Property MinValue As DateTime = DateTimePicker.MinimumDateTime
-        Public Property MaxValue As DateTime = DateTimePicker.MaximumDateTime
 
         Friend Overrides Function CreateEditor() As Control
             Return New DateEdit(Me)
@@ -170,7 +153,6 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public ReadOnly Property Items As New Controls.ComboBoxItemCollection()
         Public Property Sorted As Boolean
-        Public Property DropDownRows As Integer = 7
 
         Friend Overrides Function CreateEditor() As Control
             Return New ComboBoxEdit(Me)
@@ -187,12 +169,6 @@ Namespace DevExpress.XtraEditors.Repository
         Private _DataSource As Object
         Private _DisplayMember As String = String.Empty
         Private _ValueMember As String = String.Empty
-
-        Public Property ShowHeader As Boolean = True
-        Public Property ShowFooter As Boolean = True
-        Public Property DropDownRows As Integer = 7
-        Public Property PopupWidth As Integer
-        Public Property ImmediatePopup As Boolean
 
         Public Property DataSource As Object
             Get
@@ -258,7 +234,7 @@ Namespace DevExpress.XtraEditors.Repository
         Friend Overrides Function GetDisplayText(value As Object) As String
             Dim item As Object = FindItem(value)
             If item Is Nothing Then
-                If value Is Nothing OrElse IsDBNull(value) OrElse value.ToString().Length = 0 Then Return NullText
+                If value Is Nothing OrElse IsDBNull(value) Then Return String.Empty
                 Return value.ToString()
             End If
             Return GetItemText(item)
@@ -290,16 +266,13 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItem
 
         Public Property Caption As String = String.Empty
-        Public Property ValueChecked As Object = True
-        Public Property ValueUnchecked As Object = False
-        Public Property ValueGrayed As Object
         Public Property AllowGrayed As Boolean
 
         Public Event QueryValueByCheckState As Controls.QueryValueByCheckStateEventHandler
 
         ''' <summary>The value to store for a check state, as the handlers of QueryValueByCheckState decide.</summary>
         Friend Function ValueByCheckState(editor As Object, state As CheckState) As Object
-            Dim value As Object = If(state = CheckState.Checked, ValueChecked, If(state = CheckState.Unchecked, ValueUnchecked, ValueGrayed))
+            Dim value As Object = If(state = CheckState.Indeterminate, Nothing, CObj(state = CheckState.Checked))
             Dim e As New Controls.QueryValueByCheckStateEventArgs(state, value)
             RaiseEvent QueryValueByCheckState(editor, e)
             Return e.Value
@@ -308,7 +281,6 @@ Namespace DevExpress.XtraEditors.Repository
         ''' <summary>Whether a stored value counts as checked.</summary>
         Friend Function IsChecked(value As Object) As Boolean
             If value Is Nothing OrElse IsDBNull(value) Then Return False
-            If ValueChecked IsNot Nothing AndAlso (ValueChecked.Equals(value) OrElse String.Equals(ValueChecked.ToString(), value.ToString(), StringComparison.OrdinalIgnoreCase)) Then Return True
             Dim b As Boolean
             If Boolean.TryParse(value.ToString(), b) Then Return b
             Return False
@@ -328,11 +300,10 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemPictureEdit
         Inherits RepositoryItem
 
-        Public Property SizeMode As PictureBoxSizeMode = PictureBoxSizeMode.Zoom
         Public Property ShowMenu As Boolean = True
 
         Friend Overrides Function CreateEditor() As Control
-            Return New PictureBox() With {.SizeMode = SizeMode}
+            Return New PictureBox() With {.SizeMode = PictureBoxSizeMode.Zoom}
         End Function
 
         Friend Overrides ReadOnly Property CellKind As CellKind

@@ -17,13 +17,6 @@ Namespace DevExpress.XtraBars.Ribbon
         ShowOnMultiplePages
     End Enum
 
-    Public Enum RibbonControlStyle
-        [Default]
-        Office2007
-        Office2010
-        Office2013
-    End Enum
-
     ''' <summary>A form that shows a ribbon on top and a status bar below, and runs item shortcuts.</summary>
     Public Class RibbonForm
         Inherits XtraEditors.XtraForm
@@ -31,7 +24,6 @@ Namespace DevExpress.XtraBars.Ribbon
         Private _Ribbon As RibbonControl
 
         Public Property StatusBar As RibbonStatusBar
-        Public Property AllowFormGlass As Utils.DefaultBoolean = Utils.DefaultBoolean.Default
 
         Public Property Ribbon As RibbonControl
             Get
@@ -258,13 +250,7 @@ Namespace DevExpress.XtraBars.Ribbon
         End Sub
 
         Public Function CreateCheckItem(caption As String, check As Boolean) As BarCheckItem
-            Dim item As New BarCheckItem(Nothing, check) With {.Caption = caption}
-            Add(item)
-            Return item
-        End Function
-
-        Public Function CreateButton(caption As String) As BarButtonItem
-            Dim item As New BarButtonItem(Nothing, caption)
+            Dim item As New BarCheckItem() With {.Caption = caption, .Checked = check}
             Add(item)
             Return item
         End Function
@@ -304,13 +290,9 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Property MaxItemId As Integer
         Public Property StatusBar As RibbonStatusBar
         Public Property ApplicationIcon As Bitmap
-        Public Property ApplicationButtonText As String
         Public Property ShowToolbarCustomizeItem As Boolean = True
         Public Property ShowPageHeadersMode As ShowPageHeadersMode
         Public Property ShowExpandCollapseButton As Utils.DefaultBoolean = Utils.DefaultBoolean.Default
-        Public Property ShowApplicationButton As Utils.DefaultBoolean = Utils.DefaultBoolean.Default
-        Public Property RibbonStyle As RibbonControlStyle
-        Public Property Minimized As Boolean
 
         Public Event SelectedPageChanged As EventHandler
         Public Event ItemClick As ItemClickEventHandler
@@ -382,7 +364,7 @@ Namespace DevExpress.XtraBars.Ribbon
             Clear(_Header.Items)
             Dim menu As ApplicationMenu = TryCast(_ApplicationButtonDropDownControl, ApplicationMenu)
             If menu IsNot Nothing Then
-                Dim app As New ToolStripDropDownButton(If(String.IsNullOrEmpty(ApplicationButtonText), "≡", ApplicationButtonText), ApplicationIcon)
+                Dim app As New ToolStripDropDownButton("≡", ApplicationIcon)
                 app.ShowDropDownArrow = False
                 app.DropDownItems.Add(New ToolStripSeparator())
                 AddHandler app.DropDownOpening, Sub(s, e) menu.ItemLinks.Fill(app.DropDownItems, False, Me)
@@ -400,7 +382,8 @@ Namespace DevExpress.XtraBars.Ribbon
                 AddHandler tab.Click, Sub(s, e) SelectedPage = p
                 _Header.Items.Add(tab)
             Next
-            _Header.Visible = ShowPageHeadersMode <> ShowPageHeadersMode.Hide OrElse _Header.Items.Count > Pages.Count
+            Dim headerShown As Boolean = ShowPageHeadersMode <> ShowPageHeadersMode.Hide OrElse _Header.Items.Count > Pages.Count
+            _Header.Visible = headerShown
             Clear(_Body.Items)
             If selected IsNot Nothing Then
                 For Each group As RibbonPageGroup In selected.Groups
@@ -419,7 +402,7 @@ Namespace DevExpress.XtraBars.Ribbon
             End If
             _Body.ResumeLayout()
             _Header.ResumeLayout()
-            Height = If(_Header.Visible, _Header.PreferredSize.Height, 0) + _Body.PreferredSize.Height
+            Height = If(headerShown, _Header.PreferredSize.Height, 0) + _Body.PreferredSize.Height
         End Sub
 
         Private Shared Function LargeLink(link As BarItemLink) As Boolean
@@ -459,9 +442,6 @@ Namespace DevExpress.XtraBars.Ribbon
 
         Public Property Name As String = String.Empty
         Public Property Ribbon As RibbonControl
-        Public Property ShowRightPane As Boolean
-        Public Property RightPaneWidth As Integer
-        Public Property BottomPaneControlContainer As Control
         Public ReadOnly Property ItemLinks As New BarItemLinkCollection(True)
 
         Public Sub New()

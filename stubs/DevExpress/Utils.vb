@@ -21,21 +21,9 @@ Namespace DevExpress.Utils
         Far
     End Enum
 
-    Public Enum VertAlignment
-        [Default]
-        Top
-        Center
-        Bottom
-    End Enum
-
     Public Enum Trimming
         [Default]
         None
-        Character
-        Word
-        EllipsisCharacter
-        EllipsisWord
-        EllipsisPath
     End Enum
 
     Public Enum WordWrap
@@ -46,15 +34,6 @@ Namespace DevExpress.Utils
 
     Public Enum ToolTipIconType
         None
-        Application
-        Asterisk
-        [Error]
-        Exclamation
-        Hand
-        Information
-        Question
-        Warning
-        WindLogo
     End Enum
 
     ''' <summary>How a value is turned into text: a .NET format string applied by FormatType.</summary>
@@ -76,7 +55,6 @@ Namespace DevExpress.Utils
 
     Public Class TextOptions
         Public Property HAlignment As HorzAlignment = HorzAlignment.Default
-        Public Property VAlignment As VertAlignment = VertAlignment.Default
         Public Property Trimming As Trimming = Trimming.Default
         Public Property WordWrap As WordWrap = WordWrap.Default
 
@@ -95,8 +73,6 @@ Namespace DevExpress.Utils
         Public Property UseForeColor As Boolean
         Public Property UseBackColor As Boolean
         Public Property UseTextOptions As Boolean
-        Public Property UseImage As Boolean
-        Public Property UseBorderColor As Boolean
     End Class
 
     ''' <summary>Colours, font and text layout of one part of a control; only the values set are applied.</summary>
@@ -109,8 +85,6 @@ Namespace DevExpress.Utils
         Public ReadOnly Property TextOptions As New TextOptions()
         Public Property Image As Image
         Public Property GradientMode As Drawing2D.LinearGradientMode
-        Public Property BackColor2 As Color = Color.Empty
-        Public Property BorderColor As Color = Color.Empty
 
         Public Property Font As Font
             Get
@@ -180,10 +154,6 @@ Namespace DevExpress.Utils
         End Function
     End Class
 
-    Public Class SuperToolTip
-        Public Property Text As String
-    End Class
-
 End Namespace
 
 Namespace DevExpress.Utils.Menu
@@ -194,15 +164,9 @@ Namespace DevExpress.Utils.Menu
         Public Property Tag As Object
         Public Property BeginGroup As Boolean
         Public Property Enabled As Boolean = True
-        Public Property Visible As Boolean = True
-        Public Property Image As Image
         Public Event Click As EventHandler
 
         Public Sub New()
-        End Sub
-
-        Public Sub New(caption As String)
-            Me.Caption = caption
         End Sub
 
         Public Sub New(caption As String, click As EventHandler)
@@ -210,12 +174,7 @@ Namespace DevExpress.Utils.Menu
             If click IsNot Nothing Then AddHandler Me.Click, click
         End Sub
 
-        Public Sub New(caption As String, click As EventHandler, image As Image)
-            Me.New(caption, click)
-            Me.Image = image
-        End Sub
-
-        Public Sub PerformClick()
+        Friend Sub PerformClick()
             RaiseEvent Click(Me, EventArgs.Empty)
         End Sub
     End Class
@@ -233,18 +192,15 @@ Namespace DevExpress.Utils.Menu
         Friend Function BuildStrip() As ContextMenuStrip
             Dim strip As New ContextMenuStrip()
             For Each item As DXMenuItem In Items
-                If Not item.Visible Then Continue For
                 If item.BeginGroup AndAlso strip.Items.Count > 0 Then strip.Items.Add(New ToolStripSeparator())
                 Dim menuItem As DXMenuItem = item
-                Dim tsi As New ToolStripMenuItem(item.Caption, item.Image, Sub(s, e) menuItem.PerformClick())
-                tsi.Enabled = item.Enabled
-                strip.Items.Add(tsi)
+                strip.Items.Add(New ToolStripMenuItem(item.Caption, Nothing, Sub(s, e) menuItem.PerformClick()) With {.Enabled = item.Enabled})
             Next
             Return strip
         End Function
 
         ''' <summary>Shows the menu at a point of the given control.</summary>
-        Public Sub ShowPopup(control As Control, pt As Point)
+        Friend Sub ShowPopup(control As Control, pt As Point)
             Dim strip As ContextMenuStrip = BuildStrip()
             AddHandler strip.Closed, Sub(s, e) strip.BeginInvoke(New MethodInvoker(AddressOf strip.Dispose))
             strip.Show(control, pt)

@@ -14,12 +14,6 @@ Namespace DevExpress.XtraBars
         Right
     End Enum
 
-    Public Enum BarStaticItemSize
-        None
-        Content
-        Spring
-    End Enum
-
     ''' <summary>A keyboard shortcut of a bar item; the ribbon form runs the item when it is pressed.</summary>
     Public Class BarShortcut
         Public Sub New(key As Keys)
@@ -28,7 +22,7 @@ Namespace DevExpress.XtraBars
 
         Public ReadOnly Property Key As Keys
 
-        Public ReadOnly Property IsExist As Boolean
+        Friend ReadOnly Property IsExist As Boolean
             Get
                 Return Key <> Keys.None
             End Get
@@ -38,22 +32,17 @@ Namespace DevExpress.XtraBars
     Public Class ItemClickEventArgs
         Inherits EventArgs
 
-        Public Sub New(item As BarItem, link As BarItemLink)
+        Public Sub New(item As BarItem)
             Me.Item = item
-            Me.Link = link
         End Sub
 
         Public ReadOnly Property Item As BarItem
-        Public ReadOnly Property Link As BarItemLink
     End Class
 
     Public Delegate Sub ItemClickEventHandler(sender As Object, e As ItemClickEventArgs)
 
     Public Class BarItemAppearances
         Public ReadOnly Property Normal As New Utils.AppearanceObject()
-        Public ReadOnly Property Hovered As New Utils.AppearanceObject()
-        Public ReadOnly Property Pressed As New Utils.AppearanceObject()
-        Public ReadOnly Property Disabled As New Utils.AppearanceObject()
     End Class
 
     ''' <summary>
@@ -69,7 +58,6 @@ Namespace DevExpress.XtraBars
         Private _Visibility As BarItemVisibility = BarItemVisibility.Always
         Private _Glyph As Image
         Private _LargeGlyph As Image
-        Private _Hint As String = String.Empty
         Friend ReadOnly ToolItems As New List(Of ToolStripItem)
         Friend OwnerRibbon As Ribbon.RibbonControl
 
@@ -83,7 +71,7 @@ Namespace DevExpress.XtraBars
         Public Property Alignment As BarItemLinkAlignment
         Public ReadOnly Property Appearance As New Utils.AppearanceObject()
         Public ReadOnly Property ItemAppearance As New BarItemAppearances()
-        Public ReadOnly Property Links As New List(Of BarItemLink)
+        Friend ReadOnly Links As New List(Of BarItemLink)
 
         Public Event ItemClick As ItemClickEventHandler
 
@@ -143,27 +131,22 @@ Namespace DevExpress.XtraBars
             End Set
         End Property
 
-        Public Property Hint As String
-            Get
-                Return _Hint
-            End Get
-            Set(value As String)
-                _Hint = If(value, String.Empty)
-                UpdateToolItems()
-            End Set
-        End Property
-
         ''' <summary>Runs the item as a click would.</summary>
-        Public Sub PerformClick()
+        Friend Sub PerformClick()
             OnClick(If(Links.Count > 0, Links(0), Nothing))
         End Sub
 
         Friend Overridable Sub OnClick(link As BarItemLink)
             If Not _Enabled Then Return
-            Dim e As New ItemClickEventArgs(Me, link)
+            Dim e As New ItemClickEventArgs(Me)
             RaiseEvent ItemClick(If(CType(OwnerRibbon, Object), Me), e)
             If OwnerRibbon IsNot Nothing Then OwnerRibbon.RaiseItemClick(e)
         End Sub
+
+        ''' <summary>The ToolStrip items that show this item at one link.</summary>
+        Friend Overridable Function CreateToolItems(link As BarItemLink, large As Boolean) As IEnumerable(Of ToolStripItem)
+            Return {CreateToolItem(link, large)}
+        End Function
 
         ''' <summary>The ToolStrip item that shows this item at one link; large for a big ribbon button.</summary>
         Friend Overridable Function CreateToolItem(link As BarItemLink, large As Boolean) As ToolStripItem
@@ -195,7 +178,7 @@ Namespace DevExpress.XtraBars
             t.Image = If(large, If(_LargeGlyph, _Glyph), If(_Glyph, _LargeGlyph))
             t.TextImageRelation = If(large, TextImageRelation.ImageAboveText, TextImageRelation.ImageBeforeText)
             t.DisplayStyle = If(t.Image Is Nothing OrElse _Caption.Length > 0, If(t.Image Is Nothing, ToolStripItemDisplayStyle.Text, ToolStripItemDisplayStyle.ImageAndText), ToolStripItemDisplayStyle.Image)
-            t.ToolTipText = If(_Hint.Length > 0, _Hint, _Caption)
+            t.ToolTipText = _Caption
             If ItemShortcut IsNot Nothing AndAlso ItemShortcut.IsExist Then t.ToolTipText &= " (" & New KeysConverter().ConvertToString(ItemShortcut.Key) & ")"
             If ItemAppearance.Normal.Options.UseFont AndAlso ItemAppearance.Normal.Font IsNot Nothing Then t.Font = ItemAppearance.Normal.Font
             If Appearance.Options.UseForeColor Then t.ForeColor = Appearance.ForeColor
@@ -204,25 +187,7 @@ Namespace DevExpress.XtraBars
 
     Public Class BarButtonItem
         Inherits BarItem
-
-        Public Property ButtonStyle As BarButtonStyle
-        Public Property ActAsDropDown As Boolean
-        Public Property DropDownControl As Object
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(manager As Object, caption As String)
-            Me.Caption = caption
-        End Sub
     End Class
-
-    Public Enum BarButtonStyle
-        [Default]
-        Check
-        DropDown
-        CheckDropDown
-    End Enum
 
     ''' <summary>A button that stays pressed while Checked.</summary>
     Public Class BarCheckItem
@@ -230,17 +195,7 @@ Namespace DevExpress.XtraBars
 
         Private _Checked As Boolean
 
-        Public Property GroupIndex As Integer
-        Public Property AllowAllUp As Boolean = True
-
         Public Event CheckedChanged As ItemClickEventHandler
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(manager As Object, checked As Boolean)
-            _Checked = checked
-        End Sub
 
         Public Property Checked As Boolean
             Get
@@ -250,7 +205,7 @@ Namespace DevExpress.XtraBars
                 If value = _Checked Then Return
                 _Checked = value
                 UpdateToolItems()
-                RaiseEvent CheckedChanged(Me, New ItemClickEventArgs(Me, Nothing))
+                RaiseEvent CheckedChanged(Me, New ItemClickEventArgs(Me))
             End Set
         End Property
 
@@ -281,11 +236,6 @@ Namespace DevExpress.XtraBars
         Inherits BarItem
 
         Public Property TextAlignment As StringAlignment = StringAlignment.Near
-        Public Property AutoSize As BarStaticItemSize = BarStaticItemSize.Content
-        Public Property Width As Integer
-        Public Property LeftIndent As Integer
-        Public Property RightIndent As Integer
-        Public Property AllowHtmlText As Utils.DefaultBoolean
 
         Friend Overrides Function CreateToolItem(link As BarItemLink, large As Boolean) As ToolStripItem
             Dim l As New ToolStripLabel()
@@ -297,10 +247,6 @@ Namespace DevExpress.XtraBars
             MyBase.ApplyTo(t)
             t.TextAlign = If(TextAlignment = StringAlignment.Far, ContentAlignment.MiddleRight, If(TextAlignment = StringAlignment.Center, ContentAlignment.MiddleCenter, ContentAlignment.MiddleLeft))
             If Appearance.Options.UseBackColor Then t.BackColor = Appearance.BackColor
-            If AutoSize = BarStaticItemSize.None AndAlso Width > 0 Then
-                t.AutoSize = False
-                t.Width = Width
-            End If
         End Sub
     End Class
 
@@ -323,15 +269,6 @@ Namespace DevExpress.XtraBars
             End Get
             Set(value As XtraEditors.Repository.RepositoryItem)
                 _Edit = value
-            End Set
-        End Property
-
-        Public Property EditWidth As Integer
-            Get
-                Return Width
-            End Get
-            Set(value As Integer)
-                Width = value
             End Set
         End Property
 
@@ -358,14 +295,22 @@ Namespace DevExpress.XtraBars
             Dim ve As XtraEditors.IValueEditor = DirectCast(editor, XtraEditors.IValueEditor)
             ve.EditValue = _EditValue
             editor.Width = Width
+            editor.MinimumSize = New Size(Width, 0)
             If TypeOf editor Is CheckBox Then editor.BackColor = Color.Transparent
             AddHandler editor.TextChanged, Sub(s, e) OnEditorChanged(ve)
             If TypeOf editor Is CheckBox Then AddHandler DirectCast(editor, CheckBox).CheckedChanged, Sub(s, e) OnEditorChanged(ve)
             If TypeOf editor Is ComboBox Then AddHandler DirectCast(editor, ComboBox).SelectedIndexChanged, Sub(s, e) OnEditorChanged(ve)
             _Editors.Add(editor)
-            Dim host As New ToolStripControlHost(editor)
+            Dim host As New ToolStripControlHost(editor) With {.AutoSize = False, .Width = Width}
             AddHandler host.Disposed, Sub(s, e) _Editors.Remove(editor)
             Return Register(host, False)
+        End Function
+
+        ''' <summary>The caption before the editor (a check box shows it itself).</summary>
+        Friend Overrides Function CreateToolItems(link As BarItemLink, large As Boolean) As IEnumerable(Of ToolStripItem)
+            Dim host As ToolStripItem = CreateToolItem(link, large)
+            If String.IsNullOrEmpty(Caption) OrElse TypeOf DirectCast(host, ToolStripControlHost).Control Is CheckBox Then Return {host}
+            Return {Register(New ToolStripLabel(), False), host}
         End Function
 
         Private Sub OnEditorChanged(editor As XtraEditors.IValueEditor)
@@ -377,6 +322,8 @@ Namespace DevExpress.XtraBars
             Dim host As ToolStripControlHost = TryCast(t, ToolStripControlHost)
             If host Is Nothing Then
                 MyBase.ApplyTo(t)
+                t.Image = Nothing
+                t.DisplayStyle = ToolStripItemDisplayStyle.Text
                 Return
             End If
             host.Enabled = Enabled
@@ -394,21 +341,6 @@ Namespace DevExpress.XtraBars
         Public ReadOnly Property MenuAppearance As New MenuAppearances()
 
         Public Event Popup As EventHandler
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(manager As Object, caption As String)
-            Me.Caption = caption
-        End Sub
-
-        Public Sub AddItem(item As BarItem)
-            ItemLinks.Add(item)
-        End Sub
-
-        Public Sub AddItems(items As BarItem())
-            ItemLinks.AddRange(items)
-        End Sub
 
         Friend Overrides Function CreateToolItem(link As BarItemLink, large As Boolean) As ToolStripItem
             Dim t As ToolStripDropDownItem
@@ -529,9 +461,10 @@ Namespace DevExpress.XtraBars
                 Next
                 Return
             End If
-            Dim t As ToolStripItem = link.Item.CreateToolItem(link, large)
-            If link.Alignment = BarItemLinkAlignment.Right OrElse link.Item.Alignment = BarItemLinkAlignment.Right Then t.Alignment = ToolStripItemAlignment.Right
-            target.Add(t)
+            For Each t As ToolStripItem In link.Item.CreateToolItems(link, large)
+                If link.Alignment = BarItemLinkAlignment.Right OrElse link.Item.Alignment = BarItemLinkAlignment.Right Then t.Alignment = ToolStripItemAlignment.Right
+                target.Add(t)
+            Next
         End Sub
     End Class
 

@@ -25,7 +25,6 @@ Namespace DevExpress.XtraEditors
         Implements ISupportInitialize
 
         Public ReadOnly Property AppearanceCaption As New Utils.AppearanceObject()
-        Public Property ShowCaption As Boolean = True
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -106,10 +105,10 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>True when the change from OldValue to newValue is allowed.</summary>
         Friend Function Changing(own As Action(Of DevExpress.XtraEditors.Controls.ChangingEventArgs), newValue As Object) As Boolean
-            Dim e As New DevExpress.XtraEditors.Controls.ChangingEventArgs(OldValue, newValue)
+            Dim e As New DevExpress.XtraEditors.Controls.ChangingEventArgs(newValue)
             own(e)
             If e.Cancel Then Return False
-            Return _Item.RaiseEditValueChanging(_Editor, OldValue, newValue)
+            Return _Item.RaiseEditValueChanging(_Editor, newValue)
         End Function
 
         Friend Sub Changed(newValue As Object)
@@ -157,7 +156,6 @@ Namespace DevExpress.XtraEditors
             MyBase.ReadOnly = _Properties.ReadOnly
             If _Properties.MaxLength > 0 Then MaxLength = _Properties.MaxLength
             CharacterCasing = _Properties.CharacterCasing
-            If _Properties.PasswordChar <> Nothing Then PasswordChar = _Properties.PasswordChar
         End Sub
 
         ''' <summary>The value the editor was given, before the user changed it.</summary>
@@ -241,7 +239,7 @@ Namespace DevExpress.XtraEditors
         Friend Sub New(properties As Repository.RepositoryItemCheckEdit)
             _Properties = properties
             _Events = New EditorEvents(Me, properties)
-            _Events.OldValue = properties.ValueUnchecked
+            _Events.OldValue = False
             AddHandler properties.PropertiesChanged, Sub(s, e) ApplyProperties()
             ApplyProperties()
         End Sub
@@ -319,10 +317,18 @@ Namespace DevExpress.XtraEditors
             _Events = New EditorEvents(Me, properties)
             DropDownStyle = If(properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.Standard, ComboBoxStyle.DropDown, ComboBoxStyle.DropDownList)
             Sorted = properties.Sorted
-            For Each i As Object In properties.Items
+            LoadItems()
+        End Sub
+
+        ''' <summary>Shows the items its settings hold now.</summary>
+        Friend Sub LoadItems()
+            _Events.Reverting = True
+            Items.Clear()
+            For Each i As Object In _Properties.Items
                 Items.Add(i)
             Next
-            Enabled = Not properties.ReadOnly
+            Enabled = Not _Properties.ReadOnly
+            _Events.Reverting = False
         End Sub
 
         Public ReadOnly Property Properties As Repository.RepositoryItemComboBox
@@ -547,10 +553,9 @@ Namespace DevExpress.XtraEditors
         Friend Sub New(properties As Repository.RepositoryItemSpinEdit)
             _Properties = properties
             _Events = New EditorEvents(Me, properties)
-            Minimum = If(properties.MinValue = 0 AndAlso properties.MaxValue = 0, Decimal.MinValue, properties.MinValue)
-            Maximum = If(properties.MinValue = 0 AndAlso properties.MaxValue = 0, Decimal.MaxValue, properties.MaxValue)
-            DecimalPlaces = If(properties.IsFloatValue, 2, 0)
-            Increment = properties.Increment
+            Minimum = Decimal.MinValue
+            Maximum = Decimal.MaxValue
+            DecimalPlaces = 2
             MyBase.ReadOnly = properties.ReadOnly
         End Sub
 
@@ -598,36 +603,12 @@ Namespace DevExpress.XtraEditors.Controls
     Public Enum BorderStyles
         [Default]
         NoBorder
-        Simple
-        Flat
-        HotFlat
-        UltraFlat
-        Style3D
-        Office2003
     End Enum
 
     Public Enum ButtonPredefines
         Glyph
-        Close
-        Right
-        Left
-        Up
-        Down
         Ellipsis
         Combo
-        Minus
-        Plus
-        OK
-        Delete
-        DropDown
-        Undo
-        Redo
-        Search
-        Clear
-        SpinUp
-        SpinDown
-        SpinRight
-        SpinLeft
     End Enum
 
     Public Enum TextEditStyles
@@ -638,8 +619,6 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class EditorButton
         Public Property Kind As ButtonPredefines = ButtonPredefines.Combo
-        Public Property Caption As String = String.Empty
-        Public Property Visible As Boolean = True
 
         Public Sub New()
         End Sub
@@ -669,16 +648,9 @@ Namespace DevExpress.XtraEditors.Controls
         Public Property Visible As Boolean = True
         Public Property Alignment As Utils.HorzAlignment
 
-        Public Sub New()
-        End Sub
-
-        Public Sub New(fieldName As String, caption As String)
+        Public Sub New(fieldName As String, caption As String, width As Integer, formatType As Utils.FormatType, formatString As String, visible As Boolean, alignment As Utils.HorzAlignment)
             Me.FieldName = fieldName
             Me.Caption = caption
-        End Sub
-
-        Public Sub New(fieldName As String, caption As String, width As Integer, formatType As Utils.FormatType, formatString As String, visible As Boolean, alignment As Utils.HorzAlignment)
-            Me.New(fieldName, caption)
             Me.Width = width
             Me.FormatType = formatType
             Me.FormatString = formatString
@@ -700,13 +672,6 @@ Namespace DevExpress.XtraEditors.Controls
     ''' <summary>An item of a combo box; the value is what the editor stores and shows.</summary>
     Public Class ComboBoxItem
         Public Property Value As Object
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(value As Object)
-            Me.Value = value
-        End Sub
 
         Public Overrides Function ToString() As String
             Return If(Value Is Nothing, String.Empty, Value.ToString())
@@ -731,12 +696,10 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class ChangingEventArgs
         Inherits CancelEventArgs
 
-        Public Sub New(oldValue As Object, newValue As Object)
-            Me.OldValue = oldValue
+        Public Sub New(newValue As Object)
             Me.NewValue = newValue
         End Sub
 
-        Public ReadOnly Property OldValue As Object
         Public Property NewValue As Object
     End Class
 
@@ -764,19 +727,10 @@ Namespace DevExpress.XtraEditors.Mask
     Public Enum MaskType
         None
         Numeric
-        DateTime
-        DateTimeAdvancingCaret
-        RegEx
-        Regular
-        Simple
-        Custom
     End Enum
 
     Public Enum AutoCompleteType
         [Default]
-        None
-        Strong
-        Optimistic
     End Enum
 
     Public Class MaskProperties

@@ -18,7 +18,6 @@ Namespace DevExpress.XtraGrid
         Friend ReadOnly FooterLabel As New Label() With {.Dock = DockStyle.Bottom, .Visible = False, .Height = 20, .TextAlign = ContentAlignment.MiddleRight}
         Private _MainView As Views.Base.BaseView
         Private _DataSource As Object
-        Private _DataMember As String = String.Empty
         Private _InitCount As Integer
 
         Public ReadOnly Property ViewCollection As New ViewRepositoryCollection(Me)
@@ -69,34 +68,12 @@ Namespace DevExpress.XtraGrid
             End Set
         End Property
 
-        Public ReadOnly Property FocusedView As Views.Base.BaseView
-            Get
-                Return _MainView
-            End Get
-        End Property
-
-        Public ReadOnly Property DefaultView As Views.Base.BaseView
-            Get
-                Return _MainView
-            End Get
-        End Property
-
         Public Property DataSource As Object
             Get
                 Return _DataSource
             End Get
             Set(value As Object)
                 _DataSource = value
-                If ActiveView IsNot Nothing Then ActiveView.Rebind(True)
-            End Set
-        End Property
-
-        Public Property DataMember As String
-            Get
-                Return _DataMember
-            End Get
-            Set(value As String)
-                _DataMember = If(value, String.Empty)
                 If ActiveView IsNot Nothing Then ActiveView.Rebind(True)
             End Set
         End Property
@@ -108,14 +85,6 @@ Namespace DevExpress.XtraGrid
 
         Public Sub ForceInitialize()
             If ActiveView IsNot Nothing AndAlso Not ActiveView.IsAttached Then ActiveView.Attach()
-        End Sub
-
-        Public Sub BeginUpdate()
-            _InitCount += 1
-        End Sub
-
-        Public Sub EndUpdate()
-            EndInit()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -137,10 +106,6 @@ Namespace DevExpress.XtraGrid
 
         Friend Sub RaiseMouseDown(e As MouseEventArgs)
             OnMouseDown(e)
-        End Sub
-
-        Friend Sub RaiseMouseUp(e As MouseEventArgs)
-            OnMouseUp(e)
         End Sub
 
         Friend Sub RaiseKeyDown(e As KeyEventArgs)
@@ -269,16 +234,7 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property [ReadOnly] As Boolean
         Public Property AllowGroup As Utils.DefaultBoolean = Utils.DefaultBoolean.Default
         Public Property AllowSort As Utils.DefaultBoolean = Utils.DefaultBoolean.Default
-        Public Property AllowMove As Boolean = True
-        Public Property AllowSize As Boolean = True
-        Public Property FixedWidth As Boolean
         Public Property ShowInCustomizationForm As Boolean = True
-        Public Property AllowShowHide As Boolean = True
-    End Class
-
-    Public Class OptionsColumnFilter
-        Public Property AllowFilter As Boolean = True
-        Public Property AllowAutoFilter As Boolean = True
     End Class
 
     ''' <summary>
@@ -291,7 +247,7 @@ Namespace DevExpress.XtraGrid.Columns
         Private _Caption As String = String.Empty
         Private _FieldName As String = String.Empty
         Private _Visible As Boolean
-        Private _VisibleIndex As Integer = -1
+        Private _Order As Double = -1
         Private _Width As Integer = 75
         Private _ColumnEdit As XtraEditors.Repository.RepositoryItem
         Private _SortOrder As Data.ColumnSortOrder = Data.ColumnSortOrder.None
@@ -303,14 +259,8 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property Name As String = String.Empty
         Public Property Tag As Object
         Public Property ToolTip As String
-        Public Property MinWidth As Integer
-        Public Property MaxWidth As Integer
         Public Property FilterMode As ColumnFilterMode
-        Public Property ImageIndex As Integer = -1
         Public ReadOnly Property OptionsColumn As New OptionsColumn()
-        Public ReadOnly Property OptionsFilter As New OptionsColumnFilter()
-        Public ReadOnly Property AppearanceCell As New Utils.AppearanceObject()
-        Public ReadOnly Property AppearanceHeader As New Utils.AppearanceObject()
         Public ReadOnly Property DisplayFormat As New Utils.FormatInfo()
         Public ReadOnly Property Summary As New GridColumnSummaryItemCollection()
 
@@ -322,12 +272,6 @@ Namespace DevExpress.XtraGrid.Columns
                 _Caption = If(value, String.Empty)
                 If GridColumnCell IsNot Nothing Then GridColumnCell.HeaderText = GetCaption()
             End Set
-        End Property
-
-        Public ReadOnly Property CustomizationCaption As String
-            Get
-                Return GetCaption()
-            End Get
         End Property
 
         Friend Function GetCaption() As String
@@ -351,27 +295,44 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
             Set(value As Boolean)
                 If value = _Visible Then Return
-                _Visible = value
-                If value Then
-                    If View IsNot Nothing Then _VisibleIndex = View.Columns.VisibleCount() - 1 Else _VisibleIndex = 0
-                Else
-                    _VisibleIndex = -1
-                End If
+                VisibleIndex = If(value, Integer.MaxValue, -1)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The place among the shown columns (they are always numbered 0, 1, 2...); setting it moves
+        ''' the column there, -1 hides it. While the view is being initialized the places are only
+        ''' noted and numbered at its end.
+        ''' </summary>
+        Public Property VisibleIndex As Integer
+            Get
+                If Not _Visible Then Return -1
+                If View Is Nothing Then Return CInt(Math.Max(0, Math.Ceiling(_Order)))
+                Return View.Columns.Where(Function(c) c.Visible AndAlso c.Before(Me)).Count()
+            End Get
+            Set(value As Integer)
+                _Visible = value >= 0
+                _Order = If(value >= 0, value - 0.5, -1)
+                If View IsNot Nothing AndAlso Not View.IsInitializing Then View.Columns.Renumber()
                 Changed(False)
             End Set
         End Property
 
-        ''' <summary>The place among the shown columns; -1 hides the column.</summary>
-        Public Property VisibleIndex As Integer
-            Get
-                Return _VisibleIndex
-            End Get
-            Set(value As Integer)
-                _VisibleIndex = value
-                _Visible = value >= 0
-                Changed(False)
-            End Set
-        End Property
+        ''' <summary>Whether this shown column comes before another one.</summary>
+        Friend Function Before(other As GridColumn) As Boolean
+            If _Order <> other._Order Then Return _Order < other._Order
+            Return View.Columns.IndexOf(Me) < View.Columns.IndexOf(other)
+        End Function
+
+        Friend Sub SetOrder(order As Double)
+            _Order = order
+        End Sub
+
+        ''' <summary>Notes a place (or -1, hidden) without moving the other columns.</summary>
+        Friend Sub SetPlace(index As Integer)
+            _Visible = index >= 0
+            _Order = index
+        End Sub
 
         Public Property Width As Integer
             Get
@@ -428,27 +389,13 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
-        Public ReadOnly Property AbsoluteIndex As Integer
-            Get
-                If View Is Nothing Then Return -1
-                Return View.Columns.IndexOf(Me)
-            End Get
-        End Property
-
-        ''' <summary>Groups the rows by this column: they are kept together, ordered by its value.</summary>
+        ''' <summary>Groups the rows by this column: they are kept together, ordered by its value, and the column leaves the shown ones.</summary>
         Public Sub Group()
             If _GroupIndex >= 0 Then Return
             Dim count As Integer = 0
             If View IsNot Nothing Then count = View.Columns.Where(Function(c) c.GroupIndex >= 0).Count()
+            Visible = False
             GroupIndex = count
-        End Sub
-
-        Public Sub UnGroup()
-            GroupIndex = -1
-        End Sub
-
-        Public Sub BestFit()
-            If GridColumnCell IsNot Nothing Then GridColumnCell.Width = GridColumnCell.GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True)
         End Sub
 
         Private Sub Changed(rebuild As Boolean)
@@ -524,16 +471,9 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
         End Property
 
-        Public Function ColumnByFieldName(fieldName As String) As GridColumn
+        Friend Function ColumnByFieldName(fieldName As String) As GridColumn
             For Each c As GridColumn In Me
                 If String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase) Then Return c
-            Next
-            Return Nothing
-        End Function
-
-        Public Function ColumnByName(name As String) As GridColumn
-            For Each c As GridColumn In Me
-                If c.Name = name Then Return c
             Next
             Return Nothing
         End Function
@@ -544,21 +484,14 @@ Namespace DevExpress.XtraGrid.Columns
             Next
         End Sub
 
-        Public Function AddField(fieldName As String) As GridColumn
-            Dim c As New GridColumn() With {.FieldName = fieldName}
-            Add(c)
-            Return c
-        End Function
-
-        Public Function AddVisible(fieldName As String) As GridColumn
-            Dim c As GridColumn = AddField(fieldName)
-            c.Visible = True
-            Return c
-        End Function
-
-        Friend Function VisibleCount() As Integer
-            Return Me.Where(Function(c) c.Visible).Count()
-        End Function
+        ''' <summary>Numbers the shown columns 0, 1, 2... in their present order.</summary>
+        Friend Sub Renumber()
+            Dim i As Integer = 0
+            For Each c As GridColumn In Me.Where(Function(x) x.Visible).OrderBy(Function(x) x.VisibleIndex).ToList()
+                c.SetOrder(i)
+                i += 1
+            Next
+        End Sub
 
         Protected Overrides Sub InsertItem(index As Integer, item As GridColumn)
             MyBase.InsertItem(index, item)

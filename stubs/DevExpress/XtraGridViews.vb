@@ -16,7 +16,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Event Click As EventHandler
         Public Event DoubleClick As EventHandler
         Public Event MouseDown As MouseEventHandler
-        Public Event MouseUp As MouseEventHandler
         Public Event KeyDown As KeyEventHandler
         Public Event KeyPress As KeyPressEventHandler
 
@@ -52,10 +51,24 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        Public Overridable Sub BeginInit() Implements ISupportInitialize.BeginInit
+        Private _InitCount As Integer
+
+        Friend ReadOnly Property IsInitializing As Boolean
+            Get
+                Return _InitCount > 0
+            End Get
+        End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _InitCount += 1
         End Sub
 
-        Public Overridable Sub EndInit() Implements ISupportInitialize.EndInit
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            If _InitCount > 0 Then _InitCount -= 1
+            If _InitCount = 0 Then OnEndInit()
+        End Sub
+
+        Friend Overridable Sub OnEndInit()
         End Sub
 
         Friend Sub OnClick(e As EventArgs)
@@ -68,10 +81,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Friend Sub OnMouseDown(e As MouseEventArgs)
             RaiseEvent MouseDown(Me, e)
-        End Sub
-
-        Friend Sub OnMouseUp(e As MouseEventArgs)
-            RaiseEvent MouseUp(Me, e)
         End Sub
 
         Friend Sub OnKeyDown(e As KeyEventArgs)
@@ -111,7 +120,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Set
         End Property
 
-        Public ReadOnly Property IsEmpty As Boolean
+        Friend ReadOnly Property IsEmpty As Boolean
             Get
                 Return _NonColumnFilter.Trim().Length = 0
             End Get
@@ -190,12 +199,10 @@ Namespace DevExpress.XtraGrid.Views.Base
     Public Class FocusedRowChangedEventArgs
         Inherits EventArgs
 
-        Public Sub New(prevFocusedRowHandle As Integer, focusedRowHandle As Integer)
-            Me.PrevFocusedRowHandle = prevFocusedRowHandle
+        Public Sub New(focusedRowHandle As Integer)
             Me.FocusedRowHandle = focusedRowHandle
         End Sub
 
-        Public ReadOnly Property PrevFocusedRowHandle As Integer
         Public ReadOnly Property FocusedRowHandle As Integer
     End Class
 
@@ -203,14 +210,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Class SelectionChangedEventArgs
         Inherits EventArgs
-
-        Public Sub New(action As CollectionChangeAction, controllerRow As Integer)
-            Me.Action = action
-            Me.ControllerRow = controllerRow
-        End Sub
-
-        Public ReadOnly Property Action As CollectionChangeAction
-        Public ReadOnly Property ControllerRow As Integer
     End Class
 
     Public Delegate Sub SelectionChangedEventHandler(sender As Object, e As SelectionChangedEventArgs)
@@ -245,6 +244,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _Syncing As Boolean
         Private _Attached As Boolean
         Private _Editor As Control
+        Private ReadOnly _Editors As New Dictionary(Of XtraEditors.Repository.RepositoryItem, Control)
         Private _EditorCell As Point
         Private _EditorCancelled As Boolean
         Private ReadOnly _CellEdits As New Dictionary(Of Long, XtraEditors.Repository.RepositoryItem)
@@ -254,16 +254,12 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public ReadOnly Property SortInfo As XtraGrid.Columns.GridColumnSortInfoCollection
         Public ReadOnly Property ActiveFilter As ViewFilter
         Public Property ActiveFilterEnabled As Boolean = True
-        Public Property ActiveFilterString As String
 
         Public Event FocusedRowChanged As FocusedRowChangedEventHandler
         Public Event SelectionChanged As SelectionChangedEventHandler
-        Public Event CellValueChanged As CellValueChangedEventHandler
         Public Event CellValueChanging As CellValueChangedEventHandler
         Public Event RowUpdated As RowObjectEventHandler
         Public Event RowCountChanged As EventHandler
-        Public Event ShownEditor As EventHandler
-        Public Event HiddenEditor As EventHandler
 
         Protected Sub New()
             Columns = New XtraGrid.Columns.GridColumnCollection(Me)
@@ -367,7 +363,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                 dc.MinimumWidth = 5
                 If c.Width > 0 Then dc.Width = c.Width
                 dc.Tag = c
-                c.AppearanceCell.ApplyTo(dc.DefaultCellStyle)
                 If c.DisplayFormat.FormatType <> Utils.FormatType.None Then dc.DefaultCellStyle.Format = c.DisplayFormat.FormatString
                 g.Columns.Add(dc)
                 c.GridColumnCell = dc
@@ -416,13 +411,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             _CellEdits.Clear()
             Dim oldFocus As Integer = _FocusedRowHandle
             Dim src As Object = If(GridControl Is Nothing, Nothing, GridControl.DataSource)
-            Dim member As String = If(GridControl Is Nothing, String.Empty, GridControl.DataMember)
             Dim bound As Object = src
             If src Is Nothing Then
                 _List = New Object() {}
                 _Props = PropertyDescriptorCollection.Empty
             Else
-                Dim list As IList = ListBindingHelper.GetList(src, member)
+                Dim list As IList = ListBindingHelper.GetList(src, String.Empty)
                 If list Is Nothing Then list = New Object() {}
                 _Props = ListBindingHelper.GetListItemProperties(list)
                 Dim sorted = SortColumns()
@@ -454,12 +448,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                 _Syncing = True
                 Try
                     g.DataSource = Nothing
-                    g.DataMember = String.Empty
                     BuildColumns()
-                    If bound IsNot Nothing Then
-                        g.DataSource = bound
-                        If bound Is src Then g.DataMember = member
-                    End If
+                    If bound IsNot Nothing Then g.DataSource = bound
                 Finally
                     _Syncing = False
                 End Try
@@ -474,7 +464,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Else
                 newFocus = XtraGrid.GridControl.InvalidRowHandle
             End If
-            _FocusedRowHandle = XtraGrid.GridControl.InvalidRowHandle
+            ' A new data source focuses its first row afresh; otherwise the event only follows a change.
+            If newSource Then _FocusedRowHandle = XtraGrid.GridControl.InvalidRowHandle
             SetFocusedRow(newFocus)
             If _LastRowCount <> _List.Count Then
                 _LastRowCount = _List.Count
@@ -536,33 +527,20 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return False
         End Function
 
-        Public Function IsNewItemRow(rowHandle As Integer) As Boolean
-            Return rowHandle = XtraGrid.GridControl.NewItemRowHandle
-        End Function
-
         Public Function GetRow(rowHandle As Integer) As Object
             If Not IsValidRowHandle(rowHandle) Then Return Nothing
             Return _List(rowHandle)
-        End Function
-
-        Public Function GetDataRow(rowHandle As Integer) As DataRow
-            Dim drv As DataRowView = TryCast(GetRow(rowHandle), DataRowView)
-            Return If(drv Is Nothing, Nothing, drv.Row)
         End Function
 
         Public Function GetFocusedRow() As Object
             Return GetRow(_FocusedRowHandle)
         End Function
 
-        Public Function GetFocusedDataRow() As DataRow
-            Return GetDataRow(_FocusedRowHandle)
-        End Function
-
         ''' <summary>The position of a row in the data source (the row handle counts the shown order).</summary>
         Public Function GetDataSourceRowIndex(rowHandle As Integer) As Integer
             Dim row As Object = GetRow(rowHandle)
             If row Is Nothing Then Return -1
-            Dim src As IList = ListBindingHelper.GetList(GridControl.DataSource, GridControl.DataMember)
+            Dim src As IList = ListBindingHelper.GetList(GridControl.DataSource, String.Empty)
             If TypeOf row Is DataRowView Then Return DirectCast(row, DataRowView).Row.Table.Rows.IndexOf(DirectCast(row, DataRowView).Row)
             Return src.IndexOf(row)
         End Function
@@ -573,7 +551,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Function GetRowHandle(dataSourceIndex As Integer) As Integer
             If GridControl Is Nothing Then Return XtraGrid.GridControl.InvalidRowHandle
-            Dim src As IList = ListBindingHelper.GetList(GridControl.DataSource, GridControl.DataMember)
+            Dim src As IList = ListBindingHelper.GetList(GridControl.DataSource, String.Empty)
             If src Is Nothing OrElse dataSourceIndex < 0 OrElse dataSourceIndex >= src.Count Then Return XtraGrid.GridControl.InvalidRowHandle
             Dim i As Integer = _List.IndexOf(src(dataSourceIndex))
             Return If(i < 0, XtraGrid.GridControl.InvalidRowHandle, i)
@@ -615,16 +593,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return GetRowCellValue(rowHandle, If(Columns.ColumnByFieldName(fieldName), New XtraGrid.Columns.GridColumn() With {.FieldName = fieldName}))
         End Function
 
-        Public Function GetRowCellDisplayText(rowHandle As Integer, column As XtraGrid.Columns.GridColumn) As String
+        Friend Function GetRowCellDisplayText(rowHandle As Integer, column As XtraGrid.Columns.GridColumn) As String
             Return CellEditor(rowHandle, column).GetDisplayText(GetRowCellValue(rowHandle, column))
-        End Function
-
-        Public Function GetFocusedRowCellValue(column As XtraGrid.Columns.GridColumn) As Object
-            Return GetRowCellValue(_FocusedRowHandle, column)
-        End Function
-
-        Public Function GetFocusedRowCellValue(fieldName As String) As Object
-            Return GetRowCellValue(_FocusedRowHandle, fieldName)
         End Function
 
         Public Function GetFocusedDisplayText() As String
@@ -643,17 +613,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(rowHandle, column, converted))
             pd.SetValue(row, converted)
             If TypeOf row Is DataRowView Then DirectCast(row, DataRowView).EndEdit()
-            RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(rowHandle, column, converted))
             If DataGrid IsNot Nothing AndAlso rowHandle < DataGrid.Rows.Count Then DataGrid.InvalidateRow(rowHandle)
             UpdateDecorations()
         End Sub
 
         Public Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
             SetRowCellValue(rowHandle, If(Columns.ColumnByFieldName(fieldName), New XtraGrid.Columns.GridColumn() With {.FieldName = fieldName}), value)
-        End Sub
-
-        Public Sub SetFocusedRowCellValue(column As XtraGrid.Columns.GridColumn, value As Object)
-            SetRowCellValue(_FocusedRowHandle, column, value)
         End Sub
 
         Private Shared Function ConvertTo(value As Object, type As Type) As Object
@@ -681,21 +646,15 @@ Namespace DevExpress.XtraGrid.Views.Base
             If TypeOf row Is DataRowView Then
                 DirectCast(row, DataRowView).Delete()
             Else
-                Dim src As IList = ListBindingHelper.GetList(GridControl.DataSource, GridControl.DataMember)
+                Dim src As IList = ListBindingHelper.GetList(GridControl.DataSource, String.Empty)
                 src.Remove(row)
             End If
             Rebind(False)
         End Sub
 
-        Public Sub DeleteSelectedRows()
-            For Each h As Integer In GetSelectedRows().OrderByDescending(Function(x) x)
-                DeleteRow(h)
-            Next
-        End Sub
-
         ''' <summary>Adds an empty row to the data source and starts editing it.</summary>
         Friend Sub AddNewRow()
-            Dim src As IList = ListBindingHelper.GetList(GridControl.DataSource, GridControl.DataMember)
+            Dim src As IList = ListBindingHelper.GetList(GridControl.DataSource, String.Empty)
             Dim bl As IBindingList = TryCast(src, IBindingList)
             If bl Is Nothing OrElse Not bl.AllowNew Then Return
             Dim row As Object = bl.AddNew()
@@ -732,18 +691,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Rebind(False)
         End Sub
 
-        Public Sub RefreshRow(rowHandle As Integer)
-            If DataGrid IsNot Nothing AndAlso rowHandle >= 0 AndAlso rowHandle < DataGrid.Rows.Count Then DataGrid.InvalidateRow(rowHandle)
-        End Sub
-
-        Public Sub LayoutChanged()
-            If DataGrid IsNot Nothing Then DataGrid.Invalidate()
-        End Sub
-
         Public Sub ExpandAllGroups()
-        End Sub
-
-        Public Sub CollapseAllGroups()
         End Sub
 
         ' ---------------- focus and selection ----------------
@@ -779,7 +727,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                     _Syncing = False
                 End Try
             End If
-            If prev <> value Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+            If prev <> value Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(value))
         End Sub
 
         ''' <summary>Follows the DataGridView's current row.</summary>
@@ -791,13 +739,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             If row <> _FocusedRowHandle AndAlso IsValidRowHandle(row) Then
                 Dim prev As Integer = _FocusedRowHandle
                 _FocusedRowHandle = row
-                RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, row))
+                RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(row))
             End If
         End Sub
 
         Friend Sub OnGridSelectionChanged()
             If _Syncing Then Return
-            RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(CollectionChangeAction.Refresh, _FocusedRowHandle))
+            RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs())
         End Sub
 
         Friend Sub OnGridBindingComplete()
@@ -921,12 +869,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        Public ReadOnly Property IsEditing As Boolean
-            Get
-                Return _Editor IsNot Nothing
-            End Get
-        End Property
-
         ''' <summary>Opens the editor of the focused cell over the grid.</summary>
         Public Sub ShowEditor()
             Dim g As GridDataView = DataGrid
@@ -942,19 +884,27 @@ Namespace DevExpress.XtraGrid.Views.Base
             CloseEditor()
             Dim item As XtraEditors.Repository.RepositoryItem = OnCustomRowCellEdit(rowIndex, column, CellEditor(rowIndex, column), True)
             If item Is Nothing OrElse item.ReadOnly OrElse item.CellKind = XtraEditors.Repository.CellKind.Picture Then Return
-            Dim editor As Control = item.CreateEditor()
-            Dim ve As XtraEditors.IValueEditor = TryCast(editor, XtraEditors.IValueEditor)
-            If ve Is Nothing Then Return
-            ve.EditValue = GetRowCellValue(rowIndex, column)
+            ' One editor per kind of editor, kept (hidden) between uses.
+            Dim editor As Control = Nothing
+            If Not _Editors.TryGetValue(item, editor) OrElse editor.IsDisposed Then
+                editor = item.CreateEditor()
+                If Not TypeOf editor Is XtraEditors.IValueEditor Then Return
+                editor.Visible = False
+                AddHandler editor.Validated, AddressOf Editor_Validated
+                _Editors(item) = editor
+                g.Controls.Add(editor)
+            ElseIf TypeOf editor Is XtraEditors.ComboBoxEdit Then
+                DirectCast(editor, XtraEditors.ComboBoxEdit).LoadItems()
+            End If
+            DirectCast(editor, XtraEditors.IValueEditor).EditValue = GetRowCellValue(rowIndex, column)
             _Editor = editor
             _EditorCell = New Point(colIndex, rowIndex)
             _EditorCancelled = False
-            Dim rect As Rectangle = g.GetCellDisplayRectangle(colIndex, rowIndex, False)
-            editor.Bounds = rect
+            editor.CausesValidation = True
+            editor.Bounds = g.GetCellDisplayRectangle(colIndex, rowIndex, False)
             If TypeOf editor Is CheckBox Then editor.BackColor = g.DefaultCellStyle.BackColor
-            AddHandler editor.KeyDown, AddressOf Editor_KeyDown
-            AddHandler editor.Validated, AddressOf Editor_Validated
-            g.Controls.Add(editor)
+            editor.Visible = True
+            editor.BringToFront()
             editor.Focus()
             If firstChar IsNot Nothing AndAlso TypeOf editor Is TextBox Then
                 Dim tb As TextBox = DirectCast(editor, TextBox)
@@ -963,23 +913,41 @@ Namespace DevExpress.XtraGrid.Views.Base
             ElseIf TypeOf editor Is TextBox Then
                 DirectCast(editor, TextBox).SelectAll()
             End If
-            RaiseEvent ShownEditor(Me, EventArgs.Empty)
         End Sub
 
-        Private Sub Editor_KeyDown(sender As Object, e As KeyEventArgs)
-            Select Case e.KeyCode
-                Case Keys.Enter
-                    If TypeOf sender Is TextBox AndAlso DirectCast(sender, TextBox).Multiline Then Return
-                    e.Handled = True
+        ''' <summary>
+        ''' Enter or Tab leaves the editor (its value is stored once it validates; Enter moves to the
+        ''' next column where the options say so), Escape drops the change. Other keys stay with the editor.
+        ''' </summary>
+        Friend Function OnEditorKey(keyData As Keys) As Boolean
+            Dim editor As Control = _Editor
+            If editor Is Nothing OrElse Not editor.ContainsFocus Then Return False
+            Select Case keyData And Keys.KeyCode
+                Case Keys.Enter, Keys.Tab
+                    If TypeOf editor Is TextBox AndAlso DirectCast(editor, TextBox).Multiline AndAlso (keyData And Keys.KeyCode) = Keys.Enter Then Return False
+                    Dim cell As Point = _EditorCell
                     DataGrid.Focus()
+                    If _Editor Is Nothing AndAlso (EnterMovesNextColumn OrElse (keyData And Keys.KeyCode) = Keys.Tab) Then
+                        Dim g As GridDataView = DataGrid
+                        Dim nextColumn As DataGridViewColumn = g.Columns.GetNextColumn(g.Columns(cell.X), DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+                        If nextColumn IsNot Nothing AndAlso cell.Y < g.Rows.Count Then g.CurrentCell = g.Rows(cell.Y).Cells(nextColumn.Index)
+                    End If
+                    Return True
                 Case Keys.Escape
-                    e.Handled = True
                     _EditorCancelled = True
-                    DirectCast(sender, Control).CausesValidation = False
+                    editor.CausesValidation = False
                     DataGrid.Focus()
                     CloseEditor()
+                    Return True
             End Select
-        End Sub
+            Return False
+        End Function
+
+        Friend Overridable ReadOnly Property EnterMovesNextColumn As Boolean
+            Get
+                Return False
+            End Get
+        End Property
 
         Private Sub Editor_Validated(sender As Object, e As EventArgs)
             If sender IsNot _Editor Then Return
@@ -988,7 +956,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         ''' <summary>Stores the open editor's value in its cell.</summary>
-        Public Function PostEditor() As Boolean
+        Friend Function PostEditor() As Boolean
             If _Editor Is Nothing OrElse _EditorCancelled Then Return False
             Dim ve As XtraEditors.IValueEditor = DirectCast(_Editor, XtraEditors.IValueEditor)
             Dim column As XtraGrid.Columns.GridColumn = TryCast(DataGrid.Columns(_EditorCell.X).Tag, XtraGrid.Columns.GridColumn)
@@ -1001,21 +969,20 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return True
         End Function
 
-        Public Sub CloseEditor()
+        Friend Sub CloseEditor()
             Dim editor As Control = _Editor
             If editor Is Nothing Then Return
             _Editor = Nothing
-            RemoveHandler editor.Validated, AddressOf Editor_Validated
-            RemoveHandler editor.KeyDown, AddressOf Editor_KeyDown
-            If editor.Parent IsNot Nothing Then editor.Parent.Controls.Remove(editor)
-            editor.Dispose()
-            RaiseEvent HiddenEditor(Me, EventArgs.Empty)
+            editor.Visible = False
         End Sub
 
-        Public Sub HideEditor()
-            _EditorCancelled = True
-            CloseEditor()
-        End Sub
+        ''' <summary>Whether a cell shows a check box (its column's or its own editor is one).</summary>
+        Friend Function IsCheckCell(rowIndex As Integer, colIndex As Integer) As Boolean
+            Dim g As GridDataView = DataGrid
+            If g Is Nothing OrElse Not IsValidRowHandle(rowIndex) OrElse colIndex < 0 Then Return False
+            Dim column As XtraGrid.Columns.GridColumn = TryCast(g.Columns(colIndex).Tag, XtraGrid.Columns.GridColumn)
+            Return column IsNot Nothing AndAlso TypeOf CellEditor(rowIndex, column) Is XtraEditors.Repository.RepositoryItemCheckEdit
+        End Function
 
         ''' <summary>A click on a check cell flips it at once, as the check box's settings store it.</summary>
         Friend Function ToggleCheckCell(rowIndex As Integer, colIndex As Integer) As Boolean
@@ -1053,6 +1020,9 @@ Namespace DevExpress.XtraGrid.Views.Base
                         If item.DisplayFormat.FormatType = Utils.FormatType.None AndAlso column.DisplayFormat.FormatType <> Utils.FormatType.None Then text = column.DisplayFormat.GetDisplayText(value)
                         e.Value = text
                         e.FormattingApplied = True
+                    ElseIf TypeOf item Is XtraEditors.Repository.RepositoryItemCheckEdit Then
+                        e.Value = If(DirectCast(item, XtraEditors.Repository.RepositoryItemCheckEdit).IsChecked(value), "☑", "☐")
+                        e.FormattingApplied = True
                     Else
                         e.Value = If(value Is Nothing, String.Empty, value.ToString())
                         e.FormattingApplied = True
@@ -1083,9 +1053,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                         info.RowHandle = h.RowIndex
                         info.InRow = True
                     End If
-                Case DataGridViewHitTestType.ColumnHeader
-                    info.InColumn = True
-                    info.InColumnPanel = True
             End Select
             Return info
         End Function
@@ -1131,8 +1098,9 @@ Namespace DevExpress.XtraGrid.Views.Base
                         c.SortIndex = CInt(parts(3))
                         c.Width = CInt(parts(1))
                         c.SortOrderSilently(CType(CInt(parts(2)), Data.ColumnSortOrder))
-                        c.VisibleIndex = CInt(parts(0))
+                        c.SetPlace(CInt(parts(0)))
                     Next
+                    Columns.Renumber()
                 End Using
                 If IsAttached Then Rebind(False)
             Catch ex As Exception When TypeOf ex Is UnauthorizedAccessException OrElse TypeOf ex Is IO.IOException OrElse TypeOf ex Is Security.SecurityException OrElse TypeOf ex Is FormatException
@@ -1192,9 +1160,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Using
         End Sub
 
-        Public Sub ShowPrintPreview()
-            Throw New NotSupportedException("Grid printing goes through PrintableComponentLink.")
-        End Sub
     End Class
 
     ''' <summary>The DataGridView a grid shows its main view in; it hands its input to the view.</summary>
@@ -1228,22 +1193,16 @@ Namespace DevExpress.XtraGrid.Views.Base
             MyBase.OnMouseDown(e)
             If View IsNot Nothing AndAlso e.Button = MouseButtons.Left AndAlso e.Clicks = 1 Then
                 Dim h As HitTestInfo = HitTest(e.X, e.Y)
-                If h.Type = DataGridViewHitTestType.Cell AndAlso TypeOf Columns(h.ColumnIndex) Is DataGridViewCheckBoxColumn Then
+                If h.Type = DataGridViewHitTestType.Cell AndAlso View.IsCheckCell(h.RowIndex, h.ColumnIndex) Then
                     View.ToggleCheckCell(h.RowIndex, h.ColumnIndex)
                 End If
             End If
         End Sub
 
-        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
-            MyBase.OnMouseUp(e)
-            If View IsNot Nothing Then View.OnMouseUp(e)
-            If Owner IsNot Nothing Then Owner.RaiseMouseUp(e)
-        End Sub
-
         Protected Overrides Sub OnCellMouseClick(e As DataGridViewCellMouseEventArgs)
             MyBase.OnCellMouseClick(e)
             If View Is Nothing OrElse e.Button <> MouseButtons.Left OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
-            If TypeOf Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then Return
+            If View.IsCheckCell(e.RowIndex, e.ColumnIndex) Then Return
             If CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = e.RowIndex AndAlso CurrentCell.ColumnIndex = e.ColumnIndex AndAlso _ClickedCurrent Then
                 View.OpenEditor(e.RowIndex, e.ColumnIndex, Nothing)
             End If
@@ -1273,6 +1232,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             If Owner IsNot Nothing Then Owner.RaiseDoubleClick(e)
         End Sub
 
+        Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
+            If View IsNot Nothing AndAlso View.ActiveEditor IsNot Nothing AndAlso View.ActiveEditor.ContainsFocus Then Return View.OnEditorKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
+        End Function
+
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
             If View IsNot Nothing Then View.OnKeyDown(e)
             If Owner IsNot Nothing AndAlso Not e.Handled Then Owner.RaiseKeyDown(e)
@@ -1282,7 +1246,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 e.Handled = True
                 Return
             End If
-            If View IsNot Nothing AndAlso e.KeyCode = Keys.Space AndAlso CurrentCell IsNot Nothing AndAlso TypeOf Columns(CurrentCell.ColumnIndex) Is DataGridViewCheckBoxColumn Then
+            If View IsNot Nothing AndAlso e.KeyCode = Keys.Space AndAlso CurrentCell IsNot Nothing AndAlso View.IsCheckCell(CurrentCell.RowIndex, CurrentCell.ColumnIndex) Then
                 View.ToggleCheckCell(CurrentCell.RowIndex, CurrentCell.ColumnIndex)
                 e.Handled = True
                 Return
@@ -1294,7 +1258,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If View IsNot Nothing Then View.OnKeyPress(e)
             If e.Handled Then Return
             MyBase.OnKeyPress(e)
-            If View IsNot Nothing AndAlso Not Char.IsControl(e.KeyChar) AndAlso CurrentCell IsNot Nothing AndAlso Not TypeOf Columns(CurrentCell.ColumnIndex) Is DataGridViewCheckBoxColumn Then
+            If View IsNot Nothing AndAlso Not Char.IsControl(e.KeyChar) AndAlso CurrentCell IsNot Nothing AndAlso Not View.IsCheckCell(CurrentCell.RowIndex, CurrentCell.ColumnIndex) Then
                 View.OpenEditor(CurrentCell.RowIndex, CurrentCell.ColumnIndex, e.KeyChar.ToString())
             End If
         End Sub
@@ -1357,15 +1321,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property NewItemRowPosition As NewItemRowPosition = NewItemRowPosition.None
         Public Property ShowFilterPanelMode As Base.ShowFilterPanelMode = Base.ShowFilterPanelMode.Default
         Public Property ShowViewCaption As Boolean
-        Public Property ShowIndicator As Boolean = True
-        Public Property ShowAutoFilterRow As Boolean
-        Public Property ShowGroupedColumns As Boolean
-        Public Property EnableAppearanceEvenRow As Boolean
-        Public Property EnableAppearanceOddRow As Boolean
-        Public Property ShowHorizontalLines As Utils.DefaultBoolean = Utils.DefaultBoolean.Default
-        Public Property ShowVerticalLines As Utils.DefaultBoolean = Utils.DefaultBoolean.Default
-        Public Property RowAutoHeight As Boolean
-        Public Property ShowColumnHeaders As Boolean = True
     End Class
 
     Public Class GridOptionsBehavior
@@ -1374,8 +1329,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property AllowAddRows As Utils.DefaultBoolean = Utils.DefaultBoolean.Default
         Public Property AllowDeleteRows As Utils.DefaultBoolean = Utils.DefaultBoolean.Default
         Public Property AutoExpandAllGroups As Boolean
-        Public Property AllowIncrementalSearch As Boolean
-        Public Property AutoPopulateColumns As Boolean = True
     End Class
 
     Public Class GridOptionsCustomization
@@ -1385,7 +1338,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property AllowColumnMoving As Boolean = True
         Public Property AllowColumnResizing As Boolean = True
         Public Property AllowQuickHideColumns As Boolean = True
-        Public Property AllowRowSizing As Boolean
     End Class
 
     Public Class GridOptionsFilter
@@ -1405,24 +1357,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property MultiSelect As Boolean
         Public Property MultiSelectMode As GridMultiSelectMode = GridMultiSelectMode.RowSelect
         Public Property EnableAppearanceFocusedCell As Boolean = True
-        Public Property EnableAppearanceFocusedRow As Boolean = True
         Public Property ShowCheckBoxSelectorInColumnHeader As Utils.DefaultBoolean = Utils.DefaultBoolean.Default
         Public Property CheckBoxSelectorColumnWidth As Integer
     End Class
 
     Public Class GridOptionsNavigation
         Public Property EnterMoveNextColumn As Boolean
-        Public Property AutoFocusNewRow As Boolean
     End Class
 
     Public Class GridViewAppearances
         Public ReadOnly Property Row As New Utils.AppearanceObject()
-        Public ReadOnly Property FocusedRow As New Utils.AppearanceObject()
-        Public ReadOnly Property HeaderPanel As New Utils.AppearanceObject()
-        Public ReadOnly Property EvenRow As New Utils.AppearanceObject()
-        Public ReadOnly Property OddRow As New Utils.AppearanceObject()
-        Public ReadOnly Property ViewCaption As New Utils.AppearanceObject()
-        Public ReadOnly Property FooterPanel As New Utils.AppearanceObject()
     End Class
 
     Public Class CustomRowCellEditEventArgs
@@ -1451,28 +1395,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public ReadOnly Property RowHandle As Integer
         Public ReadOnly Property Appearance As Utils.AppearanceObject
-        Public Property HighPriority As Boolean
     End Class
 
     Public Delegate Sub RowStyleEventHandler(sender As Object, e As RowStyleEventArgs)
-
-    Public Class RowCellStyleEventArgs
-        Inherits EventArgs
-
-        Public Sub New(rowHandle As Integer, column As XtraGrid.Columns.GridColumn, cellValue As Object, appearance As Utils.AppearanceObject)
-            Me.RowHandle = rowHandle
-            Me.Column = column
-            Me.CellValue = cellValue
-            Me.Appearance = appearance
-        End Sub
-
-        Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Column As XtraGrid.Columns.GridColumn
-        Public ReadOnly Property CellValue As Object
-        Public ReadOnly Property Appearance As Utils.AppearanceObject
-    End Class
-
-    Public Delegate Sub RowCellStyleEventHandler(sender As Object, e As RowCellStyleEventArgs)
 
     ''' <summary>The table view: rows and columns with editing, multi-select, a caption and a summary footer.</summary>
     Public Class GridView
@@ -1487,13 +1412,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property OptionsNavigation As New GridOptionsNavigation()
         Public ReadOnly Property Appearance As New GridViewAppearances()
         Public Property FocusRectStyle As DrawFocusRectStyle = DrawFocusRectStyle.CellFocus
-        Public Property GroupPanelText As String
-        Public Property RowHeight As Integer = -1
 
         Public Event CustomRowCellEdit As CustomRowCellEditEventHandler
         Public Event CustomRowCellEditForEditing As CustomRowCellEditEventHandler
         Public Event RowStyle As RowStyleEventHandler
-        Public Event RowCellStyle As RowCellStyleEventHandler
 
         Public Sub New()
         End Sub
@@ -1502,7 +1424,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Me.GridControl = grid
         End Sub
 
-        Public Overrides Sub EndInit()
+        Friend Overrides Sub OnEndInit()
+            Columns.Renumber()
             If IsActive Then Attach()
         End Sub
 
@@ -1524,17 +1447,20 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Get
         End Property
 
+        Friend Overrides ReadOnly Property EnterMovesNextColumn As Boolean
+            Get
+                Return OptionsNavigation.EnterMoveNextColumn
+            End Get
+        End Property
+
         Friend Overrides Sub ConfigureGrid(g As Base.GridDataView)
             MyBase.ConfigureGrid(g)
             g.SelectionMode = If(OptionsSelection.MultiSelectMode = GridMultiSelectMode.CellSelect, DataGridViewSelectionMode.CellSelect, DataGridViewSelectionMode.FullRowSelect)
             g.AutoSizeColumnsMode = If(OptionsView.ColumnAutoWidth, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
             g.AllowUserToOrderColumns = OptionsCustomization.AllowColumnMoving
             g.AllowUserToResizeColumns = OptionsCustomization.AllowColumnResizing
-            g.RowHeadersVisible = OptionsView.ShowIndicator
-            g.ColumnHeadersVisible = OptionsView.ShowColumnHeaders
             g.DefaultCellStyle = New DataGridViewCellStyle(g.DefaultCellStyle)
             Appearance.Row.ApplyTo(g.DefaultCellStyle)
-            If OptionsView.RowAutoHeight Then g.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
         End Sub
 
         Friend Overrides Sub UpdateDecorations()
@@ -1542,7 +1468,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If grid Is Nothing Then Return
             grid.CaptionLabel.Visible = OptionsView.ShowViewCaption
             grid.CaptionLabel.Text = ViewCaption
-            Dim src As IBindingList = TryCast(ListBindingHelper.GetList(grid.DataSource, grid.DataMember), IBindingList)
+            Dim src As IBindingList = TryCast(ListBindingHelper.GetList(grid.DataSource, String.Empty), IBindingList)
             grid.NewRowLink.Visible = OptionsView.NewItemRowPosition <> NewItemRowPosition.None AndAlso CanEdit AndAlso
                 OptionsBehavior.AllowAddRows <> Utils.DefaultBoolean.False AndAlso src IsNot Nothing AndAlso src.AllowNew
             grid.FooterLabel.Visible = OptionsView.ShowFooter
@@ -1578,9 +1504,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim rowAppearance As New Utils.AppearanceObject()
             RaiseEvent RowStyle(Me, New RowStyleEventArgs(rowHandle, rowAppearance))
             rowAppearance.ApplyTo(style)
-            Dim cellAppearance As New Utils.AppearanceObject()
-            RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(rowHandle, column, value, cellAppearance))
-            cellAppearance.ApplyTo(style)
         End Sub
 
         Public Function CalcHitInfo(pt As Point) As ViewInfo.GridHitInfo
@@ -1603,14 +1526,6 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         Public Property Column As XtraGrid.Columns.GridColumn
         Public Property InRow As Boolean
         Public Property InRowCell As Boolean
-        Public Property InColumn As Boolean
-        Public Property InColumnPanel As Boolean
-
-        Public ReadOnly Property InGroupRow As Boolean
-            Get
-                Return False
-            End Get
-        End Property
     End Class
 
 End Namespace
@@ -1621,21 +1536,15 @@ Namespace DevExpress.XtraGrid.Views.Layout
     Public Class LayoutView
         Inherits Base.ColumnView
 
-        Public ReadOnly Property TemplateCard As New LayoutViewCard()
-        Public ReadOnly Property OptionsView As New LayoutViewOptionsView()
+        Public Property TemplateCard As LayoutViewCard
         Public ReadOnly Property OptionsBehavior As New Grid.GridOptionsBehavior()
-        Public ReadOnly Property OptionsCustomization As New LayoutViewOptionsCustomization()
         Public ReadOnly Property OptionsSelection As New Grid.GridOptionsSelection()
-        Public ReadOnly Property OptionsFilter As New Grid.GridOptionsFilter()
-        Public ReadOnly Property OptionsItemText As New LayoutViewOptionsItemText()
-        Public ReadOnly Property Appearance As New Grid.GridViewAppearances()
-        Public Property CardMinSize As Size
-        Public Property CardCaptionFormat As String
 
         Public Sub New()
         End Sub
 
-        Public Overrides Sub EndInit()
+        Friend Overrides Sub OnEndInit()
+            Columns.Renumber()
             If IsActive Then Attach()
         End Sub
 
@@ -1665,58 +1574,11 @@ Namespace DevExpress.XtraGrid.Views.Layout
         End Sub
     End Class
 
-    Public Class LayoutViewOptionsView
-        Public Property ShowCardCaption As Boolean = True
-        Public Property ShowHeaderPanel As Boolean = True
-        Public Property ShowCardExpandButton As Boolean = True
-        Public Property ShowCardLines As Boolean = True
-        Public Property ShowFieldHints As Boolean = True
-        Public Property ShowFilterPanelMode As Base.ShowFilterPanelMode
-        Public Property ViewMode As LayoutViewMode = LayoutViewMode.Row
-    End Class
-
-    Public Enum LayoutViewMode
-        SingleRecord
-        Row
-        Column
-        MultiRow
-        MultiColumn
-        Carousel
-    End Enum
-
-    Public Class LayoutViewOptionsCustomization
-        Public Property AllowFilter As Boolean = True
-        Public Property AllowSort As Boolean = True
-        Public Property ShowGroupCardCaptions As Boolean = True
-        Public Property ShowGroupView As Boolean = True
-        Public Property ShowGroupLayout As Boolean = True
-        Public Property ShowGroupCards As Boolean = True
-        Public Property ShowGroupHiddenItems As Boolean = True
-        Public Property ShowGroupLayoutTreeView As Boolean = True
-        Public Property ShowGroupFields As Boolean = True
-        Public Property ShowResetShrinkButtons As Boolean = True
-        Public Property ShowSaveLoadLayoutButtons As Boolean = True
-    End Class
-
-    Public Class LayoutViewOptionsItemText
-        Public Property TextToControlDistance As Integer
-        Public Property AlignMode As Integer
-    End Class
-
     ''' <summary>The card layout: the fields it arranges.</summary>
     Public Class LayoutViewCard
         Public Property Name As String = String.Empty
         Public Property Text As String = String.Empty
-        Public Property GroupBordersVisible As Boolean = True
-        Public Property ExpandButtonLocation As Integer
-        Public Property Padding As Padding
-        Public Property TextVisible As Boolean = True
-        Public Property AllowDrawBackground As Boolean = True
         Public ReadOnly Property Items As New List(Of Object)
-
-        Public Sub AddRange(items As Object())
-            Me.Items.AddRange(items)
-        End Sub
     End Class
 
     ''' <summary>The place of one column on the card; Visibility Never hides it.</summary>
@@ -1726,13 +1588,8 @@ Namespace DevExpress.XtraGrid.Views.Layout
 
         Public Property Name As String = String.Empty
         Public Property Text As String = String.Empty
-        Public Property TextVisible As Boolean = True
         Public Property Location As Point
         Public Property Size As Size
-        Public Property TextSize As Size
-        Public Property TextToControlDistance As Integer
-        Public Property Padding As Padding
-        Public Property Spacing As Padding
 
         Public Property Visibility As XtraLayout.Utils.LayoutVisibility
             Get

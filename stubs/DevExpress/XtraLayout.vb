@@ -7,18 +7,13 @@ Namespace DevExpress.XtraLayout
 
         Public Property Name As String = String.Empty
         Public Property Text As String = String.Empty
-        Public Property TextVisible As Boolean = True
         Public Property Location As Point
         Public Property Size As Size
-        Public Property CustomizationFormText As String
-        Public Property AllowHotTrack As Boolean
         Public Property Visibility As Utils.LayoutVisibility = Utils.LayoutVisibility.Always
     End Class
 
     Public Class SimpleLabelItem
         Inherits BaseLayoutItem
-
-        Public ReadOnly Property AppearanceItemCaption As New DevExpress.Utils.AppearanceObject()
     End Class
 
     Public Class SimpleSeparator

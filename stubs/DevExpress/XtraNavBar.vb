@@ -109,8 +109,6 @@ Namespace DevExpress.XtraNavBar
         Private _InitCount As Integer
 
         Public ReadOnly Property Groups As NavBarGroupCollection
-        Public Property ActiveGroup As NavBarGroup
-        Public Property OptionsNavPane As New NavPaneOptions()
 
         Public Sub New()
             Groups = New NavBarGroupCollection(Me)
@@ -159,11 +157,6 @@ Namespace DevExpress.XtraNavBar
             Next
             ResumeLayout()
         End Sub
-    End Class
-
-    Public Class NavPaneOptions
-        Public Property ShowOverflowPanel As Boolean = True
-        Public Property ShowExpandButton As Boolean = True
     End Class
 
 End Namespace

@@ -15,10 +15,8 @@ Namespace DevExpress.XtraWizard
     Public Class BaseWizardPage
         Inherits Panel
 
-        Public Property AllowNext As Boolean = True
         Public Property AllowBack As Boolean = True
         Public Property AllowCancel As Boolean = True
-        Public Property AllowFinish As Boolean = True
         Public Property DescriptionText As String = String.Empty
 
         Public Sub New()
@@ -32,50 +30,26 @@ Namespace DevExpress.XtraWizard
 
     Public Class WelcomeWizardPage
         Inherits BaseWizardPage
-
-        Public Property IntroductionText As String = String.Empty
-        Public Property ProceedText As String = String.Empty
     End Class
 
     Public Class CompletionWizardPage
         Inherits BaseWizardPage
-
-        Public Property FinishText As String = String.Empty
-        Public Property ProceedText As String = String.Empty
     End Class
 
     Public Class WizardPageChangingEventArgs
         Inherits CancelEventArgs
 
-        Public Sub New(prevPage As BaseWizardPage, page As BaseWizardPage, direction As Direction)
-            Me.PrevPage = prevPage
+        Public Sub New(page As BaseWizardPage, direction As Direction)
             Me.Page = page
             Me.Direction = direction
         End Sub
 
-        Public ReadOnly Property PrevPage As BaseWizardPage
         ''' <summary>The page being moved to; a handler may set another.</summary>
         Public Property Page As BaseWizardPage
         Public ReadOnly Property Direction As Direction
     End Class
 
     Public Delegate Sub WizardPageChangingEventHandler(sender As Object, e As WizardPageChangingEventArgs)
-
-    Public Class WizardPageChangedEventArgs
-        Inherits EventArgs
-
-        Public Sub New(prevPage As BaseWizardPage, page As BaseWizardPage, direction As Direction)
-            Me.PrevPage = prevPage
-            Me.Page = page
-            Me.Direction = direction
-        End Sub
-
-        Public ReadOnly Property PrevPage As BaseWizardPage
-        Public ReadOnly Property Page As BaseWizardPage
-        Public ReadOnly Property Direction As Direction
-    End Class
-
-    Public Delegate Sub WizardPageChangedEventHandler(sender As Object, e As WizardPageChangedEventArgs)
 
     Public Class WizardPageCollection
         Inherits System.Collections.ObjectModel.Collection(Of BaseWizardPage)
@@ -109,7 +83,7 @@ Namespace DevExpress.XtraWizard
     ''' <summary>
     ''' A wizard: shows one page at a time under a title; Next asks SelectedPageChanging (which may
     ''' cancel or redirect the move), Finish asks FinishClick and closes the form with OK, Cancel
-    ''' asks CancelClick and closes it with Cancel.
+    ''' closes it with Cancel.
     ''' </summary>
     Public Class WizardControl
         Inherits Control
@@ -124,18 +98,9 @@ Namespace DevExpress.XtraWizard
 
         Public ReadOnly Property Pages As WizardPageCollection
         Public Property WizardStyle As WizardStyle
-        Public Property Image As Image
-        Public Property NextText As String = "&Next >"
-        Public Property PreviousText As String = "< &Back"
-        Public Property FinishText As String = "&Finish"
-        Public Property CancelText As String = "Cancel"
 
         Public Event SelectedPageChanging As WizardPageChangingEventHandler
-        Public Event SelectedPageChanged As WizardPageChangedEventHandler
         Public Event FinishClick As CancelEventHandler
-        Public Event CancelClick As CancelEventHandler
-        Public Event NextClick As EventHandler
-        Public Event PrevClick As EventHandler
 
         Public Sub New()
             Pages = New WizardPageCollection(Me)
@@ -155,15 +120,6 @@ Namespace DevExpress.XtraWizard
             Set(value As BaseWizardPage)
                 _SelectedPage = value
                 ShowPage()
-            End Set
-        End Property
-
-        Public Property SelectedPageIndex As Integer
-            Get
-                Return Pages.IndexOf(_SelectedPage)
-            End Get
-            Set(value As Integer)
-                If value >= 0 AndAlso value < Pages.Count Then SelectedPage = Pages(value)
             End Set
         End Property
 
@@ -194,22 +150,20 @@ Namespace DevExpress.XtraWizard
             Dim isLast As Boolean = index = Pages.Count - 1
             _Title.Text = If(page Is Nothing, Text, page.Text & If(String.IsNullOrEmpty(page.DescriptionText), String.Empty, Environment.NewLine & page.DescriptionText))
             If page IsNot Nothing AndAlso String.IsNullOrEmpty(page.Text) Then _Title.Text = Text
-            _Back.Text = PreviousText
-            _Next.Text = If(isLast, FinishText, NextText)
-            _Cancel.Text = CancelText
+            _Back.Text = "< &Back"
+            _Next.Text = If(isLast, "&Finish", "&Next >")
+            _Cancel.Text = "Cancel"
             _Back.Enabled = page IsNot Nothing AndAlso index > 0 AndAlso page.AllowBack
-            _Next.Enabled = page IsNot Nothing AndAlso If(isLast, page.AllowFinish, page.AllowNext)
+            _Next.Enabled = page IsNot Nothing
             _Cancel.Enabled = page Is Nothing OrElse page.AllowCancel
         End Sub
 
         Private Sub MoveTo(target As BaseWizardPage, direction As Direction)
-            Dim prev As BaseWizardPage = _SelectedPage
-            Dim e As New WizardPageChangingEventArgs(prev, target, direction)
+            Dim e As New WizardPageChangingEventArgs(target, direction)
             RaiseEvent SelectedPageChanging(Me, e)
             If e.Cancel OrElse e.Page Is Nothing Then Return
             _SelectedPage = e.Page
             ShowPage()
-            RaiseEvent SelectedPageChanged(Me, New WizardPageChangedEventArgs(prev, e.Page, direction))
         End Sub
 
         Private Sub OnNext()
@@ -220,20 +174,16 @@ Namespace DevExpress.XtraWizard
                 If Not e.Cancel Then CloseForm(DialogResult.OK)
                 Return
             End If
-            RaiseEvent NextClick(Me, EventArgs.Empty)
             If index >= 0 Then MoveTo(Pages(index + 1), Direction.Forward)
         End Sub
 
         Private Sub OnBack()
             Dim index As Integer = Pages.IndexOf(_SelectedPage)
-            RaiseEvent PrevClick(Me, EventArgs.Empty)
             If index > 0 Then MoveTo(Pages(index - 1), Direction.Backward)
         End Sub
 
         Private Sub OnCancel()
-            Dim e As New CancelEventArgs()
-            RaiseEvent CancelClick(Me, e)
-            If Not e.Cancel Then CloseForm(DialogResult.Cancel)
+            CloseForm(DialogResult.Cancel)
         End Sub
 
         Private Sub CloseForm(result As DialogResult)
