@@ -86,6 +86,8 @@ Namespace DevExpress.XtraEditors
     Friend Interface IValueEditor
         Property EditValue As Object
         ReadOnly Property Item As Repository.RepositoryItem
+        ''' <summary>Runs the editor's validation now, as leaving it would; False when a handler cancels.</summary>
+        Function ValidateValue() As Boolean
     End Interface
 
     ''' <summary>
@@ -151,6 +153,14 @@ Namespace DevExpress.XtraEditors
                 Return _Properties
             End Get
         End Property
+
+        Private Function ValidateValue() As Boolean Implements IValueEditor.ValidateValue
+            Dim e As New CancelEventArgs()
+            OnValidating(e)
+            If e.Cancel Then Return False
+            OnValidated(EventArgs.Empty)
+            Return True
+        End Function
 
         Protected Overridable Sub ApplyProperties()
             MyBase.ReadOnly = _Properties.ReadOnly
@@ -256,6 +266,14 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        Private Function ValidateValue() As Boolean Implements IValueEditor.ValidateValue
+            Dim e As New CancelEventArgs()
+            OnValidating(e)
+            If e.Cancel Then Return False
+            OnValidated(EventArgs.Empty)
+            Return True
+        End Function
+
         Private Sub ApplyProperties()
             If Not String.IsNullOrEmpty(_Properties.Caption) Then Text = _Properties.Caption
             AutoCheck = Not _Properties.ReadOnly
@@ -343,6 +361,14 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        Private Function ValidateValue() As Boolean Implements IValueEditor.ValidateValue
+            Dim e As New CancelEventArgs()
+            OnValidating(e)
+            If e.Cancel Then Return False
+            OnValidated(EventArgs.Empty)
+            Return True
+        End Function
+
         Public Property EditValue As Object Implements IValueEditor.EditValue
             Get
                 If SelectedItem IsNot Nothing Then Return DevExpress.XtraEditors.Controls.ComboBoxItem.ValueOf(SelectedItem)
@@ -425,6 +451,14 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        Private Function ValidateValue() As Boolean Implements IValueEditor.ValidateValue
+            Dim e As New CancelEventArgs()
+            OnValidating(e)
+            If e.Cancel Then Return False
+            OnValidated(EventArgs.Empty)
+            Return True
+        End Function
+
         Private Sub LoadItems()
             _Events.Reverting = True
             Items.Clear()
@@ -506,6 +540,14 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        Private Function ValidateValue() As Boolean Implements IValueEditor.ValidateValue
+            Dim e As New CancelEventArgs()
+            OnValidating(e)
+            If e.Cancel Then Return False
+            OnValidated(EventArgs.Empty)
+            Return True
+        End Function
+
         Public Property EditValue As Object Implements IValueEditor.EditValue
             Get
                 If Not Checked Then Return Nothing
@@ -570,6 +612,14 @@ Namespace DevExpress.XtraEditors
                 Return _Properties
             End Get
         End Property
+
+        Private Function ValidateValue() As Boolean Implements IValueEditor.ValidateValue
+            Dim e As New CancelEventArgs()
+            OnValidating(e)
+            If e.Cancel Then Return False
+            OnValidated(EventArgs.Empty)
+            Return True
+        End Function
 
         Public Property EditValue As Object Implements IValueEditor.EditValue
             Get

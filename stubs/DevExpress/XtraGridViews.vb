@@ -249,6 +249,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _EditorCancelled As Boolean
         Private ReadOnly _CellEdits As New Dictionary(Of Long, XtraEditors.Repository.RepositoryItem)
         Private _LastRowCount As Integer = -1
+        Private _BuiltFields As String
 
         Public ReadOnly Property Columns As XtraGrid.Columns.GridColumnCollection
         Public ReadOnly Property SortInfo As XtraGrid.Columns.GridColumnSortInfoCollection
@@ -447,9 +448,18 @@ Namespace DevExpress.XtraGrid.Views.Base
             If g IsNot Nothing AndAlso _Attached Then
                 _Syncing = True
                 Try
+                    Dim firstRow As Integer = If(g.Rows.Count > 0, g.FirstDisplayedScrollingRowIndex, -1)
                     g.DataSource = Nothing
-                    BuildColumns()
+                    ' The columns are made again only when the fields of the rows differ.
+                    Dim fields As String = String.Join(",", _Props.Cast(Of PropertyDescriptor)().Select(Function(p) p.Name))
+                    If newSource OrElse fields <> _BuiltFields OrElse g.Columns.Count = 0 Then
+                        BuildColumns()
+                        _BuiltFields = fields
+                    Else
+                        ArrangeColumns()
+                    End If
                     If bound IsNot Nothing Then g.DataSource = bound
+                    If firstRow > 0 AndAlso firstRow < g.Rows.Count Then g.FirstDisplayedScrollingRowIndex = firstRow
                 Finally
                     _Syncing = False
                 End Try
@@ -926,10 +936,13 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Case Keys.Enter, Keys.Tab
                     If TypeOf editor Is TextBox AndAlso DirectCast(editor, TextBox).Multiline AndAlso (keyData And Keys.KeyCode) = Keys.Enter Then Return False
                     Dim cell As Point = _EditorCell
+                    ' Validated (which stores the value) at once; the editor stays open when a handler cancels.
+                    If Not DirectCast(editor, XtraEditors.IValueEditor).ValidateValue() Then Return True
+                    editor.CausesValidation = False
                     DataGrid.Focus()
                     If _Editor Is Nothing AndAlso (EnterMovesNextColumn OrElse (keyData And Keys.KeyCode) = Keys.Tab) Then
                         Dim g As GridDataView = DataGrid
-                        Dim nextColumn As DataGridViewColumn = g.Columns.GetNextColumn(g.Columns(cell.X), DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+                        Dim nextColumn As DataGridViewColumn = g.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible AndAlso c.DisplayIndex > g.Columns(cell.X).DisplayIndex).OrderBy(Function(c) c.DisplayIndex).FirstOrDefault()
                         If nextColumn IsNot Nothing AndAlso cell.Y < g.Rows.Count Then g.CurrentCell = g.Rows(cell.Y).Cells(nextColumn.Index)
                     End If
                     Return True
