@@ -891,6 +891,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             If g Is Nothing OrElse Not IsValidRowHandle(rowIndex) OrElse colIndex < 0 Then Return
             Dim column As XtraGrid.Columns.GridColumn = TryCast(g.Columns(colIndex).Tag, XtraGrid.Columns.GridColumn)
             If Not ColumnEditable(column) Then Return
+            ' An editor still open keeps its value before the next one opens.
+            PostEditor()
             CloseEditor()
             Dim item As XtraEditors.Repository.RepositoryItem = OnCustomRowCellEdit(rowIndex, column, CellEditor(rowIndex, column), True)
             If item Is Nothing OrElse item.ReadOnly OrElse item.CellKind = XtraEditors.Repository.CellKind.Picture Then Return
