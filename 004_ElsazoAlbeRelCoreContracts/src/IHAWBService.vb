@@ -26,7 +26,7 @@ Public Interface IHAWBService
     <Obsolete("This method is deprecated, use Elsazo.Services.AlbeRel.Tracking.Contracts.IWaybillService.GetHAWBsMAWBs instead.")>
     Function GetHAWBMAWBsByHAWBNo(ByVal HAWBNumber As String,
                                   ByVal Origin As String,
-                                  ByVal ProductGroup As String) As List(Of HAWBFullRecord)
+                                  ByVal ProductGroup As String) As List(Of HAWBMAWBsSearchByHAWBNumberRecord)
 
 End Interface
 
