@@ -25,14 +25,14 @@ Namespace Contracts
                    UriTemplate:="GetCollectionSources",
                    RequestFormat:=WebMessageFormat.Json,
                    ResponseFormat:=WebMessageFormat.Json)>
-        Function GetCollectionSources(ByVal SearchInput As Core.SearchOptions, Optional ByVal PageSize As Integer = 0, Optional ByVal PageIndex As Integer = 0, Optional ByRef RecordCount As Integer = 0) As List(Of Dispatch.Contracts.CollectionSourceRecord)
+        Function GetCollectionSources(ByVal SearchInput As Core.SearchOptions, Optional ByVal PageSize As Integer = 0, Optional ByVal PageIndex As Integer = 0, Optional ByRef RecordCount As Integer = 0) As List(Of CollectionSourceRecord)
 
         <OperationContract()>
         <WebInvoke(Method:="POST", BodyStyle:=WebMessageBodyStyle.Wrapped,
                    UriTemplate:="GetDispatchers",
                    RequestFormat:=WebMessageFormat.Json,
                    ResponseFormat:=WebMessageFormat.Json)>
-        Function GetDispatchers(ByVal SearchInput As Core.SearchOptions, Optional ByVal PageSize As Integer = 0, Optional ByVal PageIndex As Integer = 0, Optional ByRef RecordCount As Integer = 0) As List(Of Dispatch.Contracts.DispatcherRecord)
+        Function GetDispatchers(ByVal SearchInput As Core.SearchOptions, Optional ByVal PageSize As Integer = 0, Optional ByVal PageIndex As Integer = 0, Optional ByRef RecordCount As Integer = 0) As List(Of DispatcherRecord)
 
         <OperationContract()>
         <WebInvoke(Method:="POST", BodyStyle:=WebMessageBodyStyle.Wrapped,
