@@ -1,8 +1,6 @@
 ''' <summary>
-''' One collection status as the service lists it; ID is the value a CollectionRecord keeps in
-''' CollectionStatus (see Enums.CollectionStatusEnum).
+''' One collection status, as ICollectionService.GetCollectionStatuses lists it. No caller reads a
+''' member yet, so none is declared.
 ''' </summary>
 Public Class CollectionStatusRecord
-    Public Property ID As Byte
-    Public Property StatusDescription As String
 End Class

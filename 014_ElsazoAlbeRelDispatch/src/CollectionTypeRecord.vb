@@ -1,8 +1,6 @@
 ''' <summary>
-''' One collection type as the service lists it; ID is the value a CollectionRecord keeps in
-''' CollectionType.
+''' One collection type, as ICollectionService.GetCollectionTypes lists it. No caller reads a member
+''' yet, so none is declared.
 ''' </summary>
 Public Class CollectionTypeRecord
-    Public Property ID As Byte
-    Public Property TypeDescription As String
 End Class

@@ -1,7 +1,6 @@
 ''' <summary>
-''' One dispatcher category; ID is the value a DispatcherRecord keeps in Category.
+''' One dispatcher category, as IDispatchService.GetDispatchersCategories lists it. No caller reads a
+''' member yet, so none is declared.
 ''' </summary>
 Public Class DispatchersCategory
-    Public Property ID As Integer
-    Public Property CategoryDescription As String
 End Class
