@@ -15,7 +15,7 @@ Public Class AccountRangeService
         Using db As New DBMain(False)
             allAccouunts = db.DB.SelectAll(Of AccountRecord)()
         End Using
-        Return allAccouunts.Any(Function(a As AccountRecord) a.RangeTypeDOM = RangeTypeOptions.Stock OrElse a.RangeTypeEXP = RangeTypeOptions.Stock)
+        Return allAccouunts.Any(Function(a As AccountRecord) a.RangeTypeDOM = Enums.RangeTypeOptions.Stock OrElse a.RangeTypeEXP = Enums.RangeTypeOptions.Stock)
     End Function
     ''' <summary>
     ''' Sends every stock-range account to the service and merges the returned ranges into the
@@ -28,7 +28,7 @@ Public Class AccountRangeService
             allAccouunts = db.DB.SelectAll(Of AccountRecord)()
         End Using
         For Each account As AccountRecord In allAccouunts
-            If account.RangeTypeDOM = RangeTypeOptions.Stock OrElse account.RangeTypeEXP = RangeTypeOptions.Stock Then
+            If account.RangeTypeDOM = Enums.RangeTypeOptions.Stock OrElse account.RangeTypeEXP = Enums.RangeTypeOptions.Stock Then
                 accountsList.Add(New RegisteredAccountRecord() With {.Number = account.Number, .Entity = account.Entity, .CountryCode = account.CountryCode, .RangeTypeDOM = account.RangeTypeDOM, .RangeTypeEXP = account.RangeTypeEXP})
             End If
         Next
@@ -76,7 +76,7 @@ Public Class AccountRangeService
                             range.ProductGroup = responseRange.ProductGroup
                             ' When the service sends no RangeType, the account's RangeTypeDOM is
                             ' used.
-                            range.RangeType = If(responseRange.RangeType IsNot Nothing, responseRange.RangeType, account.RangeTypeDOM)
+                            range.RangeType = If(responseRange.RangeType <> Nothing, responseRange.RangeType, account.RangeTypeDOM)
                             range.ToWaybill = responseRange.ToWaybill
 
                             If rangeIsNew Then
@@ -141,7 +141,7 @@ Public Class AccountRangeService
     ''' Returns the newest matching range (highest ID) that still has waybills left, or Nothing when
     ''' there is none.
     ''' </summary>
-    Friend Shared Function GetOne(AccountID As Integer, ProductGroup As String, RangeType As Integer, Active As Boolean, DB As DBMain) As AccountRangeRecord
+    Friend Shared Function GetOne(AccountID As Integer, ProductGroup As String, RangeType As Integer, Active As Boolean, Optional DB As DBMain = Nothing) As AccountRangeRecord
         Dim AccountRangeRecord As AccountRangeRecord = Nothing
         Dim DisposeDB As Boolean = False
         If DB Is Nothing Then

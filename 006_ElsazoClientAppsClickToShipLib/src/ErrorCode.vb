@@ -26,7 +26,7 @@ Public Class ErrorCode
 		End Set
 	End Property
 
-	Public Sub New(ByVal Code As String, ByVal Arguments() As String)
+	Public Sub New(ByVal Code As String, ByVal ParamArray Arguments() As String)
 		_Code = Code
 		_Arguments = Arguments
 	End Sub

@@ -102,9 +102,9 @@ Public Class ExportPluginHelper
             ' For Csv the package is never saved, and only the converted bytes are written. Any
             ' other option leaves no file, since it was deleted above.
             Select Case FullExportTemplateRecord.Template.ExportOption
-                Case ExportTemplateRecord.ExportToOptions.Xlsx
+                Case Enums.ExportOption.Excel
                     p.Save()
-                Case ExportTemplateRecord.ExportToOptions.Csv
+                Case Enums.ExportOption.CSV
                     File.WriteAllBytes(FullExportTemplateRecord.Template.FileFullPath, p.ConvertToCsv)
             End Select
 

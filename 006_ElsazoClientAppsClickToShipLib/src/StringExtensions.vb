@@ -42,7 +42,7 @@ Module StringExtensions
     Public Sub TrimStringProperties(Of T)(TSelf As T)
         ' Only String-typed properties are touched. A Nothing value stays Nothing, and an
         ' all-space value becomes an empty string.
-        Dim Properties As List(Of PropertyInfo) = TSelf.GetProperties.Where(Function(o) o.PropertyType Is GetType(String)).ToList
+        Dim Properties As List(Of PropertyInfo) = TSelf.GetType.GetProperties.Where(Function(o) o.PropertyType Is GetType(String)).ToList
         For Each Prop As PropertyInfo In Properties
             Dim Value As Object = Prop.GetValue(TSelf, Nothing)
             If Value IsNot Nothing Then

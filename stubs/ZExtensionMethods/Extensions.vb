@@ -91,6 +91,39 @@ Namespace Z.ExtensionMethods
             Return Document
         End Function
 
+        ''' <summary>
+        ''' The text of the value, or an empty string for Nothing.
+        ''' </summary>
+        <Extension>
+        Public Function ToStringSafe(Value As Object) As String
+            Return If(Value Is Nothing, String.Empty, Value.ToString)
+        End Function
+
+        ''' <summary>
+        ''' True when the text parses as a date and time in the current culture.
+        ''' </summary>
+        <Extension>
+        Public Function IsValidDateTime(Value As String) As Boolean
+            Dim Result As DateTime
+            Return DateTime.TryParse(Value, Result)
+        End Function
+
+        ''' <summary>
+        ''' Contains with the given comparison, e.g. OrdinalIgnoreCase.
+        ''' </summary>
+        <Extension>
+        Public Function Contains(Value As String, Part As String, Comparison As StringComparison) As Boolean
+            Return Value.IndexOf(Part, Comparison) >= 0
+        End Function
+
+        ''' <summary>
+        ''' The value of the named public instance property of the object.
+        ''' </summary>
+        <Extension>
+        Public Function GetPropertyValue(Of T)(Value As T, PropertyName As String) As Object
+            Return Value.GetType.GetProperty(PropertyName).GetValue(Value, Nothing)
+        End Function
+
     End Module
 
 End Namespace

@@ -63,7 +63,7 @@ Namespace Contract
         Function SubmitPickupRequest(ByVal ClientInfo As ClientInfo, ByRef PickupRequestRecord As PickupRecord, ByVal VehicleType As String, ByVal WaybillRecords As List(Of DataEntities.WaybillRecord)) As CallResponse
 
         <OperationContract()>
-        Function CheckForUpdates(ByVal ClientInfo As ClientInfo, ByRef UpgradeTaskRecords As List(Of UpgradeTaskRecord)) As CallResponse
+        Function CheckForUpdates(ByVal ClientInfo As ClientInfo, ByRef UpgradeTaskRecords As List(Of ClicktoShip.DBs.DataEntities.UpgradeTaskRecord)) As CallResponse
 
         ''' <summary>
         ''' One-way, so the caller gets no confirmation that the account was removed.

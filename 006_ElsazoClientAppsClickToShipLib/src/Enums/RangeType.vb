@@ -1,8 +1,9 @@
 Namespace Enums
     ''' <summary>
-    ''' Only 1 and 2 are defined, so a zero value matches neither range type.
+    ''' A waybill whose number was entered by hand (printed outside) has range type 0.
     ''' </summary>
     Public Enum RangeType
+        PrintedOutside = 0
         Prepaid = 1
         Account = 2
     End Enum

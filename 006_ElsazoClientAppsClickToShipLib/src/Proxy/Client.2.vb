@@ -2,7 +2,7 @@ Imports System.ServiceModel
 Imports Elsazo.ClientApps.ClickToShip.Lib.BusinessEntities
 
 Namespace Proxy
-    Public Class Client
+    Public Class ClickToShipServerClient
         Implements IDisposable
 
         ''' <summary>

@@ -143,13 +143,13 @@ Namespace Services
                                                                                                .CountryCode = RegisteredAccountRecord.CountryCode}
                     ' The value is sent as "False". The service's answer replaces it and is read
                     ' back below.
-                    RegisteredAccountSettings.Settings.Add(SettingRecord.Setting.AllowOnlyManualAWBEntry, False.ToString)
+                    RegisteredAccountSettings.Settings.Add(Enums.CustomerSetting.AllowManualAWBEntry, False.ToString)
                     RegisteredAccountsSettings.Add(RegisteredAccountSettings)
                     CallResponse = CTSClient.GetRegisteredAccountsSettings(SettingsService.GetClientInfo, RegisteredAccountsSettings)
 
                     If CallResponse.Result = True Then
                         ' CBool throws if the returned setting is not a valid Boolean string.
-                        Dim AllowManualAWBNumberEntry As Boolean = CBool(RegisteredAccountsSettings(0).Settings(SettingRecord.Setting.AllowOnlyManualAWBEntry))
+                        Dim AllowManualAWBNumberEntry As Boolean = CBool(RegisteredAccountsSettings(0).Settings(Enums.CustomerSetting.AllowManualAWBEntry))
 
                         ' The new account is compared with the default account's manual-entry
                         ' flag. When the default account is not yet stored locally, the check is
@@ -197,7 +197,7 @@ Namespace Services
 
                         ' Saving the account and disabling ranges share one transaction, which is
                         ' completed only after both have run.
-                        Using DB As New DBMain(Transactional:=True)
+                        Using DB As New DBMain(True)
                             SaveAccountRecord(CTSAccountRecord, DB)
                             If CTSAccountRecord.AllowManualAWBNumberEntry = True Then
                                 ' This disables the ranges of every account, not just the one
@@ -279,7 +279,7 @@ Namespace Services
                     RegisteredAccountSettings.Number = AccountRecord.Number
                     RegisteredAccountSettings.Entity = AccountRecord.Entity
                     RegisteredAccountSettings.CountryCode = AccountRecord.CountryCode
-                    RegisteredAccountSettings.Settings.Add(SettingRecord.Setting.AllowOnlyManualAWBEntry, AccountRecord.AllowManualAWBNumberEntry.ToString)
+                    RegisteredAccountSettings.Settings.Add(Enums.CustomerSetting.AllowManualAWBEntry, AccountRecord.AllowManualAWBNumberEntry.ToString)
                     RegisteredAccountsSettings.Add(RegisteredAccountSettings)
 
                     ' The shield entries are sent empty for the service to fill; they are read
@@ -332,7 +332,7 @@ Namespace Services
 
             ' Local writes start only after every remote call has succeeded, so a failed call
             ' leaves the local database untouched.
-            Using Local_DB As New DBs.DBMain(Transactional:=True)
+            Using Local_DB As New DBs.DBMain(True)
                 For Each RegisteredAccountRecord In RegisteredAccounts
                     ' Matched by Number, so the service must return each record with its Number
                     ' unchanged and with no local account left out.
@@ -340,7 +340,7 @@ Namespace Services
                     Dim RunRangesServiceDisableAllAccountsRanges As Boolean = False
                     'And only if account is having same type of waybill as that of Default account
                     If AccountRecord.AllowManualAWBNumberEntry = False Then
-                        If CBool(RegisteredAccountsSettings.Find(Function(o) o.Number = RegisteredAccountRecord.Number).Settings(SettingRecord.Setting.AllowOnlyManualAWBEntry)) = True Then
+                        If CBool(RegisteredAccountsSettings.Find(Function(o) o.Number = RegisteredAccountRecord.Number).Settings(Enums.CustomerSetting.AllowManualAWBEntry)) = True Then
                             RunRangesServiceDisableAllAccountsRanges = True
                         End If
                     End If
@@ -355,7 +355,7 @@ Namespace Services
                     AccountRecord.EXP_ThrdParty = RegisteredAccountRecord.EXP_ThrdParty
                     AccountRecord.RangeTypeDOM = RegisteredAccountRecord.RangeTypeDOM
                     AccountRecord.RangeTypeEXP = RegisteredAccountRecord.RangeTypeEXP
-                    AccountRecord.AllowManualAWBNumberEntry = CBool(RegisteredAccountsSettings.Find(Function(o) o.Number = RegisteredAccountRecord.Number).Settings(SettingRecord.Setting.AllowOnlyManualAWBEntry))
+                    AccountRecord.AllowManualAWBNumberEntry = CBool(RegisteredAccountsSettings.Find(Function(o) o.Number = RegisteredAccountRecord.Number).Settings(Enums.CustomerSetting.AllowManualAWBEntry))
                     AccountRecord.IsBlocked = RegisteredAccountRecord.IsBlocked
 
                     'Reset shield related information for the accounts

@@ -7,7 +7,7 @@ Namespace Services
         ''' Each read opens the database and queries System_Settings again, so keep the result if it
         ''' is needed several times.
         ''' </summary>
-        Public ReadOnly Property AddressBookDB() As Elsazo.ClientApps.ClicktoShip.DBs.AddressBookEntities.AddressBookDB
+        Public ReadOnly Property AddressBookDB() As Elsazo.ClientApps.ClicktoShip.DBs.DataEntities.DBRecord
             Get
                 Return SettingsService.GetAddressBookDB()
             End Get

@@ -166,7 +166,7 @@ Public Class AddressBookService
     ''' <returns></returns>
     Public Shared Function GetByIDAddressBookRecord(ByVal ID As Integer,
                                                     ByRef DepartmentContactRecords As List(Of DepartmentContactRecord),
-                                                    ByRef AddressBookCateoryRecords As List(Of AddressBookCategoryRecord)) As AddressBookRecord
+                                                    Optional ByRef AddressBookCateoryRecords As List(Of AddressBookCategoryRecord) = Nothing) As AddressBookRecord
         Using DB As New ClicktoShip.DBs.DBAddressbook(False)
             Return GetByIDAddressBookRecord(ID, DepartmentContactRecords, AddressBookCateoryRecords, DB)
         End Using
@@ -197,7 +197,7 @@ Public Class AddressBookService
 
 #Region "Save functions"
 
-    Public Shared Function SaveAddressBookRecord(ByRef AddressBookRecord As AddressBookRecord, ByRef DepartmentContactRecords As List(Of DepartmentContactRecord), ByRef AddressBookCategoryRecords As List(Of AddressBookCategoryRecord), Optional ByVal MergeDuplicate As Boolean = False, Optional ByRef OperationStatus As Integer = 0) As FunctionResponse
+    Public Shared Function SaveAddressBookRecord(ByRef AddressBookRecord As AddressBookRecord, ByRef DepartmentContactRecords As List(Of DepartmentContactRecord), Optional ByRef AddressBookCategoryRecords As List(Of AddressBookCategoryRecord) = Nothing, Optional ByVal MergeDuplicate As Boolean = False, Optional ByRef OperationStatus As Integer = 0) As FunctionResponse
         Dim Response As New FunctionResponse
         ' Validation, merge and writes all run on this one DB. CompleteTransaction runs even when
         ' the response carries errors.
@@ -506,6 +506,7 @@ Public Class AddressBookService
                 Dim AllocatedAddressBookCategoryRecords = DB.DB.SelectAll(Of AddressBookVsCategoryRecord)("Company_ID", AddressBookRecord.ID)
 
                 Dim DBModels As New List(Of AddressBookCategoryRecord)
+                Dim CompanyID As Integer = AddressBookRecord.ID
                 For Each AllocatedAddressBookCategoryRecord In AllocatedAddressBookCategoryRecords
                     Dim DBModelRecord = DB.DB.SelectByKey(Of AddressBookCategoryRecord)(AllocatedAddressBookCategoryRecord.Category_ID)
                     DBModels.Add(DBModelRecord)
@@ -518,7 +519,7 @@ Public Class AddressBookService
                             Exit For
                         End If
                     Next
-                    Dim DBAddressBookCategoryRecord = AllocatedAddressBookCategoryRecords.Find(Function(p) p.Category_ID = DBModelRecord.ID And p.Company_ID = AddressBookRecord.ID)
+                    Dim DBAddressBookCategoryRecord = AllocatedAddressBookCategoryRecords.Find(Function(p) p.Category_ID = DBModelRecord.ID And p.Company_ID = CompanyID)
                     If Not ExistsInSelection Then
                         DB.DB.Delete(DBAddressBookCategoryRecord)
                     End If

@@ -46,7 +46,7 @@ Namespace Services
                         Else
                             ' RemoveEmptyEntries drops the empty piece after a trailing ";", so no
                             ' blank statement is run.
-                            Dim command As String() = strFile.Split(";", StringSplitOptions.RemoveEmptyEntries)
+                            Dim command As String() = strFile.Split(New String() {";"}, StringSplitOptions.RemoveEmptyEntries)
 
                             Dim pdone As Integer = 0
                             For Each s As String In command

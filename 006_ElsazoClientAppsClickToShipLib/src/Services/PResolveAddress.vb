@@ -429,7 +429,7 @@ Namespace Services
                         Return False
                     End If
                 Next
-                If PCMask.ToUpper = "NUMERIC" And Not IsNumeric(Replace(Replace(Zip, "-", ""), " ", "")) Then
+                If PCMask.ToUpper = "NUMERIC" And Not Information.IsNumeric(Replace(Replace(Zip, "-", ""), " ", "")) Then
                     Return False
                 End If
 

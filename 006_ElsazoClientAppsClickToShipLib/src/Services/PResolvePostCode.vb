@@ -237,7 +237,7 @@ Namespace Services
                 ' Prefix and number are filled only when the code is longer than PrefixLength.
                 If PrefixLength < N Then
                     Sections.PrefixString = Mid(p, 1, PrefixLength)
-                    If IsNumeric(Mid(p, PrefixLength + 1)) = True Then
+                    If Information.IsNumeric(Mid(p, PrefixLength + 1)) = True Then
                         Sections.PrefixNumber = Mid(p, PrefixLength + 1)
                     End If
                 End If
@@ -246,7 +246,7 @@ Namespace Services
                 ' 12.
                 Dim I As Integer = 0
                 For I = 1 To Len(p)
-                    If IsNumeric(Mid(p, I, 1)) Then
+                    If Information.IsNumeric(Mid(p, I, 1)) Then
                         Exit For
                     Else
                         Sections.PrefixString = Mid(p, 1, I)
@@ -257,7 +257,7 @@ Namespace Services
                 ' PrefixNumber keeps -1. The same holds for an empty code.
                 Dim N2 As Integer = Len(p) + 1 - I
                 For J As Integer = 1 To N2
-                    If IsNumeric(Mid(p, I, J)) Then
+                    If Information.IsNumeric(Mid(p, I, J)) Then
                         Sections.PrefixNumber = Mid(p, I, J)
                     Else
                         Exit For

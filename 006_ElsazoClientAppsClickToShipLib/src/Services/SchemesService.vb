@@ -44,11 +44,11 @@ Public Class SchemesService
             db.DB.DeleteAll(Of DataEntities.SchemeRecord)(New SearchOptions)
             db.DB.DeleteAll(Of DataEntities.SchemesPropertyRecord)(New SearchOptions)
 
-            For Each val In SchemesRecords
+            For Each val As DataEntities.SchemeRecord In SchemesRecords
                 db.DB.Add(val)
             Next
 
-            For Each val In SchemesPropertiesRecords
+            For Each val As DataEntities.SchemesPropertyRecord In SchemesPropertiesRecords
                 db.DB.Add(val)
             Next
             db.DB.CompleteTransaction()
@@ -125,7 +125,7 @@ Public Class SchemesService
             SchemesToValidate = (From scheme In SchemeRecordList Where scheme.Type.ToLower = ExpectedSchemeType.ToLower Select scheme).ToList
         End If
 
-        For Each val In SchemesToValidate
+        For Each val As DataEntities.SchemeRecord In SchemesToValidate
 
             With val
 
@@ -140,7 +140,7 @@ Public Class SchemesService
         Next
 
 
-        For Each val In FilteredSchemes
+        For Each val As DataEntities.SchemeRecord In FilteredSchemes
 
             With val
 
@@ -443,7 +443,7 @@ Public Class SchemesService
 
             ' If several records come back, the last one's list is used. If none come back, the
             ' numeric text itself remains the list.
-            For Each val In _AllMappingValues
+            For Each val As DataEntities.SchemesPropertyRecord In _AllMappingValues
                 MappingValuesToValidate = val.PropertyValue
             Next
 

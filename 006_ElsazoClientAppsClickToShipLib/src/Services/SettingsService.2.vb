@@ -4,7 +4,7 @@ Imports Elsazo.ClientApps.ClicktoShip.DBs
 
 Namespace Services
 
-    Public Class SettingsService
+    Partial Public Class SettingsService
 
         ''' <summary>
         ''' Reads one value from System_Settings, which every query here treats as a single-row
@@ -18,19 +18,15 @@ Namespace Services
             End Using
         End Function
 
-        Public Shared Function GetOSVersion() As String
-            Return My.Computer.Info.OSFullName
-        End Function
-
-        Public Shared Function GetAddressBookDB() As Elsazo.ClientApps.ClicktoShip.DBs.AddressBookEntities.AddressBookDB
+        Public Shared Function GetAddressBookDB() As Elsazo.ClientApps.ClicktoShip.DBs.DataEntities.DBRecord
             Using DB As New DBs.DBMain(False)
                 ' CInt throws if the setting is null, and First below throws
                 ' InvalidOperationException when no AddressBookDB row has this ID.
                 Dim getDB As Integer = CInt(DB.DB.ExecuteScalar("SELECT Default_Address_Book FROM System_Settings"))
 
-                Dim returnValue As DBs.AddressBookEntities.AddressBookDB
+                Dim returnValue As DBs.DataEntities.DBRecord
                 ' Loads every address book row and filters them in memory.
-                returnValue = (From RightDB In DB.DB.SelectAll(Of DBs.AddressBookEntities.AddressBookDB)
+                returnValue = (From RightDB In DB.DB.SelectAll(Of DBs.DataEntities.DBRecord)
                                Where RightDB.ID = getDB).First
 
                 Return returnValue

@@ -10,7 +10,7 @@ Imports Elsazo.ClientApps.Lib.Framework.Common.Contracts
 Namespace Services
 
 
-    Public Class SettingsService
+    Partial Public Class SettingsService
 
 #Region "Shared variables"
 
@@ -36,19 +36,19 @@ Namespace Services
 
             _SearchOptions.FilterOptions.Add(New FilterByOptions("Number", FilterByOptions.FilterOperatorOptions.EqualsTo, AccountNo))
             If PaymentType = "3" Then
-                If ProductGroup = ProductGroupEnum.EXP.ToString Then
+                If ProductGroup = Enums.ProductGroupEnum.EXP.ToString Then
                     _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ThrdParty", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 Else
                     _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ThrdParty", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 End If
             ElseIf PaymentType = "P" Then
-                If ProductGroup = ProductGroupEnum.EXP.ToString Then
+                If ProductGroup = Enums.ProductGroupEnum.EXP.ToString Then
                     _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ASCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 Else
                     _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ASCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 End If
             ElseIf PaymentType = "C" Then
-                If ProductGroup = ProductGroupEnum.EXP.ToString Then
+                If ProductGroup = Enums.ProductGroupEnum.EXP.ToString Then
                     _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ARCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 Else
                     _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ARCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
@@ -73,19 +73,19 @@ Namespace Services
             Dim _AccountRecords As New List(Of AccountRecord)
 
             If PaymentType = "3" Then
-                If ProductGroup = ProductGroupEnum.EXP.ToString Then
+                If ProductGroup = Enums.ProductGroupEnum.EXP.ToString Then
                     _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ThrdParty", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 Else
                     _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ThrdParty", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 End If
             ElseIf PaymentType = "P" Then
-                If ProductGroup = ProductGroupEnum.EXP.ToString Then
+                If ProductGroup = Enums.ProductGroupEnum.EXP.ToString Then
                     _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ASCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 Else
                     _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ASCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 End If
             ElseIf PaymentType = "C" Then
-                If ProductGroup = ProductGroupEnum.EXP.ToString Then
+                If ProductGroup = Enums.ProductGroupEnum.EXP.ToString Then
                     _SearchOptions.FilterOptions.Add(New FilterByOptions("EXP_ARCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
                 Else
                     _SearchOptions.FilterOptions.Add(New FilterByOptions("DOM_ARCC", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
@@ -170,13 +170,6 @@ Namespace Services
 
 #Region "System settings"
 
-        Public Shared Function GetSystemVersion() As Integer
-
-            ' This constant is sent as ApplicationVersion in every ClientInfo.
-            Return 6048
-
-        End Function
-
         Public Shared Function GetSettings() As SystemSettingRecord
 
             ' Loaded once and trimmed, so comparisons such as Def_Dom_Product = "" see the trimmed
@@ -201,20 +194,20 @@ Namespace Services
 
             ' Set the default domestic and default international products
             If _SystemSettingRecord.Def_Dom_Product = "" AndAlso
-                LookupListsService.GetByProductGroupProductRecords(ProductGroupEnum.DOM.ToString).Count > 0 Then
+                LookupListsService.GetByProductGroupProductRecords(Enums.ProductGroupEnum.DOM.ToString).Count > 0 Then
 
                 _SystemSettingRecord.Def_Dom_Product = LookupListsService _
-                    .GetByProductGroupProductRecords(ProductGroupEnum.DOM.ToString) _
+                    .GetByProductGroupProductRecords(Enums.ProductGroupEnum.DOM.ToString) _
                     .FirstOrDefault _
                     .Product_Code
 
             End If
 
             If _SystemSettingRecord.Def_Exp_Product = "" AndAlso
-                LookupListsService.GetByProductGroupProductRecords(ProductGroupEnum.EXP.ToString).Count > 0 Then
+                LookupListsService.GetByProductGroupProductRecords(Enums.ProductGroupEnum.EXP.ToString).Count > 0 Then
 
                 _SystemSettingRecord.Def_Exp_Product = LookupListsService _
-                    .GetByProductGroupProductRecords(ProductGroupEnum.EXP.ToString) _
+                    .GetByProductGroupProductRecords(Enums.ProductGroupEnum.EXP.ToString) _
                     .FirstOrDefault _
                     .Product_Code
 

@@ -16,29 +16,29 @@ Namespace Services
         ''' </summary>
         Public Shared Function PrepareUpgradeTaskRecords() As List(Of UpgradeTaskRecord)
             Dim DBRecords = GetAllDBRecords()
-            Dim UpgradeTaskRecords As New List(Of UpgradeTaskRecord) From {New UpgradeTaskRecord With {.ComponentType = UpgradeTaskComponentTypeEnum.Application, .ComponentName = "Main Application", .CurrentVersion = SettingsService.GetSystemVersion}}
+            Dim UpgradeTaskRecords As New List(Of UpgradeTaskRecord) From {New UpgradeTaskRecord With {.ComponentType = ComponentTypeEnum.Main, .ComponentName = "Main Application", .CurrentVersion = SettingsService.GetSystemVersion}}
 
             ' Find returns Nothing for a missing ID, and reading Version then throws
             ' NullReferenceException, so IDs 2, 3 and 5 to 8 must all exist.
-            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = UpgradeTaskComponentTypeEnum.AddressbookData, .ComponentName = "AddressBook Data", .CurrentVersion = DBRecords.Find(Function(Record) Record.ID = 2).Version})
-            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = UpgradeTaskComponentTypeEnum.GlobalData, .ComponentName = "Global Data", .CurrentVersion = DBRecords.Find(Function(Record) Record.ID = 3).Version})
-            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = UpgradeTaskComponentTypeEnum.RegionA, .ComponentName = "Region A Data", .CurrentVersion = DBRecords.Find(Function(Record) Record.ID = 5).Version})
-            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = UpgradeTaskComponentTypeEnum.RegionB, .ComponentName = "Region B Data", .CurrentVersion = DBRecords.Find(Function(Record) Record.ID = 6).Version})
-            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = UpgradeTaskComponentTypeEnum.RegionC, .ComponentName = "Region C Data", .CurrentVersion = DBRecords.Find(Function(Record) Record.ID = 7).Version})
-            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = UpgradeTaskComponentTypeEnum.RegionD, .ComponentName = "Region D Data", .CurrentVersion = DBRecords.Find(Function(Record) Record.ID = 8).Version})
+            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = ComponentTypeEnum.AddressBookDB, .ComponentName = "AddressBook Data", .CurrentVersion = DBRecords.Find(Function(Record) Record.ID = 2).Version})
+            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = ComponentTypeEnum.GlobalDB, .ComponentName = "Global Data", .CurrentVersion = DBRecords.Find(Function(Record) Record.ID = 3).Version})
+            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = ComponentTypeEnum.RegionADB, .ComponentName = "Region A Data", .CurrentVersion = DBRecords.Find(Function(Record) Record.ID = 5).Version})
+            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = ComponentTypeEnum.RegionBDB, .ComponentName = "Region B Data", .CurrentVersion = DBRecords.Find(Function(Record) Record.ID = 6).Version})
+            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = ComponentTypeEnum.RegionCDB, .ComponentName = "Region C Data", .CurrentVersion = DBRecords.Find(Function(Record) Record.ID = 7).Version})
+            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = ComponentTypeEnum.RegionDDB, .ComponentName = "Region D Data", .CurrentVersion = DBRecords.Find(Function(Record) Record.ID = 8).Version})
 
             ' LoadFrom keeps the reports assembly loaded in this AppDomain. Index 0 throws if the
             ' assembly carries no AssemblyVersionAttrib.
             Dim ReportsModuleVersionInfo As AssemblyVersionAttrib = CType(Assembly.LoadFrom(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ClickToShipReports.dll")).GetCustomAttributes(GetType(AssemblyVersionAttrib), False)(0), AssemblyVersionAttrib)
 
-            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = UpgradeTaskComponentTypeEnum.ReportsModule, .ComponentName = "Reports Module", .CurrentVersion = ReportsModuleVersionInfo.Version})
+            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = ComponentTypeEnum.Reports, .ComponentName = "Reports Module", .CurrentVersion = ReportsModuleVersionInfo.Version})
 
 
             ' Reflection-only loading runs none of the executable's code and does not allow
             ' GetValue, so the version must be a Const read with GetRawConstantValue. GetType
             ' returns Nothing if the type name changes.
             Dim UpgradeManagerVerField As System.Reflection.FieldInfo = Assembly.ReflectionOnlyLoadFrom(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "UpgradeManager.exe")).GetType("Elsazo.ClientApps.ClickToShip.UpgradeManager.Constants").GetField("ApplicationVersion")
-            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = UpgradeTaskComponentTypeEnum.UpgradeManagerApp, .ComponentName = "Upgrade Manager", .CurrentVersion = CType(UpgradeManagerVerField.GetRawConstantValue, Integer)})
+            UpgradeTaskRecords.Add(New UpgradeTaskRecord With {.ComponentType = ComponentTypeEnum.UpgradeManager, .ComponentName = "Upgrade Manager", .CurrentVersion = CType(UpgradeManagerVerField.GetRawConstantValue, Integer)})
 
             Return UpgradeTaskRecords
 
@@ -48,7 +48,7 @@ Namespace Services
         ''' The server's reply replaces the list, which is never Nothing afterwards.
         ''' </summary>
         Public Shared Sub ProcessUpgradeTasks(ByRef UpgradeTaskRecords As List(Of UpgradeTaskRecord))
-            Using ProxyClient As New Proxy.Client
+            Using ProxyClient As New Proxy.ClickToShipServerClient
                 ProxyClient.CheckForUpdates(GetClientInfo(), UpgradeTaskRecords)
             End Using
         End Sub

@@ -97,7 +97,7 @@ Namespace Services
             Dim ProductRecord As ProductRecord = LookupListsService.GetByProductCodeProductRecord(WaybillRecord.Product)
             Dim GstRuleRecord As GstRuleRecord = LookupListsService.GetApplicableGstRule(WaybillRecord, ProductRecord)
             If GstRuleRecord.IsNotNull AndAlso GstRuleRecord.AdditionalPropertiesValidatorName.IsNotNullOrEmpty Then
-                Dim GstRuleValidator As [Lib].GstRulesValidators.IGstRuleValidator = Activator.CreateInstance(System.Type.GetType(GstRuleRecord.AdditionalPropertiesValidatorName), False)
+                Dim GstRuleValidator As GstRulesValidators.IGstRuleValidator = Activator.CreateInstance(System.Type.GetType(GstRuleRecord.AdditionalPropertiesValidatorName), False)
                 Dim ValidationErrorCodes As List(Of ErrorCode) = GstRuleValidator.Validate(WaybillRecord)
                 If ValidationErrorCodes IsNot Nothing AndAlso ValidationErrorCodes.Count > 0 Then
                     _ErrorCodes.AddRange(ValidationErrorCodes)
@@ -200,7 +200,7 @@ Namespace Services
             End Select
         End Sub
 
-        Public Sub ValidateAddress(ByRef AddressResolverData As [Lib].BusinessEntities.AddressResolverData, Optional Section As String = "Receiver", Optional IsShipper As Boolean = False)
+        Public Sub ValidateAddress(ByRef AddressResolverData As BusinessEntities.AddressResolverData, Optional Section As String = "Receiver", Optional IsShipper As Boolean = False)
             Dim result As FunctionResponse = AddressService.ResolveAddress(AddressResolverData, IsShipper)
             If result.HasErrors Then
                 _ErrorCodes.AddRange(result.ErrorCodes)
@@ -213,7 +213,7 @@ Namespace Services
             End If
         End Sub
 
-        Public Sub ValidateControl(ControlText As String, FriendlyName As String, DataType As Enums.DataType, Optional AllowEmpty As Boolean = True, Optional ControlText2 As String = "", Optional ControlText3 As String = "")
+        Public Sub ValidateControl(ControlText As String, FriendlyName As String, Optional DataType As Enums.DataType = Enums.DataType.ControlText, Optional AllowEmpty As Boolean = False, Optional ControlText2 As String = "", Optional ControlText3 As String = "")
             Dim ParsedText As New StringBuilder
             Dim CurrentStringLocation As Integer = 1
 

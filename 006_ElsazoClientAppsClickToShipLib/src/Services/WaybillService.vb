@@ -631,7 +631,7 @@ Namespace Services
                         ' ID 0 makes Add insert a new row instead of touching the source waybill.
                         _Waybill.ID = 0
                         _Waybill.Ts = Date.Now
-                        _Waybill.PrintedFlag = PrintStatus.NotPrinted
+                        _Waybill.PrintedFlag = PrintedFlag.NotPrinted
                         _Waybill.Printed = False
                         _DBMain.DB.Add(_Waybill)
                     End If
@@ -1126,7 +1126,7 @@ Namespace Services
                     ' The resolver normalises city, state and zip and yields the destination
                     ' entity code. These are copied back only when that address produced no
                     ' validation error, so Dest_Code can stay empty or stale.
-                    VS.ValidateAddress(AddressResolverReceiver, "Receiver", ForSender:=False)
+                    VS.ValidateAddress(AddressResolverReceiver, "Receiver", IsShipper:=False)
                     If AddressResolverReceiver.ValidationError = String.Empty Then
                         .Rcpt_City = AddressResolverReceiver.City
                         .Rcpt_State = AddressResolverReceiver.State
@@ -1145,7 +1145,7 @@ Namespace Services
                     VS.ValidateControl(.Shpr_Fax, "Shipper Fax", DataType.ControlPhone, True)
                     VS.ValidateControl(.Shpr_Dept, "Shipper Department", DataType.ControlText, True)
                     VS.ValidateControl(.Shpr_Country, "Shipper Country")
-                    VS.ValidateControl(.Shpr_Country, "ZipCode", DataType.ControlZipCode, SkipValidation:=True, UserSuppliedValue:=.Shpr_Zip)
+                    VS.ValidateControl(.Shpr_Country, "ZipCode", DataType.ControlZipCode, True, .Shpr_Zip)
 
                     ' For export, the country rule depends on who pays: prepaid checks the shipper
                     ' country and collect checks the receiver country. Third party checks neither
@@ -1238,7 +1238,7 @@ Namespace Services
 
                     If Not String.IsNullOrEmpty(WaybillRecord.Services) Then
                         VS.ValidateControl(WaybillRecord.Services, "Services", DataType.ControlServices, False, WaybillRecord.Product, WaybillRecord.COD_Value)
-                        VS.ValidateCOD(WaybillRecord.SerializeBinary, WaybillRecord.Product_Group, WaybillRecord.COD_Value, WaybillRecord.COD_Currency, WaybillRecord.Origin_Code, WaybillRecord.Dest_Code)
+                        VS.ValidateCOD(WaybillRecord.Services, WaybillRecord.Product_Group, WaybillRecord.COD_Value, WaybillRecord.COD_Currency, WaybillRecord.Origin_Code, WaybillRecord.Dest_Code)
                     End If
 
                     ' Dutiable and shield checks need Dest_Code, which the receiver address
@@ -1514,7 +1514,8 @@ Namespace Services
                     ' A new contact is added when the waybill's contact ID is not among the
                     ' entry's contacts or when the stored contact name differs, ignoring case.
                     ' Otherwise the contacts are saved unchanged.
-                    Dim _DepartmentContact As DepartmentContactRecord = _DepartmentContactRecords.Where(Function(o) o.ID = WaybillRecord.Shpr_ContactID).SingleOrDefault
+                    Dim ShprContactID = WaybillRecord.Shpr_ContactID
+                    Dim _DepartmentContact As DepartmentContactRecord = _DepartmentContactRecords.Where(Function(o) o.ID = ShprContactID).SingleOrDefault
                     If _DepartmentContact Is Nothing Then
                         UpdateContact = True
                     Else
@@ -2140,9 +2141,9 @@ Namespace Services
             ' printing is off, because only then does each piece get its own page.
             ' CurrentPieceForm never numbers pages.
             Select Case _Settings.PrintingMode
-                Case SystemSettingRecord.PrintingModes.CurrentPieceForm
+                Case PrintingMode.Fixed
                     _ConsiderWatermarkPageNumberingOnTotal = False
-                Case SystemSettingRecord.PrintingModes.IndividualItemForm, SystemSettingRecord.PrintingModes.CombinedItemForm
+                Case PrintingMode.Normal, PrintingMode.Custom
                     _ConsiderWatermarkPageNumberingOnTotal = Not _Settings.EnableItemPrinting
             End Select
 
@@ -2172,14 +2173,14 @@ Namespace Services
 
                     Select Case _Settings.PrintingMode
 
-                        Case SystemSettingRecord.PrintingModes.IndividualItemForm
+                        Case PrintingMode.Normal
                             ' In IndividualItemForm the data source holds NoOfPieces rows plus the
                             ' extra copies, so this skip matches it only when Waybill_Copies is 1.
                             ' Changing the copy logic in one place requires the same change in the
                             ' other.
                             pageCounter += (_Settings.Waybill_Copies - 1) * NoOfPieces + _Settings.Waybill_ExtraCopies
 
-                        Case SystemSettingRecord.PrintingModes.CombinedItemForm
+                        Case PrintingMode.Custom
                             pageCounter += _Settings.Waybill_Copies * NoOfPieces + _Settings.Waybill_ExtraCopies
 
                     End Select
@@ -2209,13 +2210,13 @@ Namespace Services
 
                 Select Case _SS.PrintingMode
 
-                    Case SystemSettingRecord.PrintingModes.CurrentPieceForm
+                    Case PrintingMode.Fixed
 
                         For c As Integer = 1 To _SS.Waybill_Copies
                             _WaybillReportCollection.Add(GetWaybillReportObject(_WaybillRecord, _WaybillRecord.No_of_Pieces, String.Empty, TaxID))
                         Next
 
-                    Case SystemSettingRecord.PrintingModes.IndividualItemForm
+                    Case PrintingMode.Normal
 
                         If _SS.EnableItemPrinting Then
                             _WaybillReportCollection.Add(GetWaybillReportObject(_WaybillRecord, _WaybillRecord.No_of_Pieces, String.Empty, TaxID))
@@ -2233,7 +2234,7 @@ Namespace Services
                             Next
                         End If
 
-                    Case SystemSettingRecord.PrintingModes.CombinedItemForm
+                    Case PrintingMode.Custom
 
                         ' The loop runs Waybill_Copies + 1 rounds, so Waybill_Copies 2 prints
                         ' three full sets of pieces before the extra copies. The page skip in

@@ -1,0 +1,21 @@
+Imports System.Drawing
+Imports Elsazo.ClientApps.ClickToShip.Lib.DataEntities
+
+Namespace BusinessEntities
+
+    ''' <summary>
+    ''' An import field definition as the import screens show it: with its display name and
+    ''' category, and the source column or value the user maps to it.
+    ''' </summary>
+    Public Class ImportFieldDefinitionExtendedRecord
+        Inherits ImportFieldDefinitionRecord
+
+        Public Property DisplayName As String
+        Public Property Category As String
+        Public Property Image As Image
+        Public Property SrcFldName As String
+        Public Property UserSuppliedValue As Object
+
+    End Class
+
+End Namespace
