@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-<Elsazo.ClientApps.ClickToShip.[Lib].ReportInfoAttrib("Waybill Laser-Debit Card Form", Elsazo.ClientApps.ClickToShip.[Lib].Services.ReportsService.ReportCategory.Waybill, 0, 0)>
+<Elsazo.ClientApps.ClickToShip.[Lib].ReportInfoAttrib("Waybill Laser-Debit Card Form", Elsazo.ClientApps.ClickToShip.[Lib].Services.ReportsService.ReportCategory.WaybillForm, 0, 0)>
 Partial Class AWBLaser_AMM_23279
     Inherits DevExpress.XtraReports.UI.XtraReport
 

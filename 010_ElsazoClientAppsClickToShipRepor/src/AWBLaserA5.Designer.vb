@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-<Global.Elsazo.ClientApps.ClickToShip.Lib.ReportInfoAttrib("Waybill Laser A5", Global.Elsazo.ClientApps.ClickToShip.Lib.Services.ReportsService.ReportCategory.Waybill, 583, 827)>
+<Global.Elsazo.ClientApps.ClickToShip.Lib.ReportInfoAttrib("Waybill Laser A5", Global.Elsazo.ClientApps.ClickToShip.Lib.Services.ReportsService.ReportCategory.WaybillForm, 583, 827)>
 Partial Class AWBLaserA5
     Inherits DevExpress.XtraReports.UI.XtraReport
 

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated(), _
- Global.Elsazo.ClientApps.ClickToShip.Lib.ReportInfoAttrib("Waybill Laser_ACC_10011", Global.Elsazo.ClientApps.ClickToShip.Lib.Services.ReportsService.ReportCategory.Waybill, 0, 0)> _
+ Global.Elsazo.ClientApps.ClickToShip.Lib.ReportInfoAttrib("Waybill Laser_ACC_10011", Global.Elsazo.ClientApps.ClickToShip.Lib.Services.ReportsService.ReportCategory.WaybillForm, 0, 0)> _
 Partial Class AWBLaser_ACC_10011
     Inherits DevExpress.XtraReports.UI.XtraReport
 

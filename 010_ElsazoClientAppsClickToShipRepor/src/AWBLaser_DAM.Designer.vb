@@ -11,7 +11,7 @@ Imports DevExpress.XtraPrinting.BarCode
 Imports Elsazo.ClientApps.ClickToShip.Lib.Services
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-<ReportInfoAttrib("Waybill Laser_DAM", ReportsService.ReportCategory.Waybill, 0, 0)>
+<ReportInfoAttrib("Waybill Laser_DAM", ReportsService.ReportCategory.WaybillForm, 0, 0)>
 Partial Public Class AWBLaser_DAM
     Inherits DevExpress.XtraReports.UI.XtraReport
 

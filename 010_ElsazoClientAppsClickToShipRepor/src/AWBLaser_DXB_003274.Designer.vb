@@ -1,5 +1,5 @@
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-<Elsazo.ClientApps.ClickToShip.Lib.ReportInfoAttrib("Waybill Laser_DXB_003274", Elsazo.ClientApps.ClickToShip.Lib.Services.ReportsService.ReportCategory.Waybill, 0, 0)> _
+<Elsazo.ClientApps.ClickToShip.Lib.ReportInfoAttrib("Waybill Laser_DXB_003274", Elsazo.ClientApps.ClickToShip.Lib.Services.ReportsService.ReportCategory.WaybillForm, 0, 0)> _
 Partial Class AWBLaser_DXB_003274
     Inherits DevExpress.XtraReports.UI.XtraReport
 

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-<Global.Elsazo.ClientApps.ClickToShip.[Lib].ReportInfoAttrib("Waybill Laser_DXB_24000", Global.Elsazo.ClientApps.ClickToShip.[Lib].Services.ReportsService.ReportCategory.Waybill, 0, 0)>
+<Global.Elsazo.ClientApps.ClickToShip.[Lib].ReportInfoAttrib("Waybill Laser_DXB_24000", Global.Elsazo.ClientApps.ClickToShip.[Lib].Services.ReportsService.ReportCategory.WaybillForm, 0, 0)>
 Partial Class AWBLaser_DXB_24000
     Inherits DevExpress.XtraReports.UI.XtraReport
 

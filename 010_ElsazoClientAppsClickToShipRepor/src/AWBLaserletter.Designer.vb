@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-<Elsazo.ClientApps.ClickToShip.Lib.ReportInfoAttrib("Waybill Laser Letter", Elsazo.ClientApps.ClickToShip.Lib.Services.ReportsService.ReportCategory.Waybill, 0, 0)> _
+<Elsazo.ClientApps.ClickToShip.Lib.ReportInfoAttrib("Waybill Laser Letter", Elsazo.ClientApps.ClickToShip.Lib.Services.ReportsService.ReportCategory.WaybillForm, 0, 0)> _
 Partial Class AWBLaserletter
     Inherits DevExpress.XtraReports.UI.XtraReport
 

@@ -15,7 +15,7 @@ Public Class ClickToShip4Import
     ''' </summary>
     Private _ConnectionString As String = "Data Source = {0};Initial Catalog = ClickToShip; Integrated Security = True"
     Public Sub New()
-        MyBase.New(Enums.ImportPluginTypeEnum.ClickToShip)
+        MyBase.New(Enums.ImportPluginTypeEnum.SQL)
     End Sub
 
     ''' <summary>

@@ -14,7 +14,7 @@ Public Class ExcelImport
     Private _ConnectionString As String = "Provider={0};Data Source={1};Extended Properties=""Excel {2};IMEX=1;{3}{4}"
 
     Public Sub New()
-        MyBase.New(Enums.ImportPluginTypeEnum.Excel)
+        MyBase.New(Enums.ImportPluginTypeEnum.File)
     End Sub
 
     Public Overrides Function GetDataTable(Optional TableName As String = "", Optional Condition As DataEntities.TemplateConditionRecord = Nothing, Optional Value As Object = Nothing) As DataTable

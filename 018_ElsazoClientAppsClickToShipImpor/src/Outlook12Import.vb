@@ -25,7 +25,7 @@ Public Class Outlook12Import
 #Region " ImportService Supported Functions"
 
     Public Sub New()
-        MyBase.New(ImportPluginTypeEnum.Standard)
+        MyBase.New(ImportPluginTypeEnum.File)
 
         ' The columns are built once here, so GetColumnsList can answer without starting Outlook.
         _DataTable = New DataTable

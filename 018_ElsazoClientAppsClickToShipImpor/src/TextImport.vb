@@ -28,7 +28,7 @@ Public Class TextImport
 #Region " ImportService Supported Functions"
 
     Public Sub New()
-        MyBase.New(ImportPluginTypeEnum.Standard)
+        MyBase.New(ImportPluginTypeEnum.File)
 
     End Sub
 
