@@ -40,7 +40,7 @@ Public Class ProductTypeValidator
                     ' match.
                     Dim CodeRecord As ProductRecord = LookupListsService.GetByProductCodeProductRecord(Value.ToString)
                     If CodeRecord Is Nothing Then
-                        ImportFieldValidationResult.ErrorCodes.Add(New ErrorCode("ProductTypeDoesNotExist", {Value}))
+                        ImportFieldValidationResult.ErrorCodes.Add(New ErrorCode("ProductTypeDoesNotExist", {CStr(Value)}))
                     End If
                 End If
             Next

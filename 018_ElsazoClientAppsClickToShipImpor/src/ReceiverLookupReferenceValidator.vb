@@ -40,7 +40,7 @@ Public Class ReceiverLookupReferenceValidator
                     If CodeRecords Is Nothing OrElse CodeRecords.Count = 0 Then
                         ' An empty or Nothing result means no address-book entry has this
                         ' reference.
-                        ImportFieldValidationResult.ErrorCodes.Add(New ErrorCode("LookupReferenceDoesNotExist", {Value}))
+                        ImportFieldValidationResult.ErrorCodes.Add(New ErrorCode("LookupReferenceDoesNotExist", {CStr(Value)}))
                     End If
                 End If
             Next
