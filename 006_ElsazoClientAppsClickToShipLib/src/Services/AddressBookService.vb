@@ -666,11 +666,52 @@ Public Class AddressBookService
         End Using
     End Function
 
+    ''' <summary>
+    ''' Backs the address book up online: its database file goes to the service GZip-compressed.
+    ''' </summary>
     Public Shared Sub SendAddressBook()
+        Dim FilePath As String = IO.Path.Combine(ClicktoShip.DBs.Services.DBSettingsService.GetDBConnectionInformation.Location, AddressBookDB.FileName)
+        Using Client As New Proxy.Client
+            Client.SendAddressBook(SettingsService.GetClientInfo, Compress(IO.File.ReadAllBytes(FilePath)))
+        End Using
     End Sub
 
+    ''' <summary>
+    ''' Restores the address book backup with this reference over the local database file. A
+    ''' failed call leaves the file as it is.
+    ''' </summary>
     Public Shared Sub GetAddressBook(ByVal RestoreGuid As Guid)
+        Dim ZippedAddressBookDatabase As Byte() = Nothing
+        Using Client As New Proxy.Client
+            Dim CallResponse = Client.GetAddressBook(SettingsService.GetClientInfo, RestoreGuid, ZippedAddressBookDatabase)
+            If Not CallResponse.Result Then Throw New Exception(CallResponse.Description)
+        End Using
+        ' Pooled connections would keep the old file open, and the cached defaults belong to it.
+        VistaDB.Provider.VistaDBConnection.ClearAllPools()
+        IO.File.WriteAllBytes(IO.Path.Combine(ClicktoShip.DBs.Services.DBSettingsService.GetDBConnectionInformation.Location, AddressBookDB.FileName), Decompress(ZippedAddressBookDatabase))
+        _DefaultShipper = Nothing
+        _DefaultShipperContacts = Nothing
+        _DefaultConsignee = Nothing
+        _DefaultConsigneeContacts = Nothing
     End Sub
+
+    Private Shared Function Compress(Data As Byte()) As Byte()
+        Using Output As New IO.MemoryStream
+            Using Zip As New IO.Compression.GZipStream(Output, IO.Compression.CompressionMode.Compress)
+                Zip.Write(Data, 0, Data.Length)
+            End Using
+            Return Output.ToArray
+        End Using
+    End Function
+
+    Private Shared Function Decompress(Data As Byte()) As Byte()
+        Using Output As New IO.MemoryStream
+            Using Zip As New IO.Compression.GZipStream(New IO.MemoryStream(Data), IO.Compression.CompressionMode.Decompress)
+                Zip.CopyTo(Output)
+            End Using
+            Return Output.ToArray
+        End Using
+    End Function
 
 #End Region
 
