@@ -166,7 +166,7 @@ Public Class AddressBookService
     ''' <returns></returns>
     Public Shared Function GetByIDAddressBookRecord(ByVal ID As Integer,
                                                     ByRef DepartmentContactRecords As List(Of DepartmentContactRecord),
-                                                    ByRef AddressBookCateoryRecords As List(Of AddressBookCategoryRecord)) As AddressBookRecord
+                                                    Optional ByRef AddressBookCateoryRecords As List(Of AddressBookCategoryRecord) = Nothing) As AddressBookRecord
         Using DB As New ClicktoShip.DBs.DBAddressbook(False)
             Return GetByIDAddressBookRecord(ID, DepartmentContactRecords, AddressBookCateoryRecords, DB)
         End Using
@@ -197,7 +197,7 @@ Public Class AddressBookService
 
 #Region "Save functions"
 
-    Public Shared Function SaveAddressBookRecord(ByRef AddressBookRecord As AddressBookRecord, ByRef DepartmentContactRecords As List(Of DepartmentContactRecord), ByRef AddressBookCategoryRecords As List(Of AddressBookCategoryRecord), Optional ByVal MergeDuplicate As Boolean = False, Optional ByRef OperationStatus As Integer = 0) As FunctionResponse
+    Public Shared Function SaveAddressBookRecord(ByRef AddressBookRecord As AddressBookRecord, ByRef DepartmentContactRecords As List(Of DepartmentContactRecord), Optional ByRef AddressBookCategoryRecords As List(Of AddressBookCategoryRecord) = Nothing, Optional ByVal MergeDuplicate As Boolean = False, Optional ByRef OperationStatus As Integer = 0) As FunctionResponse
         Dim Response As New FunctionResponse
         ' Validation, merge and writes all run on this one DB. CompleteTransaction runs even when
         ' the response carries errors.
@@ -506,6 +506,7 @@ Public Class AddressBookService
                 Dim AllocatedAddressBookCategoryRecords = DB.DB.SelectAll(Of AddressBookVsCategoryRecord)("Company_ID", AddressBookRecord.ID)
 
                 Dim DBModels As New List(Of AddressBookCategoryRecord)
+                Dim CompanyID As Integer = AddressBookRecord.ID
                 For Each AllocatedAddressBookCategoryRecord In AllocatedAddressBookCategoryRecords
                     Dim DBModelRecord = DB.DB.SelectByKey(Of AddressBookCategoryRecord)(AllocatedAddressBookCategoryRecord.Category_ID)
                     DBModels.Add(DBModelRecord)
@@ -518,7 +519,7 @@ Public Class AddressBookService
                             Exit For
                         End If
                     Next
-                    Dim DBAddressBookCategoryRecord = AllocatedAddressBookCategoryRecords.Find(Function(p) p.Category_ID = DBModelRecord.ID And p.Company_ID = AddressBookRecord.ID)
+                    Dim DBAddressBookCategoryRecord = AllocatedAddressBookCategoryRecords.Find(Function(p) p.Category_ID = DBModelRecord.ID And p.Company_ID = CompanyID)
                     If Not ExistsInSelection Then
                         DB.DB.Delete(DBAddressBookCategoryRecord)
                     End If
@@ -665,11 +666,52 @@ Public Class AddressBookService
         End Using
     End Function
 
+    ''' <summary>
+    ''' Backs the address book up online: its database file goes to the service GZip-compressed.
+    ''' </summary>
     Public Shared Sub SendAddressBook()
+        Dim FilePath As String = IO.Path.Combine(ClicktoShip.DBs.Services.DBSettingsService.GetDBConnectionInformation.Location, AddressBookDB.FileName)
+        Using Client As New Proxy.Client
+            Client.SendAddressBook(SettingsService.GetClientInfo, Compress(IO.File.ReadAllBytes(FilePath)))
+        End Using
     End Sub
 
+    ''' <summary>
+    ''' Restores the address book backup with this reference over the local database file. A
+    ''' failed call leaves the file as it is.
+    ''' </summary>
     Public Shared Sub GetAddressBook(ByVal RestoreGuid As Guid)
+        Dim ZippedAddressBookDatabase As Byte() = Nothing
+        Using Client As New Proxy.Client
+            Dim CallResponse = Client.GetAddressBook(SettingsService.GetClientInfo, RestoreGuid, ZippedAddressBookDatabase)
+            If Not CallResponse.Result Then Throw New Exception(CallResponse.Description)
+        End Using
+        ' Pooled connections would keep the old file open, and the cached defaults belong to it.
+        VistaDB.Provider.VistaDBConnection.ClearAllPools()
+        IO.File.WriteAllBytes(IO.Path.Combine(ClicktoShip.DBs.Services.DBSettingsService.GetDBConnectionInformation.Location, AddressBookDB.FileName), Decompress(ZippedAddressBookDatabase))
+        _DefaultShipper = Nothing
+        _DefaultShipperContacts = Nothing
+        _DefaultConsignee = Nothing
+        _DefaultConsigneeContacts = Nothing
     End Sub
+
+    Private Shared Function Compress(Data As Byte()) As Byte()
+        Using Output As New IO.MemoryStream
+            Using Zip As New IO.Compression.GZipStream(Output, IO.Compression.CompressionMode.Compress)
+                Zip.Write(Data, 0, Data.Length)
+            End Using
+            Return Output.ToArray
+        End Using
+    End Function
+
+    Private Shared Function Decompress(Data As Byte()) As Byte()
+        Using Output As New IO.MemoryStream
+            Using Zip As New IO.Compression.GZipStream(New IO.MemoryStream(Data), IO.Compression.CompressionMode.Decompress)
+                Zip.CopyTo(Output)
+            End Using
+            Return Output.ToArray
+        End Using
+    End Function
 
 #End Region
 
