@@ -86,9 +86,11 @@ Namespace Global.Elsazo.ClientApps.Lib.ODBC
         End Function
 
         ''' <summary>
-        ''' Adds the columns of Table, in their order, to Table.Columns.
+        ''' Reads the columns of Table, in their order, into Table.Columns, which it empties first, so
+        ''' asking again for the same table does not repeat them.
         ''' </summary>
         Public Shared Sub GetTableWithColumns(Connection As System.Data.Odbc.OdbcConnection, Table As Global.Elsazo.ClientApps.ClickToShip.Lib.Entities.Table)
+            Table.Columns.Clear()
             ' COLUMN_NAME, DATA_TYPE, COLUMN_SIZE and NULLABLE of SQLColumns' result set.
             For Each Row As String() In ReadCatalog(Connection, Function(Statement) SQLColumns(Statement, Nothing, 0, Nothing, 0, Table.Name, SQL_NTS, Nothing, 0), 4, 5, 7, 11)
                 Dim Size As Integer = 0
