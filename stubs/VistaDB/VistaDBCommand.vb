@@ -112,8 +112,8 @@ Namespace VistaDB.Provider
             Dim Command As SqliteCommand = _Connection.Inner.CreateCommand()
             Command.CommandText = Sql
             Command.CommandTimeout = CommandTimeout
-            If _Transaction IsNot Nothing AndAlso _Transaction.Connection IsNot Nothing Then
-                Command.Transaction = DirectCast(_Transaction, SqliteTransaction)
+            If _Transaction IsNot Nothing Then
+                Command.Transaction = DirectCast(_Transaction, VistaDBTransaction).Join(Sql)
             End If
             For Each Parameter As DbParameter In _Parameters
                 Command.Parameters.Add(New SqliteParameter(Parameter.ParameterName, If(Parameter.Value, DBNull.Value)))

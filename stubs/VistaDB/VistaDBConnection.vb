@@ -97,10 +97,10 @@ Namespace VistaDB.Provider
 
         ''' <summary>
         ''' SQLite knows serializable and read-committed (deferred) transactions; every weaker
-        ''' level asked for is given read-committed.
+        ''' level asked for is given read-committed. The SQLite transaction begins at the first write.
         ''' </summary>
         Protected Overrides Function BeginDbTransaction(isolationLevel As IsolationLevel) As DbTransaction
-            Return _Inner.BeginTransaction(If(isolationLevel = IsolationLevel.Serializable, IsolationLevel.Serializable, IsolationLevel.ReadCommitted))
+            Return New VistaDBTransaction(Me, If(isolationLevel = IsolationLevel.Serializable, IsolationLevel.Serializable, IsolationLevel.ReadCommitted))
         End Function
 
         Protected Overrides Function CreateDbCommand() As DbCommand

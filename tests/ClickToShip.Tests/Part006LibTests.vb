@@ -82,4 +82,20 @@ Public Class Part006LibTests
         Assert.Equal(2, Permissions.Count)
     End Sub
 
+    <Fact>
+    Public Sub AddressBookImport_MergesANewRecordOfAKnownCompany_IntoItWithItsContacts()
+        Dim Known As New AddressBookRecord With {.Company_Name = "Merge Traders", .Address_Line_1 = "1 Old Street", .Country_Code = "GB", .City = "London", .Tel_No = "0201"}
+        AddressBookService.SaveAddressBookRecord(Known, New List(Of DepartmentContactRecord) From {New DepartmentContactRecord With {.Dept_ContactName = "Ann", .Dept_ContactPhone = "1"}})
+
+        ' As frmImportAddressBookProgress saves each imported row.
+        Dim Imported As New AddressBookRecord With {.Company_Name = "Merge Traders", .Address_Line_1 = "2 New Street", .Country_Code = "GB", .City = "London", .Tel_No = "0202"}
+        Dim Response = AddressBookService.SaveAddressBookRecord(Imported, New List(Of DepartmentContactRecord) From {New DepartmentContactRecord With {.Dept_ContactName = "Bob", .Dept_ContactPhone = "2", .Dept_Default = True}}, Nothing, True, 0)
+
+        Assert.False(Response.HasErrors)
+        Assert.Equal(0, Imported.ID)
+        Dim Contacts As List(Of DepartmentContactRecord) = Nothing
+        Assert.Equal("2 New Street", AddressBookService.GetByIDAddressBookRecord(Known.ID, Contacts).Address_Line_1)
+        Assert.Equal({"Ann", "Bob"}, Contacts.Select(Function(C) C.Dept_ContactName).OrderBy(Function(N) N))
+    End Sub
+
 End Class
