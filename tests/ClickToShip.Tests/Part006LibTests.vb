@@ -53,6 +53,84 @@ Public Class Part006LibTests
         _Databases = Databases
     End Sub
 
+    ''' <summary>
+    ''' What registration and the stock refresh leave behind: account 1001 in Amman, a domestic
+    ''' waybill range and the default shipper in the address book.
+    ''' </summary>
+    Private Shared Sub AddShipperAccountAndStock()
+        If AccountService.GetByNumberAccountRecord("1001") IsNot Nothing Then Return
+        AccountService.SaveAccountRecord(New AccountRecord With {.Number = "1001", .Name = "Shipper", .Entity = "AMM", .CountryCode = "JO",
+            .ExpShieldServices = "", .DomShieldServices = "", .ShieldAllExpShipmentsCurrency = "", .ShieldAllDomShipmentsCurrency = "",
+            .IOSS = "", .TaxID = "", .ExpCODLimit = "", .DomCODLimit = "", .EORI = ""})
+        WaybillRangeService.SaveWaybillRange(New WaybillRangeRecord With {.Product = "DOM", .FromWaybill = 5000, .CurrentWaybill = 5000, .ToWaybill = 5100, .LastUsed = Date.Now, .Ts = Date.Now})
+        Dim Shipper As New AddressBookRecord With {.Company_Name = "Shipper Co", .Address_Line_1 = "1 King St", .City = "Amman", .Country_Code = "JO",
+                                                   .Tel_No = "065000000", .Shpr_Acct_No = "1001", .Default_Shpr = True, .Is_Shipper = True}
+        Dim Response = AddressBookService.SaveAddressBookRecord(Shipper, New List(Of DepartmentContactRecord) From {
+            New DepartmentContactRecord With {.Dept_ContactName = "Sam", .Dept_ContactPhone = "065000001", .Dept_Default = True}})
+        Assert.False(Response.HasErrors, String.Join(",", Response.ErrorCodes.Select(Function(E) E.Code)))
+    End Sub
+
+    Private Shared Function Codes(Response As CTSLib.FunctionResponse) As String
+        Return String.Join(",", Response.ErrorCodes.Select(Function(E) E.Code))
+    End Function
+
+    <Fact>
+    Public Sub Waybill_IsSavedEditedDuplicatedAndDeleted()
+        AddShipperAccountAndStock()
+        Dim Waybill = WaybillService.NewWaybillRecord()
+        Assert.Equal("Shipper Co", Waybill.Shpr_Company)
+        With Waybill
+            .Product_Group = "DOM"
+            .Product = "ONP"
+            .Rcpt_Name = "Receiver Co"
+            .Rcpt_Addr1 = "2 Main St"
+            .Rcpt_City = "Irbid"
+            .Rcpt_Country = "JO"
+            .Rcpt_Phone1 = "027000000"
+        End With
+
+        Dim Response = WaybillService.SaveWaybillRecord(Waybill)
+        Assert.False(Response.HasErrors, Codes(Response))
+        ' The range's next number and its remainder by 7 as a check digit.
+        Dim Number As Long = CLng(Waybill.Waybill_No.Substring(0, Waybill.Waybill_No.Length - 1))
+        Assert.InRange(Number, 5000L, 5100L)
+        Assert.Equal(Waybill.Waybill_No, Number.ToString & (Number Mod 7).ToString)
+        Assert.Contains(WaybillService.GetAllPendingWaybillRecords(), Function(W) W.ID = Waybill.ID)
+
+        Waybill.Rcpt_Ref = "PO-7"
+        Assert.False(WaybillService.SaveWaybillRecord(Waybill).HasErrors)
+        Assert.Equal("PO-7", WaybillService.GetByIDWaybillRecord(Waybill.ID).Rcpt_Ref)
+
+        Assert.False(WaybillService.DuplicateWaybillRecord(Waybill.ID).HasErrors)
+        Dim Copy = WaybillService.GetByWaybillNumberWaybillRecord((Number + 1).ToString & ((Number + 1) Mod 7).ToString)
+        Assert.Equal("Receiver Co", Copy.Rcpt_Name)
+
+        WaybillService.DeleteWaybillRecords(New List(Of WaybillRecord) From {Waybill, Copy})
+        Assert.Null(WaybillService.GetByIDWaybillRecord(Waybill.ID))
+        Assert.Null(WaybillService.GetByIDWaybillRecord(Copy.ID))
+    End Sub
+
+    <Fact>
+    Public Sub Waybill_WithoutReceiverName_IsRefused_OrKeptAsNew()
+        AddShipperAccountAndStock()
+        Dim Waybill = WaybillService.NewWaybillRecord()
+        With Waybill
+            .Product_Group = "DOM"
+            .Product = "ONP"
+            .Rcpt_Addr1 = "2 Main St"
+            .Rcpt_City = "Irbid"
+            .Rcpt_Country = "JO"
+        End With
+
+        Dim Response = WaybillService.SaveWaybillRecord(Waybill)
+        Assert.Contains(Response.ErrorCodes, Function(E) E.Code = "ValueCannotBeEmpty" AndAlso E.Arguments(0) = "Consignee Name")
+        Assert.Equal(0, Waybill.ID)
+
+        Assert.False(WaybillService.SaveWaybillRecord(Waybill, AllowErrorState:=True).HasErrors)
+        Assert.Equal(CInt(CTSLib.Enums.WaybillStatus.New), CInt(WaybillService.GetByIDWaybillRecord(Waybill.ID).Shpt_Status))
+        WaybillService.DeleteWaybillRecord(Waybill)
+    End Sub
+
     <Fact>
     Public Sub Login_TakesTheSavedPassword_AndRefusesAnother()
         UserService.SaveUserRecord(New UserRecord With {.User_Name = "Clerk", .User_Login = "clerk", .Password = "s3cret", .Active = True, .Group_ID = 1})

@@ -1638,13 +1638,13 @@ Namespace Services
         End Function
 
         ''' <summary>
-        ''' "Less than ValidButPending" depends on the numeric order of WaybillStatus, so it returns
-        ''' every status below it.
+        ''' Every waybill not yet manifested: new ones and those ValidButPending (the ones 011
+        ''' manifests from this list). This depends on the numeric order of WaybillStatus.
         ''' </summary>
         Public Shared Function GetAllPendingWaybillRecords() As List(Of WaybillRecord)
             Using _DBMain As New DBMain(False)
                 Dim _SO As New SearchOptions
-                _SO.FilterOptions.Add(New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.LessThan, WaybillStatus.ValidButPending))
+                _SO.FilterOptions.Add(New FilterByOptions("Shpt_Status", FilterByOptions.FilterOperatorOptions.LessThanOrEquals, WaybillStatus.ValidButPending))
                 Return _DBMain.DB.SelectAll(Of WaybillRecord)(_SO)
             End Using
         End Function
