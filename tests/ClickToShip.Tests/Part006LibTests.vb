@@ -132,6 +132,110 @@ Public Class Part006LibTests
     End Sub
 
     <Fact>
+    Public Sub AddressBook_CompanyWithDepartmentsAndCategory_IsListedFlat_ThenDeletedContactByContact()
+        Dim Category As New AddressBookCategoryRecord With {.Name = "Customers"}
+        AddressBookService.SaveAddressBookCategoryRecord(Category)
+        Dim Company As New AddressBookRecord With {.Company_Name = "Petra Traders", .Address_Line_1 = "5 Hill Rd", .City = "Irbid", .Country_Code = "Jordan",
+                                                   .Tel_No = "027111111", .Is_Consignee = True}
+        Dim Response = AddressBookService.SaveAddressBookRecord(Company, New List(Of DepartmentContactRecord) From {
+            New DepartmentContactRecord With {.Dept_Name = "Sales", .Dept_ContactName = "Rana", .Dept_ContactPhone = "027111112", .Dept_Default = True},
+            New DepartmentContactRecord With {.Dept_Name = "Accounts", .Dept_ContactName = "Omar", .Dept_ContactPhone = "027111113"}},
+            New List(Of AddressBookCategoryRecord) From {Category})
+        Assert.False(Response.HasErrors, Codes(Response))
+        Assert.Equal("JO", Company.Country_Code)
+
+        Dim Rows = AddressBookService.GetAllAddressBookSelectorRecords().FindAll(Function(R) R.ID = Company.ID)
+        Assert.Equal({"Omar", "Rana"}, Rows.Select(Function(R) R.ContactName).OrderBy(Function(N) N))
+        Assert.Equal({"Accounts", "Sales"}, ShipperDepartmentService.GetAll(Company.ID).Select(Function(D) D.Dept_Name).OrderBy(Function(N) N))
+        Dim Categories As List(Of AddressBookCategoryRecord) = Nothing
+        AddressBookService.GetByIDAddressBookRecord(Company.ID, Nothing, Categories)
+        Assert.Equal("Customers", Categories.Single.Name)
+
+        ' The default contact goes only with the company's last one.
+        Dim DefaultRow = Rows.Single(Function(R) R.DefaultDept)
+        Assert.True(AddressBookService.DeleteAddressBookRecords(New List(Of AddressBookFlatRecord) From {DefaultRow}).HasErrors)
+        Assert.False(AddressBookService.DeleteAddressBookRecords(Rows.FindAll(Function(R) Not R.DefaultDept)).HasErrors)
+        Assert.False(AddressBookService.DeleteAddressBookRecords(New List(Of AddressBookFlatRecord) From {DefaultRow}).HasErrors)
+        Assert.DoesNotContain(AddressBookService.GetAllAddressBookSelectorRecords(), Function(R) R.ID = Company.ID)
+
+        AddressBookService.DeleteAddressBookCategoryRecord(Category)
+        Assert.DoesNotContain(AddressBookService.GetAllAddressBookCategoryRecords(), Function(C) C.ID = Category.ID)
+    End Sub
+
+    <Fact>
+    Public Sub Quotation_IsSavedUnderItsAccountReference_AndReadBackWithCountryNames()
+        AddShipperAccountAndStock()
+        Dim Quotation As New FullQuotationRecord(
+            New QuoteHeaderRecord With {.AccountNumber = "1001", .EntryDateTime = Date.Now, .OriginCountry = "JO", .OriginCity = "Amman",
+                                        .DestinationCountry = "AE", .DestinationCity = "Dubai", .ProductGroup = "EXP", .Services = "", .Comments = "Sample",
+                                        .OriginPostCode = "", .OriginState = "", .DestinationPostCode = "", .DestinationState = "", .CODCurrency = "", .InsuranceCurrency = ""},
+            New List(Of QuoteDetailRecord) From {New QuoteDetailRecord With {.ProductType = "PDX", .Pieces = 2, .WeightUnit = "KG", .GrossWeightValue = 3,
+                                                                                .ChargeableWeightValue = 3, .RateValue = 25.5D, .RateCurrencyCode = "USD", .Dimensions = ""}})
+        QuotesService.Save(Quotation)
+
+        Dim Reference As String = Quotation.QuoteHeader.Reference
+        Assert.StartsWith("AMM/1001/", Reference)
+        Assert.Contains(QuotesService.GetAll(New Elsazo.ClientApps.Lib.Framework.SearchOptions("AccountNumber", "1001")), Function(H) H.Reference = Reference)
+        Dim Saved = QuotesService.GetOne(Reference)
+        Assert.Equal("United Arab Emirates", Saved.QuoteHeader.DestinationCountry)
+        Assert.Equal(25.5D, Saved.QuoteDetails.Single.RateValue)
+        Assert.Equal(Reference, QuotesService.GetOne(Saved.QuoteHeader.ID).QuoteHeader.Reference)
+    End Sub
+
+    <Fact>
+    Public Sub CommoditiesAndShipperReferences_AreSavedAndDeleted()
+        Dim Commodity As New CommodityListRecord With {.Commodity_Name = "Spare parts"}
+        LookupListsService.SaveCommodityRecord(Commodity)
+        Assert.True(LookupListsService.CommodityExists(New CommodityListRecord With {.Commodity_Name = "Spare parts"}))
+        LookupListsService.DeleteCommodityRecord(LookupListsService.GetByCommodityCommodityRecord("Spare parts"))
+        Assert.DoesNotContain(LookupListsService.GetAllCommodityListRecords(), Function(C) C.Commodity_Name = "Spare parts")
+
+        Dim Reference As New ShipperReferenceRecord With {.Text = "REF-9"}
+        LookupListsService.SaveShipperReferenceRecord(Reference)
+        Assert.True(LookupListsService.ShipperReferenceExists(New ShipperReferenceRecord With {.Text = "REF-9"}))
+        LookupListsService.DeleteShipperReferenceRecord(LookupListsService.GetAllShipperReferences().Single(Function(R) R.Text = "REF-9"))
+        Assert.DoesNotContain(LookupListsService.GetAllShipperReferences(), Function(R) R.Text = "REF-9")
+    End Sub
+
+    ''' <summary>
+    ''' As frmExportTemplateSetup saves a template and frmExportDataCallDialog runs it.
+    ''' </summary>
+    Private Function ExportWithTemplate(ExportType As Integer, ExportOption As CTSLib.Enums.ExportOption, FileName As String, IDs As List(Of Integer),
+                                        ParamArray Columns As Tuple(Of Integer, String)()) As String
+        Dim Template As New FullExportTemplateRecord With {
+            .Template = New ExportTemplateRecord With {.Name = FileName, .CreatedOn = Date.Now, .ExportTypeID = ExportType, .ExportOption = ExportOption,
+                                                       .FileFullPath = IO.Path.Combine(_Databases.Folder, FileName)},
+            .Details = Columns.Select(Function(C, I) New ExportTemplateDetailRecord With {.ExportFieldDefinitionID = C.Item1, .FieldOrder = I}).ToList}
+        ExportService.SaveFullExportTemplate(Template)
+        ExportService.ExportData(IDs, ExportService.GetFullExportTemplate(Template.Template.ID), Columns.ToList)
+        Return Template.Template.FileFullPath
+    End Function
+
+    <Fact>
+    Public Sub Export_WritesTheTemplatesColumns_ToXlsxAndCsv()
+        AddShipperAccountAndStock()
+        Dim Waybill = WaybillService.NewWaybillRecord()
+        With Waybill
+            .Product_Group = "DOM" : .Product = "ONP" : .Rcpt_Name = "Export Receiver" : .Rcpt_Addr1 = "9 Sq" : .Rcpt_City = "Amman" : .Rcpt_Country = "JO"
+        End With
+        Assert.False(WaybillService.SaveWaybillRecord(Waybill).HasErrors)
+
+        Dim Xlsx = ExportWithTemplate(1, CTSLib.Enums.ExportOption.Excel, "waybills.xlsx", New List(Of Integer) From {Waybill.ID},
+                                      Tuple.Create(5, "City"), Tuple.Create(2, "Receiver"))
+        Using Package As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(Xlsx))
+            Dim Sheet = Package.Workbook.Worksheets(1)
+            Assert.Equal({"City", "Receiver", "Amman", "Export Receiver"}, {Sheet.Cells(1, 1).Text, Sheet.Cells(1, 2).Text, Sheet.Cells(2, 1).Text, Sheet.Cells(2, 2).Text})
+            Assert.Equal(2, Sheet.Dimension.End.Column)
+        End Using
+
+        Dim Shipper = AddressBookService.GetByAccountNumberAddressBookRecord("1001")
+        Dim Csv = ExportWithTemplate(2, CTSLib.Enums.ExportOption.CSV, "addresses.csv", New List(Of Integer) From {Shipper.ID},
+                                     Tuple.Create(38, "Company"), Tuple.Create(49, "Contact"))
+        Assert.Equal({"Company,Contact", "Shipper Co,Sam"}, IO.File.ReadAllLines(Csv))
+        WaybillService.DeleteWaybillRecord(Waybill)
+    End Sub
+
+    <Fact>
     Public Sub Login_TakesTheSavedPassword_AndRefusesAnother()
         UserService.SaveUserRecord(New UserRecord With {.User_Name = "Clerk", .User_Login = "clerk", .Password = "s3cret", .Active = True, .Group_ID = 1})
 
