@@ -235,6 +235,48 @@ Public Class Part006LibTests
         WaybillService.DeleteWaybillRecord(Waybill)
     End Sub
 
+    ''' <summary>
+    ''' As frmOfflineStockRangeImport takes a request token pasted by the user.
+    ''' </summary>
+    <Fact>
+    Public Sub OfflineStockToken_AddsAnExportRange_ThatNumbersTheNextWaybill()
+        AddShipperAccountAndStock()
+        Dim Token As String = Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(
+            "<Request><Key>T-77</Key><ProductGroup>EXP</ProductGroup><FromWaybill>7000</FromWaybill><ToWaybill>7050</ToWaybill><ValidTo>" &
+            Date.Today.AddDays(3).ToString("yyyy-MM-dd") & "</ValidTo></Request>"))
+        Dim Before = WaybillRangeService.GetByProductAvailableWaybillCount("EXP")
+
+        Dim Request As OfflineRefreshStockRequestRecord = Nothing
+        Dim Range As WaybillRangeRecord = Nothing
+        Assert.False(OfflineRefreshStockRequestsService.IsValidOfflineRefreshStockRequest(Token, Request, Range).HasErrors)
+        Assert.False(OfflineRefreshStockRequestsService.Exists(Request.Token))
+        OfflineRefreshStockRequestsService.Add(Request)
+        WaybillRangeService.SaveWaybillRange(Range)
+        Assert.True(OfflineRefreshStockRequestsService.Exists("T-77"))
+        Assert.Equal(Before + 50, WaybillRangeService.GetByProductAvailableWaybillCount("EXP"))
+
+        Dim Waybill = WaybillService.NewWaybillRecord()
+        With Waybill
+            .Product_Group = "EXP" : .Product = "PDX" : .Rcpt_Name = "Gulf Co" : .Rcpt_Addr1 = "1 Creek Rd" : .Rcpt_City = "Dubai" : .Rcpt_Country = "AE"
+        End With
+        WaybillService.SaveWaybillRecord(Waybill, AllowErrorState:=True)
+        Assert.Equal("70000", Waybill.Waybill_No)
+        Assert.Equal(Before + 49, WaybillRangeService.GetByProductAvailableWaybillCount("EXP"))
+        WaybillService.DeleteWaybillRecord(Waybill)
+    End Sub
+
+    <Fact>
+    Public Sub OfflineStockToken_ThatHasExpired_IsRefused()
+        Dim Token As String = Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(
+            "<Request><Key>T-78</Key><ProductGroup>DOM</ProductGroup><FromWaybill>1</FromWaybill><ToWaybill>2</ToWaybill><ValidTo>" &
+            Date.Today.ToString("yyyy-MM-dd") & "</ValidTo></Request>"))
+        Dim Request As OfflineRefreshStockRequestRecord = Nothing
+        Dim Range As WaybillRangeRecord = Nothing
+
+        Assert.Equal("RequestExpired", OfflineRefreshStockRequestsService.IsValidOfflineRefreshStockRequest(Token, Request, Range).ErrorCodes.Single.Code)
+        Assert.Null(Range)
+    End Sub
+
     <Fact>
     Public Sub Login_TakesTheSavedPassword_AndRefusesAnother()
         UserService.SaveUserRecord(New UserRecord With {.User_Name = "Clerk", .User_Login = "clerk", .Password = "s3cret", .Active = True, .Group_ID = 1})
