@@ -277,6 +277,33 @@ Public Class Part006LibTests
         Assert.Null(Range)
     End Sub
 
+    ''' <summary>
+    ''' Report names split on "_": one part is for everyone, two parts for that station, three
+    ''' parts for that account.
+    ''' </summary>
+    <Fact>
+    Public Sub ReportsList_TakesStationAndAccountForms_OnlyForTheirOwnStationAndAccount()
+        Dim Settings = SettingsService.GetSettings
+        Dim Station As String = Settings.Station_ID
+        Dim Account As String = Settings.Customer_AcctNo
+        Dim Listed = Function() String.Join(" ", ReportsService.GetReportsList(ReportsService.ReportCategory.WaybillForm).Select(Function(R) R.ID).OrderBy(Function(N) N, StringComparer.Ordinal))
+        Try
+            Settings.Station_ID = "DAM"
+            Settings.Customer_AcctNo = ""
+            SettingsService.SaveSettings(Settings)
+            Assert.Equal("AWBLaser AWBLaserA5 AWBLaser_DAM AWBLaserletter", Listed())
+
+            Settings.Customer_AcctNo = "24000"
+            SettingsService.SaveSettings(Settings)
+            Assert.Equal("AWBLaser AWBLaserA5 AWBLaser_DAM AWBLaser_DXB_24000 AWBLaserletter", Listed())
+            Assert.Empty(ReportsService.GetReportsList(ReportsService.ReportCategory.Quotations))
+        Finally
+            Settings.Station_ID = Station
+            Settings.Customer_AcctNo = Account
+            SettingsService.SaveSettings(Settings)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Login_TakesTheSavedPassword_AndRefusesAnother()
         UserService.SaveUserRecord(New UserRecord With {.User_Name = "Clerk", .User_Login = "clerk", .Password = "s3cret", .Active = True, .Group_ID = 1})

@@ -31,9 +31,9 @@ Namespace Services
                     Case DBProvider.VistaDB
                         'this is for VistaDB
 
-                        If Not File.Exists(DBSettingsService.GetDBConnectionInformation.Location & "\Indexes.sql") Then Exit Sub
+                        If Not File.Exists(IO.Path.Combine(DBSettingsService.GetDBConnectionInformation.Location, "Indexes.sql")) Then Exit Sub
 
-                        Dim strFile As String = File.ReadAllText(DBSettingsService.GetDBConnectionInformation.Location & "\Indexes.sql")
+                        Dim strFile As String = File.ReadAllText(IO.Path.Combine(DBSettingsService.GetDBConnectionInformation.Location, "Indexes.sql"))
 
                         ' A script that is empty or only ";" holds no statements, so nothing is
                         ' run.
@@ -80,7 +80,7 @@ Namespace Services
         Public Shared Sub DeleteIndexesFile()
             'contains lenght updates
 
-            File.Delete(DBSettingsService.GetDBConnectionInformation.Location & "\Indexes.sql")
+            File.Delete(IO.Path.Combine(DBSettingsService.GetDBConnectionInformation.Location, "Indexes.sql"))
         End Sub
 
         ''' <summary>

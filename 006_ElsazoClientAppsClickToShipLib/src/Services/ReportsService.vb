@@ -20,7 +20,7 @@ Namespace Services
         ''' station-specific, one part generic.
         ''' </summary>
         Public Shared Function GetReportsList(Category As ReportCategory) As List(Of Elsazo.ClientApps.ClickToShip.Lib.BusinessEntities.ReportRecord)
-            Dim _Assembly = Assembly.LoadFrom(AppDomain.CurrentDomain.BaseDirectory & "\ClickToShipReports.dll")
+            Dim _Assembly = Assembly.LoadFrom(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ClickToShipReports.dll"))
             Dim ListOfTypes = _Assembly.GetTypes
 
             Dim ListOfReports As New List(Of Elsazo.ClientApps.ClickToShip.Lib.BusinessEntities.ReportRecord)
@@ -90,7 +90,7 @@ Namespace Services
             Dim ResultReport As XtraReport
 
             Try
-                Dim _Assembly = Assembly.LoadFrom(AppDomain.CurrentDomain.BaseDirectory & "\ClickToShipReports.dll")
+                Dim _Assembly = Assembly.LoadFrom(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ClickToShipReports.dll"))
                 Dim ListOfTypes = _Assembly.GetTypes
 
                 Dim _Report As New XtraReport
