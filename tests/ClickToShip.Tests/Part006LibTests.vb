@@ -53,6 +53,257 @@ Public Class Part006LibTests
         _Databases = Databases
     End Sub
 
+    ''' <summary>
+    ''' What registration and the stock refresh leave behind: account 1001 in Amman, a domestic
+    ''' waybill range and the default shipper in the address book.
+    ''' </summary>
+    Private Shared Sub AddShipperAccountAndStock()
+        If AccountService.GetByNumberAccountRecord("1001") IsNot Nothing Then Return
+        AccountService.SaveAccountRecord(New AccountRecord With {.Number = "1001", .Name = "Shipper", .Entity = "AMM", .CountryCode = "JO",
+            .ExpShieldServices = "", .DomShieldServices = "", .ShieldAllExpShipmentsCurrency = "", .ShieldAllDomShipmentsCurrency = "",
+            .IOSS = "", .TaxID = "", .ExpCODLimit = "", .DomCODLimit = "", .EORI = ""})
+        WaybillRangeService.SaveWaybillRange(New WaybillRangeRecord With {.Product = "DOM", .FromWaybill = 5000, .CurrentWaybill = 5000, .ToWaybill = 5100, .LastUsed = Date.Now, .Ts = Date.Now})
+        Dim Shipper As New AddressBookRecord With {.Company_Name = "Shipper Co", .Address_Line_1 = "1 King St", .City = "Amman", .Country_Code = "JO",
+                                                   .Tel_No = "065000000", .Shpr_Acct_No = "1001", .Default_Shpr = True, .Is_Shipper = True}
+        Dim Response = AddressBookService.SaveAddressBookRecord(Shipper, New List(Of DepartmentContactRecord) From {
+            New DepartmentContactRecord With {.Dept_ContactName = "Sam", .Dept_ContactPhone = "065000001", .Dept_Default = True}})
+        Assert.False(Response.HasErrors, String.Join(",", Response.ErrorCodes.Select(Function(E) E.Code)))
+    End Sub
+
+    Private Shared Function Codes(Response As CTSLib.FunctionResponse) As String
+        Return String.Join(",", Response.ErrorCodes.Select(Function(E) E.Code))
+    End Function
+
+    <Fact>
+    Public Sub Waybill_IsSavedEditedDuplicatedAndDeleted()
+        AddShipperAccountAndStock()
+        Dim Waybill = WaybillService.NewWaybillRecord()
+        Assert.Equal("Shipper Co", Waybill.Shpr_Company)
+        With Waybill
+            .Product_Group = "DOM"
+            .Product = "ONP"
+            .Rcpt_Name = "Receiver Co"
+            .Rcpt_Addr1 = "2 Main St"
+            .Rcpt_City = "Irbid"
+            .Rcpt_Country = "JO"
+            .Rcpt_Phone1 = "027000000"
+        End With
+
+        Dim Response = WaybillService.SaveWaybillRecord(Waybill)
+        Assert.False(Response.HasErrors, Codes(Response))
+        ' The range's next number and its remainder by 7 as a check digit.
+        Dim Number As Long = CLng(Waybill.Waybill_No.Substring(0, Waybill.Waybill_No.Length - 1))
+        Assert.InRange(Number, 5000L, 5100L)
+        Assert.Equal(Waybill.Waybill_No, Number.ToString & (Number Mod 7).ToString)
+        Assert.Contains(WaybillService.GetAllPendingWaybillRecords(), Function(W) W.ID = Waybill.ID)
+
+        Waybill.Rcpt_Ref = "PO-7"
+        Assert.False(WaybillService.SaveWaybillRecord(Waybill).HasErrors)
+        Assert.Equal("PO-7", WaybillService.GetByIDWaybillRecord(Waybill.ID).Rcpt_Ref)
+
+        Assert.False(WaybillService.DuplicateWaybillRecord(Waybill.ID).HasErrors)
+        Dim Copy = WaybillService.GetByWaybillNumberWaybillRecord((Number + 1).ToString & ((Number + 1) Mod 7).ToString)
+        Assert.Equal("Receiver Co", Copy.Rcpt_Name)
+
+        WaybillService.DeleteWaybillRecords(New List(Of WaybillRecord) From {Waybill, Copy})
+        Assert.Null(WaybillService.GetByIDWaybillRecord(Waybill.ID))
+        Assert.Null(WaybillService.GetByIDWaybillRecord(Copy.ID))
+    End Sub
+
+    <Fact>
+    Public Sub Waybill_WithoutReceiverName_IsRefused_OrKeptAsNew()
+        AddShipperAccountAndStock()
+        Dim Waybill = WaybillService.NewWaybillRecord()
+        With Waybill
+            .Product_Group = "DOM"
+            .Product = "ONP"
+            .Rcpt_Addr1 = "2 Main St"
+            .Rcpt_City = "Irbid"
+            .Rcpt_Country = "JO"
+        End With
+
+        Dim Response = WaybillService.SaveWaybillRecord(Waybill)
+        Assert.Contains(Response.ErrorCodes, Function(E) E.Code = "ValueCannotBeEmpty" AndAlso E.Arguments(0) = "Consignee Name")
+        Assert.Equal(0, Waybill.ID)
+
+        Assert.False(WaybillService.SaveWaybillRecord(Waybill, AllowErrorState:=True).HasErrors)
+        Assert.Equal(CInt(CTSLib.Enums.WaybillStatus.New), CInt(WaybillService.GetByIDWaybillRecord(Waybill.ID).Shpt_Status))
+        WaybillService.DeleteWaybillRecord(Waybill)
+    End Sub
+
+    <Fact>
+    Public Sub AddressBook_CompanyWithDepartmentsAndCategory_IsListedFlat_ThenDeletedContactByContact()
+        Dim Category As New AddressBookCategoryRecord With {.Name = "Customers"}
+        AddressBookService.SaveAddressBookCategoryRecord(Category)
+        Dim Company As New AddressBookRecord With {.Company_Name = "Petra Traders", .Address_Line_1 = "5 Hill Rd", .City = "Irbid", .Country_Code = "Jordan",
+                                                   .Tel_No = "027111111", .Is_Consignee = True}
+        Dim Response = AddressBookService.SaveAddressBookRecord(Company, New List(Of DepartmentContactRecord) From {
+            New DepartmentContactRecord With {.Dept_Name = "Sales", .Dept_ContactName = "Rana", .Dept_ContactPhone = "027111112", .Dept_Default = True},
+            New DepartmentContactRecord With {.Dept_Name = "Accounts", .Dept_ContactName = "Omar", .Dept_ContactPhone = "027111113"}},
+            New List(Of AddressBookCategoryRecord) From {Category})
+        Assert.False(Response.HasErrors, Codes(Response))
+        Assert.Equal("JO", Company.Country_Code)
+
+        Dim Rows = AddressBookService.GetAllAddressBookSelectorRecords().FindAll(Function(R) R.ID = Company.ID)
+        Assert.Equal({"Omar", "Rana"}, Rows.Select(Function(R) R.ContactName).OrderBy(Function(N) N))
+        Assert.Equal({"Accounts", "Sales"}, ShipperDepartmentService.GetAll(Company.ID).Select(Function(D) D.Dept_Name).OrderBy(Function(N) N))
+        Dim Categories As List(Of AddressBookCategoryRecord) = Nothing
+        AddressBookService.GetByIDAddressBookRecord(Company.ID, Nothing, Categories)
+        Assert.Equal("Customers", Categories.Single.Name)
+
+        ' The default contact goes only with the company's last one.
+        Dim DefaultRow = Rows.Single(Function(R) R.DefaultDept)
+        Assert.True(AddressBookService.DeleteAddressBookRecords(New List(Of AddressBookFlatRecord) From {DefaultRow}).HasErrors)
+        Assert.False(AddressBookService.DeleteAddressBookRecords(Rows.FindAll(Function(R) Not R.DefaultDept)).HasErrors)
+        Assert.False(AddressBookService.DeleteAddressBookRecords(New List(Of AddressBookFlatRecord) From {DefaultRow}).HasErrors)
+        Assert.DoesNotContain(AddressBookService.GetAllAddressBookSelectorRecords(), Function(R) R.ID = Company.ID)
+
+        AddressBookService.DeleteAddressBookCategoryRecord(Category)
+        Assert.DoesNotContain(AddressBookService.GetAllAddressBookCategoryRecords(), Function(C) C.ID = Category.ID)
+    End Sub
+
+    <Fact>
+    Public Sub Quotation_IsSavedUnderItsAccountReference_AndReadBackWithCountryNames()
+        AddShipperAccountAndStock()
+        Dim Quotation As New FullQuotationRecord(
+            New QuoteHeaderRecord With {.AccountNumber = "1001", .EntryDateTime = Date.Now, .OriginCountry = "JO", .OriginCity = "Amman",
+                                        .DestinationCountry = "AE", .DestinationCity = "Dubai", .ProductGroup = "EXP", .Services = "", .Comments = "Sample",
+                                        .OriginPostCode = "", .OriginState = "", .DestinationPostCode = "", .DestinationState = "", .CODCurrency = "", .InsuranceCurrency = ""},
+            New List(Of QuoteDetailRecord) From {New QuoteDetailRecord With {.ProductType = "PDX", .Pieces = 2, .WeightUnit = "KG", .GrossWeightValue = 3,
+                                                                                .ChargeableWeightValue = 3, .RateValue = 25.5D, .RateCurrencyCode = "USD", .Dimensions = ""}})
+        QuotesService.Save(Quotation)
+
+        Dim Reference As String = Quotation.QuoteHeader.Reference
+        Assert.StartsWith("AMM/1001/", Reference)
+        Assert.Contains(QuotesService.GetAll(New Elsazo.ClientApps.Lib.Framework.SearchOptions("AccountNumber", "1001")), Function(H) H.Reference = Reference)
+        Dim Saved = QuotesService.GetOne(Reference)
+        Assert.Equal("United Arab Emirates", Saved.QuoteHeader.DestinationCountry)
+        Assert.Equal(25.5D, Saved.QuoteDetails.Single.RateValue)
+        Assert.Equal(Reference, QuotesService.GetOne(Saved.QuoteHeader.ID).QuoteHeader.Reference)
+    End Sub
+
+    <Fact>
+    Public Sub CommoditiesAndShipperReferences_AreSavedAndDeleted()
+        Dim Commodity As New CommodityListRecord With {.Commodity_Name = "Spare parts"}
+        LookupListsService.SaveCommodityRecord(Commodity)
+        Assert.True(LookupListsService.CommodityExists(New CommodityListRecord With {.Commodity_Name = "Spare parts"}))
+        LookupListsService.DeleteCommodityRecord(LookupListsService.GetByCommodityCommodityRecord("Spare parts"))
+        Assert.DoesNotContain(LookupListsService.GetAllCommodityListRecords(), Function(C) C.Commodity_Name = "Spare parts")
+
+        Dim Reference As New ShipperReferenceRecord With {.Text = "REF-9"}
+        LookupListsService.SaveShipperReferenceRecord(Reference)
+        Assert.True(LookupListsService.ShipperReferenceExists(New ShipperReferenceRecord With {.Text = "REF-9"}))
+        LookupListsService.DeleteShipperReferenceRecord(LookupListsService.GetAllShipperReferences().Single(Function(R) R.Text = "REF-9"))
+        Assert.DoesNotContain(LookupListsService.GetAllShipperReferences(), Function(R) R.Text = "REF-9")
+    End Sub
+
+    ''' <summary>
+    ''' As frmExportTemplateSetup saves a template and frmExportDataCallDialog runs it.
+    ''' </summary>
+    Private Function ExportWithTemplate(ExportType As Integer, ExportOption As CTSLib.Enums.ExportOption, FileName As String, IDs As List(Of Integer),
+                                        ParamArray Columns As Tuple(Of Integer, String)()) As String
+        Dim Template As New FullExportTemplateRecord With {
+            .Template = New ExportTemplateRecord With {.Name = FileName, .CreatedOn = Date.Now, .ExportTypeID = ExportType, .ExportOption = ExportOption,
+                                                       .FileFullPath = IO.Path.Combine(_Databases.Folder, FileName)},
+            .Details = Columns.Select(Function(C, I) New ExportTemplateDetailRecord With {.ExportFieldDefinitionID = C.Item1, .FieldOrder = I}).ToList}
+        ExportService.SaveFullExportTemplate(Template)
+        ExportService.ExportData(IDs, ExportService.GetFullExportTemplate(Template.Template.ID), Columns.ToList)
+        Return Template.Template.FileFullPath
+    End Function
+
+    <Fact>
+    Public Sub Export_WritesTheTemplatesColumns_ToXlsxAndCsv()
+        AddShipperAccountAndStock()
+        Dim Waybill = WaybillService.NewWaybillRecord()
+        With Waybill
+            .Product_Group = "DOM" : .Product = "ONP" : .Rcpt_Name = "Export Receiver" : .Rcpt_Addr1 = "9 Sq" : .Rcpt_City = "Amman" : .Rcpt_Country = "JO"
+        End With
+        Assert.False(WaybillService.SaveWaybillRecord(Waybill).HasErrors)
+
+        Dim Xlsx = ExportWithTemplate(1, CTSLib.Enums.ExportOption.Excel, "waybills.xlsx", New List(Of Integer) From {Waybill.ID},
+                                      Tuple.Create(5, "City"), Tuple.Create(2, "Receiver"))
+        Using Package As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(Xlsx))
+            Dim Sheet = Package.Workbook.Worksheets(1)
+            Assert.Equal({"City", "Receiver", "Amman", "Export Receiver"}, {Sheet.Cells(1, 1).Text, Sheet.Cells(1, 2).Text, Sheet.Cells(2, 1).Text, Sheet.Cells(2, 2).Text})
+            Assert.Equal(2, Sheet.Dimension.End.Column)
+        End Using
+
+        Dim Shipper = AddressBookService.GetByAccountNumberAddressBookRecord("1001")
+        Dim Csv = ExportWithTemplate(2, CTSLib.Enums.ExportOption.CSV, "addresses.csv", New List(Of Integer) From {Shipper.ID},
+                                     Tuple.Create(38, "Company"), Tuple.Create(49, "Contact"))
+        Assert.Equal({"Company,Contact", "Shipper Co,Sam"}, IO.File.ReadAllLines(Csv))
+        WaybillService.DeleteWaybillRecord(Waybill)
+    End Sub
+
+    ''' <summary>
+    ''' As frmOfflineStockRangeImport takes a request token pasted by the user.
+    ''' </summary>
+    <Fact>
+    Public Sub OfflineStockToken_AddsAnExportRange_ThatNumbersTheNextWaybill()
+        AddShipperAccountAndStock()
+        Dim Token As String = Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(
+            "<Request><Key>T-77</Key><ProductGroup>EXP</ProductGroup><FromWaybill>7000</FromWaybill><ToWaybill>7050</ToWaybill><ValidTo>" &
+            Date.Today.AddDays(3).ToString("yyyy-MM-dd") & "</ValidTo></Request>"))
+        Dim Before = WaybillRangeService.GetByProductAvailableWaybillCount("EXP")
+
+        Dim Request As OfflineRefreshStockRequestRecord = Nothing
+        Dim Range As WaybillRangeRecord = Nothing
+        Assert.False(OfflineRefreshStockRequestsService.IsValidOfflineRefreshStockRequest(Token, Request, Range).HasErrors)
+        Assert.False(OfflineRefreshStockRequestsService.Exists(Request.Token))
+        OfflineRefreshStockRequestsService.Add(Request)
+        WaybillRangeService.SaveWaybillRange(Range)
+        Assert.True(OfflineRefreshStockRequestsService.Exists("T-77"))
+        Assert.Equal(Before + 50, WaybillRangeService.GetByProductAvailableWaybillCount("EXP"))
+
+        Dim Waybill = WaybillService.NewWaybillRecord()
+        With Waybill
+            .Product_Group = "EXP" : .Product = "PDX" : .Rcpt_Name = "Gulf Co" : .Rcpt_Addr1 = "1 Creek Rd" : .Rcpt_City = "Dubai" : .Rcpt_Country = "AE"
+        End With
+        WaybillService.SaveWaybillRecord(Waybill, AllowErrorState:=True)
+        Assert.Equal("70000", Waybill.Waybill_No)
+        Assert.Equal(Before + 49, WaybillRangeService.GetByProductAvailableWaybillCount("EXP"))
+        WaybillService.DeleteWaybillRecord(Waybill)
+    End Sub
+
+    <Fact>
+    Public Sub OfflineStockToken_ThatHasExpired_IsRefused()
+        Dim Token As String = Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(
+            "<Request><Key>T-78</Key><ProductGroup>DOM</ProductGroup><FromWaybill>1</FromWaybill><ToWaybill>2</ToWaybill><ValidTo>" &
+            Date.Today.ToString("yyyy-MM-dd") & "</ValidTo></Request>"))
+        Dim Request As OfflineRefreshStockRequestRecord = Nothing
+        Dim Range As WaybillRangeRecord = Nothing
+
+        Assert.Equal("RequestExpired", OfflineRefreshStockRequestsService.IsValidOfflineRefreshStockRequest(Token, Request, Range).ErrorCodes.Single.Code)
+        Assert.Null(Range)
+    End Sub
+
+    ''' <summary>
+    ''' Report names split on "_": one part is for everyone, two parts for that station, three
+    ''' parts for that account.
+    ''' </summary>
+    <Fact>
+    Public Sub ReportsList_TakesStationAndAccountForms_OnlyForTheirOwnStationAndAccount()
+        Dim Settings = SettingsService.GetSettings
+        Dim Station As String = Settings.Station_ID
+        Dim Account As String = Settings.Customer_AcctNo
+        Dim Listed = Function() String.Join(" ", ReportsService.GetReportsList(ReportsService.ReportCategory.WaybillForm).Select(Function(R) R.ID).OrderBy(Function(N) N, StringComparer.Ordinal))
+        Try
+            Settings.Station_ID = "DAM"
+            Settings.Customer_AcctNo = ""
+            SettingsService.SaveSettings(Settings)
+            Assert.Equal("AWBLaser AWBLaserA5 AWBLaser_DAM AWBLaserletter", Listed())
+
+            Settings.Customer_AcctNo = "24000"
+            SettingsService.SaveSettings(Settings)
+            Assert.Equal("AWBLaser AWBLaserA5 AWBLaser_DAM AWBLaser_DXB_24000 AWBLaserletter", Listed())
+            Assert.Empty(ReportsService.GetReportsList(ReportsService.ReportCategory.Quotations))
+        Finally
+            Settings.Station_ID = Station
+            Settings.Customer_AcctNo = Account
+            SettingsService.SaveSettings(Settings)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Login_TakesTheSavedPassword_AndRefusesAnother()
         UserService.SaveUserRecord(New UserRecord With {.User_Name = "Clerk", .User_Login = "clerk", .Password = "s3cret", .Active = True, .Group_ID = 1})
