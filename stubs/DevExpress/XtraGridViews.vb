@@ -1598,20 +1598,16 @@ Namespace DevExpress.XtraGrid.Views.Layout
 
     ''' <summary>The place of one column on the card; Visibility Never hides it.</summary>
     Public Class LayoutViewField
-        Private _Visibility As XtraLayout.Utils.LayoutVisibility = XtraLayout.Utils.LayoutVisibility.Always
+        Inherits XtraLayout.BaseLayoutItem
+
         Friend Column As XtraGrid.Columns.LayoutViewColumn
 
-        Public Property Name As String = String.Empty
-        Public Property Text As String = String.Empty
-        Public Property Location As Point
-        Public Property Size As Size
-
-        Public Property Visibility As XtraLayout.Utils.LayoutVisibility
+        Public Overrides Property Visibility As XtraLayout.Utils.LayoutVisibility
             Get
-                Return _Visibility
+                Return MyBase.Visibility
             End Get
             Set(value As XtraLayout.Utils.LayoutVisibility)
-                _Visibility = value
+                MyBase.Visibility = value
                 If Column IsNot Nothing AndAlso Column.View IsNot Nothing Then Column.View.ArrangeColumns()
             End Set
         End Property

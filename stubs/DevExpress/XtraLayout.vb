@@ -9,7 +9,7 @@ Namespace DevExpress.XtraLayout
         Public Property Text As String = String.Empty
         Public Property Location As Point
         Public Property Size As Size
-        Public Property Visibility As Utils.LayoutVisibility = Utils.LayoutVisibility.Always
+        Public Overridable Property Visibility As Utils.LayoutVisibility = Utils.LayoutVisibility.Always
     End Class
 
     Public Class SimpleLabelItem
