@@ -3,6 +3,9 @@ Namespace DevExpress.XtraEditors
 
     Public Class XtraForm
         Inherits Form
+
+        '''<summary>The text options the designers set for the form; plain WinForms draws its own text.</summary>
+        Public ReadOnly Property Appearance As New Utils.AppearanceObject()
     End Class
 
     Public Class SimpleButton

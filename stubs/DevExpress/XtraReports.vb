@@ -119,6 +119,17 @@ Namespace DevExpress.XtraReports.UI
             Output().ShowPreviewDialog()
         End Sub
 
+        '''<summary>Asks for the printer and prints there; nothing is printed when the dialog is cancelled.</summary>
+        Public Sub PrintDialog()
+            Using dialog As New System.Windows.Forms.PrintDialog With {.UseEXDialog = True}
+                If Not String.IsNullOrEmpty(PrinterName) Then dialog.PrinterSettings.PrinterName = PrinterName
+                If dialog.ShowDialog() = DialogResult.OK Then
+                    PrinterName = dialog.PrinterSettings.PrinterName
+                    Print()
+                End If
+            End Using
+        End Sub
+
         Public Sub ExportToPdf(path As String)
             Output().ExportToPdf(path)
         End Sub

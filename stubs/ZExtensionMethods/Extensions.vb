@@ -124,6 +124,50 @@ Namespace Z.ExtensionMethods
             Return Value.GetType.GetProperty(PropertyName).GetValue(Value, Nothing)
         End Function
 
+        ''' <summary>
+        ''' True when the text equals one of the values; IgnoreCase compares without regard to case.
+        ''' </summary>
+        <Extension>
+        Public Function EqualsAny(Value As String, IgnoreCase As Boolean, ParamArray Values As String()) As Boolean
+            Return Values.Any(Function(Other) String.Equals(Value, Other, If(IgnoreCase, StringComparison.OrdinalIgnoreCase, StringComparison.Ordinal)))
+        End Function
+
+        ''' <summary>
+        ''' Removes every item the predicate selects.
+        ''' </summary>
+        <Extension>
+        Public Sub RemoveWhere(Of T)(Items As ICollection(Of T), Predicate As Func(Of T, Boolean))
+            For Each Item As T In Items.Where(Predicate).ToList()
+                Items.Remove(Item)
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' The full path of the file's folder.
+        ''' </summary>
+        <Extension>
+        Public Function GetDirectoryFullName(File As FileInfo) As String
+            Return File.Directory.FullName
+        End Function
+
+        <Extension>
+        Public Function GetFileNameWithoutExtension(File As FileInfo) As String
+            Return Path.GetFileNameWithoutExtension(File.FullName)
+        End Function
+
+        ''' <summary>
+        ''' A copy of a Serializable object and of everything it holds, through binary serialization.
+        ''' </summary>
+        <Extension>
+        Public Function DeepClone(Of T)(Value As T) As T
+            Dim Formatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+            Using Stream As New MemoryStream()
+                Formatter.Serialize(Stream, Value)
+                Stream.Position = 0
+                Return CType(Formatter.Deserialize(Stream), T)
+            End Using
+        End Function
+
     End Module
 
 End Namespace
