@@ -15,6 +15,8 @@ Namespace BusinessEntities
         Public Property Image As Image
         Public Property SrcFldName As String
         Public Property UserSuppliedValue As Object
+        ''' <summary>The colour the columns grid gives the field's text: green when required and unmapped, red on an error.</summary>
+        Public Property BackGroundColor As Color
 
     End Class
 

@@ -145,6 +145,12 @@ Namespace DataEntities
 			End Set
 		End Property
 
+		''' <summary>
+		''' The import field (its ID and category) this detail maps, as the import wizard matches saved
+		''' mappings to field definitions.
+		''' </summary>
+		Public Property FieldID As Integer
+		Public Property FieldCategoryID As Integer
 
 	End Class
 
