@@ -30,7 +30,7 @@ Partial Public Class BaseImportForm
     Friend WithEvents RepositoryItemComboBox1 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
     Friend WithEvents repCountryList As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
     Friend WithEvents CountryRecordBindingSource As System.Windows.Forms.BindingSource
-    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.ClickToShip.Application.ValidationProvider
+    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider
     Friend WithEvents repCurrencyList As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
     Friend WithEvents CurrencyRecordBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents repWeightUnit As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit

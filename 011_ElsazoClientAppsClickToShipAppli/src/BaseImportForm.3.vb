@@ -130,7 +130,7 @@ Partial Public Class BaseImportForm
                                     gcServerProperties.Visible = True
                                     txtServerName.Enabled = True
 
-                                    If _ImportPlugin.PluginType = ImportPluginTypeEnum.Server AndAlso Not String.IsNullOrEmpty(_FullTemplateRecord.Template.FileName) Then
+                                    If _ImportPlugin.PluginType = ImportPluginTypeEnum.SQL AndAlso Not String.IsNullOrEmpty(_FullTemplateRecord.Template.FileName) Then
                                         txtServerName.Text = _FullTemplateRecord.Template.FileName
                                     End If
                                 End If
@@ -147,7 +147,7 @@ Partial Public Class BaseImportForm
 
                                     gcDataSourceProperties.Visible = True
 
-                                    If _ImportPlugin.PluginType = ImportPluginTypeEnum.DSN AndAlso Not String.IsNullOrEmpty(_FullTemplateRecord.Template.FileName) Then
+                                    If _ImportPlugin.PluginType = ImportPluginTypeEnum.ODBC AndAlso Not String.IsNullOrEmpty(_FullTemplateRecord.Template.FileName) Then
                                         cmbDataSources.SelectedItem = _FullTemplateRecord.Template.FileName
                                     End If
                                 End If
@@ -183,9 +183,9 @@ Partial Public Class BaseImportForm
                         Select Case _ImportPlugin.PluginType
                             Case ImportPluginTypeEnum.File
                                 _FullTemplateRecord.Template.FileName = txtFilePath.Text.Trim
-                            Case ImportPluginTypeEnum.Server
+                            Case ImportPluginTypeEnum.SQL
                                 _FullTemplateRecord.Template.FileName = txtServerName.Text.Trim
-                            Case ImportPluginTypeEnum.DSN
+                            Case ImportPluginTypeEnum.ODBC
                                 _FullTemplateRecord.Template.FileName = CStr(cmbDataSources.SelectedItem)
                         End Select
 
@@ -341,7 +341,7 @@ Partial Public Class BaseImportForm
                                             For Index As Integer = 0 To vSummary.Count - 1
                                                 If Not String.IsNullOrEmpty(vSummary(Index).ErrorDescription) Then
                                                     If (vSummary(Index).ErrorDescription.ToUpper.Contains("INVALID CITY NAME")) OrElse (vSummary(Index).ErrorDescription.ToUpper.Contains("INVALIDCITYNAME")) Then
-                                                        vSummary(Index).Result = OperationResultEnum.Success
+                                                        vSummary(Index).Result = Enums.OperationResultEnum.Success
                                                         vSummary(Index).ErrorDescription = String.Empty
                                                         vSummary(Index).ResultDescription = "Success"
                                                     End If
@@ -425,7 +425,7 @@ Partial Public Class BaseImportForm
                                     gcServerProperties.Visible = True
                                     txtServerName.Enabled = True
 
-                                    If _ImportPlugin.PluginType = ImportPluginTypeEnum.Server AndAlso Not String.IsNullOrEmpty(_FullTemplateRecord.Template.FileName) Then
+                                    If _ImportPlugin.PluginType = ImportPluginTypeEnum.SQL AndAlso Not String.IsNullOrEmpty(_FullTemplateRecord.Template.FileName) Then
                                         txtServerName.Text = _FullTemplateRecord.Template.FileName
                                     End If
                                 End If
@@ -439,7 +439,7 @@ Partial Public Class BaseImportForm
 
                                     gcDataSourceProperties.Visible = True
 
-                                    If _ImportPlugin.PluginType = ImportPluginTypeEnum.DSN AndAlso Not String.IsNullOrEmpty(_FullTemplateRecord.Template.FileName) Then
+                                    If _ImportPlugin.PluginType = ImportPluginTypeEnum.ODBC AndAlso Not String.IsNullOrEmpty(_FullTemplateRecord.Template.FileName) Then
                                         cmbDataSources.SelectedItem = _FullTemplateRecord.Template.FileName
                                     End If
                                 End If

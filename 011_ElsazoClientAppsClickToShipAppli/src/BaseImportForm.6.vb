@@ -325,11 +325,11 @@ Partial Public Class BaseImportForm
             ' FileName holds the file path, the server name or the DSN, depending on plugin type.
             ' Other plugin types leave it unchanged.
             Select Case _ImportPlugin.PluginType
-                Case Enums.ImportPluginTypeEnum.Text_File
+                Case Enums.ImportPluginTypeEnum.File
                     template.FileName = txtFilePath.Text.Trim()
-                Case Enums.ImportPluginTypeEnum.Database
+                Case Enums.ImportPluginTypeEnum.SQL
                     template.FileName = txtServerName.Text.Trim()
-                Case Enums.ImportPluginTypeEnum.DSN
+                Case Enums.ImportPluginTypeEnum.ODBC
                     template.FileName = CType(cmbDataSources.SelectedItem, String)
             End Select
 
@@ -485,7 +485,7 @@ Partial Public Class BaseImportForm
     Private Sub cmbDataSources_SelectedIndexChanging(sender As Object, e As CancelEventArgs) Handles cmbDataSources.SelectedIndexChanging
         ' Template.FileName holds the DSN for DSN plugins. Changing the DSN clears conditions and
         ' mappings but keeps the rest of the template.
-        If cmbDataSources.SelectedIndex <> -1 AndAlso _ImportPlugin.PluginType = Enums.ImportPluginTypeEnum.DSN AndAlso Not String.IsNullOrEmpty(_FullTemplateRecord.Template.FileName) AndAlso _FullTemplateRecord.Template.FileName <> cmbDataSources.SelectedItem Then
+        If cmbDataSources.SelectedIndex <> -1 AndAlso _ImportPlugin.PluginType = Enums.ImportPluginTypeEnum.ODBC AndAlso Not String.IsNullOrEmpty(_FullTemplateRecord.Template.FileName) AndAlso _FullTemplateRecord.Template.FileName <> cmbDataSources.SelectedItem Then
             If MessageBox.Show(Me, ResourcesHelper.ODBCDataSourceChangeMessage, ResourcesHelper.ClickToShipMessage, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                 _FullTemplateRecord.Conditions = New List(Of TemplateConditionRecord)()
                 _FullTemplateRecord.Details = New List(Of TemplateDetailRecord)()

@@ -102,7 +102,7 @@ Partial Class BaseImportForm
         Me.RadioButton1 = New System.Windows.Forms.RadioButton()
         Me.RadioButton2 = New System.Windows.Forms.RadioButton()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         CType(Me.wzImport, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.wzImport.SuspendLayout()
         Me.wpWelcome.SuspendLayout()

@@ -182,9 +182,9 @@ Friend Class Helpers
             WaybillView.Image = My.Resources.Red_Delete_16_n_p
         Else
             Select Case WaybillView.Shpt_Status
-                Case Enums.ShipmentStatus.Not_Valid
+                Case [Lib].Enums.WaybillStatus.New
                     WaybillView.Image = My.Resources.Red_Delete_16_n_p
-                Case Enums.ShipmentStatus.Confirmed
+                Case [Lib].Enums.WaybillStatus.ValidButPending
                     WaybillView.Image = My.Resources.Green_Checkmark_16_n_p
             End Select
         End If
@@ -234,9 +234,9 @@ Friend Class Helpers
     Public Shared Function ConvertToBulkUpdateFieldReordView(BulkUpdateFieldRecord As BulkUpdateFieldRecord) As PresentationEntities.BulkUpdateFieldRecordView
         Dim BulkUpdateFieldRecordView = CType(ObjectHelper.Clone(BulkUpdateFieldRecord, GetType(PresentationEntities.BulkUpdateFieldRecordView)), PresentationEntities.BulkUpdateFieldRecordView)
         Select Case BulkUpdateFieldRecordView.DataType
-            Case ShipmentFieldDataType.String
+            Case [Lib].Enums.BulkUpdateFieldDataTypeEnum.Text
                 BulkUpdateFieldRecordView.Value = String.Empty
-            Case ShipmentFieldDataType.Bool
+            Case [Lib].Enums.BulkUpdateFieldDataTypeEnum.Bit
                 BulkUpdateFieldRecordView.Value = False
         End Select
 

@@ -165,7 +165,7 @@ Partial Class RegistrationForm
         Me.chkUseSecureConnection = New System.Windows.Forms.CheckBox()
         Me.btnTestConnection = New DevExpress.XtraEditors.SimpleButton()
         Me.UserRecordBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureBox8, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureBox9, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -1567,7 +1567,7 @@ Partial Class RegistrationForm
     Friend WithEvents DepartmentContactRecordBindingSource As BindingSource
     Friend WithEvents PickupRecordBindingSource As BindingSource
     Friend WithEvents UserRecordBindingSource As BindingSource
-    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.ClickToShip.Application.ValidationProvider
+    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider
     Public WithEvents lblRegistrationNote As System.Windows.Forms.Label
     Friend WithEvents cmbshpiCountry As System.Windows.Forms.ComboBox
     Friend WithEvents txtUniShprAddress1 As System.Windows.Forms.TextBox

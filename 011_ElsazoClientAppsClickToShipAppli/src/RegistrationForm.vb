@@ -57,8 +57,8 @@ Friend Class RegistrationForm
         cmbWaybillPrinter.DataSource = ReportsService.GetPrinterList()
         cmbManifestPrinter.DataSource = ReportsService.GetPrinterList()
 
-        cmbExpWBForms.DataSource = ReportsService.GetReportsList(ReportsService.ReportCategory.ExpWaybill)
-        cmbManifestForm.DataSource = ReportsService.GetReportsList(ReportsService.ReportCategory.Manifest)
+        cmbExpWBForms.DataSource = ReportsService.GetReportsList(ReportsService.ReportCategory.WaybillForm)
+        cmbManifestForm.DataSource = ReportsService.GetReportsList(ReportsService.ReportCategory.EODManifest)
 
         CurrencyRecordBindingSource.DataSource = LookupListsService.GetAllCurrencyRecords("ID")
         ' The Admin user record is passed along with the registration when it is submitted.
@@ -147,9 +147,9 @@ Friend Class RegistrationForm
     Private Sub LoadDefaultAddressbook()
         ' The passed list receives the shipper's contacts. The contact binding source then shows
         ' its first entry as Current.
-        _DefaultAddressBookRecord = AddressBookService.GetDefaultShipper(_DefaultContacts)
+        _DefaultAddressBookRecord = AddressBookService.GetDefaultShipper(_DefaultContacts, Nothing)
         If _DefaultAddressBookRecord Is Nothing Then
-            _DefaultAddressBookRecord = AddressBookService.NewAddressBookRecord(_DefaultContacts)
+            _DefaultAddressBookRecord = AddressBookService.NewAddressBookRecord(_DefaultContacts, Nothing)
             ' The country combo matches this against CountryRecord.ID, so it preselects only when
             ' an ID equals the two-letter region code, such as "DE".
             _DefaultAddressBookRecord.Country_Code = RegionInfo.CurrentRegion.TwoLetterISORegionName

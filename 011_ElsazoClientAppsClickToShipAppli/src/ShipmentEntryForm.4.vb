@@ -284,7 +284,7 @@ Partial Friend Class ShipmentEntryForm
                 lstAccNoEntity.Add(AccNoEntity)
                 'Call get dimansional weigt factor based on a given account.
                 Using form As New frmGetCustomerAccountWeightFactorCallDialog(Me, lstAccNoEntity)
-                    If form.Execute(blnCallForAccountsNotHavingDWFactor:=True, blnShowProductWeightFactorAssignmentDialog:=True) Then
+                    If form.Execute(True, True) Then
                         ' Only one account is sent, so only the first result is read.
                         WgtFactor = form.CustomerAccountsWeightFactors(0).WeightFactor
                     Else

@@ -272,7 +272,7 @@ Partial Class ShipmentEntryForm
         'If the waybill was edited (dirty is true (or) a new waybill is saved
         ' or :
         ' In Edit-Mode >> discard un-saved changed, and proceed with viewing the next Wb.
-        If Not (Me._IsDirty Or waybill.Shpt_Status = WaybillSaveStatus.Save) OrElse SaveWaybill(True, True) Then
+        If Not (Me._IsDirty Or waybill.Shpt_Status = [Lib].Enums.WaybillStatus.ValidButPending) OrElse SaveWaybill(True, True) Then
             'Requirement :
             ' User should be asked to save , if his last action - inside the Wb- was editing an existing Wb,
             ' (or) saving a new Wb ,
@@ -294,7 +294,7 @@ Partial Class ShipmentEntryForm
         'If the waybill was edited (dirty is true (or) a new waybill is saved 
         ' or :
         ' In Edit-Mode >> discard un-saved changed, and proceed with viewing the next Wb.
-        If Not (Me._IsDirty Or waybill.Shpt_Status = WaybillSaveStatus.Save) OrElse SaveWaybill(True, True) Then
+        If Not (Me._IsDirty Or waybill.Shpt_Status = [Lib].Enums.WaybillStatus.ValidButPending) OrElse SaveWaybill(True, True) Then
             'Requirement :
             ' User should be asked to save , if his last action - inside the Wb- was editing an existing Wb,
             ' (or) saving a new Wb ,

@@ -14,21 +14,21 @@ Partial Class ShipmentEntryForm
         End If
         ' Save-and-new needs both the save and the create permission. Every permission looked up
         ' in this method must exist in the list, because the result of Find is used directly.
-        btnSaveAndNew.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.WaybillSave, Int32)).Checked AndAlso
-            LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.WaybillCreate, Int32)).Checked
-        btnDelete.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.WaybillDelete, Int32)).Checked
-        bbiNew.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.WaybillCreate, Int32)).Checked
-        btnPrint.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.WaybillPrint, Int32)).Checked
-        btnPreview.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.WaybillProformaInvoice, Int32)).Checked
-        btnPickup.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.PickupAvailability, Int32)).Checked
-        btnCommercialInvoice.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.CommercialInvoiceAvailability, Int32)).Checked
-        btnRatesCalculator.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.RatesCalculator, Int32)).Checked
+        btnSaveAndNew.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_edit_an_existing_shipment, Int32)).Checked AndAlso
+            LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_add_new_shipment, Int32)).Checked
+        btnDelete.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_delete_an_existing_shipment, Int32)).Checked
+        bbiNew.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_add_new_shipment, Int32)).Checked
+        btnPrint.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_print_shipments, Int32)).Checked
+        btnPreview.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_preview_shipments, Int32)).Checked
+        btnPickup.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_submit_pickup, Int32)).Checked
+        btnCommercialInvoice.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_add_and_edit_commercial_invoices, Int32)).Checked
+        btnRatesCalculator.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_use_the_Rate_Calculator_feature, Int32)).Checked
         ' Both reference links depend on the same commodity-viewing permission.
-        llReference.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.CommodityItemViewing, Int32)).Checked
-        llReference2.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.CommodityItemViewing, Int32)).Checked
+        llReference.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_manage_the_commodities_and_shipper_references, Int32)).Checked
+        llReference2.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_manage_the_commodities_and_shipper_references, Int32)).Checked
         ' Saving to the address book needs both the view-tab and the add permission.
-        chk_SaveShipper.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.AddressBookViewTab, Int32)).Checked AndAlso LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.AddressBookAdd, Int32)).Checked
-        chk_SaveConsignee.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.AddressBookViewTab, Int32)).Checked AndAlso LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType(EnumPermission.AddressBookAdd, Int32)).Checked
+        chk_SaveShipper.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_add_new_Address_Book, Int32)).Checked AndAlso LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_add_new_Address_Book, Int32)).Checked
+        chk_SaveConsignee.Enabled = LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_add_new_Address_Book, Int32)).Checked AndAlso LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = CType([Lib].Enums.PermissionEnum.Able_to_add_new_Address_Book, Int32)).Checked
     End Sub
     Private Sub ApplyOfflineSettings()
         ' This only disables controls. Nothing here turns them back on, so ApplyPermissions must

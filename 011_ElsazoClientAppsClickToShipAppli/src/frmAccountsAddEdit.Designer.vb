@@ -44,7 +44,7 @@ Partial Class frmAccountsAddEdit
         Me.lblIOSS = New System.Windows.Forms.Label()
         Me.txtIOSS = New System.Windows.Forms.TextBox()
         Me.epValidation = New System.Windows.Forms.ErrorProvider(Me.components)
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         Me.lblEORI = New System.Windows.Forms.Label()
         Me.txtEORI = New System.Windows.Forms.TextBox()
         CType(Me.rcAccounts, System.ComponentModel.ISupportInitialize).BeginInit()

@@ -28,7 +28,7 @@ Partial Class frmAdditionalProperties_Istanbul
         Me.txtShipperTaxID = New System.Windows.Forms.TextBox()
         Me.lblShipperTaxID = New System.Windows.Forms.Label()
         Me.lblNote = New System.Windows.Forms.Label()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         Me.lblReceiverTaxID = New System.Windows.Forms.Label()
         Me.txtConsigneeTaxID = New System.Windows.Forms.TextBox()
         Me.tlpMain.SuspendLayout()

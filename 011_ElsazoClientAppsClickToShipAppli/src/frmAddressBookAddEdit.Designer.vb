@@ -69,7 +69,7 @@ Partial Class frmAddressBookAddEdit
         Me.txtPostCode = New System.Windows.Forms.TextBox()
         Me.cmbAccounts = New System.Windows.Forms.ComboBox()
         Me.lblAccountNumber = New System.Windows.Forms.Label()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         CType(Me.rcAddressBook, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ClientPanel,System.ComponentModel.ISupportInitialize).BeginInit
         Me.ClientPanel.SuspendLayout

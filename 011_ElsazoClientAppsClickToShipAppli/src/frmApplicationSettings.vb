@@ -27,7 +27,7 @@ Public Class frmApplicationSettings
     Private Sub BindReports()
 
         ' Get list of reports from those saved in the system database
-        cmbManifestForm.DataSource = Elsazo.ClientApps.ClickToShip.Lib.Services.ReportsService.GetReportsList(Elsazo.ClientApps.ClickToShip.Lib.Services.ReportsService.ReportCategory.Manifest)
+        cmbManifestForm.DataSource = Elsazo.ClientApps.ClickToShip.Lib.Services.ReportsService.GetReportsList(Elsazo.ClientApps.ClickToShip.Lib.Services.ReportsService.ReportCategory.EODManifest)
 
     End Sub
 

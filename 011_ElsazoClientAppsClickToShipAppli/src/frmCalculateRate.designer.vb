@@ -95,7 +95,7 @@ Partial Class frmCalculateRate
         Me.lblProductTypesNote = New System.Windows.Forms.Label()
         Me.clbProducts = New System.Windows.Forms.CheckedListBox()
         Me.chkbSelectAllProductTypes = New System.Windows.Forms.CheckBox()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         CType(Me.rcCalculateRate, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ClientPanel, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ClientPanel.SuspendLayout()

@@ -716,7 +716,7 @@ Public Class frmCalculateRate
         ' The permission is checked only when a user is logged in. Otherwise the shipment opens,
         ' and the sender login falls back to "Admin".
         If MainModule.LoggedInUser IsNot Nothing Then
-            If MainModule.LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = Convert.ToInt32(PermissionElements.CREATE_EDIT_SHIPMENTS)).Checked = False Then
+            If MainModule.LoggedInUser.Permissions.Find(Function(Record As UserGroupPermissionRecord) Record.Permission_ID = Convert.ToInt32([Lib].Enums.PermissionEnum.Able_to_add_new_shipment)).Checked = False Then
                 Exit Sub
             End If
         End If

@@ -4,8 +4,8 @@ Imports Elsazo.ClientApps.ClicktoShip.DBs.DataEntities
 
 Public Class frmCheckForUpgrades
 
-    Private _UpgradeTasks As List(Of UpgradeTaskRecord) = Nothing
-    Private _RequiredTasks As List(Of UpgradeTaskRecord) = Nothing
+    Private _UpgradeTasks As List(Of DBs.DataEntities.UpgradeTaskRecord) = Nothing
+    Private _RequiredTasks As List(Of DBs.DataEntities.UpgradeTaskRecord) = Nothing
 
     Private Sub frmCheckForUpgrades_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim _SystemSettingRecord As SystemSettingRecord = Services.SettingsService.GetSettings()
@@ -31,7 +31,7 @@ Public Class frmCheckForUpgrades
     End Sub
 
     Private Sub bbiCheck_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiCheck.ItemClick
-        Dim UpgradeTaskRecords As List(Of UpgradeTaskRecord) = CType(grdComponents.DataSource, List(Of UpgradeTaskRecord))
+        Dim UpgradeTaskRecords As List(Of DBs.DataEntities.UpgradeTaskRecord) = CType(grdComponents.DataSource, List(Of DBs.DataEntities.UpgradeTaskRecord))
 
         Using Dialog As frmCheckForUpgradesCallDialog = New frmCheckForUpgradesCallDialog(Me, UpgradeTaskRecords)
             If Dialog.Execute(True, False) Then

@@ -84,7 +84,7 @@ Public Class frmCitiesCorrection
         ' Runs grdCities_Validating; returns False while any row lacks a valid city.
         If Not Me.ValidateChildren Then Return
 
-        _Cities.ForEach(Sub(City) City.Type = CityCorrectionRecordView.CityCorrectionType.ValidCity)
+        _Cities.ForEach(Sub(City) City.Type = [Lib].Enums.CityCorrectionType.UserDefined)
 
         Using frmProgress As New Elsazo.ClientApps.ClickToShip.Application.frmSaveCorrectedCitiesProgress(Me, _Cities, _Waybills.Count, chkbAddToDirectory.Checked)
             If frmProgress.Execute(True) Then

@@ -61,7 +61,7 @@ Partial Class frmCommercialInvoice
         Me.lblInvoiceDate = New System.Windows.Forms.Label()
         Me.lblReason = New System.Windows.Forms.Label()
         Me.txtWaybillNo = New System.Windows.Forms.TextBox()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         Me.colReference = New DevExpress.XtraGrid.Columns.GridColumn()
         CType(Me.rcCommercialInvoice, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ClientPanel, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -495,7 +495,7 @@ Partial Class frmCommercialInvoice
     Friend WithEvents bbiPrint As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents bbiPreview As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents rpgPrinting As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.ClickToShip.Application.ValidationProvider
+    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider
     Friend WithEvents colHsCode As DevExpress.XtraGrid.Columns.GridColumn
     Public WithEvents txtVAT_EIN_TAX_ID As System.Windows.Forms.TextBox
     Private WithEvents lblVAT_EIN_TAX_ID As System.Windows.Forms.Label

@@ -43,7 +43,7 @@ Partial Class frmCommercialInvoiceItemAddEdit
         Me.lblUnitType = New System.Windows.Forms.Label()
         Me.lblCountry = New System.Windows.Forms.Label()
         Me.lblUnitValue = New System.Windows.Forms.Label()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         CType(Me.rcCommercialInvoiceItems, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ClientPanel, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ClientPanel.SuspendLayout()
@@ -296,7 +296,7 @@ Partial Class frmCommercialInvoiceItemAddEdit
     Friend WithEvents ClientPanel As DevExpress.XtraEditors.PanelControl
     Friend WithEvents bbiSave As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents bbiCancel As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.ClickToShip.Application.ValidationProvider
+    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider
     Friend WithEvents gcDetails As DevExpress.XtraEditors.GroupControl
     Public WithEvents lblHsCode As System.Windows.Forms.Label
     Public WithEvents txtHsCode As System.Windows.Forms.TextBox

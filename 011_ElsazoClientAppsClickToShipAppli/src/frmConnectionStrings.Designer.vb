@@ -40,7 +40,7 @@ Partial Class frmConnectionStrings
         Me.rdUseMachineDefProxy = New System.Windows.Forms.RadioButton()
         Me.txtProxyServer = New System.Windows.Forms.TextBox()
         Me.rdDefineProxySettings = New System.Windows.Forms.RadioButton()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         CType(Me.rcConnectionStrings, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ClientPanel, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ClientPanel.SuspendLayout()
@@ -266,7 +266,7 @@ Partial Class frmConnectionStrings
     Friend WithEvents rdDefineProxySettings As RadioButton
     Friend WithEvents rdUseMachineDefProxy As RadioButton
     Friend WithEvents txtProxyServer As TextBox
-    Friend WithEvents ValidationProvider1 As Application.ValidationProvider
+    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider
     Friend WithEvents tlpFields As TableLayoutPanel
     Friend WithEvents tlpConnection As TableLayoutPanel
     Friend WithEvents tlpProxy As TableLayoutPanel

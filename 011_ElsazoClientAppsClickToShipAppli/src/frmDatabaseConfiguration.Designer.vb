@@ -44,7 +44,7 @@ Partial Class frmDatabaseConfiguration
         Me.lblFolderPath = New System.Windows.Forms.Label()
         Me.txtFolderPath = New System.Windows.Forms.TextBox()
         Me.fbdDBFolder = New System.Windows.Forms.FolderBrowserDialog()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         Me.tlpDatabaseConfiguration.SuspendLayout()
         Me.tlpButtons.SuspendLayout()
         CType(Me.gcDBEngine, System.ComponentModel.ISupportInitialize).BeginInit()

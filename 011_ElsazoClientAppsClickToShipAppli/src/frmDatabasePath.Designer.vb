@@ -28,7 +28,7 @@ Partial Class frmDatabasePath
         Me.btnBrowse = New DevExpress.XtraEditors.SimpleButton()
         Me.txtDBLocation = New System.Windows.Forms.TextBox()
         Me.lblDBLocation = New System.Windows.Forms.Label()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         Me.fbdLocation = New System.Windows.Forms.FolderBrowserDialog()
         Me.tlpFields.SuspendLayout()
         Me.tlpButtons.SuspendLayout()

@@ -27,7 +27,7 @@ Partial Class frmDatabasesCreator
         Me.tlpInputFields = New System.Windows.Forms.TableLayoutPanel()
         Me.txtPath = New System.Windows.Forms.TextBox()
         Me.lblPath = New System.Windows.Forms.Label()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         Me.tlpFields.SuspendLayout()
         Me.tlpButtons.SuspendLayout()
         Me.tlpInputFields.SuspendLayout()

@@ -46,7 +46,7 @@ Partial Class frmExportTemplateSetup
         Me.tlpOrderColumns = New System.Windows.Forms.TableLayoutPanel()
         Me.btnOrderColumns = New DevExpress.XtraEditors.SimpleButton()
         Me.svdExportTemplate = New System.Windows.Forms.SaveFileDialog()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         Me.tlpMain.SuspendLayout()
         Me.tlpButtons.SuspendLayout()
         CType(Me.gcTemplateMainInformation, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -277,7 +277,7 @@ Partial Class frmExportTemplateSetup
     Friend WithEvents tlpButtons As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents btnOK As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents btnCancel As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.ClickToShip.Application.ValidationProvider
+    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider
     Friend WithEvents tlpDetails As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents tlpOrderColumns As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents btnOrderColumns As DevExpress.XtraEditors.SimpleButton

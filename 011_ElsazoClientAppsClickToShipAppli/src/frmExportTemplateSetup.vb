@@ -64,9 +64,9 @@ Public Class frmExportTemplateSetup
         ' Setting a radio button fires its CheckedChanged handler, which rewrites the extension of
         ' the path bound just above.
         Select Case _FullExportTemplate.Template.ExportOption
-            Case ExportOptionEnum.Excel
+            Case ExportOption.Excel
                 rbExportAsExcel.Checked = True
-            Case ExportOptionEnum.CSV
+            Case ExportOption.CSV
                 rbExportAsCSV.Checked = True
         End Select
     End Sub
@@ -200,9 +200,9 @@ Public Class frmExportTemplateSetup
                     _FullExportTemplate.Template.IncludeSerialRowNumber = chkIncludeSerialRowNumber.Checked
 
                     If rbExportAsExcel.Checked Then
-                        _FullExportTemplate.Template.ExportOption = ExportOptionEnum.Excel
+                        _FullExportTemplate.Template.ExportOption = ExportOption.Excel
                     ElseIf rbExportAsCSV.Checked Then
-                        _FullExportTemplate.Template.ExportOption = ExportOptionEnum.CSV
+                        _FullExportTemplate.Template.ExportOption = ExportOption.CSV
                     End If
 
                     ' Details are rebuilt from the ordered list on every save, each with ID 0 and

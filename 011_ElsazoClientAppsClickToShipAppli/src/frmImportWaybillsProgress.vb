@@ -105,7 +105,7 @@ Public Class frmImportWaybillsProgress
 										' Each missing required field arrives as "Name, ", so the
 										' trailing comma is trimmed before the message is built.
 										importResultRecord.ErrorDescription = ResourcesHelper.GetErrorMessage(New ErrorCode("NoValuesAssignedForColumns", errMessages.ToString.Trim.TrimEnd(","c)))
-										importResultRecord.Result = ImportResultTypes.Failure
+										importResultRecord.Result = [Lib].Enums.OperationResultEnum.Failure
 										Continue For
 								End If
 
@@ -128,7 +128,7 @@ Public Class frmImportWaybillsProgress
 											'ShortCode is required and null or empty? - block immediately
 											If rcptCountry.ShortCodeEnforced AndAlso String.IsNullOrEmpty(shortCode) Then
 													importResultRecord.ErrorDescription = ResourcesHelper.ShortCodeRequiredMessage
-													importResultRecord.Result = ImportResultTypes.Failure
+													importResultRecord.Result = [Lib].Enums.OperationResultEnum.Failure
 													Continue For
 											End If
 
@@ -136,7 +136,7 @@ Public Class frmImportWaybillsProgress
 													'ShortCode is NOT null or empty - validate the format.
 													If Not IsValidShortCodeFormat(shortCode) Then
 															importResultRecord.ErrorDescription = ResourcesHelper.ShortCodeFormatInvalidMessage
-															importResultRecord.Result = ImportResultTypes.Failure
+															importResultRecord.Result = [Lib].Enums.OperationResultEnum.Failure
 															Continue For
 													End If
 													placeHolderWay.ShortCode = shortCode
@@ -323,12 +323,12 @@ Public Class frmImportWaybillsProgress
 								End If
 
 								' A zero status means no validation issues.
-								importResultRecord.Result = If(placeHolderWay.Shpt_Status = 0, ImportResultTypes.Success, ImportResultTypes.SuccessWithIssues)
+								importResultRecord.Result = If(placeHolderWay.Shpt_Status = 0, [Lib].Enums.OperationResultEnum.Success, [Lib].Enums.OperationResultEnum.Warning)
 								presentationWaybill = Helpers.ConvertToWaybillRecordView(placeHolderWay)
 
 							Catch ex As Exception
 									importResultRecord.ErrorDescription = ex.Message
-									importResultRecord.Result = ImportResultTypes.Failure
+									importResultRecord.Result = [Lib].Enums.OperationResultEnum.Failure
 							Finally
 									' RowNumber is 1-based and goes up once per row on every path,
 									' so the progress bar, whose Maximum is the row count, ends

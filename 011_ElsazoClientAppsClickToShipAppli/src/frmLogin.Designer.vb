@@ -31,7 +31,7 @@ Partial Class frmLogin
         Me.lblPassword = New System.Windows.Forms.Label()
         Me.lblLoginName = New System.Windows.Forms.Label()
         Me.lblNote = New System.Windows.Forms.Label()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Lib.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         Me.DefaultLookAndFeel1 = New DevExpress.LookAndFeel.DefaultLookAndFeel(Me.components)
         Me.tlpLogin.SuspendLayout()
         Me.tlpButtons.SuspendLayout()
@@ -150,6 +150,6 @@ Partial Class frmLogin
     Friend WithEvents tlpButtons As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents btnOK As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents btnCancel As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.ClickToShip.Lib.ValidationProvider
+    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider
     Private WithEvents DefaultLookAndFeel1 As DevExpress.LookAndFeel.DefaultLookAndFeel
 End Class

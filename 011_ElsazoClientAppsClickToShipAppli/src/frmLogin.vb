@@ -24,9 +24,9 @@ Public Class frmLogin
                     Helpers.ShowErrorMessage("Invalid username", "ClickToShip")
                 Case LoginEnum.InvalidPassword
                     Helpers.ShowErrorMessage("Invalid password", "ClickToShip")
-                Case LoginEnum.Inactive
+                Case LoginEnum.DeactivatedUserAccount
                     Helpers.ShowErrorMessage("This user account has been deactivated", "ClickToShip")
-                Case LoginEnum.Allowed ' Successful login
+                Case LoginEnum.Success ' Successful login
                     ' Setting DialogResult closes this modal dialog once the handler returns, so
                     ' the caller sees OK only after an Allowed login. Every other outcome keeps
                     ' the dialog open for another try.

@@ -233,7 +233,7 @@ Partial Public Class frmMain
 #Region "View"
 
     Private Sub bbiPickupsRecordsExport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPickupsRecordsExport.ItemClick
-        ExportData(Of PickupRecordView)(ExportTypeEnum.View, Me.grdvPickups, "Pickups")
+        ExportData(Of PickupRecordView)(ExportTypeEnum.Pickups, Me.grdvPickups, "Pickups")
     End Sub
 
     Private Sub bbiPickupsShowColumnChooser_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPickupsShowColumnChooser.ItemClick

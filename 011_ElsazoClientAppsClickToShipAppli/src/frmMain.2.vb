@@ -48,8 +48,6 @@ Partial Public Class frmMain
 
 #Region "Private Properties"
 
-    Private Property _Settings As SettingsRecord = Nothing
-
     Private _SelectAll As Boolean = False
 
     Private _reinitializeRegistration As Boolean = False

@@ -430,7 +430,7 @@ Partial Public Class frmMain
     If Not String.IsNullOrEmpty(txtShipmentsNumbers.Text.Trim()) Then
       ' Each piece is trimmed before it is queued, so stray spaces or line-break characters never
       ' become part of a shipment number. Empty pieces are not dropped by the split.
-      Dim shipmentNumbers As String() = txtShipmentsNumbers.Text.Trim().Split(vbCrLf, StringSplitOptions.None)
+      Dim shipmentNumbers As String() = txtShipmentsNumbers.Text.Trim().Split({vbCrLf}, StringSplitOptions.None)
       For Each shipmentNumber As String In shipmentNumbers
         AddToTrackingQueue("Waybill", shipmentNumber.Trim())
       Next
@@ -636,7 +636,7 @@ Partial Public Class frmMain
 
     ' Check manifest stock level
     Dim accountnNumber As String = Services.SettingsService.GetSettings().Customer_AcctNo
-    Dim account As BusinessEntities.AccountRecord = Services.AccountService.GetByNumberAccountRecord(accountnNumber)
+    Dim account As DataEntities.AccountRecord = Services.AccountService.GetByNumberAccountRecord(accountnNumber)
 
     ' Manual AWB entry must be disabled
     If account.AllowManualAWBNumberEntry = True Then

@@ -44,7 +44,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub bbiAddressBookExport_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAddressBookExport.ItemClick
-        ExportData(Of ClickToShip.Lib.BusinessEntities.AddressBookFlatRecord)(Enums.ExportTypeEnum.Excel, grdvAddressBook, "Addresses")
+        ExportData(Of ClickToShip.Lib.BusinessEntities.AddressBookFlatRecord)(Enums.ExportTypeEnum.Addresses, grdvAddressBook, "Addresses")
     End Sub
 
     Private Sub bbiAddressBookRefreshView_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAddressBookRefreshView.ItemClick
@@ -165,9 +165,9 @@ Partial Public Class frmMain
 
                 ' With no logged-in user, all three menu items stay enabled.
                 If LoggedInUser IsNot Nothing Then
-                    _MenuOptionEdit.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32(UserPermissions.ModifyAddress)).Checked
-                    _MenuOptionDelete.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32(UserPermissions.DeleteAddress)).Checked
-                    _MenuOptionShipTo.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32(UserPermissions.TargetShipment)).Checked
+                    _MenuOptionEdit.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32([Lib].Enums.PermissionEnum.Able_to_edit_an_existing_Address_Book)).Checked
+                    _MenuOptionDelete.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32([Lib].Enums.PermissionEnum.Able_to_delete_an_existing_Address_Book)).Checked
+                    _MenuOptionShipTo.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32([Lib].Enums.PermissionEnum.Able_to_add_new_shipment)).Checked
                 End If
                 _Menu.Items.Add(_MenuOptionEdit)
                 _Menu.Items.Add(_MenuOptionDelete)
@@ -184,7 +184,7 @@ Partial Public Class frmMain
 
     Private Sub grdvAddressBook_DoubleClick(sender As Object, e As EventArgs) Handles grdvAddressBook.DoubleClick
         If LoggedInUser IsNot Nothing Then
-            If LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32(UserPermissions.ModifyAddress)).Checked = False Then
+            If LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32([Lib].Enums.PermissionEnum.Able_to_edit_an_existing_Address_Book)).Checked = False Then
                 Exit Sub
             End If
         End If
@@ -203,7 +203,7 @@ Partial Public Class frmMain
         Select Case e.KeyCode
             Case Keys.Insert
                 If LoggedInUser IsNot Nothing Then
-                    If LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32(UserPermissions.AddAddress)).Checked = False Then
+                    If LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32([Lib].Enums.PermissionEnum.Able_to_add_new_Address_Book)).Checked = False Then
                         Exit Sub
                     End If
                 End If
@@ -211,7 +211,7 @@ Partial Public Class frmMain
                 e.Handled = True
             Case Keys.Delete
                 If LoggedInUser IsNot Nothing Then
-                    If LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32(UserPermissions.DeleteAddress)).Checked = False Then
+                    If LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32([Lib].Enums.PermissionEnum.Able_to_delete_an_existing_Address_Book)).Checked = False Then
                         Exit Sub
                     End If
                 End If
@@ -219,7 +219,7 @@ Partial Public Class frmMain
                 e.Handled = True
             Case Keys.Enter
                 If LoggedInUser IsNot Nothing Then
-                    If LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32(UserPermissions.ModifyAddress)).Checked = False Then
+                    If LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = Convert.ToInt32([Lib].Enums.PermissionEnum.Able_to_edit_an_existing_Address_Book)).Checked = False Then
                         Exit Sub
                     End If
                 End If
@@ -326,7 +326,7 @@ Partial Public Class frmMain
         ' here.
         For Each _Row As Integer In grdvShipmentEntry.GetSelectedRows()
             _WayBill = grdvShipmentEntry.GetRow(_Row)
-            If _WayBill.RangeType <> AccountRangeTypeEnum.CUS Then
+            If _WayBill.RangeType <> [Lib].Enums.RangeType.Account Then
                 'chech app setting for allowing delete of printed waybills
                 If _Settings.DeletingPrintedWaybills = True Then
                     _DeleteCandidates.Add(_WayBill)

@@ -510,7 +510,7 @@ Partial Public Class frmMain
 
                 If country IsNot Nothing AndAlso country.ShortCodeEnabled AndAlso country.ShortCodeEnforced Then
                     If String.IsNullOrEmpty(If(String.IsNullOrEmpty(waybill.ShortCode), String.Empty, waybill.ShortCode.Trim())) Then
-                        waybill.Shpt_Status = ShipmentStatus.Incomplete
+                        waybill.Shpt_Status = Enums.WaybillStatus.New
                         waybill.Validation_Error = If(Not String.IsNullOrEmpty(waybill.Validation_Error), $"{waybill.Validation_Error}!!ShortCodeValidationFailed", "!!ShortCodeValidationFailed")
                         WaybillService.SaveWaybillRecord(waybill, False, False, False, False)
                     End If

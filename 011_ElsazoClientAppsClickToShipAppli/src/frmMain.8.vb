@@ -138,7 +138,7 @@ Partial Public Class frmMain
         Me.ShowShipmentDefaults()
     End Sub
     Private Sub bbiShipmentEntryExportData_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiShipmentEntryExportData.ItemClick
-        Me.ExportData(Of WaybillRecordView)(Enums.ExportTypeEnum.Grid, Me.grdvShipmentEntry, "Waybills")
+        Me.ExportData(Of WaybillRecordView)(Enums.ExportTypeEnum.Waybills, Me.grdvShipmentEntry, "Waybills")
     End Sub
 
     Private Sub grdvShipmentEntry_DoubleClick(sender As Object, e As EventArgs) Handles grdvShipmentEntry.DoubleClick

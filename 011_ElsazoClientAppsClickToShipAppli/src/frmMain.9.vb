@@ -75,7 +75,7 @@ Partial Public Class frmMain
             If Not (DefaultSelectRow Is Nothing) Then
                 ' A product matches if its trimmed name equals either the row's product text or
                 ' its product code.
-                Dim ProductLookup = _Products.Find(Function(Record) Record.Name.Trim.EqualsAny(True, DefaultSelectRow.Product.Trim, DefaultSelectRow.Product_Code.Trim))
+                Dim ProductLookup = _Products.Find(Function(Record) Record.Product_Code.Trim.EqualsAny(True, DefaultSelectRow.Product.Trim))
 
                 Dim ProductCommercial = False
                 ' Rows without a destination code or product never enable the invoice button.
@@ -315,7 +315,7 @@ Partial Public Class frmMain
 
 
     Private Sub ExportShipments()
-        ExportData(Of WaybillRecordView)(ExportTypeEnum.Grid, grdvShipmentLog, "Waybills")
+        ExportData(Of WaybillRecordView)(ExportTypeEnum.Waybills, grdvShipmentLog, "Waybills")
     End Sub
 
     Private Sub bbiShipmentLogExport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiShipmentLogExport.ItemClick
@@ -383,7 +383,7 @@ Partial Public Class frmMain
 
                 If Not (field Is Nothing) Then
                     Select Case field.Type
-                        Case ShipmentLogSearchByType.Numeric
+                        Case ShipmentLogSearchByType.Number
                             ' Numeric fields compare for equality, for example Waybill_No = 12345.
                             filter = field.PropertyName & " = " & e.NewValue.ToString.Trim
 

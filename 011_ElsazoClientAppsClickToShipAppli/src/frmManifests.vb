@@ -31,7 +31,7 @@ Public Class frmManifests
         ' No row is focused when the list is empty.
         If selectedRow Is Nothing Then Return
 
-        Dim rpt As [Lib].Reports.ManifestPrintOut
+        Dim rpt As XtraReport
         rpt = WaybillService.GetManifestReport(selectedRow)
         ' Modal, so the cursor reset below runs only after the preview closes.
         rpt.ShowPreviewDialog()

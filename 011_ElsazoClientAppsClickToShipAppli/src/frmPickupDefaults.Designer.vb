@@ -59,7 +59,7 @@ Partial Class frmPickupDefaults
         Me.lblAddress = New System.Windows.Forms.Label()
         Me.txtContact = New System.Windows.Forms.TextBox()
         Me.txtPhone = New System.Windows.Forms.TextBox()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         CType(Me.rcPickupDefaults, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ClientPanel, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ClientPanel.SuspendLayout()
@@ -466,7 +466,7 @@ Partial Class frmPickupDefaults
     Friend WithEvents rpSave As DevExpress.XtraBars.Ribbon.RibbonPage
     Friend WithEvents rpgPickupDefaults As DevExpress.XtraBars.Ribbon.RibbonPageGroup
     Friend WithEvents bbiCancel As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents ValidationProvider1 As Application.ValidationProvider
+    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider
     Friend WithEvents cmbDefaultPickupLocation As System.Windows.Forms.ComboBox
     Friend WithEvents cmbVehicles As System.Windows.Forms.ComboBox
     Public WithEvents lblVehicles As System.Windows.Forms.Label

@@ -101,7 +101,7 @@ Public Class frmScanToPrint
         End If
     End Sub
     Private Sub PerformExternalSource()
-        Dim usersDsnList As Elsazo.ClientApps.Lib.ODBC.Entities.DataSourceName() = Elsazo.ClientApps.Lib.ODBC.Manager.GetUserDSNList()
+        Dim usersDsnList As Elsazo.ClientApps.ClickToShip.Lib.Entities.DataSourceName() = Elsazo.ClientApps.Lib.ODBC.Manager.GetUserDSNList()
         If usersDsnList Is Nothing Then
             ValidationProvider1.SetError(cmbTemplates, ResourcesHelper.NoODBCFoundMessage)
             Speak(ResourcesHelper.NoODBCFoundMessage)
@@ -109,7 +109,7 @@ Public Class frmScanToPrint
         End If
         ' 1. Validate the ODBC referenced by the template still exists in the registry
         Dim _ODBCNotFound = True
-        For Each usersDsnRow As Elsazo.ClientApps.Lib.ODBC.Entities.DataSourceName In usersDsnList
+        For Each usersDsnRow As Elsazo.ClientApps.ClickToShip.Lib.Entities.DataSourceName In usersDsnList
             ' The comparison ignores case and surrounding spaces, so " Orders " matches "ORDERS".
             If usersDsnRow.Name.Trim.ToUpper = _SelectedTemplate.Template.FileName.Trim.ToUpper Then
                 _ODBCNotFound = False
@@ -349,7 +349,7 @@ Public Class frmScanToPrint
                 End Using
             Else
                 ' Shipments whose status is not NEW print directly even with preview checked.
-                If chkPreviewWaybill.Checked AndAlso _Waybill.Shpt_Status = ShipmentStatusOptions.NEW Then
+                If chkPreviewWaybill.Checked AndAlso _Waybill.Shpt_Status = [Lib].Enums.WaybillStatus.New Then
                     Using frm As New ShipmentEntryForm()
                         frm.ShowEdit(_Waybill.ID, 0)
                     End Using
@@ -451,7 +451,7 @@ Public Class frmScanToPrint
         ' This reads the form field when printing ends, so it acts on whichever waybill the last
         ' scan set.
         If _Waybill IsNot Nothing Then
-            _Waybill.PrintedFlag = WaybillService.PrintedFlagOptions.AYES
+            _Waybill.PrintedFlag = [Lib].Enums.PrintedFlag.Printed
             WaybillService.SaveWaybillRecord(_Waybill, False, False, False, False)
             ' This reads the setting through SettingsService, not the _Settings read at load.
             If SettingsService.GetSettings.EnableAutoManifestingAfterPrinting Then

@@ -36,7 +36,7 @@ Partial Class frmSecurityPasswordForm
         Me.txtOldPassword = New System.Windows.Forms.TextBox()
         Me.lblNewPassword = New System.Windows.Forms.Label()
         Me.txtUserName = New System.Windows.Forms.TextBox()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         CType(Me.rcSecuritySettings, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ClientPanel, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ClientPanel.SuspendLayout()
@@ -207,7 +207,7 @@ Partial Class frmSecurityPasswordForm
     Friend WithEvents bbiCancel As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents txtOldPassword As System.Windows.Forms.TextBox
     Private WithEvents lblOldPassword As System.Windows.Forms.Label
-    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.ClickToShip.Application.ValidationProvider
+    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider
     Private WithEvents lblUserName As System.Windows.Forms.Label
     Private WithEvents lblConfirmPassword As System.Windows.Forms.Label
     Private WithEvents lblNewPassword As System.Windows.Forms.Label

@@ -258,13 +258,13 @@ Public Class frmShipmentDefaults
         Dim ReportsList As List(Of [Lib].BusinessEntities.ReportRecord) = Nothing
 
         'Waybill Forms
-        ReportsList = ReportsService.GetReportsList(ReportsService.ReportCategory.Waybills)
+        ReportsList = ReportsService.GetReportsList(ReportsService.ReportCategory.WaybillForm)
         Me.cmbWaybillForm.DataSource = ReportsList
         Me.cmbWaybillForm.DisplayMember = "Name"
         Me.cmbWaybillForm.ValueMember = "ID"
 
         'Item Forms
-        ReportsList = ReportsService.GetReportsList(ReportsService.ReportCategory.ItemDocuments)
+        ReportsList = ReportsService.GetReportsList(ReportsService.ReportCategory.ItemForm)
         Me.cmbItemForm.DataSource = ReportsList
         Me.cmbItemForm.DisplayMember = "Name"
         Me.cmbItemForm.ValueMember = "ID"

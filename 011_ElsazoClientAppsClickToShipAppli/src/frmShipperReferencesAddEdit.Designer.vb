@@ -27,7 +27,7 @@ Partial Class frmShipperReferencesAddEdit
         Me.tlpFields = New System.Windows.Forms.TableLayoutPanel()
         Me.lblReference = New System.Windows.Forms.Label()
         Me.txtReference = New System.Windows.Forms.TextBox()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         Me.tlpMain.SuspendLayout()
         Me.tlpButtons.SuspendLayout()
         Me.tlpFields.SuspendLayout()

@@ -51,7 +51,7 @@ Partial Class frmUserGroupsAddEdit
         Me.tlpOptions = New System.Windows.Forms.TableLayoutPanel()
         Me.rbSelectAll = New System.Windows.Forms.RadioButton()
         Me.rbClearAll = New System.Windows.Forms.RadioButton()
-        Me.ValidationProvider1 = New Elsazo.ClientApps.ClickToShip.Application.ValidationProvider()
+        Me.ValidationProvider1 = New Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider()
         CType(Me.rcUserControl, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ClientPanel, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ClientPanel.SuspendLayout()
@@ -365,7 +365,7 @@ Partial Class frmUserGroupsAddEdit
     Private WithEvents lblGroupDescription As System.Windows.Forms.Label
     Friend WithEvents bbiSave As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents bbiCancel As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.ClickToShip.Application.ValidationProvider
+    Friend WithEvents ValidationProvider1 As Elsazo.ClientApps.Lib.Framework.Presentation.ValidationProvider
     Friend WithEvents tlpModulesUsers As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents gcUsers As DevExpress.XtraEditors.GroupControl
     Friend WithEvents lbUsers As System.Windows.Forms.ListBox

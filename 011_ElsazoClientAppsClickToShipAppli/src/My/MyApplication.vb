@@ -10,7 +10,9 @@ Namespace My
     Partial Friend Class MyApplication
         Protected Overrides Function OnStartup(eventArgs As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) _
             As Boolean
-            Dim lngCode As String = DBs.Services.DBSettingsService.GetSelectedLanguageCode()
+            ' Before the first run has written system.settings, the language is English, as for a
+            ' file that names none.
+            Dim lngCode As String = If(DBs.Services.DBSettingsService.SettingsFileExist(), DBs.Services.DBSettingsService.GetSelectedLanguageCode(), "en")
             SelectedLanguage = New [Lib].Entities.LanguageRecord With {.Code = lngCode}
             ' The language is applied to both cultures before the base startup runs, so forms
             ' created afterwards, StartupForm included, use the saved language for text and
