@@ -152,7 +152,9 @@ Friend Class RegistrationForm
             _DefaultAddressBookRecord = AddressBookService.NewAddressBookRecord(_DefaultContacts, Nothing)
             ' The country combo matches this against CountryRecord.ID, so it preselects only when
             ' an ID equals the two-letter region code, such as "DE".
-            _DefaultAddressBookRecord.Country_Code = RegionInfo.CurrentRegion.TwoLetterISORegionName
+            ' The region of the current culture's specific form ("en" gives US), as RegionInfo.CurrentRegion
+            ' gives it on .NET Framework; Mono's CurrentRegion refuses the neutral culture set at start.
+            _DefaultAddressBookRecord.Country_Code = New RegionInfo(CultureInfo.CreateSpecificCulture(CultureInfo.CurrentCulture.Name).Name).TwoLetterISORegionName
         End If
     End Sub
 
