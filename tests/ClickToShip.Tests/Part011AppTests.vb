@@ -1,0 +1,120 @@
+''' <summary>
+''' 011's start (StartupForm's checks) and login (frmLogin) on the databases of Part006Databases.
+''' system.settings beside the 007 assembly is one per process and 007 caches it, so a test that
+''' rewrites it puts it back and has 007 read it again.
+''' </summary>
+<Collection("LocalDatabases")>
+Public Class Part011AppTests
+    Implements IClassFixture(Of Part006Databases)
+
+    Private ReadOnly _SettingsFile As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(DBs.DBMain).Assembly.Location), "system.settings")
+
+    Public Sub New(Databases As Part006Databases)
+    End Sub
+
+    ''' <summary>
+    ''' Drops 007's copy of system.settings, as a new start of the program would.
+    ''' </summary>
+    Private Shared Sub RereadSettings()
+        Dim Settings As Type = GetType(DBs.DBMain).Assembly.GetType("Elsazo.ClientApps.ClicktoShip.DBs.DataEntities.DBSettings")
+        For Each Field As String In {"_XMLDocument", "_DBConnectionInformation"}
+            Settings.GetField(Field, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FirstStart_WritesSystemSettings_AndConfiguresTheDatabasesOnce()
+        Dim SettingsText As String = IO.File.ReadAllText(_SettingsFile)
+        Try
+            IO.File.Delete(_SettingsFile)
+            RereadSettings()
+
+            Assert.True(App.StartupForm.NeedsDatabaseConfiguration())
+            ' What frmDatabaseConfiguration does with the file the start wrote.
+            Dim Information = DBs.Services.DBSettingsService.GetDBConnectionInformation()
+            Assert.Equal(DBs.Enums.DBProvider.NotSupported, Information.CurrentEngine)
+            Information.CurrentEngine = DBs.Enums.DBProvider.VistaDB
+            DBs.Services.DBSettingsService.SaveDBConnectionInformation(Information)
+            DBs.Services.DBSettingsService.ClearFirstRun()
+
+            Assert.False(App.StartupForm.NeedsDatabaseConfiguration())
+        Finally
+            IO.File.WriteAllText(_SettingsFile, SettingsText)
+            RereadSettings()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Registration, then login when security is applied; offline only with the offline mode an
+    ''' installer writes into system.settings.
+    ''' </summary>
+    <Fact>
+    Public Sub Registration_Security_AndMode_DecideTheNextSteps()
+        Dim Settings As SystemSettingRecord = SettingsService.GetSettings()
+        Assert.True(App.StartupForm.NeedsRegistration())
+        Assert.False(App.StartupForm.NeedsLogin())
+        Assert.False(App.StartupForm.IsOfflineMode())
+
+        Dim SettingsText As String = IO.File.ReadAllText(_SettingsFile)
+        Try
+            Settings.Registration_GUID = Guid.NewGuid()
+            Settings.Apply_Security = True
+            SettingsService.SaveSettings(Settings)
+            IO.File.WriteAllText(_SettingsFile, SettingsText.Replace("</FirstRun>", "</FirstRun><Mode>544a1866-42d0-4d5c-aa71-e2d5af8307cf</Mode>"))
+            RereadSettings()
+
+            Assert.False(App.StartupForm.NeedsRegistration())
+            Assert.True(App.StartupForm.NeedsLogin())
+            Assert.True(App.StartupForm.IsOfflineMode())
+        Finally
+            Settings.Registration_GUID = Nothing
+            Settings.Apply_Security = False
+            SettingsService.SaveSettings(Settings)
+            IO.File.WriteAllText(_SettingsFile, SettingsText)
+            RereadSettings()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' frmLogin's OK: a wrong password shows its message and keeps the dialog open with no one
+    ''' logged in; the right one closes it with OK and logs the user in with the group's
+    ''' permissions.
+    ''' </summary>
+    <Fact>
+    Public Sub Login_WrongPasswordIsRefused_RightOneLogsTheUserIn()
+        UserService.SaveUserRecord(New UserRecord With {.User_Name = "Packer", .User_Login = "packer", .Password = "pa55", .Active = True, .Group_ID = 1})
+        ' As My.Application's start sets it; the validation messages are read in this language.
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        App.MainModule.LoggedInUser = Nothing
+        Dim Messages As New List(Of String)
+        ' Closes the message box that frmLogin opens, from inside its modal loop.
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler Closer.Tick, Sub()
+                                    For Each Open As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToArray()
+                                        If TypeOf Open IsNot App.frmLogin Then
+                                            Messages.Add(Open.Text)
+                                            Open.Close()
+                                        End If
+                                    Next
+                                End Sub
+        Using Login As New App.frmLogin()
+            Login.Show()
+            Closer.Start()
+            Login.txtUserName.Text = "packer"
+            Login.txtPassword.Text = "wrong"
+            Login.btnOK.PerformClick()
+            Assert.Equal(System.Windows.Forms.DialogResult.None, Login.DialogResult)
+            Assert.Null(App.MainModule.LoggedInUser)
+            Assert.Equal({"ClickToShip"}, Messages)
+
+            Login.txtPassword.Text = "pa55"
+            Login.btnOK.PerformClick()
+            Closer.Stop()
+            Assert.Equal(System.Windows.Forms.DialogResult.OK, Login.DialogResult)
+            Assert.Equal("packer", App.MainModule.LoggedInUser.User.User_Login)
+            Assert.Equal(50, App.MainModule.LoggedInUser.Permissions.Count)
+        End Using
+        App.MainModule.LoggedInUser = Nothing
+    End Sub
+
+End Class
