@@ -18,7 +18,7 @@ Namespace DevExpress.XtraReports.UI
     End Class
 
     ''' <summary>
-    ''' Builds a report's pages: the report header once, the detail band once per row, a new page
+    ''' Builds a report's pages: the report header once, the detail band and the detail reports once per row, a new page
     ''' when a band no longer fits above the page footer, and on every page the footer and the
     ''' margin bands. A control that grows (CanGrow) pushes the controls below it down.
     ''' </summary>
@@ -50,11 +50,25 @@ Namespace DevExpress.XtraReports.UI
                 For Each row In rows
                     report.CurrentRow = row
                     layout.Place(layout.FindBand(Of DetailBand)())
+                    For Each detailReport In report.Bands.OfType(Of DetailReportBand)
+                        layout.PlaceDetailReport(detailReport)
+                    Next
                 Next
                 If layout._Page Is Nothing Then layout.NewPage()
                 layout.FinishPage()
                 g.Dispose()
             End Using
+        End Sub
+
+        ''' <summary>A detail report's header, then its detail band once for each item of its list.</summary>
+        Private Sub PlaceDetailReport(detailReport As DetailReportBand)
+            Dim items = TryCast(_Report.GetCurrentColumnValue(detailReport.DataMember), IEnumerable)
+            Place(detailReport.Bands.OfType(Of ReportHeaderBand).FirstOrDefault())
+            For Each item In If(items, New Object() {})
+                _Report.DetailRows(detailReport.DataMember) = item
+                Place(detailReport.Bands.OfType(Of DetailBand).FirstOrDefault())
+            Next
+            _Report.DetailRows.Remove(detailReport.DataMember)
         End Sub
 
         Private Function FindBand(Of T As Band)() As T

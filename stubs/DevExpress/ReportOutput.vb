@@ -20,8 +20,11 @@ Namespace DevExpress.XtraPrinting
                 AddHandler document.PrintPage,
                     Sub(sender As Object, e As Printing.PrintPageEventArgs)
                         ' A printer's surface is in hundredths of an inch (GraphicsUnit.Display); it starts at the printable area; the pages start at the paper's edge.
+                        ' The page goes as an image drawn at 300 dpi: Mono's printer surface leaves out text drawn into a rectangle.
                         e.Graphics.TranslateTransform(-e.PageSettings.HardMarginX, -e.PageSettings.HardMarginY)
-                        Pages(index).Draw(e.Graphics)
+                        Using image = Render(Pages(index), 300)
+                            e.Graphics.DrawImage(image, New RectangleF(0, 0, Pages(index).Width, Pages(index).Height))
+                        End Using
                         index += 1
                         e.HasMorePages = index < Pages.Count
                     End Sub

@@ -32,6 +32,14 @@ Namespace DevExpress.XtraReports.UI
         Inherits Band
     End Class
 
+    ''' <summary>A report inside the report: after each row's detail band, its own bands print once for each item of the list that DataMember names in that row.</summary>
+    Public Class DetailReportBand
+        Inherits Band
+
+        Public ReadOnly Property Bands As New List(Of Band)
+        Public Property DataMember As String
+    End Class
+
     ''' <summary>A column computed from the current row by Expression (see ReportExpression).</summary>
     Public Class CalculatedField
         Public Property Name As String
@@ -58,6 +66,8 @@ Namespace DevExpress.XtraReports.UI
 
         Private _DocumentCreated As Boolean
         Friend CurrentRow As Object
+        ''' <summary>The item each detail report is printing, by its DataMember.</summary>
+        Friend ReadOnly DetailRows As New Dictionary(Of String, Object)
 
         Public ReadOnly Property Bands As New List(Of Band)
         Public ReadOnly Property CalculatedFields As New List(Of CalculatedField)
@@ -135,13 +145,23 @@ Namespace DevExpress.XtraReports.UI
             Return PrintingSystem
         End Function
 
-        ''' <summary>The value of a column or calculated field in the row being printed.</summary>
+        ''' <summary>The value of a column, a member path or a calculated field in the row being printed.</summary>
         Public Function GetCurrentColumnValue(columnName As String) As Object
             Dim field = CalculatedFields.Find(Function(f) String.Equals(f.Name, columnName, StringComparison.OrdinalIgnoreCase))
             If field IsNot Nothing Then Return New ReportExpression(field.Expression, AddressOf GetCurrentColumnValue).Evaluate()
-            If CurrentRow Is Nothing Then Return Nothing
-            Dim column = TypeDescriptor.GetProperties(CurrentRow).Find(columnName, True)
-            Return If(column Is Nothing, Nothing, column.GetValue(CurrentRow))
+            ' A path of members ("QuoteHeader.Reference"); a list that a detail report prints stands for its current item.
+            Dim value = CurrentRow
+            Dim path As String = Nothing
+            For Each member In columnName.Split("."c)
+                path = If(path Is Nothing, member, path & "." & member)
+                If DetailRows.ContainsKey(path) Then
+                    value = DetailRows(path)
+                ElseIf value IsNot Nothing Then
+                    Dim column = TypeDescriptor.GetProperties(value).Find(member, True)
+                    value = If(column Is Nothing, Nothing, column.GetValue(value))
+                End If
+            Next
+            Return value
         End Function
 
         ''' <summary>The rows of DataSource; a report without one prints its detail band once.</summary>
