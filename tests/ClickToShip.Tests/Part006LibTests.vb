@@ -296,7 +296,7 @@ Public Class Part006LibTests
             Settings.Customer_AcctNo = "24000"
             SettingsService.SaveSettings(Settings)
             Assert.Equal("AWBLaser AWBLaserA5 AWBLaser_DAM AWBLaser_DXB_24000 AWBLaserletter", Listed())
-            Assert.Empty(ReportsService.GetReportsList(ReportsService.ReportCategory.Quotations))
+            Assert.Equal("QuotationA4", ReportsService.GetReportsList(ReportsService.ReportCategory.Quotations).Single.ID)
         Finally
             Settings.Station_ID = Station
             Settings.Customer_AcctNo = Account
