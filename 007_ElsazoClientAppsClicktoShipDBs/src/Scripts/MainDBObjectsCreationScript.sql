@@ -21,7 +21,7 @@ CREATE TABLE Accounts (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, Name nvarchar(
 $
 CREATE TABLE WaybillsRanges (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, Product char(3) NOT NULL, FromWaybill bigint NOT NULL, ToWaybill bigint NOT NULL, CurrentWaybill bigint NOT NULL, LastUsed datetime NULL, Ts datetime NULL)
 $
-CREATE TABLE CommInvoices (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, Invoice_No varchar(50) NULL, Waybill_ID int NOT NULL, Export_Reason nvarchar(255) NULL, Invoice_Currency char(3) NULL, VAT_EIN_TAX_ID varchar(50) NULL)
+CREATE TABLE CommInvoices (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, Invoice_No varchar(50) NULL, Waybill_ID int NOT NULL, Export_Reason nvarchar(255) NULL, Invoice_Currency char(3) NULL, Invoice_Date datetime NULL, VAT_EIN_TAX_ID varchar(50) NULL)
 $
 CREATE TABLE CommInvoiceItems (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, Invoice_ID int NOT NULL, Description nvarchar(255) NULL, Quantity real NULL, Unit_Type varchar(20) NULL, Unit_Price real NULL, Manuf_Country char(2) NULL, HsCode varchar(20) NULL)
 $
