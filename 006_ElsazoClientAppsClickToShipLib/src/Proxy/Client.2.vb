@@ -6,7 +6,7 @@ Namespace Proxy
         Implements IDisposable
 
         ''' <summary>
-        ''' {0} takes the host name. The scheme must stay https because the binding below uses
+        ''' {0} takes the host name. The scheme is https, for which the binding below uses
         ''' transport security.
         ''' </summary>
         Private ServiceURL As String = "https://{0}/WCF/ClickToShipServerServices.svc"
@@ -21,8 +21,10 @@ Namespace Proxy
 #End If
 
             ' Binding and address are given in code, so no endpoint section from the config file
-            ' is used.
-            ClientServiceObject = ChannelFactory(Of ClickToShipServer.IClickToShip).CreateChannel(New BasicHttpBinding(BasicHttpSecurityMode.Transport), New EndpointAddress(String.Format(ServiceURL, hostname)))
+            ' is used. The appSettings key named after the contract, where set, gives another
+            ' address (a server on this machine, say); security follows the address's scheme.
+            Dim Address As New Uri(If(System.Configuration.ConfigurationManager.AppSettings("ClickToShipServer.IClickToShip"), String.Format(ServiceURL, hostname)))
+            ClientServiceObject = ChannelFactory(Of ClickToShipServer.IClickToShip).CreateChannel(New BasicHttpBinding(If(Address.Scheme = Uri.UriSchemeHttps, BasicHttpSecurityMode.Transport, BasicHttpSecurityMode.None)), New EndpointAddress(Address))
         End Sub
 
         Public Sub CheckForUpdates(Client As ClientInfo, ByRef UpgradeTasksList As List(Of DBs.DataEntities.UpgradeTaskRecord))
