@@ -127,7 +127,7 @@ Namespace Services
             Environment.Exit(0)
         End Sub
 
-        Private Shared Function GetClientInfo() As ClientInfo
+        Public Shared Function GetClientInfo() As ClientInfo
             Using DB As New DBMain(False)
                 Dim RegistrationGuid As Object = DB.DB.ExecuteScalar("SELECT Registration_GUID FROM System_Settings")
                 Dim StationID As Object = DB.DB.ExecuteScalar("SELECT Station_ID FROM System_Settings")
