@@ -123,7 +123,7 @@ Namespace Services
         Public Shared Sub StartUpgradeManager()
             ' The process ends right after starting the upgrade manager, so nothing after this
             ' call runs.
-            Process.Start(My.Application.Info.DirectoryPath & "\UpgradeManager.exe")
+            Process.Start(Path.Combine(My.Application.Info.DirectoryPath, "UpgradeManager.exe"))
             Environment.Exit(0)
         End Sub
 
