@@ -2,7 +2,7 @@
 ''' Members have explicit numbers starting at 1. No member is 0, so a default Activity value
 ''' matches no name.
 ''' </summary>
-Public Enum Activity
+Public Enum ClientInfoActivity
     RegisterCustomer = 1
     AddAccount = 2
     CalculateRate = 3
@@ -13,7 +13,7 @@ Public Enum Activity
     GetWaybillRange = 8
     LogException = 9
     LogPickupRequest = 10
-    ManifestWaybills = 11
+    ManifestWaybill = 11
     RemoveAccount = 12
     SendAddressBook = 13
     TestConnectivity = 14

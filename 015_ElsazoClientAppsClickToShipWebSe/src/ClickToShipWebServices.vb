@@ -175,7 +175,7 @@ Friend Class PSubmitPickupRequest
                         ' value does not parse as a Boolean.
                         If pRegistration.Regs_CRMCustID > 0 Then
                             Using fclient As New CoreClient(Of Elsazo.AlbeRel.Core.Contracts.ISettingService)(GetType(Elsazo.AlbeRel.Core.Contracts.ISettingService).FullName, Nothing, Nothing)
-                                Dim setting As SystemCustomerSettingRecord = fclient.Instance.GetCustomerSetting(1, _ClientInfo.Entity, pRegistration.Regs_CRMCustID, 12, False)
+                                Dim setting As Elsazo.AlbeRel.Core.Contracts.SystemCustomerSettingRecord = fclient.Instance.GetCustomerSetting(1, _ClientInfo.Entity, pRegistration.Regs_CRMCustID, 12, False)
                                 Dim bval As Boolean = False
                                 If setting IsNot Nothing Then
                                     If Boolean.TryParse(setting.Value, bval) = True Then
@@ -264,14 +264,14 @@ Friend Class PSubmitPickupRequest
         ' Accepts today through seven days ahead, inclusive. For example, if today is the
         ' 10th, the 17th passes and the 18th is rejected.
         If PickupDate > DateTime.Now.AddDays(7).Date Then
-            Return PickupValidationResult.PickupDateInFuture
+            Return PickupValidationResult.PickupDateInTheFuture
         End If
 
         '2. PickupTime cannot be after ClosingTime
         Dim pickupTime As Date = New Date(PickupDate.Year, PickupDate.Month, PickupDate.Day, ReadyTime.Hour, ReadyTime.Minute, 0)
         Dim closingDateTime As Date = New Date(PickupDate.Year, PickupDate.Month, PickupDate.Day, ClosingTime.Hour, ClosingTime.Minute, 0)
         If closingDateTime < pickupTime Then
-            Return PickupValidationResult.PickupTimeAfterClosingTime
+            Return PickupValidationResult.ClosingDateLessThanPickupDate
         End If
 
         Dim _EntityWorkingDays As String = sysCompanyEntity.BusinessWeek.WorkingDays
@@ -302,7 +302,7 @@ Friend Class PSubmitPickupRequest
                 End Select
 
                 If validDay = False Then
-                    Return PickupValidationResult.OutsideWorkingDays
+                    Return PickupValidationResult.ReadyTimeOutsideEntityBusinessWorkingDays
                 End If
             End If
         End If
@@ -326,7 +326,7 @@ Friend Class PSubmitPickupRequest
                     ' is rejected and 08:01 is accepted.
                     If pickupTime <= businessHoursStart OrElse _
                        pickupTime >= businessHoursEnd Then
-                        Return PickupValidationResult.OutsideBusinessHours
+                        Return PickupValidationResult.ReadyTimeOutsideEntityBusinessHours
                     End If
                 End If
             End If
@@ -357,7 +357,7 @@ Friend Class PSubmitPickupRequest
         If minDate.HasValue Then
             ' A pickup exactly at the cut-off passes. Only a later time is rejected.
             If pickupTime > minDate Then
-                Return PickupValidationResult.PickupTimeBeforeCutOffTime
+                Return PickupValidationResult.ReadyTimeGreaterThanCutOffTime
             End If
         End If
 
@@ -372,7 +372,7 @@ Friend Class PSubmitPickupRequest
             ' a pickup at 10:15 give 45, which is rejected. If the setting is empty, this
             ' check is skipped.
             If DateDiff("n", clientDate, pickupTime) < Convert.ToInt32(currentClientDate) Then
-                Return PickupValidationResult.PickupTimeBeforeClosingTime
+                Return PickupValidationResult.ReadyTimeEarlierThanMinimumLeadTime
             End If
         End If
 

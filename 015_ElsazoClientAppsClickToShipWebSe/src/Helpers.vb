@@ -88,7 +88,7 @@ Public Class Helpers
         End If
     End Function
 
-    Public Shared Sub LogExceptions(MethodName As String, Message As String, CTSVersion As Integer)
+    Public Shared Sub LogExceptions(MethodName As String, Message As String, Optional CTSVersion As Integer = 6)
 
         ' The log source is the service name followed by the client version. For example, version
         ' 3 logs under "Elsazo.WebServices.ClickToShip3", with the message prefixed by the method
@@ -114,18 +114,18 @@ Public Class Helpers
         Dim Email As New Email()
 
         'Define list of addresses
-        Dim Addresses As New List(Of Address)()
+        Dim Addresses As New List(Of Elsazo.OutboundEmail.Client.Contracts.Address)()
 
         ' This is the only recipient; CC and BCC are cleared.
-        Addresses.Add(New Address("support@shipping.example", ""))
+        Addresses.Add(New Elsazo.OutboundEmail.Client.Contracts.Address("support@shipping.example", ""))
 
         Email.ToAddresses = Addresses
         Email.CcAddresses = Nothing
         Email.BccAddresses = Nothing
-        Email.Sender = New Address("webservice@shipping.example", "Shipping Net")
+        Email.Sender = New Elsazo.OutboundEmail.Client.Contracts.Address("webservice@shipping.example", "Shipping Net")
         Email.IsHTML = False
         'Define the attachments
-        Email.Attachments = Attachments
+        Email.Attachments = Attachments.Select(Function(a) New Elsazo.OutboundEmail.Client.Contracts.Attachment(a.Key, a.Value)).ToList()
 
         Dim TemplateData As New TemplateData()
 
@@ -185,7 +185,7 @@ Public Class Helpers
     End Function
 
 
-    Friend Shared Function ValidateVersion(ClientInfo As ClientInfo) As Boolean
+    Friend Shared Function ValidateVersion(ClientInfo As BusinessEntities.ClientInfo) As Boolean
         ' A service client is opened for each check and disposed by Using when the result is
         ' returned.
         Using CTSCtx = New CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService)(GetType(AlbeRel.PackCentral.Contracts.IClientService).FullName, Nothing, Nothing)
@@ -195,7 +195,7 @@ Public Class Helpers
         End Using
     End Function
 
-    Friend Shared Sub LogClientInfo(ClientInfo As ClientInfo, Activity As Integer)
+    Friend Shared Sub LogClientInfo(ClientInfo As BusinessEntities.ClientInfo, Activity As Integer)
         Using PLogger = New PLogClientInfo(ClientInfo, Activity)
             PLogger.Execute()
         End Using
@@ -422,7 +422,7 @@ Public Class Helpers
     ''' The pickup request is converted into one central record. VehicleType is supplied by the
     ''' caller rather than read from the client record.
     ''' </summary>
-    Friend Shared Function ConvertToCentralPickupRequest(ClientPickupRequests As PickupRecord, VehicleType As String) As AlbeRel.PackCentral.Contracts.PackPickupRecord
+    Friend Shared Function ConvertToCentralPickupRequest(ClientPickupRequests As DataEntities.PickupRecord, VehicleType As String) As AlbeRel.PackCentral.Contracts.PackPickupRecord
         Dim P As AlbeRel.PackCentral.Contracts.PackPickupRecord = New AlbeRel.PackCentral.Contracts.PackPickupRecord()
         P.Closure_Time = ClientPickupRequests.Closure_Time
         P.CollectionRef = ClientPickupRequests.Collection_Reference

@@ -15,7 +15,7 @@ Friend Class PGetAccountsShieldServices
 
   Private _ClientInfo As ClientInfo = Nothing
   Private _AccountsShieldServices As List(Of AccountShieldServices) = Nothing
-  Private _CallResponse As CallResponse = Nothing
+  Private _CallResponse As Common.Contracts.CallResponse = Nothing
 #End Region
 
 #Region "External Properties"
@@ -25,7 +25,7 @@ Friend Class PGetAccountsShieldServices
     End Get
   End Property
 
-  Friend ReadOnly Property CallResponse As CallResponse
+  Friend ReadOnly Property CallResponse As Common.Contracts.CallResponse
     Get
       Return _CallResponse
     End Get
@@ -51,7 +51,7 @@ Friend Class PGetAccountsShieldServices
 #Region "Methods"
 
   Protected Overrides Sub Process()
-    _CallResponse = New CallResponse
+    _CallResponse = New Common.Contracts.CallResponse
     Try
       ' The CRM client uses the contract name with "_v2" added, while ExpAcc uses the plain
       ' name. Both clients are opened once and reused for every account.

@@ -14,7 +14,7 @@ Friend Class PGetAutoManifestingAfterPrintingCustomerSetting
 
   Private _ClientInfo As ClientInfo = Nothing
   Private _Value As Boolean = False
-  Private _CallResponse As CallResponse = Nothing
+  Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #End Region
 
@@ -26,7 +26,7 @@ Friend Class PGetAutoManifestingAfterPrintingCustomerSetting
     End Get
   End Property
 
-  Friend ReadOnly Property CallResponse As CallResponse
+  Friend ReadOnly Property CallResponse As Common.Contracts.CallResponse
     Get
       Return _CallResponse
     End Get
@@ -48,7 +48,7 @@ Friend Class PGetAutoManifestingAfterPrintingCustomerSetting
 #Region "Methods"
 
   Protected Overrides Sub Process()
-    _CallResponse = New CallResponse
+    _CallResponse = New Common.Contracts.CallResponse
     Try
       ' Reset here so a repeated run never reports a stale True.
       _Value = False

@@ -16,7 +16,7 @@ Friend Class PGetCODLimitSettings
 
     Private _ClientInfo As ClientInfo = Nothing
     Private _Accounts As List(Of RegisteredAccountRecord) = Nothing
-    Private _CallResponse As [Lib].Framework.Common.Contracts.CallResponse = Nothing
+    Private _CallResponse As Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse = Nothing
 
 #End Region
 
@@ -28,7 +28,7 @@ Friend Class PGetCODLimitSettings
         End Get
     End Property
 
-    Friend ReadOnly Property CallResponse() As [Lib].Framework.Common.Contracts.CallResponse
+    Friend ReadOnly Property CallResponse() As Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse
         Get
             Return Me._CallResponse
         End Get
@@ -50,11 +50,11 @@ Friend Class PGetCODLimitSettings
     Protected Overrides Sub Process()
 
         ' Result starts True, and only the catch below sets it to False.
-        _CallResponse = New [Lib].Framework.Common.Contracts.CallResponse With {.Result = True, .Description = String.Empty}
+        _CallResponse = New Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse With {.Result = True, .Description = String.Empty}
 
         Try
 
-            Using settings = New CoreClient(Of ISettingService)(GetType(ISettingService).FullName, Nothing, Nothing)
+            Using settings = New CoreClient(Of Elsazo.AlbeRel.Core.Contracts.ISettingService)(GetType(Elsazo.AlbeRel.Core.Contracts.ISettingService).FullName, Nothing, Nothing)
                 Using expAcc = New CoreClient(Of ICustomerService)(GetType(ICustomerService).FullName, Nothing, Nothing)
                     For Each acct In _Accounts
 
@@ -115,7 +115,7 @@ Friend Class PGetCODLimitSettings
 
         Catch ex As Exception
 
-            Helpers.LogExceptions("GetCODLimitSettings", ex.Message, [Lib].Framework.Common.Enumerations.LogLevel.Error)
+            Helpers.LogExceptions("GetCODLimitSettings", ex.Message, Elsazo.ClientApps.Lib.Framework.Common.Enumerations.LogLevel.Error)
 
             _CallResponse.Result = False
             _CallResponse.Description = ex.Message

@@ -14,7 +14,7 @@ Friend Class PGetCitiesVariations
   Private _Skip As Integer = 0
   Private _Take As Integer
   Private _CitiesVariations As List(Of CityVariation) = Nothing
-  Private _CallResponse As CallResponse = Nothing
+  Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #End Region
 
@@ -26,7 +26,7 @@ Friend Class PGetCitiesVariations
     End Get
   End Property
 
-  Friend ReadOnly Property CallResponse As CallResponse
+  Friend ReadOnly Property CallResponse As Common.Contracts.CallResponse
     Get
       Return _CallResponse
     End Get
@@ -53,7 +53,7 @@ Friend Class PGetCitiesVariations
 #Region "Methods"
 
   Protected Overrides Sub Process()
-    _CallResponse = New CallResponse()
+    _CallResponse = New Common.Contracts.CallResponse()
     Try
       ' Created before the query so the property is never Nothing after Process, even when the
       ' page is empty or the query fails.

@@ -12,13 +12,13 @@ Friend Class PGetCitiesVariationsCount
 #Region "Properties"
 
   Private _ClientInfo As ClientInfo = Nothing
-  Private _CallResponse As CallResponse = Nothing
+  Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #End Region
 
 #Region "External Properties"
 
-  Friend ReadOnly Property CallResponse As CallResponse
+  Friend ReadOnly Property CallResponse As Common.Contracts.CallResponse
     Get
       Return _CallResponse
     End Get
@@ -40,7 +40,7 @@ Friend Class PGetCitiesVariationsCount
 #Region "Methods"
 
   Protected Overrides Sub Process()
-    _CallResponse = New CallResponse()
+    _CallResponse = New Common.Contracts.CallResponse()
     Try
       Dim Count As Integer = 0
       Using DBManager As DAL = New DAL()

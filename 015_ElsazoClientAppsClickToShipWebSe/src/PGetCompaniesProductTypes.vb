@@ -21,7 +21,7 @@ Friend Class PGetCompaniesProductTypes : Inherits Elsazo.Core.BaseProcess
 
     Private _ClientInfo As BusinessEntities.ClientInfo = Nothing
     Private _CompaniesProducts As List(Of BusinessEntities.CompanyProductType) = Nothing
-    Private _CallResponse As CallResponse = Nothing
+    Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #End Region
 
@@ -68,7 +68,7 @@ Friend Class PGetCompaniesProductTypes : Inherits Elsazo.Core.BaseProcess
 
         ' CallResponse and CompaniesProducts are both Nothing until Process runs. The response
         ' is recreated on every run.
-        _CallResponse = New CallResponse()
+        _CallResponse = New Common.Contracts.CallResponse()
         Try
             Using client As New Elsazo.Core.CoreClient(Of IClientService)(GetType(IClientService).FullName, Nothing, Nothing)
 

@@ -24,7 +24,7 @@ Friend Class PGetCountriesCodes : Inherits Common.BaseProcess
 
     Private _ClientInfo As BusinessEntities.ClientInfo = Nothing
     Private _CountriesCodes As List(Of DataEntities.CountryCodeRecord) = Nothing
-    Private _CallResponse As CallResponse = Nothing
+    Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #End Region
 

@@ -23,14 +23,14 @@ Friend Class PGetCountriesShortCodeStatus : Inherits Common.BaseProcess
 #Region "Class Data"
 
     Private _ClientInfo As BusinessEntities.ClientInfo = Nothing
-    Private _Countries As List(Of CountryRecord) = Nothing
-    Private _CallResponse As CallResponse = Nothing
+    Private _Countries As List(Of DataEntities.CountryRecord) = Nothing
+    Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #End Region
 
 #Region "Public Data"
 
-    Friend ReadOnly Property Countries As List(Of CountryRecord)
+    Friend ReadOnly Property Countries As List(Of DataEntities.CountryRecord)
         Get
             Return _Countries
         End Get
@@ -60,7 +60,7 @@ Friend Class PGetCountriesShortCodeStatus : Inherits Common.BaseProcess
 
 
         _ClientInfo = ClientInfo
-        _Countries = New List(Of CountryRecord)
+        _Countries = New List(Of DataEntities.CountryRecord)
         _CallResponse = New Common.Contracts.CallResponse()
 
     End Sub
@@ -82,7 +82,7 @@ Friend Class PGetCountriesShortCodeStatus : Inherits Common.BaseProcess
                     ' Process each country as a separate operation
                     For Each country In countriesList
                         Try
-                            Dim record As New CountryRecord()
+                            Dim record As New DataEntities.CountryRecord()
                             record.ID = country.Code
                             record.ShortCodeEnabled = False
                             record.ShortCodeEnforced = False

@@ -22,7 +22,7 @@ Friend Class PGetCurrenciesRates : Inherits Elsazo.Core.BaseProcess
     Private _ClientInfo As BusinessEntities.ClientInfo = Nothing
     Private _UpdateDate As Date
     Private _CurrenciesRates As List(Of BusinessEntities.CurrencyRate) = Nothing
-    Private _CallResponse As CallResponse = Nothing
+    Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #End Region
 
@@ -69,7 +69,7 @@ Friend Class PGetCurrenciesRates : Inherits Elsazo.Core.BaseProcess
 
     Protected Overrides Sub Process()
 
-        _CallResponse = New CallResponse()
+        _CallResponse = New Common.Contracts.CallResponse()
 
         Try
 

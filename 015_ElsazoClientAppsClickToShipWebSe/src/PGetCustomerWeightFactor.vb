@@ -17,7 +17,7 @@ Friend Class PGetCustomerWeightFactor
 #Region "Class Data"
 
     Private _CustomerAccountsWeightFactors As List(Of Elsazo.ClientApps.ClickToShip.Lib.BusinessEntities.CustomerAccountWeightFactor) = Nothing
-    Private _CallResponse As CallResponse = Nothing
+    Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #End Region
 
@@ -49,7 +49,7 @@ Friend Class PGetCustomerWeightFactor
 #Region " BaseProcess Methods "
 
     Protected Overrides Sub Process()
-        _CallResponse = New CallResponse()
+        _CallResponse = New Common.Contracts.CallResponse()
 
         Try
             Using client As New Elsazo.Core.CoreClient(Of IWaybillService)(GetType(IWaybillService).FullName, Nothing, Nothing)

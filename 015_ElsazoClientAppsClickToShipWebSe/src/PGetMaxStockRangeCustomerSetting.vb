@@ -22,7 +22,7 @@ Friend Class PGetMaxStockRangeCustomerSetting : Inherits Elsazo.Core.BaseProcess
 
     Private _ClientInfo As BusinessEntities.ClientInfo = Nothing
     Private _Value As Integer = 0
-    Private _CallResponse As CallResponse = Nothing
+    Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #End Region
 
@@ -67,7 +67,7 @@ Friend Class PGetMaxStockRangeCustomerSetting : Inherits Elsazo.Core.BaseProcess
 
     Protected Overrides Sub Process()
 
-        _CallResponse = New CallResponse()
+        _CallResponse = New Common.Contracts.CallResponse()
 
         Try
             ' This replaces the constructor value. The result is 1000 whenever the

@@ -15,7 +15,7 @@ Friend Class PGetNews
 
     Private _ClientInfo As ClientInfo = Nothing
     Private _NewsRecords As List(Of NewsRecord) = Nothing
-    Private _CallResponse As [Lib].Framework.Common.Contracts.CallResponse = Nothing
+    Private _CallResponse As Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse = Nothing
 
 #End Region
 
@@ -27,7 +27,7 @@ Friend Class PGetNews
         End Get
     End Property
 
-    Friend ReadOnly Property CallResponse() As [Lib].Framework.Common.Contracts.CallResponse
+    Friend ReadOnly Property CallResponse() As Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse
         Get
             Return Me._CallResponse
         End Get
@@ -50,16 +50,16 @@ Friend Class PGetNews
         ' Set before the try, so callers get an empty list rather than Nothing when nothing is
         ' found or the call fails.
         _NewsRecords = New List(Of NewsRecord)
-        _CallResponse = New [Lib].Framework.Common.Contracts.CallResponse
+        _CallResponse = New Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse
         Try
-            Helpers.LogClientInfo(_ClientInfo, [Lib].Framework.Common.Enumerations.LogLevel.Info)
+            Helpers.LogClientInfo(_ClientInfo, Elsazo.ClientApps.Lib.Framework.Common.Enumerations.LogLevel.Info)
             Dim SubCategories As New List(Of Integer) From {654, 655, 656}
             'filter
             Dim search As New SearchQuery
             'Order by
             Dim orderByOptions As New List(Of OrderByOptions)
             ' TS descending puts the newest articles first.
-            orderByOptions.Add(New OrderByOptions("TS", OrderByOptions.Order.Descending))
+            orderByOptions.Add(New OrderByOptions("TS", Elsazo.Core.OrderByOptions.Order.Descending))
 
 
             Dim cr As New List(Of FilterByOptions)
@@ -84,7 +84,7 @@ Friend Class PGetNews
 
             _CallResponse.Result = True
         Catch ex As Exception
-            Helpers.LogExceptions(ex.Message, "GetNews", [Lib].Framework.Common.Enumerations.LogLevel.Error)
+            Helpers.LogExceptions(ex.Message, "GetNews", Elsazo.ClientApps.Lib.Framework.Common.Enumerations.LogLevel.Error)
             _CallResponse.Description = ex.Message
             _CallResponse.Result = False
 

@@ -20,7 +20,7 @@ Friend Class PGetProductTypesServices
   Private _ClientInfo As ClientInfo = Nothing
   Private _ProductTypes As List(Of ProductRecord) = Nothing
   Private _ProductServices As List(Of ServiceRecord) = Nothing
-  Private _CallResponse As CallResponse = Nothing
+  Private _CallResponse As Common.Contracts.CallResponse = Nothing
 #End Region
 
 #Region "Public Properties"
@@ -34,7 +34,7 @@ Friend Class PGetProductTypesServices
       Return _ProductServices
     End Get
   End Property
-  Friend ReadOnly Property CallResponse() As CallResponse
+  Friend ReadOnly Property CallResponse() As Common.Contracts.CallResponse
     Get
       Return _CallResponse
     End Get
@@ -64,7 +64,7 @@ Friend Class PGetProductTypesServices
   Protected Overrides Sub Process()
 
     ' product groups associated with a business account  
-    _CallResponse = New CallResponse()
+    _CallResponse = New Common.Contracts.CallResponse()
 
     Try
 

@@ -11,7 +11,7 @@ Imports Elsazo.Reach.Api.Contracts
 Friend Class PGetRegisteredAccountsSettings : Inherits BaseProcess
     Private _ClientInfo As ClientInfo = Nothing
     Private _Settings As List(Of RegisteredAccountSettingsRecord) = Nothing
-    Private _CallResponse As CallResponse = Nothing
+    Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #Region " Properties "
     Friend ReadOnly Property Settings() As List(Of RegisteredAccountSettingsRecord)
@@ -19,7 +19,7 @@ Friend Class PGetRegisteredAccountsSettings : Inherits BaseProcess
             Return _Settings
         End Get
     End Property
-    Friend ReadOnly Property CallResponse() As CallResponse
+    Friend ReadOnly Property CallResponse() As Common.Contracts.CallResponse
         Get
             Return _CallResponse
         End Get
@@ -41,7 +41,7 @@ Friend Class PGetRegisteredAccountsSettings : Inherits BaseProcess
     ''' every account succeeds, so on failure Settings still returns the caller's input list.
     ''' </summary>
     Protected Overrides Sub Process()
-        _CallResponse = New CallResponse With {
+        _CallResponse = New Common.Contracts.CallResponse With {
             .Result = True,
             .Description = String.Empty
         }

@@ -17,7 +17,7 @@ Friend Class PGetRoadFrieghtSettings
   Private _RoadFreightSettings As List(Of RoadFreightSettingRecord) = Nothing
 
 
-  Private _CallResponse As CallResponse = Nothing
+  Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #End Region
 
@@ -30,7 +30,7 @@ Friend Class PGetRoadFrieghtSettings
   End Property
 
 
-  Friend ReadOnly Property CallResponse As CallResponse
+  Friend ReadOnly Property CallResponse As Common.Contracts.CallResponse
     Get
       Return _CallResponse
     End Get
@@ -54,7 +54,7 @@ Friend Class PGetRoadFrieghtSettings
 #Region "Methods"
 
   Protected Overrides Sub Process()
-    _CallResponse = New CallResponse
+    _CallResponse = New Common.Contracts.CallResponse
     Try
       Dim GetCustomerSettingsResponse As List(Of Elsazo.AlbeRel.PackCentral.Contracts.PackCustomerSettingRecord)
       Dim Total As Integer

@@ -9,7 +9,7 @@ Imports Elsazo.Core
 Friend Class PGetSchemes : Inherits BaseProcess
     Private _SchemeRecords As List(Of SchemeRecord) = Nothing
     Private _SchemesPropertiesRecords As List(Of SchemesPropertyRecord) = Nothing
-    Private _CallResponse As CallResponse = Nothing
+    Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #Region " Properties "
     Friend ReadOnly Property SchemeRecords() As List(Of SchemeRecord)
@@ -22,7 +22,7 @@ Friend Class PGetSchemes : Inherits BaseProcess
             Return _SchemesPropertiesRecords
         End Get
     End Property
-    Friend ReadOnly Property CallResponse() As CallResponse
+    Friend ReadOnly Property CallResponse() As Common.Contracts.CallResponse
         Get
             Return _CallResponse
         End Get
@@ -36,7 +36,7 @@ Friend Class PGetSchemes : Inherits BaseProcess
 
 #Region " Methods - Process "
     Protected Overrides Sub Process()
-        _CallResponse = New CallResponse With {
+        _CallResponse = New Common.Contracts.CallResponse With {
             .Result = True,
             .Description = String.Empty
         }

@@ -10,7 +10,7 @@ Imports Elsazo.AlbeRel.Alerting.Contracts
 Friend Class PGetShieldBusinessAmountsRanges : Inherits BaseProcess
     Private _ClientInfo As ClientInfo = Nothing
     Private _ShieldBusinessAmountsRanges As ShieldBusinessAmountsRanges = Nothing
-    Private _CallResponse As CallResponse = Nothing
+    Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #Region " Properties "
     Friend ReadOnly Property ShieldBusinessAmountsRanges() As ShieldBusinessAmountsRanges
@@ -18,7 +18,7 @@ Friend Class PGetShieldBusinessAmountsRanges : Inherits BaseProcess
             Return _ShieldBusinessAmountsRanges
         End Get
     End Property
-    Friend ReadOnly Property CallResponse() As CallResponse
+    Friend ReadOnly Property CallResponse() As Common.Contracts.CallResponse
         Get
             Return _CallResponse
         End Get
@@ -37,7 +37,7 @@ Friend Class PGetShieldBusinessAmountsRanges : Inherits BaseProcess
     Protected Overrides Sub Process()
         ' Result stays at its default until all four reads succeed. It is set True only at the
         ' end.
-        _CallResponse = New CallResponse()
+        _CallResponse = New Common.Contracts.CallResponse()
         Try
             Dim ExpMinValue As Single = 0.0
             Dim ExpMaxValue As Single = 0.0

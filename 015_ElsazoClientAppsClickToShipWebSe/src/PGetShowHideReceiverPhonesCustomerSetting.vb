@@ -10,7 +10,7 @@ Imports Elsazo.ClientApps.Lib.Framework.Common
 ''' exposed through Value.
 ''' </summary>
 Friend Class PGetShowHideReceiverPhonesCustomerSetting
-    Inherits BaseProcess
+    Inherits Common.BaseProcess
 
 #Region "Fields"
     Private _ClientInfo As ClientInfo
@@ -70,7 +70,7 @@ Friend Class PGetShowHideReceiverPhonesCustomerSetting
             _CallResponse.Description = String.Empty
 
         Catch ex As Exception
-            Helpers.LogExceptions("PGetShowHideReceiverPhonesCustomerSetting", ex.Message, [Lib].Framework.Common.Enumerations.LogLevel.Error)
+            Helpers.LogExceptions("PGetShowHideReceiverPhonesCustomerSetting", ex.Message, Elsazo.ClientApps.Lib.Framework.Common.Enumerations.LogLevel.Error)
 
             ' Value is still True here, so callers must check Result rather than rely on
             ' Value.

@@ -16,7 +16,7 @@ Friend Class PGetWaybillRange : Inherits BaseProcess
   Private _WaybillCount As Short = Nothing
   Private _WaybillRangeRecord As WaybillRangeRecord = Nothing
 
-  Private _CallResponse As CallResponse = Nothing
+  Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
 #End Region
 
@@ -29,7 +29,7 @@ Friend Class PGetWaybillRange : Inherits BaseProcess
   End Property
 
 
-  Friend ReadOnly Property CallResponse As CallResponse
+  Friend ReadOnly Property CallResponse As Common.Contracts.CallResponse
     Get
       Return _CallResponse
     End Get
@@ -57,7 +57,7 @@ Friend Class PGetWaybillRange : Inherits BaseProcess
 #Region "Methods"
 
   Protected Overrides Sub Process()
-    _CallResponse = New CallResponse
+    _CallResponse = New Common.Contracts.CallResponse
     Try
       ' An outdated client gets Result False with the upgrade message as Description, and no
       ' service call is made.

@@ -18,11 +18,11 @@ Friend Class PLogPickupRequest
     Private _ClientInfo As ClientInfo = Nothing
     Private _PickupRequestRecord As PickupRecord = Nothing
     Private _WaybillRecords As List(Of WaybillRecord) = Nothing
-    Private _CallResponse As [Lib].Framework.Common.Contracts.CallResponse = Nothing
+    Private _CallResponse As Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse = Nothing
 #End Region
 
 #Region "Properties"
-    Friend ReadOnly Property CallResponse() As [Lib].Framework.Common.Contracts.CallResponse
+    Friend ReadOnly Property CallResponse() As Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse
         Get
             Return Me._CallResponse
         End Get
@@ -42,7 +42,7 @@ Friend Class PLogPickupRequest
     End Sub
 
     Protected Overrides Sub Process()
-        _CallResponse = New [Lib].Framework.Common.Contracts.CallResponse
+        _CallResponse = New Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse
 
         Try
             ' You need to check for upgrades
@@ -52,7 +52,7 @@ Friend Class PLogPickupRequest
                 ' setting parses as True.
                 Dim includePhoneNumber As Boolean = False
 
-                Helpers.LogClientInfo(_ClientInfo, [Lib].Framework.Common.Enumerations.LogLevel.Info)
+                Helpers.LogClientInfo(_ClientInfo, Elsazo.ClientApps.Lib.Framework.Common.Enumerations.LogLevel.Info)
 
                 ' The same client connection serves both the registration lookup and the pickup
                 ' logging below.
@@ -93,7 +93,7 @@ Friend Class PLogPickupRequest
                 Throw New Exception("You need to check for upgrades")
             End If
         Catch ex As Exception
-            Helpers.LogExceptions(ex.Message, "LogPickupRequest", [Lib].Framework.Common.Enumerations.LogLevel.Error)
+            Helpers.LogExceptions(ex.Message, "LogPickupRequest", Elsazo.ClientApps.Lib.Framework.Common.Enumerations.LogLevel.Error)
             _CallResponse.Description = ex.Message
             _CallResponse.Result = False
         End Try

@@ -19,7 +19,7 @@ Friend Class PRegisterAccount
     Private _AccountPin As String = String.Empty
     Private _Entity As String = String.Empty
     Private _RegisteredAccountRecord As RegisteredAccountRecord = Nothing
-    Private _CallResponse As [Lib].Framework.Common.Contracts.CallResponse = Nothing
+    Private _CallResponse As Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse = Nothing
 
 #End Region
 
@@ -31,7 +31,7 @@ Friend Class PRegisterAccount
         End Get
     End Property
 
-    Friend ReadOnly Property CallResponse() As [Lib].Framework.Common.Contracts.CallResponse
+    Friend ReadOnly Property CallResponse() As Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse
         Get
             Return Me._CallResponse
         End Get
@@ -61,7 +61,7 @@ Friend Class PRegisterAccount
 
     Protected Overrides Sub Process()
 
-        _CallResponse = New [Lib].Framework.Common.Contracts.CallResponse()
+        _CallResponse = New Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse()
 
         ' The client is created outside the try, so a failure opening it goes to the caller
         ' instead of into CallResponse.
@@ -125,7 +125,7 @@ Friend Class PRegisterAccount
                 End If
 
             Catch ex As Exception
-                Helpers.LogExceptions(ex.Message, "RegisterAccount", [Lib].Framework.Common.Enumerations.LogLevel.Error)
+                Helpers.LogExceptions(ex.Message, "RegisterAccount", Elsazo.ClientApps.Lib.Framework.Common.Enumerations.LogLevel.Error)
 
                 _CallResponse.Description = ex.Message
                 _CallResponse.Result = False

@@ -15,7 +15,7 @@ Friend Class PTrackWaybill
     Private _ClientInfo As ClientInfo = Nothing
     Private _TrackRequestRecord As TrackRequestRecord = Nothing
     Private _TrackResponseRecords As List(Of TrackResponseRecord) = Nothing
-    Private _CallResponse As CallResponse = Nothing
+    Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
     Friend ReadOnly Property TrackResponseRecords As List(Of TrackResponseRecord)
         Get
@@ -23,7 +23,7 @@ Friend Class PTrackWaybill
         End Get
     End Property
 
-    Friend ReadOnly Property CallResponse As CallResponse
+    Friend ReadOnly Property CallResponse As Common.Contracts.CallResponse
         Get
             Return _CallResponse
         End Get
@@ -44,7 +44,7 @@ Friend Class PTrackWaybill
     Protected Overrides Sub Process()
         ' Both are replaced on every run. On failure the list keeps any records added before
         ' the exception, while Result is False.
-        _CallResponse = New CallResponse
+        _CallResponse = New Common.Contracts.CallResponse
         _TrackResponseRecords = New List(Of TrackResponseRecord)
         ' This is created before the Try, so a failure here leaves Process without being
         ' logged or recorded in CallResponse.

@@ -9,7 +9,7 @@ Friend Class PCheckForUpdates
 
     Private _ClientInfo As ClickToShip.Lib.BusinessEntities.ClientInfo = Nothing
     Private _UpgradeTaskRecords As List(Of DataEntities.UpgradeTaskRecord) = Nothing
-    Private _CallResponse As CallResponse = Nothing
+    Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
     Friend ReadOnly Property UpgradeTaskRecords As List(Of DataEntities.UpgradeTaskRecord)
         Get
@@ -17,7 +17,7 @@ Friend Class PCheckForUpdates
         End Get
     End Property
 
-    Friend ReadOnly Property CallResponse As CallResponse
+    Friend ReadOnly Property CallResponse As Common.Contracts.CallResponse
         Get
             Return _CallResponse
         End Get
@@ -41,7 +41,7 @@ Friend Class PCheckForUpdates
     ''' exception becomes Result False, with its message in Description.
     ''' </summary>
     Protected Overrides Sub Process()
-        _CallResponse = New CallResponse
+        _CallResponse = New Common.Contracts.CallResponse
         Try
             Helpers.LogClientInfo(_ClientInfo, 5)
             ' If the list has no record of one of these types, Find returns Nothing and the
@@ -165,7 +165,7 @@ Friend Class PGetEntityLocalSettings
 
     Private _ClientInfo As ClickToShip.Lib.BusinessEntities.ClientInfo = Nothing
     Private _EntitySettings As ClickToShip.Lib.BusinessEntities.EntitySettings = Nothing
-    Private _CallResponse As CallResponse = Nothing
+    Private _CallResponse As Common.Contracts.CallResponse = Nothing
 
     Friend ReadOnly Property EntitySettings As ClickToShip.Lib.BusinessEntities.EntitySettings
         Get
@@ -173,7 +173,7 @@ Friend Class PGetEntityLocalSettings
         End Get
     End Property
 
-    Friend ReadOnly Property CallResponse As CallResponse
+    Friend ReadOnly Property CallResponse As Common.Contracts.CallResponse
         Get
             Return _CallResponse
         End Get
@@ -188,7 +188,7 @@ Friend Class PGetEntityLocalSettings
     End Sub
 
     Protected Overrides Sub Process()
-        _CallResponse = New CallResponse
+        _CallResponse = New Common.Contracts.CallResponse
         Try
             Dim ExpDimFactor As Integer
             Dim DomDimFactor As Integer

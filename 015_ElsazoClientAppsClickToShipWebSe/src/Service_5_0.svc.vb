@@ -191,7 +191,7 @@ Public Class Service_5_0
 
     End Function
 
-    Public Sub SubmitCustomerCareRequest() Implements IService_5_0.SubmitCustomerCareRequest
+    Public Sub SubmitCustomerCareRequest()
 
     End Sub
 
@@ -671,7 +671,7 @@ Public Class Service_5_0
         End Try
     End Function
 
-    Public Sub LogClientInfo(ClientInfo As BusinessEntities.ClientInfo, Activity As Integer) Implements IService_5_0.LogClientInfo
+    Public Sub LogClientInfo(ClientInfo As BusinessEntities.ClientInfo, Activity As Integer)
         Try
             Dim oClient As New Core.CoreClient(Of IClientService)
             Dim oLogRecord = New PackClientInfoLogRecord

@@ -18,7 +18,7 @@ Public Class Service_6_0
 
 #Region " Service Implementation "
 
-    Public Function AddAccount(ClientInfo As ClientInfo, AccountNumber As String, AccountPin As String, Entity As String, ByRef AddAccountRecord As Elsazo.ClientApps.ClickToShip.Lib.BusinessEntities.AddAccountRecord) As Contracts.CallResponse Implements IService_6_0.AddAccount
+    Public Function AddAccount(ClientInfo As BusinessEntities.ClientInfo, AccountNumber As String, AccountPin As String, Entity As String, ByRef AddAccountRecord As Elsazo.ClientApps.ClickToShip.Lib.BusinessEntities.AddAccountRecord) As Contracts.CallResponse Implements IService_6_0.AddAccount
         Dim oCoreClient = New CoreClient(Of IClientService)()
         Dim oResponse = New Contracts.CallResponse()
         Dim stage As String = String.Empty
@@ -30,7 +30,7 @@ Public Class Service_6_0
             stage = "validate version"
             If Helpers.ValidateVersion(ClientInfo) Then
                 stage = "log client info"
-                LogClientInfo(ClientInfo, Elsazo.AlbeRel.PackCentral.Contracts.ClientInfoActivity.AddAccount)
+                LogClientInfo(ClientInfo, ClientInfoActivity.AddAccount)
 
                 stage = "vaidate cts customer"
 
@@ -61,14 +61,14 @@ Public Class Service_6_0
         End Try
     End Function
 
-    Public Sub CancelPickup(ClientInfo As ClientInfo, PickupRecord As PickupRecord) Implements IService_6_0.CancelPickup
+    Public Sub CancelPickup(ClientInfo As BusinessEntities.ClientInfo, PickupRecord As DataEntities.PickupRecord) Implements IService_6_0.CancelPickup
         Using pickupClient = New PCancelPickup(ClientInfo, PickupRecord)
             pickupClient.Execute()
         End Using
 
     End Sub
 
-    Public Function GetWaybillRange(ClientInfo As ClientInfo, WaybillCount As Short, ByRef WaybillRangeRecord As WaybillRangeRecord) As Contracts.CallResponse Implements IService_6_0.GetWaybillRange
+    Public Function GetWaybillRange(ClientInfo As BusinessEntities.ClientInfo, WaybillCount As Short, ByRef WaybillRangeRecord As WaybillRangeRecord) As Contracts.CallResponse Implements IService_6_0.GetWaybillRange
         Using rangeclient = New PGetWaybillRange(ClientInfo, WaybillCount, WaybillRangeRecord)
             rangeclient.Execute()
             WaybillRangeRecord = rangeclient.WaybillRangeRecord
@@ -76,14 +76,14 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function LogPickupRequest(ClientInfo As ClientInfo, ByRef PickupRequestRecord As PickupRecord, WaybillRecords As List(Of WaybillRecord)) As Contracts.CallResponse Implements IService_6_0.LogPickupRequest
+    Public Function LogPickupRequest(ClientInfo As BusinessEntities.ClientInfo, ByRef PickupRequestRecord As DataEntities.PickupRecord, WaybillRecords As List(Of WaybillRecord)) As Contracts.CallResponse Implements IService_6_0.LogPickupRequest
         Using pcRequest = New PLogPickupRequest(ClientInfo, PickupRequestRecord, WaybillRecords)
             pcRequest.Execute()
             Return pcRequest.CallResponse
         End Using
     End Function
 
-    Public Sub ManifestWaybills(ClientInfo As ClientInfo, ManifestRecord As ManifestRecord, WaybillRecords As List(Of WaybillRecord)) Implements IService_6_0.ManifestWaybills
+    Public Sub ManifestWaybills(ClientInfo As BusinessEntities.ClientInfo, ManifestRecord As ManifestRecord, WaybillRecords As List(Of WaybillRecord)) Implements IService_6_0.ManifestWaybills
         Dim stage As String = ""
         Dim centralWaybillRecords = New List(Of PackWaybillRecord)
         Dim useAccountEntityAsOriginEntity = False
@@ -126,7 +126,7 @@ Public Class Service_6_0
         End Try
     End Sub
 
-    Public Sub ManifestWaybillsWithCommercialInvoices(ClientInfo As ClientInfo, ManifestRecord As ManifestRecord, WaybillRecords As List(Of WaybillRecord), CommercialInvoices As Dictionary(Of String, Byte())) Implements IService_6_0.ManifestWaybillsWithCommercialInvoices
+    Public Sub ManifestWaybillsWithCommercialInvoices(ClientInfo As BusinessEntities.ClientInfo, ManifestRecord As ManifestRecord, WaybillRecords As List(Of WaybillRecord), CommercialInvoices As Dictionary(Of String, Byte())) Implements IService_6_0.ManifestWaybillsWithCommercialInvoices
         Dim stage As String = ""
         Dim centralWaybillRecords = New List(Of PackWaybillRecord)
         Dim useAccountEntityAsOriginEntity = False
@@ -161,7 +161,7 @@ Public Class Service_6_0
         End Try
     End Sub
 
-    Public Sub ManifestWaybillsWithCommercialInvoicesAndItems(ClientInfo As ClientInfo, ManifestRecord As ManifestRecord, WaybillRecords As List(Of WaybillRecord), CommercialInvoices As Dictionary(Of String, Byte()), WaybillItems As Dictionary(Of String, List(Of WaybillItemRecord))) Implements IService_6_0.ManifestWaybillsWithCommercialInvoicesAndItems
+    Public Sub ManifestWaybillsWithCommercialInvoicesAndItems(ClientInfo As BusinessEntities.ClientInfo, ManifestRecord As ManifestRecord, WaybillRecords As List(Of WaybillRecord), CommercialInvoices As Dictionary(Of String, Byte()), WaybillItems As Dictionary(Of String, List(Of WaybillItemRecord))) Implements IService_6_0.ManifestWaybillsWithCommercialInvoicesAndItems
         Dim stage As String = ""
         Dim centralWaybillRecords = New List(Of PackWaybillRecord)
         Dim centralWaybillItems = New Dictionary(Of String, List(Of ShipmentItem))
@@ -218,9 +218,9 @@ Public Class Service_6_0
         End Try
     End Sub
 
-    Public Function RegisterCustomer(ByRef ClientInfo As ClientInfo, AccountNumber As String, PINNumber As String, CountryCode As String, ByRef Entity As String) As Contracts.CallResponse Implements IService_6_0.RegisterCustomer
+    Public Function RegisterCustomer(ByRef ClientInfo As BusinessEntities.ClientInfo, AccountNumber As String, PINNumber As String, CountryCode As String, ByRef Entity As String) As Contracts.CallResponse Implements IService_6_0.RegisterCustomer
         Dim stage As String = ""
-        Dim User As New ClientInfo
+        Dim User As New BusinessEntities.ClientInfo
         Dim Success As Boolean
         Dim oResponse As New Contracts.CallResponse
         Try
@@ -245,7 +245,7 @@ Public Class Service_6_0
         End Try
     End Function
 
-    Public Sub RemoveAccount(ClientInfo As ClientInfo, AccountNumber As String) Implements IService_6_0.RemoveAccount
+    Public Sub RemoveAccount(ClientInfo As BusinessEntities.ClientInfo, AccountNumber As String) Implements IService_6_0.RemoveAccount
         Try
             LogClientInfo(ClientInfo, ClientInfoActivity.RemoveAccount)
 
@@ -257,7 +257,7 @@ Public Class Service_6_0
         End Try
     End Sub
 
-    Public Function TrackWaybill(ClientInfo As ClientInfo, TrackRequestRecord As TrackRequestRecord, ByRef TrackResponseRecords As List(Of TrackResponseRecord)) As Contracts.CallResponse Implements IService_6_0.TrackWaybill
+    Public Function TrackWaybill(ClientInfo As BusinessEntities.ClientInfo, TrackRequestRecord As TrackRequestRecord, ByRef TrackResponseRecords As List(Of TrackResponseRecord)) As Contracts.CallResponse Implements IService_6_0.TrackWaybill
         Using PTrackWaybill = New PTrackWaybill(ClientInfo, TrackRequestRecord)
             PTrackWaybill.Execute()
             TrackResponseRecords = PTrackWaybill.TrackResponseRecords
@@ -265,10 +265,10 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Sub DeleteAddressBook(ClientInfo As ClientInfo) Implements IService_6_0.DeleteAddressBook
+    Public Sub DeleteAddressBook(ClientInfo As BusinessEntities.ClientInfo) Implements IService_6_0.DeleteAddressBook
     End Sub
 
-    Public Function GetNews(ClientInfo As ClientInfo, ByRef NewsRecords As List(Of NewsRecord)) As Contracts.CallResponse Implements IService_6_0.GetNews
+    Public Function GetNews(ClientInfo As BusinessEntities.ClientInfo, ByRef NewsRecords As List(Of NewsRecord)) As Contracts.CallResponse Implements IService_6_0.GetNews
         Using getnewsclient = New PGetNews(ClientInfo)
             getnewsclient.Execute()
             NewsRecords = getnewsclient.NewsRecords
@@ -276,17 +276,17 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function TestConnectivity(ClientInfo As ClientInfo, ByRef Result As Boolean) As Contracts.CallResponse Implements IService_6_0.TestConnectivity
+    Public Function TestConnectivity(ClientInfo As BusinessEntities.ClientInfo, ByRef Result As Boolean) As Contracts.CallResponse Implements IService_6_0.TestConnectivity
         Result = True
         LogClientInfo(ClientInfo, ClientInfoActivity.TestConnectivity)
         Return New Contracts.CallResponse(True)
     End Function
 
-    Public Function IsAddressBookAvailable(ClientInfo As ClientInfo, ByRef AddressBookAvailable As Boolean, ByRef SavedAddressBookDate As Date?) As Contracts.CallResponse Implements IService_6_0.IsAddressBookAvailable
+    Public Function IsAddressBookAvailable(ClientInfo As BusinessEntities.ClientInfo, ByRef AddressBookAvailable As Boolean, ByRef SavedAddressBookDate As Date?) As Contracts.CallResponse Implements IService_6_0.IsAddressBookAvailable
         Return Nothing
     End Function
 
-    Public Sub SendAddressBook(ClientInfo As ClientInfo, ZippedAddressBookDatabase() As Byte) Implements IService_6_0.SendAddressBook
+    Public Sub SendAddressBook(ClientInfo As BusinessEntities.ClientInfo, ZippedAddressBookDatabase() As Byte) Implements IService_6_0.SendAddressBook
         Try
             Dim cc = New CoreClient(Of IClientService)
             Dim AddressBookRecord = New PackClientAddressBookRecord
@@ -301,7 +301,7 @@ Public Class Service_6_0
         End Try
     End Sub
 
-    Public Function GetAddressBook(ClientInfo As ClientInfo, RestoreReference As Guid, ByRef ZippedAddressBookDatabase() As Byte) As Contracts.CallResponse Implements IService_6_0.GetAddressBook
+    Public Function GetAddressBook(ClientInfo As BusinessEntities.ClientInfo, RestoreReference As Guid, ByRef ZippedAddressBookDatabase() As Byte) As Contracts.CallResponse Implements IService_6_0.GetAddressBook
         Dim cc = New CoreClient(Of IClientService)
         Dim Response = New Contracts.CallResponse
         Dim Stage As String = ""
@@ -320,7 +320,7 @@ Public Class Service_6_0
         End Try
     End Function
 
-    Public Sub LogClientInfo(ClientInfo As ClientInfo, Activity As Integer) Implements IService_6_0.LogClientInfo
+    Public Sub LogClientInfo(ClientInfo As BusinessEntities.ClientInfo, Activity As Integer)
         Try
             Dim cc = New CoreClient(Of IClientService)
             Dim Record = New PackClientInfoLogRecord
@@ -336,7 +336,7 @@ Public Class Service_6_0
         End Try
     End Sub
 
-    Public Function CalculateRate(ClientInfo As ClientInfo, ByRef CalculateRateRecord As RateCalculationRecord) As Contracts.CallResponse Implements IService_6_0.CalculateRate
+    Public Function CalculateRate(ClientInfo As BusinessEntities.ClientInfo, ByRef CalculateRateRecord As RateCalculationRecord) As Contracts.CallResponse Implements IService_6_0.CalculateRate
         Dim stage As String = ""
         Dim centralRateCalculationRecord As PackRateCalculationRecord
         Dim oResponse = New Contracts.CallResponse
@@ -368,7 +368,7 @@ Public Class Service_6_0
         End Try
     End Function
 
-    Public Sub UpdateRegistrationEmail(ClientInfo As ClientInfo, EmailAddress As String) Implements IService_6_0.UpdateRegistrationEmail
+    Public Sub UpdateRegistrationEmail(ClientInfo As BusinessEntities.ClientInfo, EmailAddress As String) Implements IService_6_0.UpdateRegistrationEmail
         Try
             Dim cc = New CoreClient(Of IClientService)
             cc.Instance.UpdateRegistrationEmail(ClientInfo.RegistrationGuid, EmailAddress)
@@ -378,7 +378,7 @@ Public Class Service_6_0
 
     End Sub
 
-    Public Function GetProductTypesServices(ClientInfo As ClientInfo, ByRef ProductTypes As List(Of ProductRecord), ByRef ProductServices As List(Of ServiceRecord)) As Contracts.CallResponse Implements IService_6_0.GetProductTypesServices
+    Public Function GetProductTypesServices(ClientInfo As BusinessEntities.ClientInfo, ByRef ProductTypes As List(Of ProductRecord), ByRef ProductServices As List(Of ServiceRecord)) As Contracts.CallResponse Implements IService_6_0.GetProductTypesServices
         Using productsServicesClient = New PGetProductTypesServices(ClientInfo)
             productsServicesClient.Execute()
             ProductTypes = productsServicesClient.ProductTypes
@@ -388,7 +388,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetRoadFrieghtSettings(ClientInfo As ClientInfo, ByRef RoadFreightSettings As List(Of RoadFreightSettingRecord)) As Contracts.CallResponse Implements IService_6_0.GetRoadFrieghtSettings
+    Public Function GetRoadFrieghtSettings(ClientInfo As BusinessEntities.ClientInfo, ByRef RoadFreightSettings As List(Of RoadFreightSettingRecord)) As Contracts.CallResponse Implements IService_6_0.GetRoadFrieghtSettings
         Using roadFrieghtClient = New PGetRoadFrieghtSettings(ClientInfo)
             roadFrieghtClient.Execute()
             RoadFreightSettings = roadFrieghtClient.RoadFreightSettings
@@ -397,7 +397,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetLocalSettings(ClientInfo As ClientInfo, ByRef LocalSettingRecord As LocalSettingRecord) As Contracts.CallResponse Implements IService_6_0.GetLocalSettings
+    Public Function GetLocalSettings(ClientInfo As BusinessEntities.ClientInfo, ByRef LocalSettingRecord As LocalSettingRecord) As Contracts.CallResponse Implements IService_6_0.GetLocalSettings
         Dim oResponse = New Contracts.CallResponse
         Dim stage As String = String.Empty
 
@@ -435,7 +435,7 @@ Public Class Service_6_0
     '' <summary>
     ''  Checks if any upgrade available 
     '' </summary>
-    Public Function CheckForUpdates(ClientInfo As ClientInfo, ByRef UpgradeTaskRecords As List(Of Elsazo.ClientApps.ClicktoShip.DBs.DataEntities.UpgradeTaskRecord)) As Contracts.CallResponse Implements IService_6_0.CheckForUpdates
+    Public Function CheckForUpdates(ClientInfo As BusinessEntities.ClientInfo, ByRef UpgradeTaskRecords As List(Of Elsazo.ClientApps.ClicktoShip.DBs.DataEntities.UpgradeTaskRecord)) As Contracts.CallResponse Implements IService_6_0.CheckForUpdates
         Using PCheckForUpdates = New PCheckForUpdates(ClientInfo, UpgradeTaskRecords)
             PCheckForUpdates.Execute()
             UpgradeTaskRecords = PCheckForUpdates.UpgradeTaskRecords
@@ -446,13 +446,13 @@ Public Class Service_6_0
     '' <summary>
     '' Log an exception in web app 
     '' </summary>
-    Public Sub LogException(ClientInfo As ClientInfo, Message As String) Implements IService_6_0.LogException
+    Public Sub LogException(ClientInfo As BusinessEntities.ClientInfo, Message As String) Implements IService_6_0.LogException
         Using PLogException = New PLogException(ClientInfo, Message, "Elsazo.ClientApps.ClickToShip")
             PLogException.Execute()
         End Using
     End Sub
 
-    Public Function GetEntityLocalSettings(ClientInfo As ClientInfo, ByRef EntitySettings As EntitySettings) As Contracts.CallResponse Implements IService_6_0.GetEntityLocalSettings
+    Public Function GetEntityLocalSettings(ClientInfo As BusinessEntities.ClientInfo, ByRef EntitySettings As EntitySettings) As Contracts.CallResponse Implements IService_6_0.GetEntityLocalSettings
         Using getEntityLocalSettingClient = New PGetEntityLocalSettings(ClientInfo)
             getEntityLocalSettingClient.Execute()
             EntitySettings = getEntityLocalSettingClient.EntitySettings
@@ -705,7 +705,7 @@ Public Class Service_6_0
 
 #Region " Unused Methods "
 
-    Public Function SubmitPickupRequest(ClientInfo As ClientInfo, ByRef PickupRequestRecord As PickupRecord, VehicleType As String, WaybillRecords As List(Of WaybillRecord)) As Contracts.CallResponse Implements IService_6_0.SubmitPickupRequest
+    Public Function SubmitPickupRequest(ClientInfo As BusinessEntities.ClientInfo, ByRef PickupRequestRecord As DataEntities.PickupRecord, VehicleType As String, WaybillRecords As List(Of WaybillRecord)) As Contracts.CallResponse Implements IService_6_0.SubmitPickupRequest
         Using pcRequest = New PSubmitPickupRequest(ClientInfo, PickupRequestRecord, VehicleType, WaybillRecords)
             pcRequest.Execute()
             Return pcRequest.CallResponse
@@ -720,16 +720,16 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetRegisteredAccountsInformation(ByRef Accounts As List(Of RegisteredAccountRecord)) As Contracts.CallResponse Implements IService_6_0.GetRegisteredAccountsInformation
+    Public Function GetRegisteredAccountsInformation(ByRef Accounts As List(Of BusinessEntities.RegisteredAccountRecord)) As Contracts.CallResponse Implements IService_6_0.GetRegisteredAccountsInformation
         Using service = New PGetRegisteredAccountsInformation(Accounts)
             service.Execute()
-            Accounts = New List(Of RegisteredAccountRecord)
+            Accounts = New List(Of BusinessEntities.RegisteredAccountRecord)
             Accounts.AddRange(service.Accounts)
             Return service.CallResponse
         End Using
     End Function
 
-    Public Function GetAccountsStockRanges(ByRef Accounts As List(Of RegisteredAccountRecord)) As Contracts.CallResponse Implements IService_6_0.GetAccountsStockRanges
+    Public Function GetAccountsStockRanges(ByRef Accounts As List(Of BusinessEntities.RegisteredAccountRecord)) As Contracts.CallResponse Implements IService_6_0.GetAccountsStockRanges
         Using service = New PGetAccountsStockRanges(Accounts)
             service.Execute()
             Accounts = service.Accounts
@@ -737,7 +737,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function RegisterAccount(ClientInfo As ClientInfo, AccountNumber As String, AccountPin As String, Entity As String, ByRef RegisteredAccountRecord As RegisteredAccountRecord) As Contracts.CallResponse Implements IService_6_0.RegisterAccount
+    Public Function RegisterAccount(ClientInfo As BusinessEntities.ClientInfo, AccountNumber As String, AccountPin As String, Entity As String, ByRef RegisteredAccountRecord As BusinessEntities.RegisteredAccountRecord) As Contracts.CallResponse Implements IService_6_0.RegisterAccount
         Using service = New PRegisterAccount(ClientInfo, AccountNumber, AccountPin, Entity, RegisteredAccountRecord)
             service.Execute()
             RegisteredAccountRecord = service.RegisteredAccountRecord
@@ -745,7 +745,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetSchemes(ByRef SchemeRecords As List(Of SchemeRecord), ByRef SchemesPropertiesRecords As List(Of SchemesPropertyRecord)) As Contracts.CallResponse Implements IService_6_0.GetSchemes
+    Public Function GetSchemes(ByRef SchemeRecords As List(Of DataEntities.SchemeRecord), ByRef SchemesPropertiesRecords As List(Of SchemesPropertyRecord)) As Contracts.CallResponse Implements IService_6_0.GetSchemes
         Using PGetSchemes As New PGetSchemes
             PGetSchemes.Execute()
             SchemeRecords = PGetSchemes.SchemeRecords
@@ -755,7 +755,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function CalculateRateNew(ClientInfo As ClientInfo, ByRef RateCalculateRecord As RateCalculateRecord) As Contracts.CallResponse Implements IService_6_0.CalculateRateNew
+    Public Function CalculateRateNew(ClientInfo As BusinessEntities.ClientInfo, ByRef RateCalculateRecord As RateCalculateRecord) As Contracts.CallResponse Implements IService_6_0.CalculateRateNew
         Using PCalculateRateNew = New PCalculateRateNew(ClientInfo, RateCalculateRecord)
             PCalculateRateNew.Execute()
             RateCalculateRecord = PCalculateRateNew.RateCalculateRecord
@@ -763,7 +763,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetRegisteredAccountsSettings(ClientInfo As ClientInfo, ByRef Settings As List(Of RegisteredAccountSettingsRecord)) As Contracts.CallResponse Implements IService_6_0.GetRegisteredAccountsSettings
+    Public Function GetRegisteredAccountsSettings(ClientInfo As BusinessEntities.ClientInfo, ByRef Settings As List(Of RegisteredAccountSettingsRecord)) As Contracts.CallResponse Implements IService_6_0.GetRegisteredAccountsSettings
         Using service = New PGetRegisteredAccountsSettings(ClientInfo, Settings)
             service.Execute()
             Settings = service.Settings
@@ -771,7 +771,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetShieldBusinessAmountsRanges(ClientInfo As ClientInfo, ByRef ShieldBusinessAmountsRanges As ShieldBusinessAmountsRanges) As Contracts.CallResponse Implements IService_6_0.GetShieldBusinessAmountsRanges
+    Public Function GetShieldBusinessAmountsRanges(ClientInfo As BusinessEntities.ClientInfo, ByRef ShieldBusinessAmountsRanges As ShieldBusinessAmountsRanges) As Contracts.CallResponse Implements IService_6_0.GetShieldBusinessAmountsRanges
         Using service = New PGetShieldBusinessAmountsRanges(ClientInfo)
             service.Execute()
             ShieldBusinessAmountsRanges = service.ShieldBusinessAmountsRanges
@@ -779,7 +779,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetAccountsShieldServices(ClientInfo As ClientInfo, ByRef AccountsShieldServices As List(Of AccountShieldServices)) As Contracts.CallResponse Implements IService_6_0.GetAccountsShieldServices
+    Public Function GetAccountsShieldServices(ClientInfo As BusinessEntities.ClientInfo, ByRef AccountsShieldServices As List(Of AccountShieldServices)) As Contracts.CallResponse Implements IService_6_0.GetAccountsShieldServices
         Using service = New PGetAccountsShieldServices(ClientInfo, AccountsShieldServices)
             service.Execute()
             AccountsShieldServices = service.AccountsShieldServices
@@ -787,7 +787,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetCurrenciesRates(ClientInfo As ClientInfo, UpdateDate As Date, ByRef CurrenciesRates As List(Of CurrencyRate)) As Contracts.CallResponse Implements IService_6_0.GetCurrenciesRates
+    Public Function GetCurrenciesRates(ClientInfo As BusinessEntities.ClientInfo, UpdateDate As Date, ByRef CurrenciesRates As List(Of CurrencyRate)) As Contracts.CallResponse Implements IService_6_0.GetCurrenciesRates
         Using service = New PGetCurrenciesRates(ClientInfo, UpdateDate, CurrenciesRates)
             service.Execute()
             CurrenciesRates = New List(Of CurrencyRate)
@@ -796,16 +796,16 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetCompaniesProductTypes(ClientInfo As ClientInfo, ByRef CompaniesProducts As List(Of CompanyProductType)) As Contracts.CallResponse Implements IService_6_0.GetCompaniesProductTypes
+    Public Function GetCompaniesProductTypes(ClientInfo As BusinessEntities.ClientInfo, ByRef CompaniesProducts As List(Of BusinessEntities.CompanyProductType)) As Contracts.CallResponse Implements IService_6_0.GetCompaniesProductTypes
         Using service = New PGetCompaniesProductTypes(ClientInfo)
             service.Execute()
-            CompaniesProducts = New List(Of CompanyProductType)
+            CompaniesProducts = New List(Of BusinessEntities.CompanyProductType)
             CompaniesProducts.AddRange(service.CompaniesProducts)
             Return service.CallResponse
         End Using
     End Function
 
-    Public Function GetAutoManifestingAfterPrintingCustomerSetting(ClientInfo As ClientInfo, ByRef Value As Boolean) As Contracts.CallResponse Implements IService_6_0.GetAutoManifestingAfterPrintingCustomerSetting
+    Public Function GetAutoManifestingAfterPrintingCustomerSetting(ClientInfo As BusinessEntities.ClientInfo, ByRef Value As Boolean) As Contracts.CallResponse Implements IService_6_0.GetAutoManifestingAfterPrintingCustomerSetting
         Using service = New PGetAutoManifestingAfterPrintingCustomerSetting(ClientInfo)
             service.Execute()
             Value = service.Value
@@ -813,14 +813,14 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetCitiesVariationsCount(ClientInfo As ClientInfo) As Contracts.CallResponse Implements IService_6_0.GetCitiesVariationsCount
+    Public Function GetCitiesVariationsCount(ClientInfo As BusinessEntities.ClientInfo) As Contracts.CallResponse Implements IService_6_0.GetCitiesVariationsCount
         Using service = New PGetCitiesVariationsCount(ClientInfo)
             service.Execute()
             Return service.CallResponse
         End Using
     End Function
 
-    Public Function GetCitiesVariations(ClientInfo As ClientInfo, Skip As Integer, Take As Integer, ByRef CitiesVariations As List(Of CityVariation)) As Contracts.CallResponse Implements IService_6_0.GetCitiesVariations
+    Public Function GetCitiesVariations(ClientInfo As BusinessEntities.ClientInfo, Skip As Integer, Take As Integer, ByRef CitiesVariations As List(Of CityVariation)) As Contracts.CallResponse Implements IService_6_0.GetCitiesVariations
         Using service = New PGetCitiesVariations(ClientInfo, Skip, Take)
             service.Execute()
             CitiesVariations = New List(Of CityVariation)
@@ -829,7 +829,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetCountriesCodes(ClientInfo As ClientInfo, ByRef CountriesCodes As List(Of CountryCodeRecord)) As Contracts.CallResponse Implements IService_6_0.GetCountriesCodes
+    Public Function GetCountriesCodes(ClientInfo As BusinessEntities.ClientInfo, ByRef CountriesCodes As List(Of CountryCodeRecord)) As Contracts.CallResponse Implements IService_6_0.GetCountriesCodes
         Using service = New PGetCountriesCodes(ClientInfo)
             service.Execute()
             CountriesCodes = service.CountriesCodes
@@ -838,21 +838,21 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetOriginAllowedCodCurrencies(ClientInfo As ClientInfo, Entity As String) As Contracts.CallResponse Implements IService_6_0.GetOriginAllowedCodCurrencies
+    Public Function GetOriginAllowedCodCurrencies(ClientInfo As BusinessEntities.ClientInfo, Entity As String) As Contracts.CallResponse Implements IService_6_0.GetOriginAllowedCodCurrencies
         Using service = New PGetAllowedCodCurrencies(ClientInfo, Entity, SystemSettings.OriginAllowedCODCurrencies)
             service.Execute()
             Return service.CallResponse
         End Using
     End Function
 
-    Public Function GetDestinationAllowedCodCurrencies(ClientInfo As ClientInfo, Entity As String) As Contracts.CallResponse Implements IService_6_0.GetDestinationAllowedCodCurrencies
+    Public Function GetDestinationAllowedCodCurrencies(ClientInfo As BusinessEntities.ClientInfo, Entity As String) As Contracts.CallResponse Implements IService_6_0.GetDestinationAllowedCodCurrencies
         Using service = New PGetAllowedCodCurrencies(ClientInfo, Entity, SystemSettings.DestinationAllowedCODCurrencies)
             service.Execute()
             Return service.CallResponse
         End Using
     End Function
 
-    Public Function GetMaxStockRangeCustomerSetting(ClientInfo As ClientInfo, ByRef Value As Integer) As Contracts.CallResponse Implements IService_6_0.GetMaxStockRangeCustomerSetting
+    Public Function GetMaxStockRangeCustomerSetting(ClientInfo As BusinessEntities.ClientInfo, ByRef Value As Integer) As Contracts.CallResponse Implements IService_6_0.GetMaxStockRangeCustomerSetting
         Using service = New PGetMaxStockRangeCustomerSetting(ClientInfo, Value)
             service.Execute()
             Value = service.Value
@@ -860,7 +860,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetShowHideReceiverPhonesCustomerSetting(ClientInfo As ClientInfo, ByRef Value As Boolean) As Contracts.CallResponse Implements IService_6_0.GetShowHideReceiverPhonesCustomerSetting
+    Public Function GetShowHideReceiverPhonesCustomerSetting(ClientInfo As BusinessEntities.ClientInfo, ByRef Value As Boolean) As Contracts.CallResponse Implements IService_6_0.GetShowHideReceiverPhonesCustomerSetting
         Using service = New PGetShowHideReceiverPhonesCustomerSetting(ClientInfo)
             service.Execute()
             Value = service.Value
@@ -868,7 +868,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetNonServiceableCities(ClientInfo As ClientInfo, CountryCodeList As List(Of String), ByRef InvalidCitiesCollection As List(Of CollectionsInvalidCitiesRecord)) As Contracts.CallResponse Implements IService_6_0.GetNonServiceableCities
+    Public Function GetNonServiceableCities(ClientInfo As BusinessEntities.ClientInfo, CountryCodeList As List(Of String), ByRef InvalidCitiesCollection As List(Of CollectionsInvalidCitiesRecord)) As Contracts.CallResponse Implements IService_6_0.GetNonServiceableCities
         Using service = New PGetNonServiceableCities(ClientInfo, CountryCodeList)
             service.Execute()
             InvalidCitiesCollection = service.InvalidCitiesCollection
@@ -876,7 +876,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetCODLimitSettings(ClientInfo As ClientInfo, ByRef Accounts As List(Of RegisteredAccountRecord)) As Contracts.CallResponse Implements IService_6_0.GetCODLimitSettings
+    Public Function GetCODLimitSettings(ClientInfo As BusinessEntities.ClientInfo, ByRef Accounts As List(Of BusinessEntities.RegisteredAccountRecord)) As Contracts.CallResponse Implements IService_6_0.GetCODLimitSettings
         Using service = New PGetCODLimitSettings(ClientInfo, Accounts)
             service.Execute()
             Accounts = service.Accounts
@@ -884,7 +884,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetLimitationOfLiabilityValue(ClientInfo As ClientInfo, Entity As String, ProductGroup As String, ByRef Value As String) As Contracts.CallResponse Implements IService_6_0.GetLimitationOfLiabilityValue
+    Public Function GetLimitationOfLiabilityValue(ClientInfo As BusinessEntities.ClientInfo, Entity As String, ProductGroup As String, ByRef Value As String) As Contracts.CallResponse Implements IService_6_0.GetLimitationOfLiabilityValue
         Dim SID As Integer = 0
         Select Case ProductGroup.ToUpper
             Case "DOM"
@@ -899,7 +899,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetEORICountries(ClientInfo As ClientInfo, Optional Country As String = "", Optional Entity As String = "") As Contracts.CallResponse Implements IService_6_0.GetEORICountries
+    Public Function GetEORICountries(ClientInfo As BusinessEntities.ClientInfo, Optional Country As String = "", Optional Entity As String = "") As Contracts.CallResponse Implements IService_6_0.GetEORICountries
         Using service = New PGetAlertingSystemSettings(ClientInfo, SystemSettings.EORICountriesList,
                                                        Country, Entity)
             service.Execute()
@@ -907,7 +907,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetEORIValidationSetting(ClientInfo As ClientInfo, Optional Country As String = "", Optional Entity As String = "") As Contracts.CallResponse Implements IService_6_0.GetEORIValidationSetting
+    Public Function GetEORIValidationSetting(ClientInfo As BusinessEntities.ClientInfo, Optional Country As String = "", Optional Entity As String = "") As Contracts.CallResponse Implements IService_6_0.GetEORIValidationSetting
         Using service = New PGetAlertingSystemSettings(ClientInfo, SystemSettings.EORIValidation,
                                                        Country, Entity)
             service.Execute()
@@ -915,7 +915,7 @@ Public Class Service_6_0
         End Using
     End Function
 
-    Public Function GetCountriesShortCodeStatus(ClientInfo As ClientInfo, ByRef Countries As List(Of CountryRecord)) As Contracts.CallResponse Implements IService_6_0.GetCountriesShortCodeStatus
+    Public Function GetCountriesShortCodeStatus(ClientInfo As BusinessEntities.ClientInfo, ByRef Countries As List(Of DataEntities.CountryRecord)) As Contracts.CallResponse Implements IService_6_0.GetCountriesShortCodeStatus
         Using service = New PGetCountriesShortCodeStatus(ClientInfo)
             service.Execute()
             Countries = service.Countries

@@ -12,5 +12,6 @@ Public Enum TemplateTypeEnum
     <EnumMember()> NotSpecfied
     <EnumMember()> Html
     <EnumMember()> Xml
+    <EnumMember()> UseTemplate
 End Enum
 End Namespace
