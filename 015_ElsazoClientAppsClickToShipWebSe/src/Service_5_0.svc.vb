@@ -15,6 +15,16 @@ Imports CallResponse = Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResp
 Public Class Service_5_0
     Implements IService_5_0
 
+    ''' <summary>
+    ''' The back offices this service reaches through the parameterless CoreClient are found under
+    ''' their contracts' names in web.config; the log goes where servicelog.xml in the site folder says.
+    ''' </summary>
+    Shared Sub New()
+        Core.CoreLogger.Configure(AppDomain.CurrentDomain.BaseDirectory & "servicelog.xml")
+        Core.CoreClient(Of IClientService).Configuration = New Core.CoreClientConfig(Core.CoreClientConfig.ImplementationOptions.Endpoint)
+        Core.CoreClient(Of IProductService).Configuration = New Core.CoreClientConfig(Core.CoreClientConfig.ImplementationOptions.Endpoint)
+        Core.CoreClient(Of Elsazo.Content.Contracts.IContentService).Configuration = New Core.CoreClientConfig(Core.CoreClientConfig.ImplementationOptions.Endpoint)
+    End Sub
 
     Public Function AddAccount(ClientInfo As BusinessEntities.ClientInfo, AccountNumber As String, AccountPin As String, Entity As String, ByRef AddAccountRecord As AddAccountRecord) As CallResponse Implements IService_5_0.AddAccount
         Using oClient As New Core.CoreClient(Of IClientService)

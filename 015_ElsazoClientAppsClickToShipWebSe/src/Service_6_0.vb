@@ -16,6 +16,17 @@ Public Class Service_6_0
     Inherits BaseProcess
     Implements IService_6_0
 
+    ''' <summary>
+    ''' The back offices this service reaches through the parameterless CoreClient are found under
+    ''' their contracts' names in web.config; the log goes where servicelog.xml in the site folder says.
+    ''' </summary>
+    Shared Sub New()
+        CoreLogger.Configure(AppDomain.CurrentDomain.BaseDirectory & "servicelog.xml")
+        CoreClient(Of IClientService).Configuration = New CoreClientConfig(CoreClientConfig.ImplementationOptions.Endpoint)
+        CoreClient(Of ISettingService).Configuration = New CoreClientConfig(CoreClientConfig.ImplementationOptions.Endpoint)
+        CoreClient(Of Elsazo.AlbeRel.Alerting.Contracts.ISettingService).Configuration = New CoreClientConfig(CoreClientConfig.ImplementationOptions.Endpoint)
+    End Sub
+
 #Region " Service Implementation "
 
     Public Function AddAccount(ClientInfo As BusinessEntities.ClientInfo, AccountNumber As String, AccountPin As String, Entity As String, ByRef AddAccountRecord As Elsazo.ClientApps.ClickToShip.Lib.BusinessEntities.AddAccountRecord) As Contracts.CallResponse Implements IService_6_0.AddAccount

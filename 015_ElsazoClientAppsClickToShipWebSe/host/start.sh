@@ -1,0 +1,67 @@
+#!/usr/bin/env bash
+# Starts the ClickToShip web services on 127.0.0.1: the PackCentral back-office stand-in, the site
+# (015's folder with Service_6_0.svc, Service_5_0.svc, web.config and bin/) in fastcgi-mono-server4,
+# and nginx in front of it on port 80 under /packcentral, where the desktop program looks
+# (http://{WebServerName}/packcentral/Service_6_0.svc with WebServerName 127.0.0.1).
+# Build first (dotnet build ClickToShip.sln). Run state, logs and the stand-in's store go to host/run.
+set -euo pipefail
+HERE=$(cd "$(dirname "$0")" && pwd)
+ROOT=$(cd "$HERE/../.." && pwd)
+SITE="$ROOT/015_ElsazoClientAppsClickToShipWebSe/src"
+RUN="$HERE/run"
+CONFIGURATION=${CONFIGURATION:-Debug}
+PACKCENTRAL="$ROOT/stubs/PackCentralService/bin/$CONFIGURATION/PackCentralService.exe"
+FASTCGI_PORT=9015
+
+listening() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
+wait_for() {
+  for _ in $(seq 1 120); do listening "$1" && return 0; sleep 0.5; done
+  echo "nothing answers on 127.0.0.1:$1 ($2)" >&2; exit 1
+}
+
+mkdir -p "$RUN"/packcentral "$RUN"/nginx
+export MONO_IOMAP=all
+
+if ! listening 8711; then
+  setsid mono "$PACKCENTRAL" "$RUN/packcentral" >"$RUN/packcentral.log" 2>&1 </dev/null &
+  echo $! >"$RUN/packcentral.pid"
+fi
+wait_for 8711 "PackCentral stand-in, see $RUN/packcentral.log"
+
+if ! listening $FASTCGI_PORT; then
+  setsid fastcgi-mono-server4 /applications=/packcentral:"$SITE"/ /socket=tcp:127.0.0.1:$FASTCGI_PORT \
+    >"$RUN/fastcgi.log" 2>&1 </dev/null &
+  echo $! >"$RUN/fastcgi.pid"
+fi
+wait_for $FASTCGI_PORT "fastcgi-mono-server4, see $RUN/fastcgi.log"
+
+if ! listening 80; then
+  cat >"$RUN/nginx/nginx.conf" <<CONF
+worker_processes 1;
+pid $RUN/nginx/nginx.pid;
+error_log $RUN/nginx/error.log;
+events { worker_connections 64; }
+http {
+  access_log $RUN/nginx/access.log;
+  client_max_body_size 100m;
+  client_body_temp_path $RUN/nginx/body;
+  fastcgi_temp_path $RUN/nginx/fastcgi;
+  proxy_temp_path $RUN/nginx/proxy;
+  uwsgi_temp_path $RUN/nginx/uwsgi;
+  scgi_temp_path $RUN/nginx/scgi;
+  fastcgi_read_timeout 600s;
+  server {
+    listen 127.0.0.1:80;
+    location /packcentral/ {
+      include /etc/nginx/fastcgi_params;
+      fastcgi_param SCRIPT_FILENAME $SITE/\$fastcgi_script_name;
+      fastcgi_param PATH_INFO "";
+      fastcgi_pass 127.0.0.1:$FASTCGI_PORT;
+    }
+  }
+}
+CONF
+  nginx -c "$RUN/nginx/nginx.conf" -p "$RUN/nginx/"
+fi
+wait_for 80 "nginx, see $RUN/nginx/error.log"
+echo "ClickToShip web services: http://127.0.0.1/packcentral/Service_6_0.svc (logs in $RUN)"

@@ -1,0 +1,1 @@
+<%@ WebService Class="Elsazo.ClientApps.ClickToShip.WebServices.Service" %>
