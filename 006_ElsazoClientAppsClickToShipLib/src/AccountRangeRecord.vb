@@ -3,7 +3,7 @@ Imports Elsazo.ClientApps.Lib.Framework
 ''' Declared in the Lib namespace although the file sits under Entities, so callers reach it
 ''' through Lib.
 ''' </summary>
-<TableInfo("AccountRanges", "ID")> _
+<TableInfo("AccountRanges", "ID", False)> _
 Public Class AccountRangeRecord
 
 	Private _ID As Integer

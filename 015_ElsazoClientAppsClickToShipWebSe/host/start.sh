@@ -1,9 +1,12 @@
 #!/usr/bin/env bash
-# Starts the ClickToShip web services on 127.0.0.1: the PackCentral back-office stand-in, the site
-# (015's folder with Service_6_0.svc, Service_5_0.svc, web.config and bin/) in fastcgi-mono-server4,
-# and nginx in front of it on port 80 under /packcentral, where the desktop program looks
-# (http://{WebServerName}/packcentral/Service_6_0.svc with WebServerName 127.0.0.1).
-# Build first (dotnet build ClickToShip.sln). Run state, logs and the stand-in's store go to host/run.
+# Starts the ClickToShip web services on 127.0.0.1: the PackCentral back-office stand-in, the other
+# back-office stand-ins (stubs/BackOffices), the SYSDATA database (MariaDB on port 3307, loaded anew
+# from stubs/BackOffices/SysData on each start), the site (015's folder with Service_6_0.svc,
+# Service_5_0.svc, web.config and bin/) in fastcgi-mono-server4, and nginx in front of it on port 80
+# under /packcentral, where the desktop program looks (http://{WebServerName}/packcentral/Service_6_0.svc
+# with WebServerName 127.0.0.1).
+# Build first (dotnet build ClickToShip.sln); Debian's mariadb-server must be installed.
+# Run state, logs, the stand-ins' stores and MariaDB's data go to host/run.
 set -euo pipefail
 HERE=$(cd "$(dirname "$0")" && pwd)
 ROOT=$(cd "$HERE/../.." && pwd)
@@ -11,7 +14,10 @@ SITE="$ROOT/015_ElsazoClientAppsClickToShipWebSe/src"
 RUN="$HERE/run"
 CONFIGURATION=${CONFIGURATION:-Debug}
 PACKCENTRAL="$ROOT/stubs/PackCentralService/bin/$CONFIGURATION/PackCentralService.exe"
+BACKOFFICES="$ROOT/stubs/BackOffices/bin/$CONFIGURATION/BackOffices.exe"
+SYSDATA="$ROOT/stubs/BackOffices/SysData"
 FASTCGI_PORT=9015
+MARIADB_PORT=3307
 
 listening() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
 wait_for() {
@@ -19,8 +25,39 @@ wait_for() {
   echo "nothing answers on 127.0.0.1:$1 ($2)" >&2; exit 1
 }
 
-mkdir -p "$RUN"/packcentral "$RUN"/nginx
+mkdir -p "$RUN"/packcentral "$RUN"/backoffices "$RUN"/nginx "$RUN"/mariadb
 export MONO_IOMAP=all
+
+# SYSDATA: a MariaDB of its own (data, and its socket, under run/mariadb), root without a password on
+# 127.0.0.1 only; NO_NULL_COLLATION_IDS lets the EF6 provider's MySQL client read the server's collations.
+if ! listening $MARIADB_PORT; then
+  if [ ! -d "$RUN/mariadb/data/mysql" ]; then
+    mariadb-install-db --no-defaults --user=root --datadir="$RUN/mariadb/data" --auth-root-authentication-method=normal \
+      >"$RUN/mariadb-install.log" 2>&1
+  fi
+  setsid mariadbd --no-defaults --user=root --datadir="$RUN/mariadb/data" --socket=mariadb.sock \
+    --pid-file="$RUN/mariadb/mariadbd.pid" --bind-address=127.0.0.1 --port=$MARIADB_PORT \
+    --old-mode=UTF8_IS_UTF8MB3,NO_NULL_COLLATION_IDS >"$RUN/mariadb.log" 2>&1 </dev/null &
+  echo $! >"$RUN/mariadb.pid"
+fi
+wait_for $MARIADB_PORT "MariaDB, see $RUN/mariadb.log"
+sql() { mariadb --no-defaults --protocol=tcp -h 127.0.0.1 -P $MARIADB_PORT -u root "$@"; }
+for _ in $(seq 1 60); do sql -e "SELECT 1" >/dev/null 2>&1 && break; sleep 0.5; done
+sql <<SQL
+CREATE DATABASE IF NOT EXISTS sysdata CHARACTER SET utf8mb4;
+CREATE USER IF NOT EXISTS 'clicktoship'@'localhost' IDENTIFIED BY 'clicktoship';
+CREATE USER IF NOT EXISTS 'clicktoship'@'%' IDENTIFIED BY 'clicktoship';
+GRANT SELECT ON sysdata.* TO 'clicktoship'@'localhost';
+GRANT SELECT ON sysdata.* TO 'clicktoship'@'%';
+SQL
+sql sysdata <"$SYSDATA/schema.sql"
+sql sysdata <"$SYSDATA/seed.sql"
+
+if ! listening 8712; then
+  setsid mono "$BACKOFFICES" "$RUN/backoffices" >"$RUN/backoffices.log" 2>&1 </dev/null &
+  echo $! >"$RUN/backoffices.pid"
+fi
+for port in 8712 8713 8714 8715 8716; do wait_for $port "back-office stand-ins, see $RUN/backoffices.log"; done
 
 if ! listening 8711; then
   setsid mono "$PACKCENTRAL" "$RUN/packcentral" >"$RUN/packcentral.log" 2>&1 </dev/null &

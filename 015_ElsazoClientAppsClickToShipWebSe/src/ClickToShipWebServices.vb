@@ -88,9 +88,8 @@ Friend Class PGetNonServiceableCities
 
                     ' One search runs per country code, each with its own client. Both filters
                     ' sit in the same condition.
-                    Using client1 As New CoreClient(Of ICollectionService)(GetType(ICollectionService).FullName, Nothing, Nothing)
-                        ' Result blocks until the service call completes.
-                        ResultTuple = client1.Instance.SearchCollectionInvalidCities(query, orders, 0, 0).Result
+                    Using client1 As New CoreClient(Of ICollectionServiceCalls)(GetType(ICollectionService).FullName, Nothing, Nothing)
+                        ResultTuple = client1.Instance.SearchCollectionInvalidCities(query, orders, 0, 0)
                         For Each resultEntity As Elsazo.AlbeRel.Dispatch.CollectionInvalidCityModel In ResultTuple.Item1
                             Dim record As New CollectionsInvalidCitiesRecord
                             record.CountryCode = resultEntity.CountryCode

@@ -263,6 +263,8 @@ Friend Class DAL : Inherits DbContext
 	End Sub
 
 	Private Shared Function BuildConnectionString() As String
+		' A SYSDATA connection string in the configuration, with its provider, is taken when there is one.
+		If System.Configuration.ConfigurationManager.ConnectionStrings("SYSDATA") IsNot Nothing Then Return "name=SYSDATA"
 		With New SqlClient.SqlConnectionStringBuilder()
 			.IntegratedSecurity = True
 			' The comma separates host and port in a SQL Server data source. With integrated

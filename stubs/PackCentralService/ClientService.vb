@@ -74,7 +74,7 @@ Public Class ClientService
             Return Guid.Empty
         End If
         Dim Registration As New PackRegistrationRecord With {.Regs_PackRegGUID = Guid.NewGuid, .Regs_CreatedDate = Date.Now, .Regs_LastActivity = Date.Now,
-                                                             .Regs_Enabled = True, .Regs_CRMCustID = 0, .Regs_SourceID = 21, .Regs_EmailAddress = String.Empty}
+                                                             .Regs_Enabled = True, .Regs_CRMCustID = Customer.CRMCustID, .Regs_SourceID = 21, .Regs_EmailAddress = String.Empty}
         _Store.Registrations.Add(Registration)
         LinkAccount(Registration.Regs_PackRegGUID, Customer)
         Save()

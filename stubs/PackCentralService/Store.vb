@@ -54,7 +54,7 @@ Public Class Store
             Result.Customers.Add(New Customer With {.Number = E.@Number, .Pin = E.@Pin, .Country = E.@Country, .Entity = E.@Entity, .Name = E.@Name, .TaxID = E.@TaxID,
                 .DOM_ARCC = CBool(E.@DOM_ARCC), .EXP_ARCC = CBool(E.@EXP_ARCC), .DOM_ASCC = CBool(E.@DOM_ASCC), .EXP_ASCC = CBool(E.@EXP_ASCC),
                 .DOM_ThrdParty = CBool(E.@DOM_ThrdParty), .EXP_ThrdParty = CBool(E.@EXP_ThrdParty),
-                .RangeTypeDOM = CInt(E.@RangeTypeDOM), .RangeTypeEXP = CInt(E.@RangeTypeEXP), .IsBlocked = CBool(E.@IsBlocked)})
+                .RangeTypeDOM = CInt(E.@RangeTypeDOM), .RangeTypeEXP = CInt(E.@RangeTypeEXP), .IsBlocked = CBool(E.@IsBlocked), .CRMCustID = CInt(E.@CRMCustID)})
         Next
         For Each E In Seed.<Stock>
             Result.NextWaybill(E.@Product) = CLng(E.@First)
@@ -101,6 +101,10 @@ Public Class Customer
     Public Property RangeTypeDOM As Integer
     Public Property RangeTypeEXP As Integer
     Public Property IsBlocked As Boolean
+    ''' <summary>
+    ''' The customer's number in the CRM, which the other back offices key its settings by.
+    ''' </summary>
+    Public Property CRMCustID As Integer
 End Class
 
 ''' <summary>

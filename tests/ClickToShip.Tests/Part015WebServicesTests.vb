@@ -96,7 +96,7 @@ Public Class Part015WebServicesTests
     ''' is already on file here, so registering it anew (which also needs the account-settings back
     ''' offices) is not part of it.
     ''' </summary>
-    Private Shared Sub EnsureRegistered()
+    Friend Shared Sub EnsureRegistered()
         If SettingsService.GetSettings.Registration_GUID IsNot Nothing Then Return
         If AccountService.GetByNumberAccountRecord(Account) Is Nothing Then
             AccountService.SaveAccountRecord(LocalAccount(Account, "Cedar Trading"))
@@ -108,7 +108,7 @@ Public Class Part015WebServicesTests
     ''' <summary>
     ''' An account as the program keeps it locally, shield and COD details empty.
     ''' </summary>
-    Private Shared Function LocalAccount(Number As String, Name As String) As AccountRecord
+    Friend Shared Function LocalAccount(Number As String, Name As String) As AccountRecord
         Return New AccountRecord With {.Number = Number, .Name = Name, .CountryCode = "JO", .Entity = "AMM", .ExpShieldServices = "", .DomShieldServices = "",
             .ShieldAllExpShipmentsCurrency = "", .ShieldAllDomShipmentsCurrency = "", .IOSS = "", .TaxID = "", .ExpCODLimit = "", .DomCODLimit = "", .EORI = ""}
     End Function

@@ -5,7 +5,7 @@ Namespace Entities
 ''' The class is named for product types but maps to the CompaniesProducts table. Each row pairs a
 ''' company code with one product type code.
 ''' </summary>
-<TableInfo("CompaniesProducts", "ID")>
+<TableInfo("CompaniesProducts", "ID", False)>
 Public Class CompanyProductTypeRecord
 
 	Private _ID As Integer
