@@ -28,6 +28,13 @@ if ! listening 8711; then
 fi
 wait_for 8711 "PackCentral stand-in, see $RUN/packcentral.log"
 
+# Mono reads <hostingEnvironment> only from the configuration above the site's: a copy of Mono's configuration
+# whose root web.config keeps the site's assemblies in bin/ unshadowed, where Mono's CreateObject looks beside
+# the calling assembly for the central COM components' stand-in (stubs/CentralComponents).
+rm -rf "$RUN/mono-config" && mkdir -p "$RUN/mono-config" && cp -r /etc/mono "$RUN/mono-config/"
+sed -i 's|<system.web>|<system.web><hostingEnvironment shadowCopyBinAssemblies="false" />|' "$RUN/mono-config/mono/4.5/web.config"
+export MONO_CFG_DIR="$RUN/mono-config"
+
 if ! listening $FASTCGI_PORT; then
   setsid fastcgi-mono-server4 /applications=/packcentral:"$SITE"/ /socket=tcp:127.0.0.1:$FASTCGI_PORT \
     >"$RUN/fastcgi.log" 2>&1 </dev/null &

@@ -88,6 +88,13 @@ Public Class Helpers
         End If
     End Function
 
+    ''' <summary>
+    ''' A step of the ASMX service's work, at debug level in the service log.
+    ''' </summary>
+    Public Shared Sub LogDebug(Message As String)
+        CoreLogger.Get(GetType(Service)).Debug(Message)
+    End Sub
+
     Public Shared Sub LogExceptions(MethodName As String, Message As String, Optional CTSVersion As Integer = 6)
 
         ' The log source is the service name followed by the client version. For example, version

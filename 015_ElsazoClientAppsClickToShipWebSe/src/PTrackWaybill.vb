@@ -134,7 +134,7 @@ Friend Class PTrackWaybill
             _CallResponse.Result = False
         Finally
             ' Runs on both success and failure, so the COM object is released once per call.
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(Obj)
+            Marshal.FinalReleaseComObject(Obj)
         End Try
     End Sub
 

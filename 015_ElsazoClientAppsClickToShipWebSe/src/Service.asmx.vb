@@ -49,7 +49,7 @@ Public Class Service
             LogExceptions("GetCountryLocations", ex.ToString)
             Return ""
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objAddressLib)
+            Marshal.FinalReleaseComObject(objAddressLib)
         End Try
 
     End Function
@@ -67,7 +67,7 @@ Public Class Service
             LogExceptions("TrackWaybill", ex.ToString)
             Return ""
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objPackCentral)
+            Marshal.FinalReleaseComObject(objPackCentral)
         End Try
     End Function
 
@@ -85,7 +85,7 @@ Public Class Service
             LogExceptions("RegisterCustomer", ex.ToString)
             Return ex.Message
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objPackRegTX)
+            Marshal.FinalReleaseComObject(objPackRegTX)
         End Try
     End Function
 
@@ -222,9 +222,9 @@ Public Class Service
             LogExceptions("CalculateHAWBCharges", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objCentralCRM)
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objAlbeRelAcc)
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objAddressLib)
+            Marshal.FinalReleaseComObject(objCentralCRM)
+            Marshal.FinalReleaseComObject(objAlbeRelAcc)
+            Marshal.FinalReleaseComObject(objAddressLib)
         End Try
     End Function
 
@@ -277,8 +277,8 @@ Public Class Service
             LogExceptions("GetLinkedAccounts", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objCentralCRM)
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objVisitor)
+            Marshal.FinalReleaseComObject(objCentralCRM)
+            Marshal.FinalReleaseComObject(objVisitor)
         End Try
 
     End Function
@@ -296,7 +296,7 @@ Public Class Service
             LogExceptions("GetWaybillRange", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objPackRegTX)
+            Marshal.FinalReleaseComObject(objPackRegTX)
         End Try
 
     End Function
@@ -315,7 +315,7 @@ Public Class Service
             LogExceptions("RegisterWaybill", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objPackRegTX)
+            Marshal.FinalReleaseComObject(objPackRegTX)
         End Try
     End Function
 
@@ -328,7 +328,7 @@ Public Class Service
         Catch ex As Exception
             LogExceptions("ManifestWaybills", ex.ToString)
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objPackRegTX)
+            Marshal.FinalReleaseComObject(objPackRegTX)
         End Try
     End Sub
     <WebMethod()>
@@ -341,7 +341,7 @@ Public Class Service
             LogExceptions("LogPickupRequest", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objPackTX)
+            Marshal.FinalReleaseComObject(objPackTX)
         End Try
     End Function
     Private Function ValidateExistingCustomer(objDBPack As Object, CustGUID As String, Optional RaiseError As Boolean = False) As Boolean
@@ -369,7 +369,7 @@ Public Class Service
             LogExceptions("ValidateExistingCustomer", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objExternalConfig)
+            Marshal.FinalReleaseComObject(objExternalConfig)
         End Try
     End Function
     <WebMethod()>
@@ -389,7 +389,7 @@ Public Class Service
             LogExceptions("IsPartner", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objDBLib)
+            Marshal.FinalReleaseComObject(objDBLib)
         End Try
     End Function
 
@@ -417,7 +417,7 @@ Public Class Service
             LogExceptions("GetWaybillNumber", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objHAWBTrans)
+            Marshal.FinalReleaseComObject(objHAWBTrans)
         End Try
     End Function
 
@@ -502,8 +502,8 @@ Public Class Service
             LogExceptions("ValidateAccount", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objCentralCRM)
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objAlbeRelAccounting)
+            Marshal.FinalReleaseComObject(objCentralCRM)
+            Marshal.FinalReleaseComObject(objAlbeRelAccounting)
         End Try
     End Function
 
@@ -600,7 +600,7 @@ Public Class Service
             LogExceptions("ValidateAddress", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objAddressLib)
+            Marshal.FinalReleaseComObject(objAddressLib)
         End Try
     End Function
     <WebMethod()>
@@ -659,7 +659,7 @@ Public Class Service
             LogExceptions("CitiesLookup", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objAddressLib)
+            Marshal.FinalReleaseComObject(objAddressLib)
         End Try
     End Function
 
@@ -733,8 +733,8 @@ Public Class Service
             LogExceptions("CheckForUpdates", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objExternalConfig)
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objDBPack)
+            Marshal.FinalReleaseComObject(objExternalConfig)
+            Marshal.FinalReleaseComObject(objDBPack)
 
         End Try
     End Function
@@ -780,7 +780,7 @@ Public Class Service
             LogExceptions("GetProductTypes", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objAlbeRel)
+            Marshal.FinalReleaseComObject(objAlbeRel)
         End Try
     End Function
 
@@ -824,7 +824,7 @@ Public Class Service
             LogExceptions("GetProductServices", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objAlbeRel)
+            Marshal.FinalReleaseComObject(objAlbeRel)
         End Try
     End Function
 
@@ -861,9 +861,9 @@ Public Class Service
             LogExceptions("RemoveAccount", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objExternalConfig)
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objDBPack)
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objCentralCRM)
+            Marshal.FinalReleaseComObject(objExternalConfig)
+            Marshal.FinalReleaseComObject(objDBPack)
+            Marshal.FinalReleaseComObject(objCentralCRM)
         End Try
     End Function
 
@@ -901,8 +901,8 @@ Public Class Service
             LogExceptions("AddAccount", ex.ToString)
             Throw ex
         Finally
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objExternalConfig)
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objCentralCRM)
+            Marshal.FinalReleaseComObject(objExternalConfig)
+            Marshal.FinalReleaseComObject(objCentralCRM)
         End Try
     End Function
 

@@ -446,7 +446,7 @@ Public Class Service_5_0
             Return oResult
         Finally
             If oAlbeRel IsNot Nothing Then
-                System.Runtime.InteropServices.Marshal.FinalReleaseComObject(oAlbeRel)
+                Marshal.FinalReleaseComObject(oAlbeRel)
             End If
         End Try
     End Function
