@@ -28,15 +28,37 @@ if ! listening 8711; then
 fi
 wait_for 8711 "PackCentral stand-in, see $RUN/packcentral.log"
 
+# The outbound e-mail stand-in (008's ISendEmailService): each message it is sent becomes a file in $RUN/mail.
+OUTBOUNDEMAIL="$ROOT/stubs/OutboundEmailService/bin/$CONFIGURATION/OutboundEmailService.exe"
+if ! listening 8718; then
+  setsid mono "$OUTBOUNDEMAIL" "$RUN/mail" >"$RUN/outboundemail.log" 2>&1 </dev/null &
+  echo $! >"$RUN/outboundemail.pid"
+fi
+wait_for 8718 "outbound e-mail stand-in, see $RUN/outboundemail.log"
+
+# The account directory's REST search (web.config REACH_API) that SalesForceHelper posts to.
+REACHAPI="$ROOT/stubs/ReachApi/bin/$CONFIGURATION/ReachApi.exe"
+if ! listening 8717; then
+  setsid mono "$REACHAPI" >"$RUN/reachapi.log" 2>&1 </dev/null &
+  echo $! >"$RUN/reachapi.pid"
+fi
+wait_for 8717 "account search stand-in, see $RUN/reachapi.log"
+
+# The short-code API that the desktop program's ShortCodeApiService calls (its ShortCodeApiUrl, GatewayApi_Endpoint).
+SHORTCODEAPI="$ROOT/stubs/ShortCodeApi/bin/$CONFIGURATION/ShortCodeApi.exe"
+if ! listening 8719; then
+  setsid mono "$SHORTCODEAPI" >"$RUN/shortcodeapi.log" 2>&1 </dev/null &
+  echo $! >"$RUN/shortcodeapi.pid"
+fi
+wait_for 8719 "short-code API stand-in, see $RUN/shortcodeapi.log"
+
 # Mono reads <hostingEnvironment> only from the configuration above the site's: a copy of Mono's configuration
 # whose root web.config keeps the site's assemblies in bin/ unshadowed, where Mono's CreateObject looks beside
 # the calling assembly for the central COM components' stand-in (stubs/CentralComponents).
-rm -rf "$RUN/mono-config" && mkdir -p "$RUN/mono-config" && cp -r /etc/mono "$RUN/mono-config/"
-sed -i 's|<system.web>|<system.web><hostingEnvironment shadowCopyBinAssemblies="false" />|' "$RUN/mono-config/mono/4.5/web.config"
-export MONO_CFG_DIR="$RUN/mono-config"
-
 if ! listening $FASTCGI_PORT; then
-  setsid fastcgi-mono-server4 /applications=/packcentral:"$SITE"/ /socket=tcp:127.0.0.1:$FASTCGI_PORT \
+  rm -rf "$RUN/mono-config" && mkdir -p "$RUN/mono-config" && cp -r /etc/mono "$RUN/mono-config/"
+  sed -i 's|<system.web>|<system.web><hostingEnvironment shadowCopyBinAssemblies="false" />|' "$RUN/mono-config/mono/4.5/web.config"
+  MONO_CFG_DIR="$RUN/mono-config" setsid fastcgi-mono-server4 /applications=/packcentral:"$SITE"/ /socket=tcp:127.0.0.1:$FASTCGI_PORT \
     >"$RUN/fastcgi.log" 2>&1 </dev/null &
   echo $! >"$RUN/fastcgi.pid"
 fi

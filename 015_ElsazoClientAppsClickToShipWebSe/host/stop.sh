@@ -3,7 +3,7 @@
 HERE=$(cd "$(dirname "$0")" && pwd)
 RUN="$HERE/run"
 [ -f "$RUN/nginx/nginx.pid" ] && nginx -c "$RUN/nginx/nginx.conf" -p "$RUN/nginx/" -s quit 2>/dev/null
-for name in fastcgi packcentral; do
+for name in fastcgi packcentral outboundemail reachapi shortcodeapi; do
   if [ -f "$RUN/$name.pid" ]; then
     kill -- -"$(cat "$RUN/$name.pid")" 2>/dev/null || kill "$(cat "$RUN/$name.pid")" 2>/dev/null
     rm -f "$RUN/$name.pid"
