@@ -1,5 +1,6 @@
 -- Stand-in for the central AlbeRel database behind the COM components: entities, customers, cities, products, rates, waybill stock and tracking.
 CREATE TABLE Entities (Entity TEXT PRIMARY KEY, Name TEXT NOT NULL, CountryCode TEXT NOT NULL, Type INTEGER NOT NULL, SubType INTEGER NOT NULL);
+-- Cust_ID is the CRM customer's ID, as the other back offices know the customer.
 CREATE TABLE Customers (Cust_ID INTEGER PRIMARY KEY, Cust_CustomerNo TEXT NOT NULL, Cust_Name TEXT NOT NULL, Cust_Entity TEXT NOT NULL, Cust_CountryCode TEXT NOT NULL, Cust_PIN TEXT NOT NULL);
 -- ARCC: an account that is charged; THRD: third-party billing; each for a product group.
 CREATE TABLE CustomerStatuses (Cust_ID INTEGER NOT NULL, StatusCode TEXT NOT NULL, ProductGroup TEXT NOT NULL);
@@ -15,14 +16,14 @@ CREATE TABLE HAWBs (HAWBNumber TEXT PRIMARY KEY, ShipperAccount TEXT NOT NULL, O
 CREATE TABLE HAWBUpdates (HAWBNumber TEXT NOT NULL, ActionDate TEXT NOT NULL, TrackingCodeDescription TEXT NOT NULL, Comments1 TEXT, UpdateLocationFormatted TEXT);
 
 INSERT INTO Entities VALUES ('AMM', 'Amman', 'JO', 1, 0), ('DXB', 'Dubai', 'AE', 1, 0), ('BEY', 'Beirut', 'LB', 1, 1);
-INSERT INTO Customers VALUES (1, '100200', 'Cedar Trading', 'AMM', 'JO', '4321'), (2, '100300', 'Harbour Books', 'AMM', 'JO', '8765'), (3, '200100', 'Gulf Parts', 'DXB', 'AE', '1111');
-INSERT INTO CustomerStatuses VALUES (1, 'ARCC', 'EXP'), (1, 'ARCC', 'DOM'), (1, 'THRD', 'EXP'), (2, 'ARCC', 'DOM'),
-  (3, 'ARCC', 'EXP'), (3, 'ARCC', 'DOM'), (3, 'THRD', 'EXP'), (3, 'THRD', 'DOM');
-INSERT INTO Rates VALUES (NULL, 'EXP', 'PPX', 'USD', 18, 6.5), (NULL, 'EXP', 'PDX', 'USD', 12, 4), (NULL, 'DOM', 'ONP', 'USD', 4, 1.25), (1, 'EXP', 'PPX', 'USD', 15, 5);
+INSERT INTO Customers VALUES (5001, '100200', 'Cedar Trading', 'AMM', 'JO', '4321'), (5002, '100300', 'Harbour Books', 'AMM', 'JO', '8765'), (5003, '200100', 'Gulf Parts', 'DXB', 'AE', '1111');
+INSERT INTO CustomerStatuses VALUES (5001, 'ARCC', 'EXP'), (5001, 'ARCC', 'DOM'), (5001, 'THRD', 'EXP'), (5002, 'ARCC', 'DOM'),
+  (5003, 'ARCC', 'EXP'), (5003, 'ARCC', 'DOM'), (5003, 'THRD', 'EXP'), (5003, 'THRD', 'DOM');
+INSERT INTO Rates VALUES (NULL, 'EXP', 'PPX', 'USD', 18, 6.5), (NULL, 'EXP', 'PDX', 'USD', 12, 4), (NULL, 'DOM', 'ONP', 'USD', 4, 1.25), (5001, 'EXP', 'PPX', 'USD', 15, 5);
 INSERT INTO Cities VALUES ('JO', 'Amman', 'AM', 'AMM', 'AMM01', '', '11110', '11199'), ('JO', 'Zarqa', 'ZA', 'AMM', 'ZRQ01', '', '13110', '13199'),
   ('JO', 'Irbid', 'IR', 'AMM', 'IRB01', '', '21110', '21199'), ('AE', 'Dubai', 'DU', 'DXB', 'DXB01', '', '00000', '00000'),
   ('AE', 'Sharjah', 'SH', 'DXB', 'SHJ01', '', '00000', '00000');
-INSERT INTO VisitorProperties VALUES ('5b6f4c3e-2a1d-4e8f-9c7b-1d2e3f4a5b6c', 'CRMCustID', '1'), ('5b6f4c3e-2a1d-4e8f-9c7b-1d2e3f4a5b6c', 'CRMCustID', '2');
+INSERT INTO VisitorProperties VALUES ('5b6f4c3e-2a1d-4e8f-9c7b-1d2e3f4a5b6c', 'CRMCustID', '5001'), ('5b6f4c3e-2a1d-4e8f-9c7b-1d2e3f4a5b6c', 'CRMCustID', '5002');
 INSERT INTO WaybillStock VALUES ('AMM', 1, 41000000), ('AMM', 2, 51000000), ('DXB', 1, 42000000);
 INSERT INTO ProductTypes VALUES ('EXP', 'PPX', 'Priority Parcel Express', 'Parcels, express', 1, 1), ('EXP', 'PDX', 'Priority Document Express', 'Documents, express', 0, 1),
   ('EXP', 'GPX', 'Ground Parcel Express', 'Parcels by road', 1, 0), ('DOM', 'ONP', 'Overnight Parcel', 'Parcels, next day', 0, 1);
