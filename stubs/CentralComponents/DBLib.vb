@@ -1,5 +1,4 @@
 ' Stand-in for the COM database library DBLib: External (a database named by server and name) and Main (the central AlbeRel database).
-Imports System.Text.RegularExpressions
 
 Namespace Global.DBLib
 

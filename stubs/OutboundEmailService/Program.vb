@@ -1,5 +1,4 @@
 ' Stand-in for the outbound e-mail service: the program that serves it on the address its config names.
-Imports System.Configuration
 
 Module Program
 
