@@ -103,18 +103,24 @@ Namespace VistaDB.Provider
 
         ''' <summary>
         ''' A SQLite command on the same connection and transaction, with this command's
-        ''' parameters.
+        ''' parameters. A write outside a transaction while another connection of this thread
+        ''' writes to the file runs in that one's transaction, as does the work of a transaction
+        ''' that joined it.
         ''' </summary>
         Friend Function CreateSqliteCommand(Sql As String) As SqliteCommand
             If _Connection Is Nothing OrElse _Connection.Inner Is Nothing Then
                 Throw New InvalidOperationException("The connection is not open.")
             End If
-            Dim Command As SqliteCommand = _Connection.Inner.CreateCommand()
+            Dim Transaction As SqliteTransaction = Nothing
+            If _Transaction IsNot Nothing Then
+                Transaction = DirectCast(_Transaction, VistaDBTransaction).Join(Sql)
+            ElseIf Not Regex.IsMatch(Sql, "^\s*SELECT\b", RegexOptions.IgnoreCase) Then
+                Transaction = VistaDBTransaction.OtherWriter(_Connection)
+            End If
+            Dim Command As SqliteCommand = If(Transaction Is Nothing, _Connection.Inner, Transaction.Connection).CreateCommand()
             Command.CommandText = Sql
             Command.CommandTimeout = CommandTimeout
-            If _Transaction IsNot Nothing Then
-                Command.Transaction = DirectCast(_Transaction, VistaDBTransaction).Join(Sql)
-            End If
+            Command.Transaction = Transaction
             For Each Parameter As DbParameter In _Parameters
                 Command.Parameters.Add(New SqliteParameter(Parameter.ParameterName, If(Parameter.Value, DBNull.Value)))
             Next

@@ -7,6 +7,7 @@ Namespace VistaDB.Provider
 
         Private _ConnectionString As String = String.Empty
         Private _Inner As SqliteConnection = Nothing
+        Private _FilePath As String = Nothing
 
         Public Sub New()
         End Sub
@@ -18,6 +19,15 @@ Namespace VistaDB.Provider
         Friend ReadOnly Property Inner As SqliteConnection
             Get
                 Return _Inner
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' The full path of the open database file.
+        ''' </summary>
+        Friend ReadOnly Property FilePath As String
+            Get
+                Return _FilePath
             End Get
         End Property
 
@@ -73,6 +83,7 @@ Namespace VistaDB.Provider
             Dim ConnectionText As String = SqliteBuilder.ConnectionString
             If Builder.OpenMode = VistaDBDatabaseOpenMode.NonexclusiveReadOnly Then ConnectionText &= ";Read Only=True"
             _Inner = New SqliteConnection(ConnectionText)
+            _FilePath = Path.GetFullPath(FileName)
             Try
                 _Inner.Open()
                 ' A file that is not a database fails here rather than at the first command.

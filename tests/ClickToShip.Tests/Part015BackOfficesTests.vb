@@ -9,9 +9,16 @@ Public Class Part015BackOfficesTests
 
     Private ReadOnly _Host As Part015WebServices
 
+    ''' <summary>
+    ''' The installation registered as a first start does it: the default account is not on file
+    ''' yet, so the registration adds it, with its settings from the back offices.
+    ''' </summary>
     Public Sub New(Databases As Part006Databases, Host As Part015WebServices)
         _Host = Host
-        Part015WebServicesTests.EnsureRegistered()
+        If SettingsService.GetSettings.Registration_GUID Is Nothing Then
+            Dim Response = Part015WebServicesTests.Register("4321", "rana@cedar.example")
+            Assert.False(Response.HasErrors, String.Join(",", Response.ErrorCodes.Select(Function(o) o.Code)))
+        End If
     End Sub
 
     Private Shared Function Value(Record As XElement, Member As String) As String
@@ -44,6 +51,28 @@ Public Class Part015BackOfficesTests
         Assert.False(Response.HasErrors, String.Join(",", Response.ErrorCodes.Select(Function(o) o.Code)))
         Return Waybill
     End Function
+
+    <Fact>
+    Public Sub Accounts_AreAddedWithTheBackOfficesDetails_AndRefreshed()
+        ' The default account, added by the registration.
+        Dim DefaultAccount = AccountService.GetByNumberAccountRecord("100200")
+        Assert.Equal("AMM", DefaultAccount.Entity)
+        Assert.True(DefaultAccount.EXP_ASCC)
+        Assert.Equal("JO-7731", DefaultAccount.TaxID)
+
+        Assert.False(AccountService.RegisterAccount("100300", "8765", "Harbour Books", "JO").HasErrors)
+        Assert.Equal(2, AccountService.GetByNumberAccountRecord("100300").RangeTypeEXP)
+
+        AccountService.UpdateRegisteredAccountsInformation()
+
+        ' The COD limits of the account's customer (100300 has none).
+        Dim Refreshed = AccountService.GetByNumberAccountRecord("100200")
+        Assert.Equal("1500", Refreshed.ExpCODLimit)
+        Assert.Equal("500", Refreshed.DomCODLimit)
+        Assert.False(Refreshed.AllowManualAWBNumberEntry)
+        Assert.True(String.IsNullOrEmpty(AccountService.GetByNumberAccountRecord("100300").ExpCODLimit))
+        Assert.NotEqual(Date.MinValue, SettingsService.GetSettings.LastAccountDetailsRefresh)
+    End Sub
 
     <Fact>
     Public Sub CustomerProductsServicesLocalSettings_AreTheAccountsOwn_AndSavedHere()

@@ -82,7 +82,7 @@ Public Class Part015WebServicesTests
         Return If(Field Is Nothing, Nothing, Field.Value)
     End Function
 
-    Private Shared Function Register(AccountPin As String, Email As String) As CTSLib.FunctionResponse
+    Friend Shared Function Register(AccountPin As String, Email As String) As CTSLib.FunctionResponse
         Dim Settings = SettingsService.GetSettings
         Settings.Customer_AcctNo = Account
         Return SettingsService.RegisterApplication(Settings,
