@@ -15,6 +15,10 @@ Public Class Part015BackOfficesTests
     ''' </summary>
     Public Sub New(Databases As Part006Databases, Host As Part015WebServices)
         _Host = Host
+        ' The settings of this class's databases, not those another class left in the program's cache.
+        Using DB As New DBs.DBMain
+            SettingsService.SaveSettings(DB.DB.SelectAll(Of SystemSettingRecord).Single)
+        End Using
         If SettingsService.GetSettings.Registration_GUID Is Nothing Then
             Dim Response = Part015WebServicesTests.Register("4321", "rana@cedar.example")
             Assert.False(Response.HasErrors, String.Join(",", Response.ErrorCodes.Select(Function(o) o.Code)))
