@@ -67,12 +67,19 @@ Public Class Part015BackOfficesTests
         Assert.False(AccountService.RegisterAccount("100300", "8765", "Harbour Books", "JO").HasErrors)
         Assert.Equal(2, AccountService.GetByNumberAccountRecord("100300").RangeTypeEXP)
 
+        ' With SHIELD on here, the accounts' shield services come too.
+        SettingsService.EnableShield(New ShieldBusinessAmountsRanges)
         AccountService.UpdateRegisteredAccountsInformation()
 
-        ' The COD limits of the account's customer (100300 has none).
+        ' The COD limits and shield services of the account's customer (100300 has none).
         Dim Refreshed = AccountService.GetByNumberAccountRecord("100200")
         Assert.Equal("1500", Refreshed.ExpCODLimit)
         Assert.Equal("500", Refreshed.DomCODLimit)
+        Assert.Equal("PPX,PDX", Refreshed.ExpShieldServices)
+        Assert.True(Refreshed.IsShieldAllExpShipmentsEnabled)
+        Assert.Equal(300.0F, Refreshed.ShieldAllExpShipmentsAmount)
+        Assert.Equal("USD", Refreshed.ShieldAllExpShipmentsCurrency)
+        Assert.Equal("", AccountService.GetByNumberAccountRecord("100300").ExpShieldServices)
         Assert.False(Refreshed.AllowManualAWBNumberEntry)
         Assert.True(String.IsNullOrEmpty(AccountService.GetByNumberAccountRecord("100300").ExpCODLimit))
         Assert.NotEqual(Date.MinValue, SettingsService.GetSettings.LastAccountDetailsRefresh)
