@@ -277,9 +277,10 @@ Namespace DevExpress.XtraBars.Ribbon
         Implements ISupportInitialize
 
         Private ReadOnly _Header As New ToolStrip() With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.Top}
-        Private ReadOnly _Body As New ToolStrip() With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.Top, .ImageScalingSize = New Size(32, 32)}
+        Private ReadOnly _Body As New ToolStrip() With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.Top, .ImageScalingSize = New Size(32, 32), .LayoutStyle = ToolStripLayoutStyle.Flow}
         Private _SelectedPage As RibbonPage
         Private _InitCount As Integer
+        Private _HeaderShown As Boolean = True
         Private _ApplicationButtonDropDownControl As Object
 
         Public ReadOnly Property Items As RibbonBarItems
@@ -350,8 +351,14 @@ Namespace DevExpress.XtraBars.Ribbon
             Rebuild()
         End Sub
 
+        ''' <summary>Shows the ribbon again on the thread that made it, whichever thread changed it.</summary>
         Friend Sub LayoutChanged()
-            If _InitCount = 0 Then Rebuild()
+            If _InitCount <> 0 Then Return
+            If IsHandleCreated AndAlso InvokeRequired Then
+                BeginInvoke(New MethodInvoker(AddressOf Rebuild))
+                Return
+            End If
+            Rebuild()
         End Sub
 
         ''' <summary>Shows the page headers and the selected page's items again.</summary>
@@ -382,8 +389,8 @@ Namespace DevExpress.XtraBars.Ribbon
                 AddHandler tab.Click, Sub(s, e) SelectedPage = p
                 _Header.Items.Add(tab)
             Next
-            Dim headerShown As Boolean = ShowPageHeadersMode <> ShowPageHeadersMode.Hide OrElse _Header.Items.Count > Pages.Count
-            _Header.Visible = headerShown
+            _HeaderShown = ShowPageHeadersMode <> ShowPageHeadersMode.Hide OrElse _Header.Items.Count > Pages.Count
+            _Header.Visible = _HeaderShown
             Clear(_Body.Items)
             If selected IsNot Nothing Then
                 For Each group As RibbonPageGroup In selected.Groups
@@ -402,7 +409,21 @@ Namespace DevExpress.XtraBars.Ribbon
             End If
             _Body.ResumeLayout()
             _Header.ResumeLayout()
-            Height = If(headerShown, _Header.PreferredSize.Height, 0) + _Body.PreferredSize.Height
+            FitHeight()
+        End Sub
+
+        ''' <summary>The page's items wrap onto as many rows as the width needs; the ribbon is as high as they are.</summary>
+        Private Sub FitHeight()
+            If Width <= 0 Then Return
+            Dim body As Integer = _Body.GetPreferredSize(New Size(Width, 0)).Height
+            If _Body.Height <> body Then _Body.Height = body
+            Dim h As Integer = If(_HeaderShown, _Header.PreferredSize.Height, 0) + body
+            If Height <> h Then Height = h
+        End Sub
+
+        Protected Overrides Sub OnSizeChanged(e As EventArgs)
+            MyBase.OnSizeChanged(e)
+            FitHeight()
         End Sub
 
         Private Shared Function LargeLink(link As BarItemLink) As Boolean
