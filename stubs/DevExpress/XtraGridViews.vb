@@ -1014,6 +1014,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return True
         End Function
 
+        Private Shared ReadOnly NoImage As New Bitmap(1, 1)
+
         ''' <summary>Turns a cell's value into what the DataGridView shows and applies the row and cell styles.</summary>
         Friend Overridable Sub FormatCell(e As DataGridViewCellFormattingEventArgs)
             Dim g As GridDataView = DataGrid
@@ -1028,7 +1030,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                     e.Value = If(check Is Nothing, New XtraEditors.Repository.RepositoryItemCheckEdit().IsChecked(value), check.IsChecked(value))
                     e.FormattingApplied = True
                 Case GetType(DataGridViewImageCell)
-                    If Not TypeOf value Is Image Then e.Value = Nothing : e.FormattingApplied = True
+                    ' An empty image shows nothing: Mono paints its red cross for Nothing whatever the NullValue.
+                    If Not TypeOf value Is Image Then e.Value = NoImage : e.FormattingApplied = True
                 Case Else
                     If item.CellKind = XtraEditors.Repository.CellKind.Text Then
                         Dim text As String = item.GetDisplayText(value)
