@@ -6,6 +6,48 @@ Namespace DevExpress.XtraEditors
 
         '''<summary>The text options the designers set for the form; plain WinForms draws its own text.</summary>
         Public ReadOnly Property Appearance As New Utils.AppearanceObject()
+
+        ''' <summary>
+        ''' When the form gets its BindingContext, every data-bound list on it takes its data source's
+        ''' position. WinForms on .NET selects that item silently; Mono's raises SelectedIndexChanged for
+        ''' it, so handlers ran in the constructor before the form had its record. The form holds those
+        ''' events back while the context reaches its controls.
+        ''' </summary>
+        Protected Overrides Sub OnBindingContextChanged(e As EventArgs)
+            Dim held As New List(Of Tuple(Of EventHandlerList, Object, [Delegate]))
+            HoldSelectedIndexChanged(Me, held)
+            Try
+                MyBase.OnBindingContextChanged(e)
+            Finally
+                For Each h In held
+                    h.Item1.AddHandler(h.Item2, h.Item3)
+                Next
+            End Try
+        End Sub
+
+        Private Shared ReadOnly EventsOf As Reflection.PropertyInfo = GetType(Component).GetProperty("Events", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+
+        Private Shared Sub HoldSelectedIndexChanged(parent As Control, held As List(Of Tuple(Of EventHandlerList, Object, [Delegate])))
+            For Each c As Control In parent.Controls
+                If TypeOf c Is ListControl Then
+                    Dim t As Type = c.GetType()
+                    Dim key As Reflection.FieldInfo = Nothing
+                    While key Is Nothing AndAlso t IsNot Nothing
+                        key = t.GetField("SelectedIndexChangedEvent", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.DeclaredOnly)
+                        t = t.BaseType
+                    End While
+                    If key IsNot Nothing Then
+                        Dim list As EventHandlerList = DirectCast(EventsOf.GetValue(c), EventHandlerList)
+                        Dim handler As [Delegate] = list(key.GetValue(Nothing))
+                        If handler IsNot Nothing Then
+                            list.RemoveHandler(key.GetValue(Nothing), handler)
+                            held.Add(Tuple.Create(list, key.GetValue(Nothing), handler))
+                        End If
+                    End If
+                End If
+                HoldSelectedIndexChanged(c, held)
+            Next
+        End Sub
     End Class
 
     Public Class SimpleButton
