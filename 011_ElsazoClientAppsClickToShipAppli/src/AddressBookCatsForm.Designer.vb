@@ -121,7 +121,7 @@ Partial Class AddressBookCatsForm
         Me.AutoScaleBaseSize = New System.Drawing.Size(7, 16)
         Me.BackColor = System.Drawing.Color.White
         Me.CancelButton = Me.btnClose
-        Me.ClientSize = New System.Drawing.Size(250, 189)
+        Me.ClientSize = New System.Drawing.Size(350, 235)
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
