@@ -158,7 +158,7 @@ Public Class frmImportAddressBookProgress
                         ' Each source column name is followed by ", ". Trim then TrimEnd strip the
                         ' tail, so "City, Tel_No, " becomes "City, Tel_No".
                         ImportResultRecord.ErrorDescription = "No values assigned for these columns " & ErrorString.Trim.TrimEnd(","c)
-                        ImportResultRecord.Result = 2
+                        ImportResultRecord.Result = Enums.OperationResultEnum.Failure
                         ' Continue For still runs Finally, so a row that fails validation still
                         ' gets a result but is not saved.
                         Continue For
@@ -181,8 +181,7 @@ Public Class frmImportAddressBookProgress
 
                     '-- Update Result --
                     ImportResultRecord.ErrorDescription = String.Empty
-                    ' Result 0 marks a saved row and 2 a failed one.
-                    ImportResultRecord.Result = 0
+                    ImportResultRecord.Result = Enums.OperationResultEnum.Success
 
                     Dim AddressBookFlatRecord As New AddressBookFlatRecord
                     AddressBookFlatRecord.AccountNumber = AddressBookRecord.Shpr_Acct_No
@@ -216,7 +215,7 @@ Public Class frmImportAddressBookProgress
                     bgMain.ReportProgress(0, AddressBookFlatRecord)
                 Catch ex As Exception
                     ImportResultRecord.ErrorDescription = ex.Message
-                    ImportResultRecord.Result = 2
+                    ImportResultRecord.Result = Enums.OperationResultEnum.Failure
                 Finally
                     ' Runs for saved, invalid and failed rows alike, so every row gets exactly one
                     ' result, numbered from 1.
