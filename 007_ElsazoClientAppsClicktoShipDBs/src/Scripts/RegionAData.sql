@@ -4,13 +4,13 @@ INSERT INTO ServiceArea (AreaName, AreaDescription) VALUES ('AMM', 'Amman area')
 $
 INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (1, 'AMM', 'AMM', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'DLV', 1, 'CODS', 'Amman area')
 $
-INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (1, 'AMM', 'AMM', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'PKP', 1, 'CODS', 'Amman area')
+INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (1, 'AMM', 'AMM', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'PKUP', 1, 'CODS', 'Amman area')
 $
 INSERT INTO ServiceArea (AreaName, AreaDescription) VALUES ('DXB', 'Dubai area')
 $
 INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'DXB', 'DXB', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'DLV', 1, 'CODS', 'Dubai area')
 $
-INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'DXB', 'DXB', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'PKP', 1, 'CODS', 'Dubai area')
+INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'DXB', 'DXB', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'PKUP', 1, 'CODS', 'Dubai area')
 $
 INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (1, 'JO', 'AMM', 'PDX,PPX,ONP', 'CODS', 'CODS')
 $
