@@ -249,7 +249,11 @@ Public Class PickupService
 
     Public Shared Function IsPickupRequestedForDate(RequestDate As Date) As Boolean
         Using DB As New DBMain(False)
-            Dim Records = DB.DB.SelectAll(Of PickupRecord)("Pickup_Date", RequestDate)
+            ' Any requested pickup on the same day, whatever its time; the default pickup is no request.
+            Dim Options As New SearchOptions("DefaultPickup", False)
+            Options.FilterOptions.Add(New FilterByOptions("Pickup_Date", FilterByOptions.FilterOperatorOptions.GreaterThanOrEquals, RequestDate.Date))
+            Options.FilterOptions.Add(New FilterByOptions("Pickup_Date", FilterByOptions.FilterOperatorOptions.LessThan, RequestDate.Date.AddDays(1)))
+            Dim Records = DB.DB.SelectAll(Of PickupRecord)(Options)
             Return Records.Count > 0
 
         End Using
@@ -270,7 +274,7 @@ Public Class PickupService
     Public Shared Function GetAllPickupRecords(Optional ExcludeDefaultPickup As Boolean = True) As List(Of PickupRecord)
         Using DB As New DBs.DBMain(False)
             Dim Options As New SearchOptions
-            Options.FilterOptions.Add(New FilterByOptions("DefaultPickup", FilterByOptions.FilterOperatorOptions.EqualsTo, True))
+            If ExcludeDefaultPickup Then Options.FilterOptions.Add(New FilterByOptions("DefaultPickup", FilterByOptions.FilterOperatorOptions.EqualsTo, False))
             Return DB.DB.SelectAll(Of PickupRecord)(Options)
         End Using
     End Function
