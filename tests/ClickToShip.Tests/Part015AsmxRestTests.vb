@@ -13,6 +13,10 @@ Public Class Part015AsmxRestTests
 
     Public Sub New(Databases As Part006Databases, Host As Part015WebServices)
         _Host = Host
+        ' The settings of this class's databases, not those another class left in the program's cache.
+        Using DB As New DBs.DBMain
+            SettingsService.SaveSettings(DB.DB.SelectAll(Of SystemSettingRecord).Single)
+        End Using
     End Sub
 
     Private Shared Function P(Name As String, Value As Object) As XElement
@@ -66,6 +70,24 @@ Public Class Part015AsmxRestTests
             "<Component><Type>2</Type><Name>MainDB</Name><CurrentVersion>6048</CurrentVersion></Component></Components>"))))
         Assert.Equal({"ClickToShip:2:6048:releases/ClickToShip.6048.zip", "MainDB:1:6048:", "GlobalDB:3:6049:releases/GlobalDB.6049.sql"},
                      Components.<Component>.Select(Function(o) $"{o.<Name>.Value}:{o.<Status>.Value}:{o.<AvailableVersion>.Value}:{o.<URL>.Value}"))
+    End Sub
+
+    <Fact>
+    Public Sub Track_ReadsTheWaybillsUpdates_FromTheCentralSystems()
+        Part015WebServicesTests.EnsureRegistered()
+        Dim Request As New TrackRequestRecord With {.Type = "Waybill", .Parameters = "40000123"}
+
+        Dim Updates = WaybillService.Track(Request)
+
+        Assert.Equal({"Picked up", "In transit", "Delivery"}, Updates.Select(Function(o) o.ShipmentStatus))
+        Assert.Equal({"40000123 PO-7781 2 Dubai, United Arab Emirates"}, Updates.Skip(2).Select(Function(o) $"{o.WaybillNo} {o.WaybillRef} {o.Pieces} {o.UpdateLocation}"))
+        ' The older contract's service answers the same search from the same component.
+        Dim Older As List(Of TrackResponseRecord) = Nothing
+        Using V5 As New ServiceModel.ChannelFactory(Of CTSLib.Contract.IService_5_0)(New ServiceModel.BasicHttpBinding, "http://127.0.0.1/packcentral/Service_5_0.svc")
+            Dim Response = V5.CreateChannel().TrackWaybill(SettingsService.GetClientInfo(), Request, Older)
+            Assert.True(Response.Result, Response.Description)
+        End Using
+        Assert.Equal(Updates.Select(Function(o) o.ShipmentStatus & o.UpdateDateTime), Older.Select(Function(o) o.ShipmentStatus & o.UpdateDateTime))
     End Sub
 
     ''' <summary>
