@@ -82,7 +82,7 @@ Public Class Part015WebServicesTests
         Return If(Field Is Nothing, Nothing, Field.Value)
     End Function
 
-    Private Shared Function Register(AccountPin As String, Email As String) As CTSLib.FunctionResponse
+    Friend Shared Function Register(AccountPin As String, Email As String) As CTSLib.FunctionResponse
         Dim Settings = SettingsService.GetSettings
         Settings.Customer_AcctNo = Account
         Return SettingsService.RegisterApplication(Settings,
@@ -96,7 +96,7 @@ Public Class Part015WebServicesTests
     ''' is already on file here, so registering it anew (which also needs the account-settings back
     ''' offices) is not part of it.
     ''' </summary>
-    Private Shared Sub EnsureRegistered()
+    Friend Shared Sub EnsureRegistered()
         If SettingsService.GetSettings.Registration_GUID IsNot Nothing Then Return
         If AccountService.GetByNumberAccountRecord(Account) Is Nothing Then
             AccountService.SaveAccountRecord(LocalAccount(Account, "Cedar Trading"))
@@ -108,7 +108,7 @@ Public Class Part015WebServicesTests
     ''' <summary>
     ''' An account as the program keeps it locally, shield and COD details empty.
     ''' </summary>
-    Private Shared Function LocalAccount(Number As String, Name As String) As AccountRecord
+    Friend Shared Function LocalAccount(Number As String, Name As String) As AccountRecord
         Return New AccountRecord With {.Number = Number, .Name = Name, .CountryCode = "JO", .Entity = "AMM", .ExpShieldServices = "", .DomShieldServices = "",
             .ShieldAllExpShipmentsCurrency = "", .ShieldAllDomShipmentsCurrency = "", .IOSS = "", .TaxID = "", .ExpCODLimit = "", .DomCODLimit = "", .EORI = ""}
     End Function
