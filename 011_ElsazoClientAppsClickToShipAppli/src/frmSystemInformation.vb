@@ -24,9 +24,9 @@ Public Class frmSystemInformation
         txtOfficeCode.Text = objSettings.Station_ID
         txtRegistrationDate.Text = IIf(objSettings.Registration_Date Is Nothing, String.Empty, objSettings.Registration_Date.ToString)
         txtRegistrationID.Text = IIf(objSettings.Registration_GUID Is Nothing, String.Empty, objSettings.Registration_GUID.ToString)
-        ' Shows the folder above the install folder by cutting at the last backslash, so
+        ' Shows the folder above the install folder by cutting at the last directory separator, so
         ' "C:\App\bin" becomes "C:\App".
-        txtSystemPath.Text = My.Application.Info.DirectoryPath.Substring(0, IIf(My.Application.Info.DirectoryPath = "" And False, 0, My.Application.Info.DirectoryPath.LastIndexOf("\") + 1) - 1)
+        txtSystemPath.Text = My.Application.Info.DirectoryPath.Substring(0, IIf(My.Application.Info.DirectoryPath = "" And False, 0, My.Application.Info.DirectoryPath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1) - 1)
 
     End Sub
 

@@ -462,6 +462,7 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
         Dim cmd = Me.CreateCommandObject()
 
         For Each p As Reflection.PropertyInfo In properties
+            If IsCollection(p) Then Continue For
             Dim columnName = Me.GetColumnInfo(p).ColumnName
             fieldnames = fieldnames & columnName & ","
         Next
@@ -487,6 +488,7 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
         Dim cmd = Me.CreateCommandObject()
 
         For Each p As Reflection.PropertyInfo In properties
+            If IsCollection(p) Then Continue For
             Dim columnName = Me.GetColumnInfo(p).ColumnName
             fieldnames = fieldnames & columnName & ","
         Next
@@ -820,7 +822,7 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
 
     ''' <summary>
     ''' A list or dictionary property (such as UserGroupRecord.Permission_List) has no column, so
-    ''' Add, Update and SelectByKey leave it out. Strings and byte arrays are columns.
+    ''' Add, Update, SelectAll and SelectByKey leave it out. Strings and byte arrays are columns.
     ''' </summary>
     Private Shared Function IsCollection(ByVal PropertyInfo As Reflection.PropertyInfo) As Boolean
         Return PropertyInfo.PropertyType IsNot GetType(String) AndAlso PropertyInfo.PropertyType IsNot GetType(Byte()) AndAlso
