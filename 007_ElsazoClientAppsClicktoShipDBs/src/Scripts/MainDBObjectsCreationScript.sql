@@ -244,3 +244,10 @@ $
 INSERT INTO CommodityList (Commodity_Name) VALUES ('Documents')
 $
 INSERT INTO CommodityList (Commodity_Name) VALUES ('Samples')
+$
+-- Voice fields of scan to print (frmShipmentDefaults, frmScanToPrint): FieldName names the WaybillRecord property that is read aloud.
+INSERT INTO ScanToPrintVoiceFields (FieldName, DisplayName) VALUES ('Rcpt_Name', 'Receiver name')
+$
+INSERT INTO ScanToPrintVoiceFields (FieldName, DisplayName) VALUES ('Rcpt_City', 'Receiver city')
+$
+INSERT INTO ScanToPrintVoiceFields (FieldName, DisplayName) VALUES ('Waybill_No', 'Waybill number')
