@@ -352,6 +352,8 @@ Partial Public Class BaseImportForm
                 temp.HasSpecialDataMappingLogic = r.HasSpecialDataMappingLogic
                 temp.DataMapperClassName = r.DataMapperClassName
                 temp.DisplayName = r.DisplayName
+                temp.FieldID = r.ID
+                temp.FieldCategoryID = r.FieldCategoryID
                 details.Add(temp)
             Next
 

@@ -53,7 +53,7 @@ CREATE TABLE BulkUpdateFields (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, FieldN
 $
 CREATE TABLE Templates (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, ImportType int NOT NULL, Name nvarchar(100) NOT NULL, DataSourceType int NOT NULL, FileName nvarchar(1000) NULL, HasHeader bit NOT NULL, SourceTableName nvarchar(255) NULL, DelimiterCharacter varchar(5) NULL, QualifierCharacter varchar(5) NULL, EscapeCharacter varchar(5) NULL, Hidden bit NOT NULL, IsScanToPrint bit NOT NULL)
 $
-CREATE TABLE TemplatesDetails (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, TemplateID int NOT NULL, UserSuppliedValue nvarchar(255) NULL, SourceFieldName nvarchar(255) NULL, FieldName varchar(50) NOT NULL)
+CREATE TABLE TemplatesDetails (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, TemplateID int NOT NULL, UserSuppliedValue nvarchar(255) NULL, SourceFieldName nvarchar(255) NULL, FieldName varchar(50) NOT NULL, FieldID int NULL, FieldCategoryID int NULL)
 $
 CREATE TABLE TemplatesConditions (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, TemplateID int NOT NULL, FieldName varchar(50) NOT NULL, DataType varchar(20) NULL)
 $
@@ -214,16 +214,16 @@ INSERT INTO Permissions (Text, Module_ID) VALUES ('Able to use the bulk Update f
 $
 INSERT INTO UserGroupsPermissions (Group_ID, Permission_ID, Checked) SELECT 1, ID, 1 FROM Permissions ORDER BY ID
 $
--- Import plugins: ClassName is read by Type.GetType, so it names the plugins' assembly; ImportTypes lists the quoted import types (1 waybills, 2 address book).
+-- Import plugins: ClassName is read by Type.GetType, so it names the plugins' assembly; ImportTypes lists the quoted import types (1 waybills, 2 address book). Scan to print takes the plugin with ID 5 (BaseImportForm), ODBC, the one that reads a row by a condition.
 INSERT INTO ImportPlugins (Name, ClassName, FileFilter, ImportTypes, RequiredProperties, RequireTableSelection) VALUES ('Microsoft Excel', 'Elsazo.ClientApps.ClickToShip.ImportPlugins.ExcelImport, ClickToShipImportPlugins', 'Excel files (*.xls;*.xlsx)|*.xls;*.xlsx', '"1","2"', 'FilePath', 1)
 $
 INSERT INTO ImportPlugins (Name, ClassName, FileFilter, ImportTypes, RequiredProperties, RequireTableSelection) VALUES ('Text File', 'Elsazo.ClientApps.ClickToShip.ImportPlugins.TextImport, ClickToShipImportPlugins', 'Text files (*.txt;*.csv)|*.txt;*.csv', '"1","2"', 'FilePath,Delimiter', 0)
 $
-INSERT INTO ImportPlugins (Name, ClassName, FileFilter, ImportTypes, RequiredProperties, RequireTableSelection) VALUES ('ODBC Data Source', 'Elsazo.ClientApps.ClickToShip.ImportPlugins.ODBCImport, ClickToShipImportPlugins', '', '"1","2"', 'Data Source Name', 1)
-$
 INSERT INTO ImportPlugins (Name, ClassName, FileFilter, ImportTypes, RequiredProperties, RequireTableSelection) VALUES ('Microsoft Outlook Contacts', 'Elsazo.ClientApps.ClickToShip.ImportPlugins.Outlook12Import, ClickToShipImportPlugins', '', '"2"', '', 0)
 $
 INSERT INTO ImportPlugins (Name, ClassName, FileFilter, ImportTypes, RequiredProperties, RequireTableSelection) VALUES ('ClickToShip 4 Address Book', 'Elsazo.ClientApps.ClickToShip.ImportPlugins.ClickToShip4Import, ClickToShipImportPlugins', '', '"2"', 'Server Name', 0)
+$
+INSERT INTO ImportPlugins (Name, ClassName, FileFilter, ImportTypes, RequiredProperties, RequireTableSelection) VALUES ('ODBC Data Source', 'Elsazo.ClientApps.ClickToShip.ImportPlugins.ODBCImport, ClickToShipImportPlugins', '', '"1","2"', 'Data Source Name', 1)
 $
 INSERT INTO PaymentMethods (Method_Code, Method_Description) VALUES ('P', 'Prepaid')
 $
