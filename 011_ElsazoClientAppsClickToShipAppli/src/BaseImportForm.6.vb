@@ -344,6 +344,8 @@ Partial Public Class BaseImportForm
             For Each r As ImportFieldDefinitionExtendedRecord In _ImportFieldDefinitionsExtended
                 Dim temp As New DataEntities.TemplateDetailRecord()
                 temp.FieldName = r.FieldName
+                temp.FieldID = r.ID
+                temp.FieldCategoryID = r.FieldCategoryID
                 temp.SourceFieldName = r.SrcFldName
                 temp.UserSuppliedValue = CType(r.UserSuppliedValue, String)
                 temp.RelatedFieldsIDs = r.RelatedFieldsIDs

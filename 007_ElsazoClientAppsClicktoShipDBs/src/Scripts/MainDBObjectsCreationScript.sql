@@ -53,7 +53,7 @@ CREATE TABLE BulkUpdateFields (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, FieldN
 $
 CREATE TABLE Templates (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, ImportType int NOT NULL, Name nvarchar(100) NOT NULL, DataSourceType int NOT NULL, FileName nvarchar(1000) NULL, HasHeader bit NOT NULL, SourceTableName nvarchar(255) NULL, DelimiterCharacter varchar(5) NULL, QualifierCharacter varchar(5) NULL, EscapeCharacter varchar(5) NULL, Hidden bit NOT NULL, IsScanToPrint bit NOT NULL)
 $
-CREATE TABLE TemplatesDetails (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, TemplateID int NOT NULL, UserSuppliedValue nvarchar(255) NULL, SourceFieldName nvarchar(255) NULL, FieldName varchar(50) NOT NULL)
+CREATE TABLE TemplatesDetails (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, TemplateID int NOT NULL, UserSuppliedValue nvarchar(255) NULL, SourceFieldName nvarchar(255) NULL, FieldName varchar(50) NOT NULL, FieldID int NULL, FieldCategoryID int NULL)
 $
 CREATE TABLE TemplatesConditions (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, TemplateID int NOT NULL, FieldName varchar(50) NOT NULL, DataType varchar(20) NULL)
 $
