@@ -322,8 +322,9 @@ Public Class frmImportWaybillsProgress
 										importResultRecord.ErrorDescription = placeHolderWay.Validation_Error
 								End If
 
-								' A zero status means no validation issues.
-								importResultRecord.Result = If(placeHolderWay.Shpt_Status = 0, [Lib].Enums.OperationResultEnum.Success, [Lib].Enums.OperationResultEnum.Warning)
+								' A waybill that passed validation is ValidButPending; one saved with
+								' validation issues stays New.
+								importResultRecord.Result = If(placeHolderWay.Shpt_Status = [Lib].Enums.WaybillStatus.ValidButPending, [Lib].Enums.OperationResultEnum.Success, [Lib].Enums.OperationResultEnum.Warning)
 								presentationWaybill = Helpers.ConvertToWaybillRecordView(placeHolderWay)
 
 							Catch ex As Exception
