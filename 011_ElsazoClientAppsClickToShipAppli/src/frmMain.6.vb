@@ -326,7 +326,7 @@ Partial Public Class frmMain
         ' here.
         For Each _Row As Integer In grdvShipmentEntry.GetSelectedRows()
             _WayBill = grdvShipmentEntry.GetRow(_Row)
-            If _WayBill.RangeType <> [Lib].Enums.RangeType.Account Then
+            If _WayBill.RangeType <> [Lib].Enums.RangeType.Prepaid Then
                 'chech app setting for allowing delete of printed waybills
                 If _Settings.DeletingPrintedWaybills = True Then
                     _DeleteCandidates.Add(_WayBill)
