@@ -5,7 +5,10 @@ RUN="$HERE/run"
 [ -f "$RUN/nginx/nginx.pid" ] && nginx -c "$RUN/nginx/nginx.conf" -p "$RUN/nginx/" -s quit 2>/dev/null
 for name in fastcgi packcentral backoffices mariadb outboundemail reachapi shortcodeapi; do
   if [ -f "$RUN/$name.pid" ]; then
-    kill -- -"$(cat "$RUN/$name.pid")" 2>/dev/null || kill "$(cat "$RUN/$name.pid")" 2>/dev/null
+    pid=$(cat "$RUN/$name.pid")
+    kill -- -"$pid" 2>/dev/null || kill "$pid" 2>/dev/null
+    # A start right after this must not meet the old process still holding its files and ports.
+    for _ in $(seq 1 100); do kill -0 "$pid" 2>/dev/null || break; sleep 0.2; done
     rm -f "$RUN/$name.pid"
   fi
 done

@@ -25,7 +25,8 @@ Namespace Global.CentralComponents
             SyncLock Creating
                 If Not IO.File.Exists(FileName) Then Create(FileName, Database)
             End SyncLock
-            Dim Connection As New SqliteConnection(New SqliteConnectionStringBuilder With {.DataSource = FileName, .DefaultTimeout = 30}.ConnectionString)
+            ' A COM component's connections stay out of the caller's ambient transaction.
+            Dim Connection As New SqliteConnection(New SqliteConnectionStringBuilder With {.DataSource = FileName, .DefaultTimeout = 30, .Enlist = False}.ConnectionString)
             Connection.Open()
             Return Connection
         End Function
