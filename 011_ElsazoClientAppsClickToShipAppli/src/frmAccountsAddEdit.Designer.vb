@@ -115,7 +115,7 @@ Partial Class frmAccountsAddEdit
         'tlpFields
         '
         resources.ApplyResources(Me.tlpFields, "tlpFields")
-        Me.tlpFields.Controls.Add(Me.txtTaxID, 0, 5)
+        Me.tlpFields.Controls.Add(Me.txtTaxID, 1, 5)
         Me.tlpFields.Controls.Add(Me.lblName, 0, 0)
         Me.tlpFields.Controls.Add(Me.txtAddressInformation, 1, 4)
         Me.tlpFields.Controls.Add(Me.lblNumber, 0, 1)
