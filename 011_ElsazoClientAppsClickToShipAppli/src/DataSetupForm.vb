@@ -24,7 +24,7 @@ Public Class DataSetupForm
         Text = "Database folder"
         ClientSize = New Size(420, 80)
         FormBorderStyle = FormBorderStyle.FixedDialog
-        StartPosition = FormStartPosition.CenterParent
+        StartPosition = FormStartPosition.CenterScreen
         MaximizeBox = False
         MinimizeBox = False
         AcceptButton = btnOK
