@@ -44,6 +44,7 @@ Public Class Part011SettingsJobsTests
     Public Sub RemoveAccount_OfTheRegisteredAccount_IsRefusedAndKeepsIt()
         Part015WebServicesTests.EnsureRegistered()
         Dim Number = SettingsService.GetSettings.Customer_AcctNo
+        If AccountService.GetByNumberAccountRecord(Number) Is Nothing Then AccountService.SaveAccountRecord(Part015WebServicesTests.LocalAccount(Number, "Cedar Trading"))
 
         Assert.Equal("CannotDeleteDefaultAccount", AccountService.RemoveAccount(Number).ErrorCodes.Single.Code)
         Assert.NotNull(AccountService.GetByNumberAccountRecord(Number))
