@@ -39,7 +39,7 @@ Public Class frmStock
         Dim accounts As List(Of AccountRecord) = AccountService.GetAllAccountRecords(Nothing)
         ' An account qualifies if either group uses account ranges, yet all its active ranges are
         ' listed.
-        Dim accountsWithRanges As List(Of AccountRecord) = accounts.FindAll(Function(o) (o.RangeTypeEXP = Enums.RangeType.Account OrElse o.RangeTypeDOM = Enums.RangeType.Account))
+        Dim accountsWithRanges As List(Of AccountRecord) = accounts.FindAll(Function(o) (o.RangeTypeEXP = Enums.RangeTypeOptions.Stock OrElse o.RangeTypeDOM = Enums.RangeTypeOptions.Stock))
         For Each account As AccountRecord In accountsWithRanges
             Dim so As New SearchOptions()
             so.FilterOptions.Add(New FilterByOptions("AccountID", FilterByOptions.FilterOperatorOptions.EqualsTo, account.ID))
