@@ -79,4 +79,35 @@ Public Class Part011SettingsJobsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' View stock ranges (frmStock): beside the shared stock it lists each active range of an account
+    ''' that takes its waybills from its own stock, with the waybills left in it.
+    ''' </summary>
+    <Fact>
+    Public Sub StockView_ListsTheActiveRangeOfAnOwnStockAccount()
+        Dim Account = Part015WebServicesTests.LocalAccount("100900", "Olive Press")
+        Account.RangeTypeEXP = 3
+        AccountService.SaveAccountRecord(Account)
+        Dim Range As New CTSLib.AccountRangeRecord With {.AccountID = Account.ID, .ProductGroup = "EXP", .FromWaybill = 7100, .ToWaybill = 7199, .CurrentWaybill = 7150,
+            .RangeType = 1, .Active = True, .LastUsed = Date.Now, .TS = Date.Now}
+        Using DB As New DBs.DBMain(False)
+            DB.DB.Add(Range)
+        End Using
+        Try
+            Using Stock As New App.frmStock()
+                Stock.Show()
+                Dim Rows = CType(Stock.gcStockRanges.DataSource, List(Of App.PresentationEntities.StockRange))
+                Assert.Equal({"EXP", "DOM"}, Rows.Where(Function(o) o.Type = "Shared Stock Range").Select(Function(o) o.ProductGroup))
+                Dim Own = Assert.Single(Rows, Function(o) o.AccountNumber = "100900")
+                Assert.Equal("EXP", Own.ProductGroup)
+                Assert.Equal(50, Own.Count)
+            End Using
+        Finally
+            Using DB As New DBs.DBMain(False)
+                DB.DB.Delete(Range)
+            End Using
+            AccountService.DeleteAccountRecord(Account)
+        End Try
+    End Sub
+
 End Class
