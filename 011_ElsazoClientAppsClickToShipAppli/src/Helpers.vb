@@ -13,7 +13,16 @@ Friend Class Helpers
 #Region "API"
 
     <DllImport("wininet.dll", EntryPoint:="InternetGetConnectedState")>
+    Private Shared Function NativeInternetGetConnectedState(<Out()> ByRef conn As Integer, val As Integer) As Boolean
+    End Function
+
+    ' Stand-in where no wininet.dll exists (Mono on Linux): connected when a network interface other than loopback is up.
     Public Shared Function InternetGetConnectedState(<Out()> ByRef conn As Integer, val As Integer) As Boolean
+        Try
+            Return NativeInternetGetConnectedState(conn, val)
+        Catch ex As DllNotFoundException
+            Return Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().Any(Function(o) o.OperationalStatus = Net.NetworkInformation.OperationalStatus.Up AndAlso o.NetworkInterfaceType <> Net.NetworkInformation.NetworkInterfaceType.Loopback)
+        End Try
     End Function
 
 #End Region
