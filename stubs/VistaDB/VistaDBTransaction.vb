@@ -43,12 +43,21 @@ Namespace VistaDB.Provider
         End Property
 
         ''' <summary>
+        ''' Committed, rolled back, or left open on a connection since closed (SQLite undid that work).
+        ''' </summary>
+        Private ReadOnly Property Ended As Boolean
+            Get
+                Return _Done OrElse _Connection.Inner Is Nothing
+            End Get
+        End Property
+
+        ''' <summary>
         ''' The open transaction of this thread that writes to the file through another connection, if any.
         ''' </summary>
         Friend Shared Function OtherWriter(Connection As VistaDBConnection) As SqliteTransaction
             Dim Found As VistaDBTransaction = Nothing
             If _Writers Is Nothing OrElse Not _Writers.TryGetValue(Connection.FilePath, Found) Then Return Nothing
-            If Found._Done OrElse Found._Connection Is Connection Then Return Nothing
+            If Found.Ended OrElse Found._Connection Is Connection Then Return Nothing
             Return Found._Inner
         End Function
 
@@ -58,7 +67,7 @@ Namespace VistaDB.Provider
         ''' </summary>
         Private Sub Begin()
             Dim Found As VistaDBTransaction = Nothing
-            If _Writers IsNot Nothing AndAlso _Writers.TryGetValue(_Connection.FilePath, Found) AndAlso Not Found._Done AndAlso Found._Connection IsNot _Connection Then
+            If _Writers IsNot Nothing AndAlso _Writers.TryGetValue(_Connection.FilePath, Found) AndAlso Not Found.Ended AndAlso Found._Connection IsNot _Connection Then
                 _Outer = Found
                 _Savepoint = "VistaDB" & Guid.NewGuid.ToString("N")
                 _Outer.Execute("SAVEPOINT " & _Savepoint)
