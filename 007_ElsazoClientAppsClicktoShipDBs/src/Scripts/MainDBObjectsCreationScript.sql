@@ -251,3 +251,8 @@ $
 INSERT INTO ScanToPrintVoiceFields (FieldName, DisplayName) VALUES ('Rcpt_City', 'Receiver city')
 $
 INSERT INTO ScanToPrintVoiceFields (FieldName, DisplayName) VALUES ('Waybill_No', 'Waybill number')
+$
+-- Search fields of scan to print's ClickToShip source (frmScanToPrint): FieldName names the WaybillRecord property the scanned value is matched against.
+INSERT INTO ScanToPrintFields (FieldName, DisplayName) VALUES ('Waybill_No', 'Waybill number')
+$
+INSERT INTO ScanToPrintFields (FieldName, DisplayName) VALUES ('Waybill_Ref', 'Waybill reference')
