@@ -25,6 +25,15 @@ Namespace DevExpress.XtraEditors
             End Try
         End Sub
 
+        ''' <summary>
+        ''' WinForms on .NET lets a form whose AutoValidate is EnableAllowFocusChange close while its focused
+        ''' control fails validation; Mono cancels that close, so such a form's Cancel could not close it.
+        ''' </summary>
+        Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
+            If AutoValidate = AutoValidate.EnableAllowFocusChange AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = False
+            MyBase.OnFormClosing(e)
+        End Sub
+
         Private Shared ReadOnly EventsOf As Reflection.PropertyInfo = GetType(Component).GetProperty("Events", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
 
         Private Shared Sub HoldSelectedIndexChanged(parent As Control, held As List(Of Tuple(Of EventHandlerList, Object, [Delegate])))
