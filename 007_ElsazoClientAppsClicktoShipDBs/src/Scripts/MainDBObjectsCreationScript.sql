@@ -241,6 +241,12 @@ INSERT INTO Vehicles (ID, Vehicle_Type) VALUES (2, 'Van')
 $
 INSERT INTO Vehicles (ID, Vehicle_Type) VALUES (3, 'Truck')
 $
+INSERT INTO Pickup_Locations (Location_Name) VALUES ('Reception')
+$
+INSERT INTO Pickup_Locations (Location_Name) VALUES ('Mail room')
+$
+INSERT INTO Pickup_Locations (Location_Name) VALUES ('Warehouse')
+$
 INSERT INTO CommodityList (Commodity_Name) VALUES ('Documents')
 $
 INSERT INTO CommodityList (Commodity_Name) VALUES ('Samples')
