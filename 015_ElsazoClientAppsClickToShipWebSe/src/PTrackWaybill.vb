@@ -99,7 +99,7 @@ Friend Class PTrackWaybill
                     Dim HAWBUpdateNode As XmlNode
 
                     For Each HAWBDetailsNode As XmlNode In HAWBDetailsNodes
-                        HAWBUpdateNodes = HAWBDetailsNode.SelectNodes("//HAWBUpdate")
+                        HAWBUpdateNodes = HAWBDetailsNode.SelectNodes(".//HAWBUpdate")
 
                         Dim Pieces As Integer = GetNodeNumberValue(HAWBDetailsNode.SelectSingleNode("Pieces"), 0)
                         Dim ShipDateStr As String = GetNodeTextValue(HAWBDetailsNode.SelectSingleNode("PickupDate"), 0, "")

@@ -412,7 +412,7 @@ Public Class Service_5_0
                 Dim oUpdate As XmlNode
                 oDiagnosticInfo = "Loop on hawb details nodes"
                 For Each oShipment As XmlNode In oHawbDetails
-                    oHawbUpdates = oShipment.SelectNodes("//HAWBUpdate")
+                    oHawbUpdates = oShipment.SelectNodes(".//HAWBUpdate")
                     Dim oPieces As Integer = XMLHelper.GetNodeNumberValue(oShipment.SelectSingleNode("Pieces"))
                     Dim oShipDate As String = XMLHelper.GetNodeTextValue(oShipment.SelectSingleNode("PickupDate"))
                     Dim oWaybillNo As String = XMLHelper.GetNodeTextValue(oShipment.SelectSingleNode("HAWBNumber"))

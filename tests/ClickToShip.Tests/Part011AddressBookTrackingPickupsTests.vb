@@ -63,3 +63,26 @@ Public Class Part011AddressBookTrackingPickupsTests
     End Sub
 
 End Class
+
+''' <summary>
+''' The Tracking page's date-range request, as the main window queues it, through the web services.
+''' </summary>
+<Collection("LocalDatabases")>
+Public Class Part011TrackingTests
+    Implements IClassFixture(Of Part006Databases), IClassFixture(Of Part015WebServices)
+
+    Public Sub New(Databases As Part006Databases, Host As Part015WebServices)
+    End Sub
+
+    <Fact>
+    Public Sub TrackByDateRange_GivesEachWaybillOnlyItsOwnUpdates()
+        Part015WebServicesTests.EnsureRegistered()
+        Dim Range = String.Format("From: {0} To: {1}", New Date(2024, 5, 1).ToShortDateString(), New Date(2024, 5, 15).ToShortDateString())
+
+        Dim Updates = WaybillService.Track(New TrackRequestRecord With {.Type = "Date Range", .Parameters = Range})
+
+        Assert.Equal({"40000123 Picked up", "40000123 In transit", "40000123 Delivery", "40000124 Picked up"}, Updates.Select(Function(o) o.WaybillNo & " " & o.ShipmentStatus))
+        Assert.Equal("Zarqa, Jordan", Updates.Last.UpdateLocation)
+    End Sub
+
+End Class
