@@ -11,18 +11,34 @@ Namespace DevExpress.XtraEditors
         ''' When the form gets its BindingContext, every data-bound list on it takes its data source's
         ''' position. WinForms on .NET selects that item silently; Mono's raises SelectedIndexChanged for
         ''' it, so handlers ran in the constructor before the form had its record. The form holds those
-        ''' events back while the context reaches its controls.
+        ''' events back while the context reaches its controls, and until it has its handle, as .NET
+        ''' raises none before then (ShipmentEntryForm.ShowEdit binds its lists before ShowDialog).
         ''' </summary>
         Protected Overrides Sub OnBindingContextChanged(e As EventArgs)
-            Dim held As New List(Of Tuple(Of EventHandlerList, Object, [Delegate]))
-            HoldSelectedIndexChanged(Me, held)
+            HoldSelectedIndexChanged(Me, _Held)
             Try
                 MyBase.OnBindingContextChanged(e)
             Finally
-                For Each h In held
-                    h.Item1.AddHandler(h.Item2, h.Item3)
-                Next
+                If IsHandleCreated Then ReleaseHeld()
             End Try
+        End Sub
+
+        Private ReadOnly _Held As New List(Of Tuple(Of EventHandlerList, Object, [Delegate]))
+
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            ReleaseHeld()
+        End Sub
+
+        ''' <summary>A handler the form attached again meanwhile (RegistrationForm) is not attached twice.</summary>
+        Private Sub ReleaseHeld()
+            For Each h In _Held
+                For Each d As [Delegate] In h.Item3.GetInvocationList()
+                    Dim current As [Delegate] = h.Item1(h.Item2)
+                    If current Is Nothing OrElse Array.IndexOf(current.GetInvocationList(), d) < 0 Then h.Item1.AddHandler(h.Item2, d)
+                Next
+            Next
+            _Held.Clear()
         End Sub
 
         Private Shared ReadOnly EventsOf As Reflection.PropertyInfo = GetType(Component).GetProperty("Events", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
