@@ -40,14 +40,7 @@ Namespace Global.Elsazo.ClientApps.Lib.Framework.Presentation
         ''' Clears the messages of every control on the form.
         ''' </summary>
         Public Sub EmptyErrors()
-            EmptyErrors(ContainerControl)
-        End Sub
-
-        Private Sub EmptyErrors(Parent As Control)
-            For Each Child As Control In Parent.Controls
-                SetError(Child, String.Empty)
-                EmptyErrors(Child)
-            Next
+            Clear()
         End Sub
 
         Public Sub EmptyErrorForControl(sender As Object, e As System.ComponentModel.CancelEventArgs)
