@@ -663,7 +663,7 @@ Partial Class ShipmentEntryForm
         'tlpShipmentInformation
         '
         resources.ApplyResources(Me.tlpShipmentInformation, "tlpShipmentInformation")
-        Me.tlpShipmentInformation.Controls.Add(Me.txtShieldAmount, 0, 6)
+        Me.tlpShipmentInformation.Controls.Add(Me.txtShieldAmount, 1, 6)
         Me.tlpShipmentInformation.Controls.Add(Me.cmbShieldCurrencies, 2, 6)
         Me.tlpShipmentInformation.Controls.Add(Me.cmbProducts, 1, 2)
         Me.tlpShipmentInformation.Controls.Add(Me.lblShipmentService, 0, 2)
