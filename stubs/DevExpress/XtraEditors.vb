@@ -8,6 +8,14 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Appearance As New Utils.AppearanceObject()
 
         ''' <summary>
+        ''' Validates the controls a user can reach (enabled and visible), as WinForms on .NET does; Mono's
+        ''' validates disabled ones too, so a disabled required box (a city the post code fills) blocked a save.
+        ''' </summary>
+        Public Overrides Function ValidateChildren() As Boolean
+            Return ValidateChildren(ValidationConstraints.Enabled Or ValidationConstraints.Visible)
+        End Function
+
+        ''' <summary>
         ''' When the form gets its BindingContext, every data-bound list on it takes its data source's
         ''' position. WinForms on .NET selects that item silently; Mono's raises SelectedIndexChanged for
         ''' it, so handlers ran in the constructor before the form had its record. The form holds those
