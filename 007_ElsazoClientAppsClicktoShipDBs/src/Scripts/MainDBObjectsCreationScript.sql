@@ -251,3 +251,16 @@ $
 INSERT INTO ScanToPrintVoiceFields (FieldName, DisplayName) VALUES ('Rcpt_City', 'Receiver city')
 $
 INSERT INTO ScanToPrintVoiceFields (FieldName, DisplayName) VALUES ('Waybill_No', 'Waybill number')
+$
+-- E-mail notification fields that the pending grid's bulk update sets (frmBulkUpdate): FieldName names the WaybillRecord property, DataType 1 text, 2 a check box.
+INSERT INTO BulkUpdateFields (FieldName, DisplayName, DataType, Length) VALUES ('Rcpt_Email', 'Receiver e-mail', 1, 50)
+$
+INSERT INTO BulkUpdateFields (FieldName, DisplayName, DataType, Length) VALUES ('Shpr_Email', 'Shipper e-mail', 1, 50)
+$
+INSERT INTO BulkUpdateFields (FieldName, DisplayName, DataType, Length) VALUES ('Notify_Shipper_Shipping', 'Notify shipper on shipping', 2, 1)
+$
+INSERT INTO BulkUpdateFields (FieldName, DisplayName, DataType, Length) VALUES ('Notify_Shipper_Delivery', 'Notify shipper on delivery', 2, 1)
+$
+INSERT INTO BulkUpdateFields (FieldName, DisplayName, DataType, Length) VALUES ('Notify_Receiver_Shipping', 'Notify receiver on shipping', 2, 1)
+$
+INSERT INTO BulkUpdateFields (FieldName, DisplayName, DataType, Length) VALUES ('Notify_Receiver_Delivery', 'Notify receiver on delivery', 2, 1)
