@@ -57,7 +57,7 @@ Public Class Part006LibTests
     ''' What registration and the stock refresh leave behind: account 1001 in Amman, a domestic
     ''' waybill range and the default shipper in the address book.
     ''' </summary>
-    Private Shared Sub AddShipperAccountAndStock()
+    Friend Shared Sub AddShipperAccountAndStock()
         If AccountService.GetByNumberAccountRecord("1001") IsNot Nothing Then Return
         AccountService.SaveAccountRecord(New AccountRecord With {.Number = "1001", .Name = "Shipper", .Entity = "AMM", .CountryCode = "JO",
             .ExpShieldServices = "", .DomShieldServices = "", .ShieldAllExpShipmentsCurrency = "", .ShieldAllDomShipmentsCurrency = "",

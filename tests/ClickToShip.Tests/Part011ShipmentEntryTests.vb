@@ -1,0 +1,87 @@
+''' <summary>
+''' The Shipment Entry page's jobs (ShipmentEntryForm, frmCommercialInvoice, frmBulkUpdate) through the
+''' services they end in, on the databases of Part006Databases.
+''' </summary>
+<Collection("LocalDatabases")>
+Public Class Part011ShipmentEntryTests
+    Implements IClassFixture(Of Part006Databases)
+
+    Public Sub New(Databases As Part006Databases)
+    End Sub
+
+    ''' <summary>
+    ''' SaveWaybill: an export to Saudi Arabia meets the SA rule of GstRules, whose form is made from
+    ''' its type name as the entry form makes it.
+    ''' </summary>
+    <Fact>
+    Public Sub GstRule_OfAnExportToSaudiArabia_NamesTheSaudiAdditionalPropertiesForm()
+        Dim Waybill As New WaybillRecord With {.Product_Group = "EXP", .Product = "PPX", .Shpr_Country = "JO", .Shpr_City = "Amman", .Rcpt_Country = "SA"}
+
+        Dim Rule = LookupListsService.GetApplicableGstRule(Waybill, LookupListsService.GetByProductCodeProductRecord("PPX"))
+
+        Dim FormType = GetType(App.frmAdditionalPropertiesBase).Assembly.GetType(Rule.AdditionalPropertiesFormName)
+        Using Form = CType(Activator.CreateInstance(FormType, False), App.frmAdditionalPropertiesBase)
+            Form.Waybill = Waybill
+            Assert.IsType(Of App.frmAdditionalProperties_SA)(Form)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' frmCommercialInvoice's OK and the invoice report: two items saved, saved again without
+    ''' doubling, and one report row for each.
+    ''' </summary>
+    <Fact>
+    Public Sub CommercialInvoice_WithTwoItems_IsSavedOnceAndReportedRowByRow()
+        Dim Waybill As New WaybillRecord With {.ID = 9100, .Waybill_No = "91006", .Product_Group = "EXP", .Shpr_Country = "JO", .Rcpt_Country = "AE", .Dest_Code = "DXB"}
+        Dim Invoice As New CommInvoiceRecord With {.WaybillID = Waybill.ID, .Currency = "USD", .Date = Date.Today, .Number = "INV-7", .ExportReason = "Sale", .TaxID = ""}
+        Dim Items As New List(Of CommInvoiceItemRecord) From {
+            New CommInvoiceItemRecord With {.Description = "Books", .Quantity = 2, .UnitPrice = 12.5, .UnitType = "PCS", .ManufacturingCountry = "JO", .HsCode = "4901", .Reference = "A"},
+            New CommInvoiceItemRecord With {.Description = "Maps", .Quantity = 1, .UnitPrice = 4, .UnitType = "PCS", .ManufacturingCountry = "AE", .HsCode = "4905", .Reference = "B"}}
+
+        CommercialInvoiceService.SaveCommInvoiceRecord(Invoice, Items)
+        Dim Saved As List(Of CommInvoiceItemRecord) = Nothing
+        Dim Read = CommercialInvoiceService.GetByWaybillIDCommInvoiceRecord(Waybill.ID.ToString, Saved)
+        CommercialInvoiceService.SaveCommInvoiceRecord(Read, Saved)
+        CommercialInvoiceService.GetByWaybillIDCommInvoiceRecord(Waybill.ID.ToString, Saved)
+
+        Assert.Equal("INV-7", Read.Number)
+        Assert.Equal({"Books", "Maps"}, Saved.Select(Function(I) I.Description).OrderBy(Function(D) D).ToArray())
+        Dim Report = WaybillService.GetCommInvoiceReport(Read, Saved, Waybill)
+        Assert.Equal(2, CType(Report.DataSource, ICollection).Count)
+    End Sub
+
+    ''' <summary>
+    ''' frmBulkUpdateProgress: every field the bulk update offers is set by its name on a pending
+    ''' waybill, which is saved with it.
+    ''' </summary>
+    <Fact>
+    Public Sub BulkUpdate_SetsEveryOfferedField_OnAPendingWaybill()
+        Part006LibTests.AddShipperAccountAndStock()
+        Dim Waybill = WaybillService.NewWaybillRecord()
+        With Waybill
+            .Product_Group = "DOM"
+            .Product = "ONP"
+            .Rcpt_Name = "Receiver Co"
+            .Rcpt_Addr1 = "2 Main St"
+            .Rcpt_City = "Irbid"
+            .Rcpt_Country = "JO"
+            .Rcpt_Phone1 = "027000000"
+        End With
+        Assert.False(WaybillService.SaveWaybillRecord(Waybill).HasErrors)
+
+        Dim Fields = LookupListsService.GetAllBulkUpdateFields()
+        Assert.NotEmpty(Fields)
+        For Each Field In Fields
+            Dim Value As Object = If(Field.DataType = CTSLib.Enums.BulkUpdateFieldDataTypeEnum.Bit, CObj(True), CObj("notify@example.com"))
+            Waybill.GetType().GetProperty(Field.FieldName).SetValue(Waybill, Value, Nothing)
+        Next
+        Waybill.Shpt_Status = 0
+        Assert.False(WaybillService.SaveWaybillRecord(Waybill, True, False, False, False).HasErrors)
+
+        Dim Updated = WaybillService.GetByIDWaybillRecord(Waybill.ID)
+        Assert.Equal("notify@example.com", Updated.Rcpt_Email)
+        Assert.True(Updated.Notify_Receiver_Delivery)
+        WaybillService.DeleteWaybillRecord(Updated)
+    End Sub
+
+End Class
