@@ -16,6 +16,26 @@ Namespace DevExpress.XtraEditors
         End Function
 
         ''' <summary>
+        ''' An emptied editor bound to a reference-type member writes Nothing back, as WinForms on .NET does;
+        ''' Mono's bindings write DBNull, which a String property refuses, and cancel the editor's validation
+        ''' (the shipment entry's empty shipper reference 2 blocked every save).
+        ''' </summary>
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            NullForReferenceMembers(Me)
+            MyBase.OnLoad(e)
+        End Sub
+
+        Private Shared Sub NullForReferenceMembers(parent As Control)
+            For Each c As Control In parent.Controls
+                For Each b As Binding In c.DataBindings
+                    Dim member = b.BindingManagerBase?.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
+                    If b.DataSourceNullValue Is DBNull.Value AndAlso member IsNot Nothing AndAlso Not member.PropertyType.IsValueType Then b.DataSourceNullValue = Nothing
+                Next
+                NullForReferenceMembers(c)
+            Next
+        End Sub
+
+        ''' <summary>
         ''' When the form gets its BindingContext, every data-bound list on it takes its data source's
         ''' position. WinForms on .NET selects that item silently; Mono's raises SelectedIndexChanged for
         ''' it, so handlers ran in the constructor before the form had its record. The form holds those
