@@ -69,7 +69,9 @@ Namespace Global.Elsazo.ClientApps.Lib.Framework.Presentation
         End Function
 
         Public Sub RequireToBeFilled(sender As Object, e As System.ComponentModel.CancelEventArgs)
-            Check(sender, e, TextOf(sender) = String.Empty, Global.Elsazo.ClientApps.ClickToShip.Application.ResourcesHelper.RequiredFieldMessage)
+            ' A grid (the commercial invoice's items) is filled when it has rows; it has no text.
+            Dim Grid = TryCast(sender, DevExpress.XtraGrid.GridControl)
+            Check(sender, e, If(Grid Is Nothing, TextOf(sender) = String.Empty, CType(Grid.MainView, DevExpress.XtraGrid.Views.Base.ColumnView).RowCount = 0), Global.Elsazo.ClientApps.ClickToShip.Application.ResourcesHelper.RequiredFieldMessage)
         End Sub
 
         Public Sub RequireNumeric(sender As Object, e As System.ComponentModel.CancelEventArgs)
