@@ -85,3 +85,32 @@ Public Class Part011ShipmentEntryTests
     End Sub
 
 End Class
+
+''' <summary>
+''' The Shipment Entry page's jobs that go to the web services (Part015WebServices).
+''' </summary>
+<Collection("LocalDatabases")>
+Public Class Part011ShipmentPricingTests
+    Implements IClassFixture(Of Part006Databases), IClassFixture(Of Part015WebServices)
+
+    Public Sub New(Databases As Part006Databases, Host As Part015WebServices)
+    End Sub
+
+    ''' <summary>
+    ''' frmPriceWaybillsProgress: a prepaid pending waybill is priced at its shipper account's rate,
+    ''' which the grid's price column shows.
+    ''' </summary>
+    <Fact>
+    Public Sub PriceShipments_PutsTheShipperAccountsRateOnTheWaybill()
+        Part015WebServicesTests.EnsureRegistered()
+        Dim Waybill As New WaybillRecord With {.Payment_method = "P", .Shpr_Acct_No = "100200", .Origin_Code = "AMM", .Shpr_City = "Amman", .Shpr_Country = "JO",
+            .Rcpt_City = "Dubai", .Rcpt_Country = "AE", .Product_Group = "EXP", .Product = "PPX", .Chargeable_Weight = 0.5, .Weight_Unit = "KG"}
+
+        Assert.False(WaybillService.CalculateWaybillsRates(Waybill).HasErrors)
+
+        ' 15 and 5 for the one started kilogram.
+        Assert.Equal(20D, Waybill.Total_Price)
+        Assert.Equal("USD", Waybill.PriceCurrency)
+    End Sub
+
+End Class
