@@ -116,6 +116,8 @@ http {
   uwsgi_temp_path $RUN/nginx/uwsgi;
   scgi_temp_path $RUN/nginx/scgi;
   fastcgi_read_timeout 600s;
+  # Each answer closes its connection: Mono's web clients, reusing one that nginx had closed while idle, waited without end.
+  keepalive_timeout 0;
   server {
     listen 127.0.0.1:80;
     location /packcentral/ {

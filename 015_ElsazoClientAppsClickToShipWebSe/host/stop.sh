@@ -7,9 +7,12 @@ for name in fastcgi packcentral backoffices mariadb outboundemail reachapi short
   if [ -f "$RUN/$name.pid" ]; then
     pid=$(cat "$RUN/$name.pid")
     kill -- -"$pid" 2>/dev/null || kill "$pid" 2>/dev/null
-    # A start right after this must not meet the old process still holding its files and ports.
-    for _ in $(seq 1 100); do kill -0 "$pid" 2>/dev/null || break; sleep 0.2; done
+    pids="$pids $pid"
     rm -f "$RUN/$name.pid"
   fi
+done
+# A start right after this must not meet an old process still holding its files and ports.
+for pid in $pids; do
+  for _ in $(seq 1 100); do kill -0 "$pid" 2>/dev/null || break; sleep 0.2; done
 done
 exit 0
