@@ -22,6 +22,7 @@ Namespace DevExpress.XtraEditors
         ''' </summary>
         Protected Overrides Sub OnLoad(e As EventArgs)
             NullForReferenceMembers(Me)
+            ReadOnItemChanged(Me)
             MyBase.OnLoad(e)
         End Sub
 
@@ -32,6 +33,20 @@ Namespace DevExpress.XtraEditors
                     If b.DataSourceNullValue Is DBNull.Value AndAlso member IsNot Nothing AndAlso Not member.PropertyType.IsValueType Then b.DataSourceNullValue = Nothing
                 Next
                 NullForReferenceMembers(c)
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' A BindingSource's ResetCurrentItem makes the controls bound to it read the current item again, as
+        ''' WinForms on .NET does; Mono's kept the old values (the pieces dialog's totals never showed).
+        ''' </summary>
+        Private Shared Sub ReadOnItemChanged(parent As Control)
+            For Each c As Control In parent.Controls
+                For Each b As Binding In c.DataBindings
+                    Dim source = TryCast(b.DataSource, BindingSource)
+                    If source IsNot Nothing Then AddHandler source.ListChanged, Sub(s, a) If a.ListChangedType = ListChangedType.ItemChanged Then b.ReadValue()
+                Next
+                ReadOnItemChanged(c)
             Next
         End Sub
 
