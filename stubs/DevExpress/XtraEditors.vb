@@ -38,13 +38,19 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>
         ''' A BindingSource's ResetCurrentItem makes the controls bound to it read the current item again, as
-        ''' WinForms on .NET does; Mono's kept the old values (the pieces dialog's totals never showed).
+        ''' WinForms on .NET does (a value that fails to format leaves the control as it was, when formatting is
+        ''' enabled); Mono's kept the old values (the pieces dialog's totals never showed).
         ''' </summary>
         Private Shared Sub ReadOnItemChanged(parent As Control)
             For Each c As Control In parent.Controls
                 For Each b As Binding In c.DataBindings
                     Dim source = TryCast(b.DataSource, BindingSource)
-                    If source IsNot Nothing Then AddHandler source.ListChanged, Sub(s, a) If a.ListChangedType = ListChangedType.ItemChanged Then b.ReadValue()
+                    If source IsNot Nothing Then AddHandler source.ListChanged, Sub(s, a)
+                                                                                 Try
+                                                                                     If a.ListChangedType = ListChangedType.ItemChanged Then b.ReadValue()
+                                                                                 Catch ex As Exception When b.FormattingEnabled
+                                                                                 End Try
+                                                                             End Sub
                 Next
                 ReadOnItemChanged(c)
             Next
