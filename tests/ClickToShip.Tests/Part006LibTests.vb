@@ -70,15 +70,11 @@ Public Class Part006LibTests
         Assert.False(Response.HasErrors, String.Join(",", Response.ErrorCodes.Select(Function(E) E.Code)))
     End Sub
 
-    Private Shared Function Codes(Response As CTSLib.FunctionResponse) As String
-        Return String.Join(",", Response.ErrorCodes.Select(Function(E) E.Code))
-    End Function
-
-    <Fact>
-    Public Sub Waybill_IsSavedEditedDuplicatedAndDeleted()
-        AddShipperAccountAndStock()
+    ''' <summary>
+    ''' A new pending domestic waybill from the default shipper to a receiver in Irbid.
+    ''' </summary>
+    Friend Shared Function NewDomesticWaybill() As WaybillRecord
         Dim Waybill = WaybillService.NewWaybillRecord()
-        Assert.Equal("Shipper Co", Waybill.Shpr_Company)
         With Waybill
             .Product_Group = "DOM"
             .Product = "ONP"
@@ -88,6 +84,18 @@ Public Class Part006LibTests
             .Rcpt_Country = "JO"
             .Rcpt_Phone1 = "027000000"
         End With
+        Return Waybill
+    End Function
+
+    Private Shared Function Codes(Response As CTSLib.FunctionResponse) As String
+        Return String.Join(",", Response.ErrorCodes.Select(Function(E) E.Code))
+    End Function
+
+    <Fact>
+    Public Sub Waybill_IsSavedEditedDuplicatedAndDeleted()
+        AddShipperAccountAndStock()
+        Dim Waybill = NewDomesticWaybill()
+        Assert.Equal("Shipper Co", Waybill.Shpr_Company)
 
         Dim Response = WaybillService.SaveWaybillRecord(Waybill)
         Assert.False(Response.HasErrors, Codes(Response))

@@ -57,16 +57,7 @@ Public Class Part011ShipmentEntryTests
     <Fact>
     Public Sub BulkUpdate_SetsEveryOfferedField_OnAPendingWaybill()
         Part006LibTests.AddShipperAccountAndStock()
-        Dim Waybill = WaybillService.NewWaybillRecord()
-        With Waybill
-            .Product_Group = "DOM"
-            .Product = "ONP"
-            .Rcpt_Name = "Receiver Co"
-            .Rcpt_Addr1 = "2 Main St"
-            .Rcpt_City = "Irbid"
-            .Rcpt_Country = "JO"
-            .Rcpt_Phone1 = "027000000"
-        End With
+        Dim Waybill = Part006LibTests.NewDomesticWaybill()
         Assert.False(WaybillService.SaveWaybillRecord(Waybill).HasErrors)
 
         Dim Fields = LookupListsService.GetAllBulkUpdateFields()
