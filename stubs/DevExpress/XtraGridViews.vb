@@ -1207,7 +1207,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim dx As New Utils.DXMouseEventArgs(e.Button, e.Clicks, e.X, e.Y, e.Delta)
             If View IsNot Nothing Then View.OnMouseDown(dx)
             If Owner IsNot Nothing Then Owner.RaiseMouseDown(e)
-            If dx.Handled Then Return
+            ' A right click leaves the selection to the view's own MouseDown handlers, as the grid does.
+            If dx.Handled OrElse e.Button = MouseButtons.Right Then Return
             MyBase.OnMouseDown(e)
             If View IsNot Nothing AndAlso e.Button = MouseButtons.Left AndAlso e.Clicks = 1 Then
                 Dim h As HitTestInfo = HitTest(e.X, e.Y)
