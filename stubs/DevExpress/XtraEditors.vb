@@ -15,25 +15,30 @@ Namespace DevExpress.XtraEditors
             Return ValidateChildren(ValidationConstraints.Enabled Or ValidationConstraints.Visible)
         End Function
 
+        '''<summary>Sets up the form's bindings once, in one walk over its controls.</summary>
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            PrepareBindings(Me)
+            MyBase.OnLoad(e)
+        End Sub
+
+        Private Shared Sub PrepareBindings(parent As Control)
+            For Each c As Control In parent.Controls
+                For Each b As Binding In c.DataBindings
+                    NullForReferenceMember(b)
+                    ReadOnItemChanged(b)
+                Next
+                PrepareBindings(c)
+            Next
+        End Sub
+
         ''' <summary>
         ''' An emptied editor bound to a reference-type member writes Nothing back, as WinForms on .NET does;
         ''' Mono's bindings write DBNull, which a String property refuses, and cancel the editor's validation
         ''' (the shipment entry's empty shipper reference 2 blocked every save).
         ''' </summary>
-        Protected Overrides Sub OnLoad(e As EventArgs)
-            NullForReferenceMembers(Me)
-            ReadOnItemChanged(Me)
-            MyBase.OnLoad(e)
-        End Sub
-
-        Private Shared Sub NullForReferenceMembers(parent As Control)
-            For Each c As Control In parent.Controls
-                For Each b As Binding In c.DataBindings
-                    Dim member = b.BindingManagerBase?.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
-                    If b.DataSourceNullValue Is DBNull.Value AndAlso member IsNot Nothing AndAlso Not member.PropertyType.IsValueType Then b.DataSourceNullValue = Nothing
-                Next
-                NullForReferenceMembers(c)
-            Next
+        Private Shared Sub NullForReferenceMember(b As Binding)
+            Dim member = b.BindingManagerBase?.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
+            If b.DataSourceNullValue Is DBNull.Value AndAlso member IsNot Nothing AndAlso Not member.PropertyType.IsValueType Then b.DataSourceNullValue = Nothing
         End Sub
 
         ''' <summary>
@@ -41,19 +46,14 @@ Namespace DevExpress.XtraEditors
         ''' WinForms on .NET does (a value that fails to format leaves the control as it was, when formatting is
         ''' enabled); Mono's kept the old values (the pieces dialog's totals never showed).
         ''' </summary>
-        Private Shared Sub ReadOnItemChanged(parent As Control)
-            For Each c As Control In parent.Controls
-                For Each b As Binding In c.DataBindings
-                    Dim source = TryCast(b.DataSource, BindingSource)
-                    If source IsNot Nothing Then AddHandler source.ListChanged, Sub(s, a)
-                                                                                 Try
-                                                                                     If a.ListChangedType = ListChangedType.ItemChanged Then b.ReadValue()
-                                                                                 Catch ex As Exception When b.FormattingEnabled
-                                                                                 End Try
-                                                                             End Sub
-                Next
-                ReadOnItemChanged(c)
-            Next
+        Private Shared Sub ReadOnItemChanged(b As Binding)
+            Dim source = TryCast(b.DataSource, BindingSource)
+            If source IsNot Nothing Then AddHandler source.ListChanged, Sub(s, a)
+                                                                         Try
+                                                                             If a.ListChangedType = ListChangedType.ItemChanged Then b.ReadValue()
+                                                                         Catch ex As Exception When b.FormattingEnabled
+                                                                         End Try
+                                                                     End Sub
         End Sub
 
         ''' <summary>
@@ -112,10 +112,11 @@ Namespace DevExpress.XtraEditors
                     End While
                     If key IsNot Nothing Then
                         Dim list As EventHandlerList = DirectCast(EventsOf.GetValue(c), EventHandlerList)
-                        Dim handler As [Delegate] = list(key.GetValue(Nothing))
+                        Dim eventKey As Object = key.GetValue(Nothing)
+                        Dim handler As [Delegate] = list(eventKey)
                         If handler IsNot Nothing Then
-                            list.RemoveHandler(key.GetValue(Nothing), handler)
-                            held.Add(Tuple.Create(list, key.GetValue(Nothing), handler))
+                            list.RemoveHandler(eventKey, handler)
+                            held.Add(Tuple.Create(list, eventKey, handler))
                         End If
                     End If
                 End If
