@@ -41,16 +41,7 @@ Public Class Part015BackOfficesTests
             Assert.False(AddressBookService.SaveAddressBookRecord(Shipper, New List(Of DepartmentContactRecord) From {
                 New DepartmentContactRecord With {.Dept_ContactName = "Rana", .Dept_ContactPhone = "065000001", .Dept_Default = True}}).HasErrors)
         End If
-        Dim Waybill = WaybillService.NewWaybillRecord()
-        With Waybill
-            .Product_Group = "DOM"
-            .Product = "ONP"
-            .Rcpt_Name = "Petra Books"
-            .Rcpt_Addr1 = "2 University St"
-            .Rcpt_City = "Irbid"
-            .Rcpt_Country = "JO"
-            .Rcpt_Phone1 = "027000000"
-        End With
+        Dim Waybill = Part006LibTests.NewDomesticWaybill()
         Dim Response = WaybillService.SaveWaybillRecord(Waybill)
         Assert.False(Response.HasErrors, String.Join(",", Response.ErrorCodes.Select(Function(o) o.Code)))
         Return Waybill
