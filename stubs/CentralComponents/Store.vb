@@ -23,7 +23,8 @@ Namespace Global.CentralComponents
         Friend Function Connect(Server As String, Database As String) As SqliteConnection
             Dim FileName = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Server, Database & ".db")
             SyncLock Creating
-                If Not IO.File.Exists(FileName) Then Create(FileName, Database)
+                ' An empty file, as a seed that never committed left it, holds no tables.
+                If Not IO.File.Exists(FileName) OrElse New IO.FileInfo(FileName).Length = 0 Then Create(FileName, Database)
             End SyncLock
             ' A COM component's connections stay out of the caller's ambient transaction.
             Dim Connection As New SqliteConnection(New SqliteConnectionStringBuilder With {.DataSource = FileName, .DefaultTimeout = 30, .Enlist = False}.ConnectionString)
@@ -32,8 +33,9 @@ Namespace Global.CentralComponents
         End Function
 
         ''' <summary>
-        ''' Builds the file beside its final name and moves it there once the seed has run, so a
-        ''' failed seed leaves no half-made database.
+        ''' Builds the file beside its final name and moves it there (in place of an empty one) once the
+        ''' seed has run, so a failed seed leaves no half-made database. The seed stays out of the
+        ''' caller's ambient transaction too: one that never ends would keep its tables from the file.
         ''' </summary>
         Private Sub Create(FileName As String, Database As String)
             IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(FileName))
@@ -41,11 +43,12 @@ Namespace Global.CentralComponents
             If IO.File.Exists(NewFile) Then IO.File.Delete(NewFile)
             Using Seed = GetType(Store).Assembly.GetManifestResourceStream(Database & ".sql")
                 If Seed Is Nothing Then Throw New IO.FileNotFoundException("No central database is named " & Database)
-                Using Reader As New IO.StreamReader(Seed), Connection As New SqliteConnection("Data Source=" & NewFile)
+                Using Reader As New IO.StreamReader(Seed), Connection As New SqliteConnection("Data Source=" & NewFile & ";Enlist=False")
                     Connection.Open()
                     Execute(Connection, Reader.ReadToEnd())
                 End Using
             End Using
+            IO.File.Delete(FileName)
             IO.File.Move(NewFile, FileName)
         End Sub
 
