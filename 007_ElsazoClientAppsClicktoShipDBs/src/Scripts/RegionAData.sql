@@ -8,15 +8,15 @@ INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLeve
 $
 INSERT INTO ServiceArea (AreaName, AreaDescription) VALUES ('DXB', 'Dubai area')
 $
-INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'DXB', 'DXB', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'DLV', 1, 'CODS', 'Dubai area')
+INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'DXB', 'DXB', 1, 'EXP,DOM', 'PDX,PPX,ONP,SMD', 'DLV', 1, 'CODS', 'Dubai area')
 $
-INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'DXB', 'DXB', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'PKUP', 1, 'CODS', 'Dubai area')
+INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'DXB', 'DXB', 1, 'EXP,DOM', 'PDX,PPX,ONP,SMD', 'PKUP', 1, 'CODS', 'Dubai area')
 $
 INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (1, 'JO', 'AMM', 'PDX,PPX,ONP', 'CODS', 'CODS')
 $
 INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('AMM', 'AMM')
 $
-INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (2, 'AE', 'DXB', 'PDX,PPX,ONP', 'CODS', 'CODS')
+INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (2, 'AE', 'DXB', 'PDX,PPX,ONP,SMD', 'CODS', 'CODS')
 $
 INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('DXB', 'DXB')
 $
@@ -35,6 +35,10 @@ $
 INSERT INTO Cities (Name, CountryCode, StateID) VALUES ('Abu Dhabi', 'AE', NULL)
 $
 INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('AE', 4, 2, '', '', '', '', 'DXB')
+$
+INSERT INTO Cities (Name, CountryCode, StateID) VALUES ('Sharjah', 'AE', NULL)
+$
+INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('AE', 5, 2, '', '', '', '', 'DXB')
 $
 -- The post-code indexes of the local file only: the upgrade from below 6006 drops and rebuilds
 -- them on VistaDB, and on SQL Server creates them, so the server copy starts without them.
