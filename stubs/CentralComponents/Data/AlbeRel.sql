@@ -16,9 +16,11 @@ CREATE TABLE HAWBs (HAWBNumber TEXT PRIMARY KEY, ShipperAccount TEXT NOT NULL, O
 CREATE TABLE HAWBUpdates (HAWBNumber TEXT NOT NULL, ActionDate TEXT NOT NULL, TrackingCodeDescription TEXT NOT NULL, Comments1 TEXT, UpdateLocationFormatted TEXT);
 
 INSERT INTO Entities VALUES ('AMM', 'Amman', 'JO', 1, 0), ('DXB', 'Dubai', 'AE', 1, 0), ('BEY', 'Beirut', 'LB', 1, 1);
-INSERT INTO Customers VALUES (5001, '100200', 'Cedar Trading', 'AMM', 'JO', '4321'), (5002, '100300', 'Harbour Books', 'AMM', 'JO', '8765'), (5003, '200100', 'Gulf Parts', 'DXB', 'AE', '1111');
+INSERT INTO Customers VALUES (5001, '100200', 'Cedar Trading', 'AMM', 'JO', '4321'), (5002, '100300', 'Harbour Books', 'AMM', 'JO', '8765'), (5003, '200100', 'Gulf Parts', 'DXB', 'AE', '1111'),
+  (5005, '23279', 'Olive Press Stationers', 'AMM', 'JO', '2327');
 INSERT INTO CustomerStatuses VALUES (5001, 'ARCC', 'EXP'), (5001, 'ARCC', 'DOM'), (5001, 'THRD', 'EXP'), (5002, 'ARCC', 'DOM'),
-  (5003, 'ARCC', 'EXP'), (5003, 'ARCC', 'DOM'), (5003, 'THRD', 'EXP'), (5003, 'THRD', 'DOM');
+  (5003, 'ARCC', 'EXP'), (5003, 'ARCC', 'DOM'), (5003, 'THRD', 'EXP'), (5003, 'THRD', 'DOM'),
+  (5005, 'ARCC', 'EXP'), (5005, 'ARCC', 'DOM');
 INSERT INTO Rates VALUES (NULL, 'EXP', 'PPX', 'USD', 18, 6.5), (NULL, 'EXP', 'PDX', 'USD', 12, 4), (NULL, 'DOM', 'ONP', 'USD', 4, 1.25), (5001, 'EXP', 'PPX', 'USD', 15, 5);
 INSERT INTO Cities VALUES ('JO', 'Amman', 'AM', 'AMM', 'AMM01', '', '11110', '11199'), ('JO', 'Zarqa', 'ZA', 'AMM', 'ZRQ01', '', '13110', '13199'),
   ('JO', 'Irbid', 'IR', 'AMM', 'IRB01', '', '21110', '21199'), ('AE', 'Dubai', 'DU', 'DXB', 'DXB01', '', '00000', '00000'),
