@@ -119,7 +119,8 @@ Namespace VistaDB.Provider
             End If
             Dim Command As SqliteCommand = If(Transaction Is Nothing, _Connection.Inner, Transaction.Connection).CreateCommand()
             Command.CommandText = Sql
-            Command.CommandTimeout = CommandTimeout
+            ' SQLite waits no time at all for another connection's lock at a timeout of 0; there it keeps the connection's 30 s.
+            If CommandTimeout > 0 Then Command.CommandTimeout = CommandTimeout
             Command.Transaction = Transaction
             For Each Parameter As DbParameter In _Parameters
                 Command.Parameters.Add(New SqliteParameter(Parameter.ParameterName, If(Parameter.Value, DBNull.Value)))

@@ -341,6 +341,20 @@ Public Class Part006LibTests
         Assert.Equal(2, Permissions.Count)
     End Sub
 
+    ''' <summary>
+    ''' As frmMain_Load writes the logged-in user while its loaders run: the second writer of Main.dat waits for the first.
+    ''' </summary>
+    <Fact>
+    Public Sub LoggedInUsers_SavedFromTwoThreadsAtOnce_AreBothSaved()
+        Dim Save = Sub(Machine As String)
+                       For I As Integer = 1 To 100
+                           LoggedInUsersService.Save(New LoggedInUserRecord With {.UserName = "admin", .MachineName = Machine})
+                       Next
+                   End Sub
+        Threading.Tasks.Task.WaitAll(Threading.Tasks.Task.Run(Sub() Save("PC-A")), Threading.Tasks.Task.Run(Sub() Save("PC-B")))
+        Assert.Equal({"PC-A", "PC-B"}, LoggedInUsersService.GetAll(0).Select(Function(U) U.MachineName).OrderBy(Function(N) N))
+    End Sub
+
     <Fact>
     Public Sub AddressBookImport_MergesANewRecordOfAKnownCompany_IntoItWithItsContacts()
         Dim Known As New AddressBookRecord With {.Company_Name = "Merge Traders", .Address_Line_1 = "1 Old Street", .Country_Code = "GB", .City = "London", .Tel_No = "0201"}
