@@ -81,6 +81,20 @@ Namespace DevExpress.XtraEditors
             MyBase.OnFormClosing(e)
         End Sub
 
+        ''' <summary>
+        ''' A modal form closes as on .NET: with Cancel for its result when it has none, through its
+        ''' closing events, validating none of its controls. Mono's close validated them all and kept
+        ''' the form open on a refusal (the cities correction's Cancel while a city was missing).
+        ''' </summary>
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            Const WM_CLOSE As Integer = &H10
+            If m.Msg <> WM_CLOSE OrElse Not Modal Then
+                MyBase.WndProc(m)
+            ElseIf DialogResult = DialogResult.None Then
+                DialogResult = DialogResult.Cancel
+            End If
+        End Sub
+
         Private ReadOnly _Held As New List(Of Tuple(Of EventHandlerList, Object, [Delegate]))
 
         Protected Overrides Sub OnHandleCreated(e As EventArgs)

@@ -135,6 +135,10 @@ Namespace DevExpress.XtraWizard
         Protected Overrides Sub OnCausesValidationChanged(e As EventArgs)
             MyBase.OnCausesValidationChanged(e)
             _Next.CausesValidation = CausesValidation
+            ' Mono validates the page when any control from the clicked button up to the wizard
+            ' causes validation: with the buttons' panel out of it, Back and Cancel work while a
+            ' page refuses its input, as on .NET.
+            _Buttons.CausesValidation = False
             _Back.CausesValidation = False
             _Cancel.CausesValidation = False
         End Sub
@@ -189,8 +193,9 @@ Namespace DevExpress.XtraWizard
         Private Sub CloseForm(result As DialogResult)
             Dim f As Form = FindForm()
             If f Is Nothing Then Return
+            ' A modal form closes on its result, as on .NET, without Mono's close validating every page.
             f.DialogResult = result
-            f.Close()
+            If Not f.Modal Then f.Close()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

@@ -75,6 +75,27 @@ Public Class Part011ShipmentEntryTests
         WaybillService.DeleteWaybillRecord(Updated)
     End Sub
 
+    ''' <summary>
+    ''' The import's frmCitiesCorrection closes with Cancel while a city is still missing; a dialog
+    ''' that stays open is ended with Abort by the second tick.
+    ''' </summary>
+    <Fact>
+    Public Sub CitiesCorrection_ClosesWhileACityIsMissing()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Using Form As New App.frmCitiesCorrection()
+            Form.Waybills = New List(Of WaybillRecord) From {New WaybillRecord With {.Rcpt_Country = "AE", .Rcpt_City = "Dubaiy"}}
+            Dim Ticks = 0
+            Dim Closer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Closer.Tick, Sub()
+                                        Ticks += 1
+                                        If Ticks = 1 Then Form.Close() Else Form.DialogResult = System.Windows.Forms.DialogResult.Abort
+                                    End Sub
+            Closer.Start()
+            Assert.Equal(System.Windows.Forms.DialogResult.Cancel, Form.ShowDialog())
+            Closer.Stop()
+        End Using
+    End Sub
+
 End Class
 
 ''' <summary>
