@@ -43,6 +43,44 @@ Namespace Global.Elsazo.ClientApps.Lib.Framework.Presentation
             Clear()
         End Sub
 
+        ''' <summary>
+        ''' Shows Message beside the control. Mono's ErrorProvider puts its icon into the control's
+        ''' parent as a control of its own, which a TableLayoutPanel lays out in its next free cell
+        ''' (the receiver name's icon stood beside Short Code): the icon goes to the first container
+        ''' above the tables and follows the control there, beside it as on .NET.
+        ''' </summary>
+        Public Shadows Sub SetError(control As Control, value As String)
+            Dim Mark As Control = Nothing
+            Dim Added As ControlEventHandler = Sub(s, e) Mark = e.Control
+            Dim Table As Control = TryCast(control.Parent, TableLayoutPanel)
+            If Table IsNot Nothing Then AddHandler Table.ControlAdded, Added
+            MyBase.SetError(control, value)
+            If Table Is Nothing Then Return
+            RemoveHandler Table.ControlAdded, Added
+            If Mark Is Nothing Then Return
+            Dim Place As EventHandler = Sub(s, e) PlaceIcon(control, Mark)
+            Dim Host As Control = Table
+            While TypeOf Host Is TableLayoutPanel
+                AddHandler Host.LocationChanged, Place
+                Host = Host.Parent
+            End While
+            Mark.Parent = Host
+            Mark.BringToFront()
+            AddHandler control.LocationChanged, Place
+            AddHandler control.SizeChanged, Place
+            PlaceIcon(control, Mark)
+        End Sub
+
+        Private Sub PlaceIcon(control As Control, Mark As Control)
+            Dim At As New Point(control.Right + GetIconPadding(control), control.Top + (control.Height - Mark.Height) \ 2)
+            Dim Container As Control = control.Parent
+            While Container IsNot Mark.Parent
+                At.Offset(Container.Location)
+                Container = Container.Parent
+            End While
+            Mark.Location = At
+        End Sub
+
         Public Sub EmptyErrorForControl(sender As Object, e As System.ComponentModel.CancelEventArgs)
             SetError(CType(sender, Control), String.Empty)
         End Sub

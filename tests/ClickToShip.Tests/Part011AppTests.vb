@@ -117,4 +117,22 @@ Public Class Part011AppTests
         App.MainModule.LoggedInUser = Nothing
     End Sub
 
+    ''' <summary>
+    ''' frmLogin's OK with empty boxes is refused, and the refused box's icon stands beside it, not
+    ''' in a free cell of the form's tables.
+    ''' </summary>
+    <Fact>
+    Public Sub Login_RefusedEmptyBox_ShowsItsIconBesideIt()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Using Login As New App.frmLogin()
+            Login.Show()
+            Login.btnOK.PerformClick()
+            Dim Icon = Login.Controls.Cast(Of System.Windows.Forms.Control)().Single(Function(C) C IsNot Login.tlpLogin)
+            Dim Box = Login.txtPassword.Parent.RectangleToScreen(Login.txtPassword.Bounds)
+            Dim At = Icon.Parent.RectangleToScreen(Icon.Bounds)
+            Assert.Equal(Box.Right, At.Left)
+            Assert.InRange(At.Top, Box.Top, Box.Bottom)
+        End Using
+    End Sub
+
 End Class
