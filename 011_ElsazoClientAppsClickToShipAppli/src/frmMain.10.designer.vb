@@ -3828,6 +3828,7 @@ Partial Class frmMain
         Me.grdvPickups.GridControl = Me.grdPickups
         Me.grdvPickups.Name = "grdvPickups"
         Me.grdvPickups.OptionsBehavior.Editable = False
+        Me.grdvPickups.OptionsSelection.MultiSelect = True
         '
         'colCollection_Reference
         '
