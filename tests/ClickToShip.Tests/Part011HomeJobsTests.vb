@@ -112,4 +112,26 @@ Public Class Part011HomeJobsTests
         Assert.DoesNotContain(LookupListsService.GetAllShipperReferences(), Function(R) R.Text = "DEPT-A")
     End Sub
 
+    ''' <summary>
+    ''' Home -> Rate calculator: laid out as its resources size it, the dialog holds the rates grid and
+    ''' the product types list.
+    ''' </summary>
+    <Fact>
+    Public Sub RateCalculator_ShowsItsRatesGridAndProductTypesInsideTheDialog()
+        Using Calculator As New App.frmCalculateRate()
+            Calculator.PerformLayout()
+            Dim Outer = Function(Shown As System.Windows.Forms.Control)
+                            Dim Area = Shown.Bounds
+                            Dim Parent = Shown.Parent
+                            While Parent IsNot Calculator
+                                Area.Offset(Parent.Location)
+                                Parent = Parent.Parent
+                            End While
+                            Return Area
+                        End Function
+            Assert.True(Calculator.ClientRectangle.Contains(Outer(Calculator.grdRates)))
+            Assert.True(Calculator.ClientRectangle.Contains(Outer(Calculator.clbProducts)))
+        End Using
+    End Sub
+
 End Class
