@@ -300,6 +300,7 @@ Namespace DevExpress.XtraBars
             AddHandler editor.TextChanged, Sub(s, e) OnEditorChanged(ve)
             If TypeOf editor Is CheckBox Then AddHandler DirectCast(editor, CheckBox).CheckedChanged, Sub(s, e) OnEditorChanged(ve)
             If TypeOf editor Is ComboBox Then AddHandler DirectCast(editor, ComboBox).SelectedIndexChanged, Sub(s, e) OnEditorChanged(ve)
+            If TypeOf editor Is XtraEditors.DateEdit Then AddHandler DirectCast(editor, XtraEditors.DateEdit).EditValueChanged, Sub(s, e) OnEditorChanged(ve)
             _Editors.Add(editor)
             Dim host As New ToolStripControlHost(editor) With {.AutoSize = False, .Width = Width}
             AddHandler host.Disposed, Sub(s, e) _Editors.Remove(editor)

@@ -633,6 +633,7 @@ Namespace DevExpress.XtraEditors
 
         Private ReadOnly _Properties As Repository.RepositoryItemDateEdit
         Private ReadOnly _Events As EditorEvents
+        Private _DroppedDown As Boolean
 
         Public Event EditValueChanged As EventHandler
 
@@ -646,6 +647,7 @@ Namespace DevExpress.XtraEditors
             Format = DateTimePickerFormat.Short
             ShowCheckBox = True
             Enabled = Not properties.ReadOnly
+            AddHandler DropDown, Sub(s, e) _DroppedDown = True
         End Sub
 
         Public ReadOnly Property Properties As Repository.RepositoryItemDateEdit
@@ -689,13 +691,30 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnValueChanged(e As EventArgs)
             MyBase.OnValueChanged(e)
-            If _Events.Reverting Then Return
+            If _Events.Reverting OrElse _DroppedDown Then Return
             If Not _Events.Changing(Sub(a) Return, EditValue) Then
                 EditValue = _Events.OldValue
                 Return
             End If
             _Events.Changed(EditValue)
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>
+        ''' A date picked on the calendar is taken once the calendar is closed (Mono then focuses
+        ''' the editor), as DevExpress takes it on closing its popup.
+        ''' </summary>
+        Protected Overrides Sub OnGotFocus(e As EventArgs)
+            MyBase.OnGotFocus(e)
+            If Not _DroppedDown Then Return
+            _DroppedDown = False
+            If Not Object.Equals(EditValue, _Events.OldValue) Then OnValueChanged(e)
+        End Sub
+
+        ''' <summary>A click focuses the editor for typing, as a text editor's does (Mono's picker keeps the focus where a closed dialog left it).</summary>
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            If Not Focused Then Focus()
+            MyBase.OnMouseDown(e)
         End Sub
     End Class
 
