@@ -130,6 +130,20 @@ Partial Public Class BaseImportForm
 
 #Region " Methods "
 
+    ''' <summary>
+    ''' The window's close box ends the modal wizard with Cancel through its closing events,
+    ''' validating no page, as on .NET; Mono's close validated every page, and grdColumns_Validating
+    ''' cast the grid's designer BindingSource before the mapping page had set its list.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        Const WM_CLOSE As Integer = &H10
+        If m.Msg <> WM_CLOSE OrElse Not Modal Then
+            MyBase.WndProc(m)
+        ElseIf DialogResult = DialogResult.None Then
+            DialogResult = DialogResult.Cancel
+        End If
+    End Sub
+
     Private Sub LoadTemplates()
 
         ' Templates are filtered by import type and scan-to-print flag, so both fields must be set

@@ -76,25 +76,51 @@ Public Class Part011ShipmentEntryTests
     End Sub
 
     ''' <summary>
-    ''' The import's frmCitiesCorrection closes with Cancel while a city is still missing; a dialog
-    ''' that stays open is ended with Abort by the second tick.
+    ''' The import's frmCitiesCorrection closes with Cancel while a city is still missing.
     ''' </summary>
     <Fact>
     Public Sub CitiesCorrection_ClosesWhileACityIsMissing()
         App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
         Using Form As New App.frmCitiesCorrection()
             Form.Waybills = New List(Of WaybillRecord) From {New WaybillRecord With {.Rcpt_Country = "AE", .Rcpt_City = "Dubaiy"}}
-            Dim Ticks = 0
-            Dim Closer As New System.Windows.Forms.Timer With {.Interval = 200}
+            Assert.Equal(System.Windows.Forms.DialogResult.Cancel, ShowAndCloseTheWindow(Form))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The import wizard's window closes with Cancel on its first page, before the mapping page has
+    ''' given grdColumns its list.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportWizard_ClosesOnItsFirstPage()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Using Form As New App.WaybillsImportForm()
+            Assert.Equal(System.Windows.Forms.DialogResult.Cancel, ShowAndCloseTheWindow(Form))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Shows the dialog and closes its window at the first tick; a dialog still open then (its close
+    ''' refused, or failed with an error the program would report) is ended with Abort by the second.
+    ''' </summary>
+    Private Shared Function ShowAndCloseTheWindow(Form As System.Windows.Forms.Form) As System.Windows.Forms.DialogResult
+        Dim Ticks = 0
+        Dim Reported As Threading.ThreadExceptionEventHandler = Sub(s, e)
+                                                                End Sub
+        AddHandler System.Windows.Forms.Application.ThreadException, Reported
+        Using Closer As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler Closer.Tick, Sub()
                                         Ticks += 1
                                         If Ticks = 1 Then Form.Close() Else Form.DialogResult = System.Windows.Forms.DialogResult.Abort
                                     End Sub
             Closer.Start()
-            Assert.Equal(System.Windows.Forms.DialogResult.Cancel, Form.ShowDialog())
-            Closer.Stop()
+            Try
+                Return Form.ShowDialog()
+            Finally
+                RemoveHandler System.Windows.Forms.Application.ThreadException, Reported
+            End Try
         End Using
-    End Sub
+    End Function
 
 End Class
 
