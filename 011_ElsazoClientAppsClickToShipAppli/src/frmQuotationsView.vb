@@ -102,6 +102,12 @@ Public Class frmQuotationsView
             _WaybillRecord.COD_Currency = _FullQuotationRecord.QuoteHeader.CODCurrency
             _WaybillRecord.Customs_Value = 0
             _WaybillRecord.Customs_Currency = _SystemSettingRecord.Default_Currency
+            _WaybillRecord.ShieldCurrency = _SystemSettingRecord.Default_Currency
+            _WaybillRecord.ShipperTaxID = String.Empty
+            _WaybillRecord.ConsigneeTaxID = String.Empty
+            _WaybillRecord.InvoiceNumber = String.Empty
+            _WaybillRecord.InvoiceDate = String.Empty
+            _WaybillRecord.ExporterType = String.Empty
             _WaybillRecord.Shpt_Weight = _QuoteDetailRecord.GrossWeightValue
             _WaybillRecord.No_of_Pieces = _QuoteDetailRecord.Pieces
             _WaybillRecord.Chargeable_Weight = _QuoteDetailRecord.ChargeableWeightValue
