@@ -75,9 +75,12 @@ Namespace Z.ExtensionMethods
             Return Encoding.UTF8.GetString(Convert.FromBase64String(Value))
         End Function
 
+        ''' <summary>
+        ''' The value as JSON of its declared type, as the library writes it: Nothing gives null.
+        ''' </summary>
         <Extension>
         Public Function SerializeJson(Of T)(Value As T) As String
-            Dim Serializer As New DataContractJsonSerializer(Value.GetType())
+            Dim Serializer As New DataContractJsonSerializer(GetType(T))
             Using Stream As New MemoryStream()
                 Serializer.WriteObject(Stream, Value)
                 Return Encoding.UTF8.GetString(Stream.ToArray())

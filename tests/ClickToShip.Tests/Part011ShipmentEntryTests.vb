@@ -100,6 +100,15 @@ Public Class Part011ShipmentEntryTests
     End Sub
 
     ''' <summary>
+    ''' cmbCnsgnCountry_Validated with a typed country the combo has not matched to an item yet (no
+    ''' SelectedValue): no country, and no error.
+    ''' </summary>
+    <Fact>
+    Public Sub TypedReceiverCountry_NotYetMatched_ResolvesToNoCountry()
+        Assert.Null(AddressService.ResolveCountry(Nothing))
+    End Sub
+
+    ''' <summary>
     ''' Shows the dialog and closes its window at the first tick; a dialog still open then (its close
     ''' refused, or failed with an error the program would report) is ended with Abort by the second.
     ''' </summary>
