@@ -72,8 +72,8 @@ Friend Class RegistrationForm
         If _Settings.Customer_AcctNo Is Nothing Then
             _ReinitializeInstallation = False
 
-            ' Setting the index pushes the item into Default_Unit through the SelectedItem
-            ' binding.
+            ' The first unit is shown; the finish writes it into Default_Unit through the
+            ' SelectedItem binding.
             cmbRegWgtUnit.SelectedIndex = 0
             CType(SystemSettingRecordBindingSource.Current, SystemSettingRecord).Waybill_Form = CStr(cmbExpWBForms.Items(0).id)
             CType(SystemSettingRecordBindingSource.Current, SystemSettingRecord).Manifest_Form = CStr(cmbManifestForm.Items(0).id)
@@ -175,6 +175,12 @@ Friend Class RegistrationForm
     End Sub
 
     Private Sub WizardControl1_FinishClick(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles wcRegistration.FinishClick
+        ' ComboBox has no SelectedItemChanged event and Mono's Binding never writes SelectedItem
+        ' back, so the weight unit and both printers shown are written into the record here. A
+        ' combo showing none keeps the record's value; WriteValue would refuse Nothing.
+        For Each oCombo As ComboBox In {cmbRegWgtUnit, cmbWaybillPrinter, cmbManifestPrinter}
+            If oCombo.SelectedItem IsNot Nothing Then oCombo.DataBindings("SelectedItem").WriteValue()
+        Next
         Using clsFrm As New frmRegistrationApplicationCallDialog(Me,
                                         CType(SystemSettingRecordBindingSource.Current, SystemSettingRecord),
                                         CType(AddressBookRecordBindingSource.Current, AddressBookRecord),
