@@ -81,9 +81,10 @@ Namespace DevExpress.XtraWizard
     End Class
 
     ''' <summary>
-    ''' A wizard: shows one page at a time under a title; Next asks SelectedPageChanging (which may
-    ''' cancel or redirect the move), Finish asks FinishClick and closes the form with OK, Cancel
-    ''' closes it with Cancel.
+    ''' A wizard: shows one page at a time under a title; Next and Finish first validate the shown
+    ''' page's controls, focused or not (unless the wizard's CausesValidation is off), and stay on a
+    ''' page that refuses; then Next asks SelectedPageChanging (which may cancel or redirect the
+    ''' move), Finish asks FinishClick and closes the form with OK, Cancel closes it with Cancel.
     ''' </summary>
     Public Class WizardControl
         Inherits Control
@@ -171,6 +172,7 @@ Namespace DevExpress.XtraWizard
         End Sub
 
         Private Sub OnNext()
+            If CausesValidation AndAlso FindForm() IsNot Nothing AndAlso Not FindForm().ValidateChildren(ValidationConstraints.Visible Or ValidationConstraints.Enabled) Then Return
             Dim index As Integer = Pages.IndexOf(_SelectedPage)
             If index = Pages.Count - 1 Then
                 Dim e As New CancelEventArgs()

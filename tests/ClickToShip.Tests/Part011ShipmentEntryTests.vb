@@ -100,6 +100,37 @@ Public Class Part011ShipmentEntryTests
     End Sub
 
     ''' <summary>
+    ''' The import wizard's Next on the Source type page with no source chosen stays on the page
+    ''' (lstDataSources_Validating refuses), with no error.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportWizard_NextWithNoSourceChosen_StaysOnTheSourceTypePage()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Using Form As New App.WaybillsImportForm()
+            Dim Failure As Exception = Nothing
+            Dim Shown As DevExpress.XtraWizard.BaseWizardPage = Nothing
+            Using Clicker As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler Clicker.Tick, Sub()
+                                             Clicker.Stop()
+                                             Form.wzImport.SelectedPage = Form.wpSourceType
+                                             Dim NextButton = Form.wzImport.Controls.OfType(Of System.Windows.Forms.FlowLayoutPanel)().Single().Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(B) B.Text = "&Next >")
+                                             Try
+                                                 NextButton.PerformClick()
+                                             Catch Ex As Exception
+                                                 Failure = Ex
+                                             End Try
+                                             Shown = Form.wzImport.SelectedPage
+                                             Form.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                                         End Sub
+                Clicker.Start()
+                Form.ShowDialog()
+            End Using
+            Assert.Null(Failure)
+            Assert.Same(Form.wpSourceType, Shown)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' cmbCnsgnCountry_Validated with a typed country the combo has not matched to an item yet (no
     ''' SelectedValue): no country, and no error.
     ''' </summary>
