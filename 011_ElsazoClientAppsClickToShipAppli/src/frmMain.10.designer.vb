@@ -3794,6 +3794,8 @@ Partial Class frmMain
         'colUpdateDateTime
         '
         resources.ApplyResources(Me.colUpdateDateTime, "colUpdateDateTime")
+        Me.colUpdateDateTime.DisplayFormat.FormatString = "g"
+        Me.colUpdateDateTime.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.colUpdateDateTime.FieldName = "UpdateDateTime"
         Me.colUpdateDateTime.Name = "colUpdateDateTime"
         '
@@ -3845,12 +3847,16 @@ Partial Class frmMain
         'colPickup_Time
         '
         resources.ApplyResources(Me.colPickup_Time, "colPickup_Time")
+        Me.colPickup_Time.DisplayFormat.FormatString = "t"
+        Me.colPickup_Time.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.colPickup_Time.FieldName = "Pickup_Time"
         Me.colPickup_Time.Name = "colPickup_Time"
         '
         'colClosure_Time
         '
         resources.ApplyResources(Me.colClosure_Time, "colClosure_Time")
+        Me.colClosure_Time.DisplayFormat.FormatString = "t"
+        Me.colClosure_Time.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.colClosure_Time.FieldName = "Closure_Time"
         Me.colClosure_Time.Name = "colClosure_Time"
         '

@@ -389,12 +389,12 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
-        ''' <summary>Groups the rows by this column: they are kept together, ordered by its value, and the column leaves the shown ones.</summary>
+        ''' <summary>Groups the rows by this column: they are kept together, ordered by its value, and the column is shown, as no group rows tell its value.</summary>
         Public Sub Group()
             If _GroupIndex >= 0 Then Return
             Dim count As Integer = 0
             If View IsNot Nothing Then count = View.Columns.Where(Function(c) c.GroupIndex >= 0).Count()
-            Visible = False
+            Visible = True
             GroupIndex = count
         End Sub
 
