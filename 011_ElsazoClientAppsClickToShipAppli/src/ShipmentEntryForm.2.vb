@@ -42,6 +42,12 @@ Partial Class ShipmentEntryForm
         Me.ClientSize = New Size(1084, 650)
         Me.MinimumSize = New Size(1084, 650)
 
+        ' A text that isn't a number ("", "." or "-") keeps the record's value, as .NET's Binding
+        ' does with formatting on; Mono's Binding throws it instead.
+        For Each Box In {txtWeight, txtPieces, txtVolume, TextBox2}
+            AddHandler Box.DataBindings("Text").Parse, AddressOf NumberText_Parse
+        Next
+
         ' Every combo gets its own BindingSource, even where the lists are the same. This keeps
         ' picking a currency or country in one combo from moving the others.
         AccountRecordBindingSource.DataSource = AccountService.GetAllAccountRecords(Nothing)
@@ -169,6 +175,15 @@ Partial Class ShipmentEntryForm
         ' Runs after the forced layouts so the row heights are based on laid-out widths.
         Me.AdjustReceiverDetailsRowHeights()
 
+    End Sub
+
+    Private Sub NumberText_Parse(sender As Object, e As ConvertEventArgs)
+        Dim Bound = DirectCast(sender, Binding)
+        Try
+            ComponentModel.TypeDescriptor.GetConverter(e.DesiredType).ConvertFrom(e.Value)
+        Catch
+            e.Value = CallByName(Bound.BindingManagerBase.Current, Bound.BindingMemberInfo.BindingField, CallType.Get)
+        End Try
     End Sub
 
     Public Function ShowEdit(ByVal WaybillID As Integer, ByVal RowIndex As Integer) As Boolean

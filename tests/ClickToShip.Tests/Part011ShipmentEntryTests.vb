@@ -140,6 +140,22 @@ Public Class Part011ShipmentEntryTests
     End Sub
 
     ''' <summary>
+    ''' ShipmentEntryForm's weight box emptied, as by selecting its text and pressing Backspace: no
+    ''' error, and the record keeps its weight (the form's own checks refuse the empty box at save).
+    ''' </summary>
+    <Fact>
+    Public Sub EmptiedWeightBox_RaisesNothingAndKeepsTheRecordsWeight()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Using Form As New App.ShipmentEntryForm()
+            Dim Waybill As New WaybillRecord With {.Shpt_Weight = 2.5F}
+            Form.WaybillRecordBindingSource.DataSource = Waybill
+            Form.Show()
+            Assert.Null(Record.Exception(Sub() Form.txtWeight.Text = ""))
+            Assert.Equal(2.5F, Waybill.Shpt_Weight)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Shows the dialog and closes its window at the first tick; a dialog still open then (its close
     ''' refused, or failed with an error the program would report) is ended with Abort by the second.
     ''' </summary>
