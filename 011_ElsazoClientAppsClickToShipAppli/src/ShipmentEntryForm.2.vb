@@ -42,10 +42,11 @@ Partial Class ShipmentEntryForm
         Me.ClientSize = New Size(1084, 650)
         Me.MinimumSize = New Size(1084, 650)
 
-        ' A text that isn't a number ("", "." or "-") keeps the record's value, as .NET's Binding
-        ' does with formatting on; Mono's Binding throws it instead.
+        ' A text that isn't a number ("", "." or "-") keeps the record's value and the focus in the
+        ' box, as .NET's Binding does with formatting on; Mono's Binding throws it instead.
         For Each Box In {txtWeight, txtPieces, txtVolume, TextBox2}
             AddHandler Box.DataBindings("Text").Parse, AddressOf NumberText_Parse
+            AddHandler Box.Validating, AddressOf NumberText_Validating
         Next
 
         ' Every combo gets its own BindingSource, even where the lists are the same. This keeps
@@ -183,6 +184,15 @@ Partial Class ShipmentEntryForm
             ComponentModel.TypeDescriptor.GetConverter(e.DesiredType).ConvertFrom(e.Value)
         Catch
             e.Value = CallByName(Bound.BindingManagerBase.Current, Bound.BindingMemberInfo.BindingField, CallType.Get)
+        End Try
+    End Sub
+
+    Private Sub NumberText_Validating(sender As Object, e As ComponentModel.CancelEventArgs)
+        Dim Bound = DirectCast(sender, Control).DataBindings("Text")
+        Try
+            ComponentModel.TypeDescriptor.GetConverter(Bound.BindingManagerBase.GetItemProperties()(Bound.BindingMemberInfo.BindingField).PropertyType).ConvertFrom(Bound.Control.Text)
+        Catch
+            e.Cancel = True
         End Try
     End Sub
 

@@ -141,7 +141,7 @@ Public Class Part011ShipmentEntryTests
 
     ''' <summary>
     ''' ShipmentEntryForm's weight box emptied, as by selecting its text and pressing Backspace: no
-    ''' error, and the record keeps its weight (the form's own checks refuse the empty box at save).
+    ''' error, the record keeps its weight and the focus stays in the box.
     ''' </summary>
     <Fact>
     Public Sub EmptiedWeightBox_RaisesNothingAndKeepsTheRecordsWeight()
@@ -150,8 +150,11 @@ Public Class Part011ShipmentEntryTests
             Dim Waybill As New WaybillRecord With {.Shpt_Weight = 2.5F}
             Form.WaybillRecordBindingSource.DataSource = Waybill
             Form.Show()
+            Form.ActiveControl = Form.txtWeight
             Assert.Null(Record.Exception(Sub() Form.txtWeight.Text = ""))
             Assert.Equal(2.5F, Waybill.Shpt_Weight)
+            Form.ActiveControl = Form.txtPieces
+            Assert.Same(Form.txtWeight, Form.ActiveControl)
         End Using
     End Sub
 
