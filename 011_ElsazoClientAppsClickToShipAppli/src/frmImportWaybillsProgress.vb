@@ -443,7 +443,7 @@ Public Class frmImportWaybillsProgress
             For Each ImportFieldDef As ImportFieldDefinitionExtendedRecord In SpecialMapFields
                 ' A special mapper runs only when there is a source column or a user-supplied
                 ' value.
-                If ImportFieldDef.SrcFldName <> "(none)" OrElse ImportFieldDef.UserSuppliedValue IsNot Nothing Then
+                If ImportFieldDef.SrcFldName <> "(none)" OrElse Not String.IsNullOrEmpty(ImportFieldDef.UserSuppliedValue) Then
 
                     Dim SpecialFieldMapper As IImportFieldMapper = ImportingService.LoadImportFieldMapper(CType(ImportFieldDef, ImportFieldDefinitionRecord).DataMapperClassName)
 

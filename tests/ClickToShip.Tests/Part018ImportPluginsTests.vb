@@ -176,6 +176,30 @@ Public Class Part018ImportPluginsTests
     End Sub
 
     ''' <summary>
+    ''' A lookup reference left at "(none)" with the empty user value a fresh import gives it: the
+    ''' row keeps its own receiver even when an address book entry has an empty reference.
+    ''' </summary>
+    <Fact>
+    Public Sub TemplateWithTheLookupReferenceUnmapped_KeepsTheRowsReceiver()
+        Part006LibTests.AddShipperAccountAndStock()
+        Dim Company As New AddressBookRecord With {.Company_Name = "No Ref Trading", .Company_Ref = "", .Address_Line_1 = "1 Hill St", .City = "Amman", .Country_Code = "JO", .Tel_No = "065550001"}
+        Dim Departments As New List(Of DepartmentContactRecord) From {New DepartmentContactRecord With {.Dept_ContactName = "Sami", .Dept_ContactPhone = "065550001", .Dept_Default = True}}
+        Assert.False(AddressBookService.SaveAddressBookRecord(Company, Departments, Nothing, True, 0).HasErrors)
+        Dim Table As New DataTable
+        Table.Columns.Add("Name")
+        Table.Columns.Add("City")
+        Table.Columns.Add("Country")
+        Table.Rows.Add("Gulf Spice House", "Dubai", "AE")
+        Dim Details As New List(Of TemplateDetailRecord) From {New TemplateDetailRecord With {.FieldName = "Rcpt_Name", .SourceFieldName = "Name"},
+            New TemplateDetailRecord With {.FieldName = "Rcpt_City", .SourceFieldName = "City"}, New TemplateDetailRecord With {.FieldName = "Rcpt_Country", .SourceFieldName = "Country"},
+            New TemplateDetailRecord With {.FieldName = "Rcpt_LookupRef", .SourceFieldName = "(none)", .UserSuppliedValue = "", .HasSpecialDataMappingLogic = True, .DataMapperClassName = "ReceiverLookupReferenceMapper"}}
+
+        Dim Waybill = WaybillService.BuildWaybill(Table.Rows(0), New FullTemplateRecord(New TemplateRecord, Details, Nothing))
+
+        Assert.Equal({"Gulf Spice House", "Dubai", "AE"}, {Waybill.Rcpt_Name, Waybill.Rcpt_City, Waybill.Rcpt_Country})
+    End Sub
+
+    ''' <summary>
     ''' Each kind of rule with one good and one bad value in the mapped column; a column left
     ''' unmapped checks the value the user typed.
     ''' </summary>

@@ -99,7 +99,7 @@ Namespace Services
             If _specialDataMappingDetails IsNot Nothing AndAlso _specialDataMappingDetails.Count > 0 Then
                 Dim ImportPluginsAssemblyName As String = "ClickToShipImportPlugins"
                 For Each detail In _specialDataMappingDetails
-                    If detail.SourceFieldName <> "(none)" OrElse detail.UserSuppliedValue IsNot Nothing Then
+                    If detail.SourceFieldName <> "(none)" OrElse Not String.IsNullOrEmpty(detail.UserSuppliedValue) Then
                         Dim SourceFieldMapper As IImportFieldMapper
                         ' The mapper type is found by simple class name in the
                         ' ClickToShipImportPlugins assembly. It has to implement
