@@ -87,8 +87,8 @@ Public Class Part015BackOfficesTests
         Using DB As New DBs.DBLocal(False)
             Services = DB.DB.SelectAll(Of ServiceRecord)()
         End Using
-        Assert.Equal({"COD", "INS", "SHIELD"}, Services.Where(Function(o) o.Product_Group = "EXP").Select(Function(o) o.Service).OrderBy(Function(o) o))
-        Assert.Equal({"COD"}, Services.Where(Function(o) o.Product_Group = "DOM").Select(Function(o) o.Service))
+        Assert.Equal({"CODS", "INSR", "SHIELD"}, Services.Where(Function(o) o.Product_Group = "EXP").Select(Function(o) o.Service).OrderBy(Function(o) o))
+        Assert.Equal({"CODS"}, Services.Where(Function(o) o.Product_Group = "DOM").Select(Function(o) o.Service))
         Dim LocalSettings = SettingsService.GetLocalSettings()
         Assert.Equal(5000, LocalSettings.ExpDimensionalFactor)
         Assert.Equal(4000, LocalSettings.DOMDimensionalFactor)

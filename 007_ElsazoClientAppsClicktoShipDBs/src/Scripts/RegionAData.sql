@@ -12,11 +12,11 @@ INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLeve
 $
 INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'DXB', 'DXB', 1, 'EXP,DOM', 'PDX,PPX,ONP,SMD', 'PKUP', 1, 'CODS', 'Dubai area')
 $
-INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (1, 'JO', 'AMM', 'PDX,PPX,ONP', 'CODS,SIG,INS,SHIELD', 'CODS')
+INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (1, 'JO', 'AMM', 'PDX,PPX,ONP', 'CODS,SIG,INSR,SHIELD', 'CODS')
 $
 INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('AMM', 'AMM')
 $
-INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (2, 'AE', 'DXB', 'PDX,PPX,ONP,SMD', 'CODS,SIG,INS,SHIELD', 'CODS')
+INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (2, 'AE', 'DXB', 'PDX,PPX,ONP,SMD', 'CODS,SIG,INSR,SHIELD', 'CODS')
 $
 INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('DXB', 'DXB')
 $

@@ -12,11 +12,11 @@ INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLeve
 $
 INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'IST', 'IST', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'PKUP', 1, 'CODS', 'Istanbul area')
 $
-INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (3, 'GB', 'LON', 'PDX,PPX,ONP', 'CODS,SIG,INS,SHIELD', 'CODS')
+INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (3, 'GB', 'LON', 'PDX,PPX,ONP', 'CODS,SIG,INSR,SHIELD', 'CODS')
 $
 INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('LON', 'LON')
 $
-INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (4, 'TR', 'IST', 'PDX,PPX,ONP', 'CODS,SIG,INS,SHIELD', 'CODS')
+INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (4, 'TR', 'IST', 'PDX,PPX,ONP', 'CODS,SIG,INSR,SHIELD', 'CODS')
 $
 INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('IST', 'IST')
 $

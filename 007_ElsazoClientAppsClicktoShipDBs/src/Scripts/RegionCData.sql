@@ -18,11 +18,11 @@ INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLeve
 $
 INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'NYC', 'NYC', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'PKUP', 1, 'CODS', 'New York area')
 $
-INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (5, 'IN', 'BOM', 'PDX,PPX,ONP', 'CODS,SIG,INS,SHIELD', 'CODS')
+INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (5, 'IN', 'BOM', 'PDX,PPX,ONP', 'CODS,SIG,INSR,SHIELD', 'CODS')
 $
 INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('BOM', 'BOM')
 $
-INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (6, 'US', 'NYC', 'PDX,PPX,ONP', 'CODS,SIG,INS,SHIELD', 'CODS')
+INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (6, 'US', 'NYC', 'PDX,PPX,ONP', 'CODS,SIG,INSR,SHIELD', 'CODS')
 $
 INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('NYC', 'NYC')
 $

@@ -12,11 +12,11 @@ INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLeve
 $
 INSERT INTO ServiceAreaDetails (ServiceAreaID, Entity, OriginEntity, ServiceLevel, ProductGroup, ProductType, ServiceType, PODPostingDays, AvailableServices, ServiceDescription) VALUES (2, 'JED', 'JED', 1, 'EXP,DOM', 'PDX,PPX,ONP', 'PKUP', 1, 'CODS', 'Jeddah area')
 $
-INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (7, 'SA', 'RUH', 'PDX,PPX,ONP', 'CODS,SIG,INS,SHIELD', 'CODS')
+INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (7, 'SA', 'RUH', 'PDX,PPX,ONP', 'CODS,SIG,INSR,SHIELD', 'CODS')
 $
 INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('RUH', 'RUH')
 $
-INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (8, 'SA', 'JED', 'PDX,PPX,ONP', 'CODS,SIG,INS,SHIELD', 'CODS')
+INSERT INTO Entities (ID, CountryCode, EntityCode, AllowedIncomingServices, AllowedIncomingEXPAdditionalServices, AllowedIncomingDOMAdditionalServices) VALUES (8, 'SA', 'JED', 'PDX,PPX,ONP', 'CODS,SIG,INSR,SHIELD', 'CODS')
 $
 INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('JED', 'JED')
 $
