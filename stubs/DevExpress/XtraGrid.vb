@@ -73,8 +73,10 @@ Namespace DevExpress.XtraGrid
                 Return _DataSource
             End Get
             Set(value As Object)
+                ' The same list bound again is read again, as RefreshDataSource reads it.
+                Dim newSource As Boolean = value IsNot _DataSource
                 _DataSource = value
-                If ActiveView IsNot Nothing Then ActiveView.Rebind(True)
+                If ActiveView IsNot Nothing Then ActiveView.Rebind(newSource)
             End Set
         End Property
 

@@ -408,7 +408,8 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Reads the grid's data source through this view's filter and sort and shows the result.</summary>
         Friend Sub Rebind(newSource As Boolean)
-            CloseEditor()
+            ' An in-place editor stays open over the same rows read again, so its value is still posted.
+            If newSource Then CloseEditor()
             _CellEdits.Clear()
             Dim oldFocus As Integer = _FocusedRowHandle
             Dim src As Object = If(GridControl Is Nothing, Nothing, GridControl.DataSource)

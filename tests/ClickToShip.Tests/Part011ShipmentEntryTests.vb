@@ -131,6 +131,50 @@ Public Class Part011ShipmentEntryTests
     End Sub
 
     ''' <summary>
+    ''' The import wizard's mapping page: a source column picked in the grid for Notify receiver
+    ''' upon shipping (whose EditValueChanging binds the grid again) lands in the field's record.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportWizard_SourceColumnPickedInTheMappingGrid_StaysPicked()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Dim FilePath As String = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N"))).FullName, "orders.csv")
+        IO.File.WriteAllText(FilePath, "Reference,Notify" & vbCrLf & "R1,True" & vbCrLf)
+        Using Form As New App.WaybillsImportForm()
+            Dim Picked As ImportFieldDefinitionExtendedRecord = Nothing
+            Using Clicker As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler Clicker.Tick, Sub()
+                                             Clicker.Stop()
+                                             Dim NextButton = Form.wzImport.Controls.OfType(Of System.Windows.Forms.FlowLayoutPanel)().Single().Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(B) B.Text = "&Next >")
+                                             Form.wzImport.SelectedPage = Form.wpSourceType
+                                             Form.lstDataSources.SelectedIndex = Form.lstDataSources.FindStringExact("Text File")
+                                             NextButton.PerformClick()
+                                             Form.txtFilePath.Text = FilePath
+                                             Form.txtDelimiter.Text = ","
+                                             Form.chkHasHeaders.Checked = True
+                                             NextButton.PerformClick()
+                                             Form.lstTables.SelectedIndex = 0
+                                             NextButton.PerformClick()
+                                             Dim View = Form.grdvColumns
+                                             Dim Handle As Integer = Enumerable.Range(0, View.RowCount).Single(Function(H) CType(View.GetRow(H), ImportFieldDefinitionExtendedRecord).ID = 55)
+                                             Picked = CType(View.GetRow(Handle), ImportFieldDefinitionExtendedRecord)
+                                             View.FocusedRowHandle = Handle
+                                             View.FocusedColumn = Form.colSrcFldName
+                                             View.ShowEditor()
+                                             CType(View.ActiveEditor, System.Windows.Forms.ComboBox).SelectedItem = "Notify"
+                                             View.FocusedRowHandle = If(Handle = 0, 1, 0)
+                                             View.FocusedColumn = Form.colSrcFldName
+                                             View.ShowEditor()
+                                             Form.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                                         End Sub
+                Clicker.Start()
+                Form.ShowDialog()
+            End Using
+            Assert.Equal("Notify", Picked.SrcFldName)
+        End Using
+        IO.Directory.Delete(IO.Path.GetDirectoryName(FilePath), True)
+    End Sub
+
+    ''' <summary>
     ''' cmbCnsgnCountry_Validated with a typed country the combo has not matched to an item yet (no
     ''' SelectedValue): no country, and no error.
     ''' </summary>
