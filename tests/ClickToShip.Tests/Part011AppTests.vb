@@ -136,3 +136,33 @@ Public Class Part011AppTests
     End Sub
 
 End Class
+
+''' <summary>
+''' The registration wizard's finish (frmRegistrationApplicationCallDialog) against the running web services.
+''' </summary>
+<Collection("LocalDatabases")>
+Public Class Part011RegistrationTests
+    Implements IClassFixture(Of Part006Databases), IClassFixture(Of Part015WebServices)
+
+    Public Sub New(Databases As Part006Databases, Host As Part015WebServices)
+    End Sub
+
+    ''' <summary>
+    ''' The wizard goes on with an empty company name; the finish is refused with the address book's
+    ''' message and keeps no registration, which would have had no default shipper for new waybills.
+    ''' </summary>
+    <Fact>
+    Public Sub Registration_WithoutCompanyName_IsRefused()
+        Dim Settings As SystemSettingRecord
+        Using DB As New DBs.DBMain
+            Settings = DB.DB.SelectAll(Of SystemSettingRecord).Single
+        End Using
+        Settings.Customer_AcctNo = "100200"
+        Dim Response = SettingsService.RegisterApplication(Settings,
+            New AddressBookRecord With {.Company_Name = "", .Address_Line_1 = "12 Mecca Street", .City = "Amman", .Country_Code = "JO", .Tel_No = "065000000"},
+            New DepartmentContactRecord With {.Dept_ContactName = "Rana", .Dept_ContactPhone = "065000000"}, New PickupRecord, New UserRecord, "4321", String.Empty)
+        Assert.Contains(Response.ErrorCodes, Function(o) o.Code = "ValueCannotBeEmpty")
+        Assert.True(App.StartupForm.NeedsRegistration())
+    End Sub
+
+End Class

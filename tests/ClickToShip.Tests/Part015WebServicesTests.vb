@@ -86,8 +86,8 @@ Public Class Part015WebServicesTests
         Dim Settings = SettingsService.GetSettings
         Settings.Customer_AcctNo = Account
         Return SettingsService.RegisterApplication(Settings,
-            New AddressBookRecord With {.Company_Name = "Cedar Trading", .Address_Line_1 = "1 Rainbow Street", .City = "Amman", .Country_Code = "JO"},
-            New DepartmentContactRecord With {.Dept_Name = "Shipping", .Dept_ContactName = "Rana", .Dept_ContactEmail = Email},
+            New AddressBookRecord With {.Company_Name = "Cedar Trading", .Address_Line_1 = "1 Rainbow Street", .City = "Amman", .Country_Code = "JO", .Tel_No = "065000000"},
+            New DepartmentContactRecord With {.Dept_Name = "Shipping", .Dept_ContactName = "Rana", .Dept_ContactEmail = Email, .Dept_ContactPhone = "065000001"},
             New PickupRecord, New UserRecord, AccountPin, String.Empty)
     End Function
 

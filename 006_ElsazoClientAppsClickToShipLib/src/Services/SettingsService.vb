@@ -307,6 +307,21 @@ Namespace Services
                         UserService.SaveUserRecord(UserRecordNew, _DB)
                     End If
 
+                    ' The registration address becomes the default shipper, with this contact as
+                    ' its only and default department.
+                    DepartmentContactRecord.Dept_Default = True
+                    AddressBookRecord.Is_Shipper = True
+                    AddressBookRecord.Default_Shpr = True
+                    Dim _Contacts As New List(Of DepartmentContactRecord)
+                    _Contacts.Add(DepartmentContactRecord)
+                    AddressBookRecord.Shpr_Acct_No = SystemSettingRecord.Customer_AcctNo
+                    ' A refused address (e.g. no company name) is reported, and nothing is completed.
+                    Dim _AddressResponse As FunctionResponse = AddressBookService.SaveAddressBookRecord(AddressBookRecord, _Contacts, Nothing, False, _DBAddressBook, 0)
+                    If _AddressResponse.HasErrors Then
+                        _FuncResponse.AddErrorCodes(_AddressResponse.ErrorCodes)
+                        Return _FuncResponse
+                    End If
+
                     ' The registration pickup always becomes the default. A missing account number
                     ' falls back to the customer account, and Vehicle_Type 0 is treated as unset
                     ' and becomes 1.
@@ -318,16 +333,6 @@ Namespace Services
                         PickupRecord.Vehicle_Type = 1
                     End If
                     PickupService.SavePickupRecord(PickupRecord, _DB)
-
-                    ' The registration address becomes the default shipper, with this contact as
-                    ' its only and default department.
-                    DepartmentContactRecord.Dept_Default = True
-                    AddressBookRecord.Is_Shipper = True
-                    AddressBookRecord.Default_Shpr = True
-                    Dim _Contacts As New List(Of DepartmentContactRecord)
-                    _Contacts.Add(DepartmentContactRecord)
-                    AddressBookRecord.Shpr_Acct_No = SystemSettingRecord.Customer_AcctNo
-                    AddressBookService.SaveAddressBookRecord(AddressBookRecord, _Contacts, Nothing, False, _DBAddressBook, 0)
 
 
                     ' Save system settings
