@@ -112,7 +112,7 @@ Partial Class ShipmentEntryForm
             If showOnlyEORI Then
                 tlpReceiverDetails.SetColumn(lblReceiverEORI, 0)
                 tlpReceiverDetails.SetColumn(_txtCnsgnInfo_EORI, 1)
-            ElseIf showOnlyEORI OrElse Not showOnlyShortCode Then
+            ElseIf showOnlyShortCode OrElse Not showOnlyEORI Then
                 tlpReceiverDetails.SetColumn(lblShortCode, 0)
                 tlpReceiverDetails.SetColumn(txtShortCode, 1)
                 tlpReceiverDetails.SetColumn(lblReceiverEORI, 3)

@@ -225,6 +225,28 @@ Public Class Part011ShipmentEntryTests
         End Using
     End Function
 
+    ''' <summary>
+    ''' ShipmentEntryForm's receiver country changed from one with the EORI row (United Kingdom) to one
+    ''' with the short code (United Arab Emirates), as the country change shows and hides them: the
+    ''' Short Code label and box are laid out in the first two cells of that row (row 8).
+    ''' </summary>
+    <Fact>
+    Public Sub ReceiverCountryWithEORIThenWithShortCode_LaysTheShortCodeOutInItsRow()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Using Form As New App.ShipmentEntryForm()
+            Form.WaybillRecordBindingSource.DataSource = New WaybillRecord()
+            Form.Show()
+            Dim ApplyShortCode = GetType(App.ShipmentEntryForm).GetMethod("ApplyShortCodeSettingsForConsignee", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            For Each EORI In {True, False}
+                Form.lblReceiverEORI.Visible = EORI
+                Form.tlpReceiverDetails.Controls("_txtCnsgnInfo_EORI").Visible = EORI
+                ApplyShortCode.Invoke(Form, {New CountryRecord With {.ShortCodeEnabled = Not EORI}})
+            Next
+            Assert.Equal(New System.Windows.Forms.TableLayoutPanelCellPosition(0, 8), Form.tlpReceiverDetails.GetPositionFromControl(Form.lblShortCode))
+            Assert.Equal(New System.Windows.Forms.TableLayoutPanelCellPosition(1, 8), Form.tlpReceiverDetails.GetPositionFromControl(Form.txtShortCode))
+        End Using
+    End Sub
+
 End Class
 
 ''' <summary>
