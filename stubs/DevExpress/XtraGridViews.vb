@@ -412,6 +412,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If newSource Then CloseEditor()
             _CellEdits.Clear()
             Dim oldFocus As Integer = _FocusedRowHandle
+            Dim oldColumn As XtraGrid.Columns.GridColumn = FocusedColumn
             Dim src As Object = If(GridControl Is Nothing, Nothing, GridControl.DataSource)
             Dim bound As Object = src
             If src Is Nothing Then
@@ -478,6 +479,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             ' A new data source focuses its first row afresh; otherwise the event only follows a change.
             If newSource Then _FocusedRowHandle = XtraGrid.GridControl.InvalidRowHandle
             SetFocusedRow(newFocus)
+            ' The same rows read again keep the focused column too, as the grid keeps it.
+            If Not newSource Then FocusedColumn = oldColumn
             If _LastRowCount <> _List.Count Then
                 _LastRowCount = _List.Count
                 RaiseEvent RowCountChanged(Me, EventArgs.Empty)

@@ -172,7 +172,7 @@ Namespace DevExpress.XtraWizard
         End Sub
 
         Private Sub OnNext()
-            If CausesValidation AndAlso FindForm() IsNot Nothing AndAlso Not FindForm().ValidateChildren(ValidationConstraints.Visible Or ValidationConstraints.Enabled) Then Return
+            If CausesValidation AndAlso FindForm() IsNot Nothing AndAlso Not ValidateAll(FindForm()) Then Return
             Dim index As Integer = Pages.IndexOf(_SelectedPage)
             If index = Pages.Count - 1 Then
                 Dim e As New CancelEventArgs()
@@ -182,6 +182,29 @@ Namespace DevExpress.XtraWizard
             End If
             If index >= 0 Then MoveTo(Pages(index + 1), Direction.Forward)
         End Sub
+
+        ''' <summary>
+        ''' Validates every shown, enabled control under parent that causes validation, as .NET's
+        ''' ValidateChildren does (Mono's stops at the first that refuses, which alone got its
+        ''' message); False when any refuses.
+        ''' </summary>
+        Private Shared Function ValidateAll(parent As Control) As Boolean
+            Dim valid As Boolean = True
+            For Each c As Control In parent.Controls.Cast(Of Control)().ToArray()
+                If c.CausesValidation AndAlso c.Visible AndAlso c.Enabled Then
+                    Dim e As New CancelEventArgs()
+                    Raiser(Of CancelEventArgs)(c, "OnValidating").Invoke(e)
+                    If e.Cancel Then valid = False Else Raiser(Of EventArgs)(c, "OnValidated").Invoke(EventArgs.Empty)
+                End If
+                valid = ValidateAll(c) AndAlso valid
+            Next
+            Return valid
+        End Function
+
+        ''' <summary>The control's protected On... method of that name (its override if any), throwing as its handlers throw.</summary>
+        Private Shared Function Raiser(Of T)(c As Control, name As String) As Action(Of T)
+            Return CType([Delegate].CreateDelegate(GetType(Action(Of T)), c, GetType(Control).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)), Action(Of T))
+        End Function
 
         Private Sub OnBack()
             Dim index As Integer = Pages.IndexOf(_SelectedPage)
