@@ -132,9 +132,11 @@ Partial Class ShipmentEntryForm
             Dim currentRecord = DirectCast(WaybillRecordBindingSource.Current, WaybillRecord)
 
             lblTotalVolume.Enabled = True
-            ' Same sender and receiver country gives DOM. Different, non-empty countries give EXP
-            ' unless the account is road freight. AndAlso binds tighter than OrElse, so an empty
-            ' group always counts as a new group.
+            ' Same sender and receiver country gives DOM, except for a saved waybill that keeps its
+            ' product (a road freight office's express product at home): binding it in EditWaybill
+            ' runs this handler and no product change follows, so it keeps its product's group.
+            ' Different, non-empty countries give EXP unless the account is road freight. AndAlso
+            ' binds tighter than OrElse, so an empty group always counts as a new group.
             If currentRecord.Rcpt_Country = currentRecord.Shpr_Country Then
                 ' _IsRoadFreight here still holds the value from the previous country change,
                 ' because it is only refreshed further down.
@@ -142,7 +144,7 @@ Partial Class ShipmentEntryForm
                     currentRecord.Product_Group <> "DOM" AndAlso Not _IsRoadFreight Then
                     _NewProductGroup = True
                 End If
-                currentRecord.Product_Group = "DOM"
+                If _NewProductGroup OrElse currentRecord.ID = 0 Then currentRecord.Product_Group = "DOM"
             ElseIf currentRecord.Rcpt_Country <> "" AndAlso currentRecord.Shpr_Country <> "" AndAlso
                 currentRecord.Rcpt_Country <> currentRecord.Shpr_Country AndAlso Not _IsRoadFreight Then
                 If String.IsNullOrEmpty(currentRecord.Product_Group) OrElse

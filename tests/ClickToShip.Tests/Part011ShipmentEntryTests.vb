@@ -254,4 +254,52 @@ Public Class Part011ShipmentPricingTests
         Assert.Equal("USD", Waybill.PriceCurrency)
     End Sub
 
+    ''' <summary>
+    ''' ShipmentEntryForm's Edit of a saved Prepaid shipment from Amman to Amman on the express product
+    ''' PPX, as an office with road freight (express products at home too) saves it: the reopened
+    ''' waybill keeps its product's group, EXP, and with it the express approval that the account has,
+    ''' not the domestic Prepaid one that it lacks.
+    ''' </summary>
+    <Fact>
+    Public Sub ReopenedDomesticExpressShipment_KeepsItsExpressGroupAndApproval()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Part015WebServicesTests.EnsureRegistered()
+        Part006LibTests.AddShipperAccountAndStock()
+        Dim Account = AccountService.GetByNumberAccountRecord("1001")
+        Account.EXP_ASCC = True
+        AccountService.SaveAccountRecord(Account)
+        WaybillRangeService.SaveWaybillRange(New WaybillRangeRecord With {.Product = "EXP", .FromWaybill = 6000, .CurrentWaybill = 6000, .ToWaybill = 6100, .LastUsed = Date.Now, .Ts = Date.Now})
+        LookupListsService.SaveRoadFreightSettings(New List(Of RoadFreightSettingRecord) From {New RoadFreightSettingRecord With {.AccountEntity = "AMM"}})
+        Dim Waybill = Part006LibTests.NewDomesticWaybill()
+        With Waybill
+            .Product_Group = "EXP"
+            .Product = "PPX"
+            .Payment_method = "P"
+            .Customs_Value = 100
+            .Shpr_ID = 0
+        End With
+        Assert.False(WaybillService.SaveWaybillRecord(Waybill, False, False, False, True).HasErrors)
+
+        Using Form As New App.ShipmentEntryForm()
+            Dim Reopened As WaybillRecord = Nothing
+            Dim AccountError As String = Nothing
+            Using Closer As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler Closer.Tick, Sub()
+                                            Closer.Stop()
+                                            Try
+                                                Form.ValidateChildren()
+                                                AccountError = Form.ValidationProvider1.GetError(Form.lstAccounts)
+                                                Reopened = CType(Form.WaybillRecordBindingSource.Current, WaybillRecord)
+                                            Finally
+                                                Form.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                                            End Try
+                                        End Sub
+                AddHandler Form.Shown, Sub() Closer.Start()
+                Form.ShowEdit(WaybillService.GetByIDWaybillRecord(Waybill.ID), Nothing)
+            End Using
+            Assert.Equal("EXP", Reopened.Product_Group)
+            Assert.Equal("", AccountError)
+        End Using
+    End Sub
+
 End Class
