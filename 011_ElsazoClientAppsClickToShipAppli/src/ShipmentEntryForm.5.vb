@@ -109,6 +109,7 @@ Partial Class ShipmentEntryForm
 
                 If (LookupListsService.GetEORICountryCodes(cmbCnsgnCountry.SelectedValue.ToString()).CountryCodes.Contains(cmbCnsgnCountry.SelectedValue.ToString())) Then
                     _txtCnsgnInfo_EORI.Visible = True
+                    _txtCnsgnInfo_EORI.Enabled = True
                     lblReceiverEORI.Visible = True
                     _ReceiverEORIValidationHandler = ValidationProvider1.RequireEORIFormat(cmbCnsgnCountry.SelectedValue.ToString())
                     AddHandler _txtCnsgnInfo_EORI.Validating, _ReceiverEORIValidationHandler
@@ -232,6 +233,7 @@ Partial Class ShipmentEntryForm
 
 
         AddHandler lstServices.ItemCheck, AddressOf ItemCheck
+        validateServices()
     End Sub
 
     Private Sub ItemCheck(eventSender As Object, eventArgs As ItemCheckEventArgs)
@@ -602,10 +604,10 @@ Partial Class ShipmentEntryForm
             End If
         Next
 
+        RemoveHandler txtCODVlu.Validating, AddressOf ValidationProvider1.RequireNonZeroValue
         If containsCODS Then
             AddHandler txtCODVlu.Validating, AddressOf ValidationProvider1.RequireNonZeroValue
         Else
-            RemoveHandler txtCODVlu.Validating, AddressOf ValidationProvider1.RequireNonZeroValue
             ValidationProvider1.SetError(txtCODVlu, String.Empty)
         End If
 

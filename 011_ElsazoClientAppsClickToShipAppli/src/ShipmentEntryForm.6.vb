@@ -305,6 +305,7 @@ Partial Class ShipmentEntryForm
             Dim SrcDepNames As AutoCompleteStringCollection = New AutoCompleteStringCollection()
             cmbShipperDepartments.Items.Clear()
             For Each singleDept As ShipperDepartment In _ShipperDepartments
+                If singleDept.Dept_Name Is Nothing Then Continue For
                 SrcDepNames.Add(singleDept.Dept_Name)
                 cmbShipperDepartments.Items.Add(singleDept.Dept_Name)
             Next

@@ -324,4 +324,126 @@ Public Class Part011ShipmentPricingTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' ShipmentEntryForm's shipment to a receiver country that asks for an EORI (United Kingdom):
+    ''' the Receiver EORI box is shown and takes typing.
+    ''' </summary>
+    <Fact>
+    Public Sub ReceiverCountryWithEORI_ShowsAnEORIBoxThatTakesTyping()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Part015WebServicesTests.EnsureRegistered()
+        Part006LibTests.AddShipperAccountAndStock()
+        Dim Waybill = Part006LibTests.NewDomesticWaybill()
+        Waybill.Shpr_ID = 0
+        Using Form As New App.ShipmentEntryForm()
+            Dim EORIBox = Form.tlpReceiverDetails.Controls("_txtCnsgnInfo_EORI")
+            Dim Shown, Typable As Boolean
+            Using Closer As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler Closer.Tick, Sub()
+                                            Closer.Stop()
+                                            Try
+                                                Form.cmbCnsgnCountry.SelectedValue = "GB"
+                                                Shown = EORIBox.Visible
+                                                Typable = EORIBox.Enabled
+                                            Finally
+                                                Form.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                                            End Try
+                                        End Sub
+                AddHandler Form.Shown, Sub() Closer.Start()
+                Form.ShowEdit(Waybill, Nothing)
+            End Using
+            Assert.True(Shown)
+            Assert.True(Typable)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' ShipmentEntryForm's Next (EditWaybill of the next row, after the save that validates the form)
+    ''' from a shipment with Cash on delivery to one without: the COD value box asks for no value.
+    ''' </summary>
+    <Fact>
+    Public Sub NextFromACashOnDeliveryShipment_AsksNoCODValueOfOneWithout()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Part015WebServicesTests.EnsureRegistered()
+        Part006LibTests.AddShipperAccountAndStock()
+        Dim Account = AccountService.GetByNumberAccountRecord("1001")
+        Account.EXP_ASCC = True
+        Account.DOM_ASCC = True
+        AccountService.SaveAccountRecord(Account)
+        WaybillRangeService.SaveWaybillRange(New WaybillRangeRecord With {.Product = "EXP", .FromWaybill = 6000, .CurrentWaybill = 6000, .ToWaybill = 6100, .LastUsed = Date.Now, .Ts = Date.Now})
+        Dim WithCOD = Part006LibTests.NewDomesticWaybill()
+        With WithCOD
+            .Rcpt_City = "Dubai"
+            .Rcpt_Country = "AE"
+            .Rcpt_Co_Dept = "Omar"
+            .Product_Group = "EXP"
+            .Product = "PPX"
+            .Customs_Value = 100
+            .Services = "CODS"
+            .COD_Value = 50
+            .Shpr_ID = 0
+        End With
+        Assert.False(WaybillService.SaveWaybillRecord(WithCOD).HasErrors)
+        Dim WithoutCOD = Part006LibTests.NewDomesticWaybill()
+        WithoutCOD.Shpr_ID = 0
+        Assert.False(WaybillService.SaveWaybillRecord(WithoutCOD).HasErrors)
+
+        Using Form As New App.ShipmentEntryForm()
+            Dim CODError As String = Nothing
+            Using Closer As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler Closer.Tick, Sub()
+                                            Closer.Stop()
+                                            Try
+                                                Form.ValidateChildren()
+                                                GetType(App.ShipmentEntryForm).GetMethod("EditWaybill", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Form, {WithoutCOD.ID, -1, Nothing})
+                                                Form.ValidateChildren()
+                                                CODError = Form.ValidationProvider1.GetError(Form.txtCODVlu)
+                                            Finally
+                                                Form.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                                            End Try
+                                        End Sub
+                AddHandler Form.Shown, Sub() Closer.Start()
+                Form.ShowEdit(WaybillService.GetByIDWaybillRecord(WithCOD.ID), Nothing)
+            End Using
+            Assert.Equal("", CODError)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' ShipmentEntryForm's Edit of a shipment whose shipper has a contact added in the address book
+    ''' with no department: the form opens, and lists the shipper's named departments.
+    ''' </summary>
+    <Fact>
+    Public Sub EditWithAShipperContactWithoutDepartment_Opens()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        ' ShipperDepartmentService keeps one address book's departments across each class's fresh
+        ' databases: none is kept before this test, nor after it.
+        ShipperDepartmentService.GetAll(0)
+        Part015WebServicesTests.EnsureRegistered()
+        Part006LibTests.AddShipperAccountAndStock()
+        Dim Shipper As New AddressBookRecord With {.Company_Name = "Olive Co", .Address_Line_1 = "3 Rainbow St", .City = "Amman", .Country_Code = "JO",
+                                                   .Tel_No = "065000003", .Is_Shipper = True}
+        Assert.False(AddressBookService.SaveAddressBookRecord(Shipper, New List(Of DepartmentContactRecord) From {
+            New DepartmentContactRecord With {.Dept_Name = "Sales", .Dept_ContactName = "Rami", .Dept_ContactPhone = "065000004", .Dept_Default = True},
+            New DepartmentContactRecord With {.Dept_ContactName = "Dana", .Dept_ContactPhone = "065000005"}}).HasErrors)
+        Dim Waybill = Part006LibTests.NewDomesticWaybill()
+        Waybill.Shpr_ID = Shipper.ID
+        Assert.False(WaybillService.SaveWaybillRecord(Waybill).HasErrors)
+
+        Using Form As New App.ShipmentEntryForm()
+            Dim Departments As String() = Nothing
+            Using Closer As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler Closer.Tick, Sub()
+                                            Closer.Stop()
+                                            Departments = Form.cmbShipperDepartments.Items.Cast(Of String)().ToArray()
+                                            Form.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                                        End Sub
+                AddHandler Form.Shown, Sub() Closer.Start()
+                Form.ShowEdit(WaybillService.GetByIDWaybillRecord(Waybill.ID), Nothing)
+            End Using
+            ShipperDepartmentService.GetAll(0)
+            Assert.Contains("Sales", Departments)
+        End Using
+    End Sub
+
 End Class
