@@ -115,6 +115,17 @@ Partial Class ShipmentEntryForm
         ' Attached once in the constructor, before any waybill is bound, so it covers every record
         ' later placed in WaybillRecordBindingSource.
         AddHandler WaybillRecordBindingSource.CurrentItemChanged, AddressOf CurrentItemChanged
+        ' A value that a box's binding writes into the record marks it changed, as .NET's CurrentItemChanged does,
+        ' when it differs from the one the box was last given or wrote; Mono's Binding raises none, and writes the
+        ' unchanged value too on every validation.
+        For Each Bound As Binding In WaybillRecordBindingSource.CurrencyManager.Bindings
+            Dim Shown As Object = Nothing
+            AddHandler Bound.Format, Sub(s, e) Shown = e.Value
+            AddHandler Bound.Parse, Sub(s, e)
+                                        If Shown <> CTypeDynamic(e.Value, e.DesiredType) Then CurrentItemChanged(s, e)
+                                        Shown = CTypeDynamic(e.Value, e.DesiredType)
+                                    End Sub
+        Next
 
         AddAutoCompleteShipperReferences()
         ApplyPermissions()

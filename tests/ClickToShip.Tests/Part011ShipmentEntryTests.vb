@@ -324,4 +324,38 @@ Public Class Part011ShipmentPricingTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' ShipmentEntryForm's close (as Escape closes it) after a saved shipment's weight is typed in its
+    ''' box: the form asks whether to save the changes.
+    ''' </summary>
+    <Fact>
+    Public Sub EditedShipment_AsksToSaveTheChangesWhenClosed()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Part015WebServicesTests.EnsureRegistered()
+        Part006LibTests.AddShipperAccountAndStock()
+        Dim Waybill = Part006LibTests.NewDomesticWaybill()
+        Waybill.Shpr_ID = 0
+        Assert.False(WaybillService.SaveWaybillRecord(Waybill).HasErrors)
+        Dim Asked As New List(Of String)
+        Dim Ticks = 0
+        Using Form As New App.ShipmentEntryForm(), Closer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Closer.Tick, Sub()
+                                        Ticks += 1
+                                        For Each Open In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(F) F IsNot Form).ToArray()
+                                            Asked.Add(Open.Text)
+                                            Open.Close()
+                                        Next
+                                        If Ticks = 1 Then
+                                            Form.txtWeight.Text = "3"
+                                            Form.BeginInvoke(New Action(AddressOf Form.Close))
+                                        ElseIf Ticks > 4 Then
+                                            Form.DialogResult = System.Windows.Forms.DialogResult.Abort
+                                        End If
+                                    End Sub
+            AddHandler Form.Shown, Sub() Closer.Start()
+            Form.ShowEdit(WaybillService.GetByIDWaybillRecord(Waybill.ID), Nothing)
+        End Using
+        Assert.Equal({"ClickToShip"}, Asked)
+    End Sub
+
 End Class
