@@ -44,7 +44,7 @@ INSERT INTO Countries (Country_Code, Country_Name, Currency_Code, Region_File, S
 $
 INSERT INTO Countries (Country_Code, Country_Name, Currency_Code, Region_File, StateFieldRequired, PcMask) VALUES ('AE', 'United Arab Emirates', 'AED', 'A', 0, 'NONE')
 $
-INSERT INTO Countries (Country_Code, Country_Name, Currency_Code, Region_File, StateFieldRequired, PcMask, PcMask1) VALUES ('GB', 'United Kingdom', 'GBP', 'B', 0, 'ANN NAA', 'ANN NAA')
+INSERT INTO Countries (Country_Code, Country_Name, Currency_Code, Region_File, StateFieldRequired, PcMask, PcMask1, PcMask2) VALUES ('GB', 'United Kingdom', 'GBP', 'B', 0, 'AANA NAA', 'AANA NAA', 'AN NAA')
 $
 INSERT INTO Countries (Country_Code, Country_Name, Currency_Code, Region_File, StateFieldRequired, PcMask, PcMask1) VALUES ('TR', 'Turkey', 'TRY', 'B', 0, 'NNNNN', 'NNNNN')
 $

@@ -22,13 +22,13 @@ INSERT INTO EntitiesLocations (EntityCode, LocationCode) VALUES ('IST', 'IST')
 $
 INSERT INTO Cities (Name, CountryCode, StateID) VALUES ('London', 'GB', NULL)
 $
-INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('GB', 1, 1, 'SW1A', '1AA', '1ZZ', '', 'LON')
+INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('GB', 1, 1, 'SW', '1', '1', '', 'LON')
 $
-INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('GB', 1, 1, 'EC1A', '1AA', '1ZZ', '', 'LON')
+INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('GB', 1, 1, 'EC', '1', '1', '', 'LON')
 $
 INSERT INTO Cities (Name, CountryCode, StateID) VALUES ('Manchester', 'GB', NULL)
 $
-INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('GB', 2, 1, 'M1', '1AA', '9ZZ', '', 'LON')
+INSERT INTO PostCodes (CountryCode, CityID, ServiceAreaID, PostCodePrefix, PostCodeFrom, PostCodeTo, PostCodeSufix, LocationCode) VALUES ('GB', 2, 1, 'M', '1', '1', '', 'LON')
 $
 INSERT INTO Cities (Name, CountryCode, StateID) VALUES ('Istanbul', 'TR', NULL)
 $
