@@ -337,16 +337,21 @@ Public Class Part011ShipmentPricingTests
         Waybill.Shpr_ID = 0
         Using Form As New App.ShipmentEntryForm()
             Dim EORIBox = Form.tlpReceiverDetails.Controls("_txtCnsgnInfo_EORI")
-            Dim Shown, Typable As Boolean
+            Dim Shown, Typable, Closing As Boolean
             Using Closer As New System.Windows.Forms.Timer With {.Interval = 200}
                 AddHandler Closer.Tick, Sub()
-                                            Closer.Stop()
+                                            ' Later ticks answer the save prompt that the changed country asks on close.
+                                            For Each Open In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(F) F IsNot Form).ToArray()
+                                                Open.Close()
+                                            Next
+                                            If Closing Then Return
+                                            Closing = True
                                             Try
                                                 Form.cmbCnsgnCountry.SelectedValue = "GB"
                                                 Shown = EORIBox.Visible
                                                 Typable = EORIBox.Enabled
                                             Finally
-                                                Form.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                                                Form.BeginInvoke(New Action(Sub() Form.DialogResult = System.Windows.Forms.DialogResult.Cancel))
                                             End Try
                                         End Sub
                 AddHandler Form.Shown, Sub() Closer.Start()
