@@ -141,6 +141,7 @@ Public Class Part011ShipmentEntryTests
         IO.File.WriteAllText(FilePath, "Reference,Notify" & vbCrLf & "R1,True" & vbCrLf)
         Using Form As New App.WaybillsImportForm()
             Dim Picked As ImportFieldDefinitionExtendedRecord = Nothing
+            Dim Focused As Object = Nothing
             Using Clicker As New System.Windows.Forms.Timer With {.Interval = 200}
                 AddHandler Clicker.Tick, Sub()
                                              Clicker.Stop()
@@ -161,6 +162,7 @@ Public Class Part011ShipmentEntryTests
                                              View.FocusedColumn = Form.colSrcFldName
                                              View.ShowEditor()
                                              CType(View.ActiveEditor, System.Windows.Forms.ComboBox).SelectedItem = "Notify"
+                                             Focused = View.FocusedColumn
                                              View.FocusedRowHandle = If(Handle = 0, 1, 0)
                                              View.FocusedColumn = Form.colSrcFldName
                                              View.ShowEditor()
@@ -170,6 +172,7 @@ Public Class Part011ShipmentEntryTests
                 Form.ShowDialog()
             End Using
             Assert.Equal("Notify", Picked.SrcFldName)
+            Assert.Same(Form.colSrcFldName, Focused)
         End Using
         IO.Directory.Delete(IO.Path.GetDirectoryName(FilePath), True)
     End Sub

@@ -217,46 +217,6 @@ Public Class Part018ImportPluginsTests
     End Sub
 
     ''' <summary>
-    ''' The import wizard's mapping page: after a source column is picked in the grid for Notify
-    ''' receiver upon shipping (whose change binds the grid again), the grid's focus stays in the
-    ''' source column.
-    ''' </summary>
-    <Fact>
-    Public Sub ImportWizard_SourceColumnPickedForAFieldThatRebindsTheGrid_KeepsTheFocusedColumn()
-        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
-        Dim FilePath As String = IO.Path.Combine(_Folder, "orders.csv")
-        IO.File.WriteAllText(FilePath, "Reference,Notify" & vbCrLf & "R1,True" & vbCrLf)
-        Using Form As New App.WaybillsImportForm()
-            Dim Focused As Object = Nothing
-            Using Clicker As New System.Windows.Forms.Timer With {.Interval = 200}
-                AddHandler Clicker.Tick, Sub()
-                                             Clicker.Stop()
-                                             Dim NextButton = Form.wzImport.Controls.OfType(Of System.Windows.Forms.FlowLayoutPanel)().Single().Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(B) B.Text = "&Next >")
-                                             Form.wzImport.SelectedPage = Form.wpSourceType
-                                             Form.lstDataSources.SelectedIndex = Form.lstDataSources.FindStringExact("Text File")
-                                             NextButton.PerformClick()
-                                             Form.txtFilePath.Text = FilePath
-                                             Form.txtDelimiter.Text = ","
-                                             Form.chkHasHeaders.Checked = True
-                                             NextButton.PerformClick()
-                                             Form.lstTables.SelectedIndex = 0
-                                             NextButton.PerformClick()
-                                             Dim View = Form.grdvColumns
-                                             View.FocusedRowHandle = Enumerable.Range(0, View.RowCount).Single(Function(H) CType(View.GetRow(H), ImportFieldDefinitionExtendedRecord).ID = 55)
-                                             View.FocusedColumn = Form.colSrcFldName
-                                             View.ShowEditor()
-                                             CType(View.ActiveEditor, System.Windows.Forms.ComboBox).SelectedItem = "Notify"
-                                             Focused = View.FocusedColumn
-                                             Form.DialogResult = System.Windows.Forms.DialogResult.Cancel
-                                         End Sub
-                Clicker.Start()
-                Form.ShowDialog()
-            End Using
-            Assert.Same(Form.colSrcFldName, Focused)
-        End Using
-    End Sub
-
-    ''' <summary>
     ''' The import wizard's Delimiters page for a text file with the file name and the delimiter
     ''' both left empty: Next marks both boxes, not only the first that refuses.
     ''' </summary>
