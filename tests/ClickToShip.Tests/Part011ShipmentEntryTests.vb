@@ -301,7 +301,6 @@ Public Class Part011ShipmentPricingTests
             .Product = "PPX"
             .Payment_method = "P"
             .Customs_Value = 100
-            .Shpr_ID = 0
         End With
         Assert.False(WaybillService.SaveWaybillRecord(Waybill, False, False, False, True).HasErrors)
 
@@ -337,7 +336,6 @@ Public Class Part011ShipmentPricingTests
         Part015WebServicesTests.EnsureRegistered()
         Part006LibTests.AddShipperAccountAndStock()
         Dim Waybill = Part006LibTests.NewDomesticWaybill()
-        Waybill.Shpr_ID = 0
         Using Form As New App.ShipmentEntryForm()
             Dim EORIBox = Form.tlpReceiverDetails.Controls("_txtCnsgnInfo_EORI")
             Dim Shown, Typable, Closing As Boolean
@@ -389,11 +387,9 @@ Public Class Part011ShipmentPricingTests
             .Customs_Value = 100
             .Services = "CODS"
             .COD_Value = 50
-            .Shpr_ID = 0
         End With
         Assert.False(WaybillService.SaveWaybillRecord(WithCOD).HasErrors)
         Dim WithoutCOD = Part006LibTests.NewDomesticWaybill()
-        WithoutCOD.Shpr_ID = 0
         Assert.False(WaybillService.SaveWaybillRecord(WithoutCOD).HasErrors)
 
         Using Form As New App.ShipmentEntryForm()
@@ -464,7 +460,6 @@ Public Class Part011ShipmentPricingTests
         Part015WebServicesTests.EnsureRegistered()
         Part006LibTests.AddShipperAccountAndStock()
         Dim Waybill = Part006LibTests.NewDomesticWaybill()
-        Waybill.Shpr_ID = 0
         Assert.False(WaybillService.SaveWaybillRecord(Waybill).HasErrors)
         Dim Asked As New List(Of String)
         Dim Ticks = 0
