@@ -325,8 +325,8 @@ Partial Public Class AddressHelper
 
 
     ''' <summary>
-    ''' Reduces the code to a shape: letters become A, digits N, whitespace a space, and any other
-    ''' character is dropped, so "12345" gives "NNNNN". The returned PostCode is the input as given,
+    ''' Reduces the code to a shape: letters become A, digits N, whitespace a space, a hyphen stays a
+    ''' hyphen, and any other character is dropped, so "12345" gives "NNNNN". The returned PostCode is the input as given,
     ''' not uppercased.
     ''' </summary>
     Private Function MatchPostCodeToMask(PostCode As String, Masks As List(Of String)) As PostCodeMaskMatch
@@ -340,6 +340,8 @@ Partial Public Class AddressHelper
                 sb.Append("N")
             ElseIf Char.IsWhiteSpace(c) Then
                 sb.Append(" ")
+            ElseIf c = "-"c Then
+                sb.Append("-")
             End If
         Next
         Dim Result As String = Masks.Find(Function(Record) Record = sb.ToString)
