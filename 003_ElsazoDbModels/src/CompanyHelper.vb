@@ -72,7 +72,7 @@ Partial Public Class CompanyHelper
                 Company = _dal.SysCompanies.Find(id)
                 ' Two threads that miss at the same time both query the database. TryAdd keeps
                 ' whichever entity was added first and does not overwrite it.
-                _CompanyIdsList.TryAdd(id, Company)
+                If Company IsNot Nothing Then _CompanyIdsList.TryAdd(id, Company)
 
             End If
 
@@ -83,7 +83,7 @@ Partial Public Class CompanyHelper
                 Company = _dal.SysCompanies.FirstOrDefault(Function(o) o.Code = CompanyCodeOrId)
                 ' The entity stored here came from this instance's context, but other instances
                 ' sharing the cache will see it too.
-                _CompanyCodesList.TryAdd(CompanyCodeOrId, Company)
+                If Company IsNot Nothing Then _CompanyCodesList.TryAdd(CompanyCodeOrId, Company)
 
             End If
 
@@ -403,7 +403,7 @@ Partial Public Class CompanyHelper
                 ' As in the synchronous version, concurrent misses can each query the database,
                 ' and the first TryAdd wins.
                 Company = Await _dal.SysCompanies.FindAsync(id)
-                _CompanyIdsList.TryAdd(id, Company)
+                If Company IsNot Nothing Then _CompanyIdsList.TryAdd(id, Company)
 
             End If
 
@@ -412,7 +412,7 @@ Partial Public Class CompanyHelper
             If Not _CompanyCodesList.TryGetValue(CompanyCodeOrId, Company) Then
 
                 Company = Await _dal.SysCompanies.FirstOrDefaultAsync(Function(o) o.Code = CompanyCodeOrId)
-                _CompanyCodesList.TryAdd(CompanyCodeOrId, Company)
+                If Company IsNot Nothing Then _CompanyCodesList.TryAdd(CompanyCodeOrId, Company)
 
             End If
 
