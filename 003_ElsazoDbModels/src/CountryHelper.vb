@@ -65,7 +65,7 @@ Public Class CountryHelper
     Public Function GetLocalTime(ServerTime As DateTime, CountryCode As String) As DateTime
         Dim CurUtcTime As DateTime = ServerTime.ToUniversalTime
         Dim TimeZoneOffset As Double = CDbl(_dal.SysCountries.Find(CountryCode).TimeZone)
-        Return CurUtcTime.AddMinutes((TimeZoneOffset * 60) - 120)
+        Return CurUtcTime.AddMinutes(TimeZoneOffset * 60)
     End Function
 
     '-------- Async
@@ -111,7 +111,7 @@ Public Class CountryHelper
         Dim CurUtcTime As DateTime = ServerTime.ToUniversalTime
         Dim _country As SysCountry = Await _dal.SysCountries.FindAsync(CountryCode)
         Dim TimeZoneOffset As Double = CDbl(_country.TimeZone)
-        Return CurUtcTime.AddMinutes((TimeZoneOffset * 60) - 120)
+        Return CurUtcTime.AddMinutes(TimeZoneOffset * 60)
     End Function
 
     Public Async Function GetCountryByIpv4RangeAsync(IPAddress As IPAddress) As Task(Of SysCountry)
