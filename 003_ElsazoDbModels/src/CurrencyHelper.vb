@@ -167,9 +167,9 @@ Public Class CurrencyHelper
     ''' <returns></returns>
     Public Async Function ConvertAsync(Amount As Double, CurrencyCode As String, Optional ByVal CompanyCodeOrId As String = Nothing) As Task(Of Double?)
 
-        ' Passing Now uses the windowed lookup. Only rates from midnight yesterday up to now
-        ' count, unlike the blocking overload's unbounded search back in time.
-        Return Await ConvertAsync(Amount, CurrencyCode, "USD", Now, CompanyCodeOrId)
+        ' Nothing for a Date parameter becomes the default Date, which the date overload reads
+        ' as "use the latest rate", like the blocking overload.
+        Return Await ConvertAsync(Amount, CurrencyCode, "USD", Nothing, CompanyCodeOrId)
 
     End Function
 
@@ -183,8 +183,8 @@ Public Class CurrencyHelper
     ''' <returns></returns>
     Public Async Function ConvertAsync(Amount As Double, CurrencyCode As String, CurrencyCodeTo As String, Optional ByVal CompanyCodeOrId As String = Nothing) As Task(Of Double?)
 
-        ' Same as above: Now limits the search to midnight yesterday through now.
-        Return Await ConvertAsync(Amount, CurrencyCode, CurrencyCodeTo, Now, CompanyCodeOrId)
+        ' Same as above: Nothing uses the newest rate on or before today.
+        Return Await ConvertAsync(Amount, CurrencyCode, CurrencyCodeTo, Nothing, CompanyCodeOrId)
 
     End Function
 
@@ -204,7 +204,9 @@ Public Class CurrencyHelper
         Dim CurrencyToo As SysCurrencyRate = Nothing
         Dim CompanyId As Integer
 
-        Dim TodayD As Date = RateDate.AddDays(-1).Date
+        ' A default RateDate means the newest rate on or before midnight today, with no lower bound.
+        Dim TodayD As Date = If(RateDate = Nothing, Date.MinValue, RateDate.AddDays(-1).Date)
+        If RateDate = Nothing Then RateDate = Now.Date
 
         ' ResultObject is read only when Result is True.
         Dim CallResponse = Await _dal.CompanyHelper().TryGetCompanyAsync(CompanyCodeOrId)
