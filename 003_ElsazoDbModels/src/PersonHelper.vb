@@ -66,6 +66,7 @@ Public Class PersonHelper
         ' lookups match against its default CountryCode.
         If LookupMode = KeyPersonLookupMode.ByPerson And Not {"EMPLOYEE", "SELF"}.Contains(PersonType.ToUpper) Then
             Dim _p = _dal.SysPersons.Find(PersonId)
+            If _p Is Nothing Then Throw New Exception(String.Format("Could not lookup {0} Company {1} PersonId {2}", PersonType, _sm.Name, PersonId))
             _sm = _dal.SysCompanies.Single(Function(_e) _e.Id = _p.CompanyId)
         ElseIf LookupMode = KeyPersonLookupMode.ByCompany And CompanyId.HasValue Then
             _sm = _dal.SysCompanies.Single(Function(_e) _e.Id = CompanyId)
@@ -139,11 +140,10 @@ Public Class PersonHelper
                 End If
             Case Else
                 ' Any other type is treated as a company key-person code and compared exactly
-                ' as passed, not upper-cased. It filters on the CompanyId argument, not on the
-                ' company resolved above.
+                ' as passed, not upper-cased. It filters on the company resolved above.
                 _rl = (From p In _dal.SysPersons
                        Join c In _dal.DbContext.Set(Of SysCompanyKeyPerson)() On p.Id Equals c.PersonId
-                       Where c.Company.Id = CompanyId And c.PersonTypeCode = PersonType
+                       Where c.Company.Id = _sm.Id And c.PersonTypeCode = PersonType
                        Select p).ToList
         End Select
 
@@ -168,6 +168,7 @@ Public Class PersonHelper
 
         If LookupMode = KeyPersonLookupMode.ByPerson And Not {"EMPLOYEE", "SELF"}.Contains(PersonType.ToUpper) Then
             Dim _p = Await _dal.SysPersons.FindAsync(PersonId)
+            If _p Is Nothing Then Throw New Exception(String.Format("Could not lookup {0} Company {1} PersonId {2}", PersonType, _sm.Name, PersonId))
             _sm = Await _dal.SysCompanies.SingleAsync(Function(_e) _e.Id = _p.CompanyId)
         ElseIf LookupMode = KeyPersonLookupMode.ByCompany And CompanyId.HasValue Then
             _sm = Await _dal.SysCompanies.SingleAsync(Function(_e) _e.Id = CompanyId)
@@ -236,7 +237,7 @@ Public Class PersonHelper
             Case Else
                 _rl = Await (From p In _dal.SysPersons
                              Join c In _dal.DbContext.Set(Of SysCompanyKeyPerson)() On p.Id Equals c.PersonId
-                             Where c.Company.Id = CompanyId And c.PersonTypeCode = PersonType
+                             Where c.Company.Id = _sm.Id And c.PersonTypeCode = PersonType
                              Select p).ToListAsync
         End Select
 
@@ -258,6 +259,10 @@ Public Class PersonHelper
     ''' alive.
     ''' </summary>
     Public Function GetUserNetworkAccessLevelExceptionQry(IPAddress As IPAddress) As DbQuery(Of SysUserNetworkAccessLevelException)
+        If IPAddress.IsIPv4MappedToIPv6 Then IPAddress = IPAddress.MapToIPv4
+        If IPAddress.AddressFamily <> System.Net.Sockets.AddressFamily.InterNetwork Then
+            Return _dal.DbContext.Set(Of SysUserNetworkAccessLevelException)().Where(Function(_r) False)
+        End If
         Dim ipn As Long = BitConverter.ToUInt32(IPAddress.GetAddressBytes.Reverse.ToArray, 0)
 
         ' Both bounds are inclusive, so an address equal to Ipv4From or Ipv4To falls inside
