@@ -60,11 +60,10 @@ Public Class AccountRangeService
                                 rangeIsNew = True
                             End If
                             range.AccountID = dbAccount.ID
-                            ' This must run before CurrentWaybill and ToWaybill are overwritten,
-                            ' because it tests the stored values. For example, stored Current 120
-                            ' and To 100 give an inactive range even if the service marks it
-                            ' active.
-                            range.Active = (range.CurrentWaybill <= range.ToWaybill) AndAlso responseRange.Active
+                            ' This tests the values the range holds after the merge below. For
+                            ' example, a merged Current 120 and To 100 give an inactive range even
+                            ' if the service marks it active.
+                            range.Active = (If(range.CurrentWaybill > responseRange.CurrentWaybill, range.CurrentWaybill, responseRange.CurrentWaybill) <= responseRange.ToWaybill) AndAlso responseRange.Active
                             ' CurrentWaybill never moves backwards. A local value of 150 and a
                             ' service value of 140 keep 150.
                             range.CurrentWaybill = If(range.CurrentWaybill > responseRange.CurrentWaybill, range.CurrentWaybill, responseRange.CurrentWaybill)
