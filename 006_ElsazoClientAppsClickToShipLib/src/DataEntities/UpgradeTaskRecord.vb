@@ -5,7 +5,7 @@ Namespace DataEntities
     <DataContract>
     <TableInfo("UpgradeTasks", "ID", True)>
     Public Class UpgradeTaskRecord
-        Private _ComponentSize As Integer
+        Private _ComponentSize As Long
 
         ''' <summary>
         ''' Serialisation goes through the property accessors; the private backing field of
@@ -27,7 +27,7 @@ Namespace DataEntities
                 Return Me._ComponentSize
             End Get
             Set(ByVal value As Long)
-                Me._ComponentSize = CInt(value)
+                Me._ComponentSize = value
             End Set
         End Property
         <DataMember> Public Property FileHash() As String
