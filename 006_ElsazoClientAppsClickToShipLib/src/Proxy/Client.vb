@@ -24,12 +24,13 @@ Friend Class Client
 
     ''' <summary>
     ''' Settings come from SettingsService.GetSettings, not from DB. DB is disposed only when
-    ''' DisposeDB is True, and only after the whole chained construction has finished. Callers that
+    ''' DisposeDB is True, either after the whole chained construction has finished or when the
+    ''' settings cannot be read or turned into a binding and address. Callers that
     ''' pass their own DB keep ownership unless they ask for disposal.
     ''' </summary>
     Public Sub New(DB As ClicktoShip.DBs.DBMain, Optional DisposeDB As Boolean = False)
         'Retrieve needed settings from database
-        Me.New(SettingsService.GetSettings)
+        Me.New(GetSettingsReleasingDB(DB, DisposeDB))
 
         System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
 
@@ -37,6 +38,20 @@ Friend Class Client
             DB.Dispose()
         End If
     End Sub
+
+    Private Shared Function GetSettingsReleasingDB(DB As ClicktoShip.DBs.DBMain, DisposeDB As Boolean) As SystemSettingRecord
+        Try
+            Dim settings As SystemSettingRecord = SettingsService.GetSettings
+            CreateBasicHttpBinding(settings.WebServerSecureConnection, CBool(settings.Use_DefaultProxy), settings.Proxy_ServerName)
+            CreateEndPointAddress($"{If(settings.WebServerSecureConnection, "https://", "http://")}{settings.WebServerName}/packcentral/Service_6_0.svc")
+            Return settings
+        Catch
+            If DisposeDB Then
+                DB.Dispose()
+            End If
+            Throw
+        End Try
+    End Function
 
     Public Sub New(SystemSettingRecord As SystemSettingRecord)
         MyClass.New($"{If(SystemSettingRecord.WebServerSecureConnection, "https://", "http://")}{SystemSettingRecord.WebServerName}/packcentral/Service_6_0.svc",
