@@ -52,6 +52,10 @@ Public Class AddressBookService
                 Dim RecordCount1 = DB.DB.ExecuteScalar("SELECT COUNT(*) FROM DepartmentsContacts WHERE Company_ID = " & AddressBookFlatRecordItem.ID.ToString)
                 If CInt(RecordCount1) = 0 Then
                     DB.DB.ExecuteNonQuery("DELETE FROM AddressBook WHERE ID = " & AddressBookFlatRecordItem.ID.ToString)
+                    If _DefaultConsignee IsNot Nothing AndAlso _DefaultConsignee.ID = AddressBookFlatRecordItem.ID Then
+                        _DefaultConsignee = Nothing
+                        _DefaultConsigneeContacts = Nothing
+                    End If
                 End If
             Next
             ' CompleteTransaction runs once, after every record has been handled, including when
@@ -332,7 +336,7 @@ Public Class AddressBookService
         Session.ValidateControl(AddressBookRecord.Address_Line_1, "Address Line 1")
         Session.ValidateControl(AddressBookRecord.Country_Code, "Country")
         Session.ValidateControl(AddressBookRecord.City, "City")
-        Session.ValidateControl(AddressBookRecord.Post_Code, "State", DataType.ControlText, True)
+        Session.ValidateControl(AddressBookRecord.State, "State", DataType.ControlText, True)
         Session.ValidateControl(AddressBookRecord.Tel_No, "Company Phone", DataType.ControlPhone)
         Session.ValidateControl(AddressBookRecord.Fax_No, "Company Fax", DataType.ControlPhone, True)
         Session.ValidateControl(AddressBookRecord.E_Mail, "Company email", DataType.ControlEmail, True)
@@ -384,10 +388,9 @@ Public Class AddressBookService
                 companyFromAdd.Tel_No = AddressBookRecord.Tel_No
 
                 ' The nested call goes through the public overload, so it opens its own
-                ' DBAddressbook and completes apart from DB. Its response is not passed back, so
-                ' this call returns the empty Response. OperationStatus is whatever the nested
-                ' save set.
-                SaveAddressBookRecord(companyFromAdd, dcrs, cats, False, OperationStatus)
+                ' DBAddressbook and completes apart from DB. Its response is returned as this
+                ' call's response. OperationStatus is whatever the nested save set.
+                Response = SaveAddressBookRecord(companyFromAdd, dcrs, cats, False, OperationStatus)
                 Return Response
             End If
         End If
@@ -406,31 +409,13 @@ Public Class AddressBookService
                 End If
             End If
         End If
-        ' Old defaults are cleared only when a different record is the current default. This
-        ' record keeps Default_Cons set and is written further down.
-        If AddressBookRecord.Default_Cons Then
-            ' The public overload opens a separate connection instead of using DB.
-            Dim defaultConsinee = GetDefaultReceiver(Nothing, Nothing)
-            If defaultConsinee IsNot Nothing AndAlso defaultConsinee.ID <> AddressBookRecord.ID Then
-                _DefaultConsignee = AddressBookRecord
-                ' For a new record the ID is still 0, so this loads no contacts. The refresh at
-                ' the end of the method replaces both cache fields anyway.
-                _DefaultConsigneeContacts = GetByCompanyIDDepartmentContactRecords(AddressBookRecord.ID)
-                ' reset all defaults
-                For Each defaultRec In DB.DB.SelectAll(Of AddressBookRecord)("Default_Cons", True)
-                    defaultRec.Default_Cons = False
-                    DB.DB.Update(defaultRec)
-                Next
-            End If
-        End If
-
         If AddressBookRecord.Default_Shpr Then
             ' When a default shipper exists, this record may only replace it if it is in the
             ' settings country. The old defaults are then cleared inside DB.
             If GetDefaultShipper(Nothing, Nothing, DB) IsNot Nothing Then
-                _DefaultShipper = AddressBookRecord
-                _DefaultShipperContacts = GetByCompanyIDDepartmentContactRecords(AddressBookRecord.ID)
                 If SettingsService.GetSettings().Country_Code = AddressBookRecord.Country_Code Then
+                    _DefaultShipper = AddressBookRecord
+                    _DefaultShipperContacts = GetByCompanyIDDepartmentContactRecords(AddressBookRecord.ID)
                     ' reset all defaults
                     For Each defaultRec In DB.DB.SelectAll(Of AddressBookRecord)("Default_Shpr", True)
                         defaultRec.Default_Shpr = False
@@ -457,6 +442,24 @@ Public Class AddressBookService
             If defaultShipper IsNot Nothing AndAlso defaultShipper.ID <> AddressBookRecord.ID AndAlso SettingsService.GetSettings().Country_Code <> AddressBookRecord.Country_Code Then
                 Response.AddErrorCode(New ErrorCode("CannotSaveAddressForSelectedAccount", Nothing))
                 Return Response
+            End If
+        End If
+
+        ' Old defaults are cleared only when a different record is the current default. This
+        ' record keeps Default_Cons set and is written further down.
+        If AddressBookRecord.Default_Cons Then
+            ' The public overload opens a separate connection instead of using DB.
+            Dim defaultConsinee = GetDefaultReceiver(Nothing, Nothing)
+            If defaultConsinee IsNot Nothing AndAlso defaultConsinee.ID <> AddressBookRecord.ID Then
+                _DefaultConsignee = AddressBookRecord
+                ' For a new record the ID is still 0, so this loads no contacts. The refresh at
+                ' the end of the method replaces both cache fields anyway.
+                _DefaultConsigneeContacts = GetByCompanyIDDepartmentContactRecords(AddressBookRecord.ID)
+                ' reset all defaults
+                For Each defaultRec In DB.DB.SelectAll(Of AddressBookRecord)("Default_Cons", True)
+                    defaultRec.Default_Cons = False
+                    DB.DB.Update(defaultRec)
+                Next
             End If
         End If
 
@@ -525,6 +528,7 @@ Public Class AddressBookService
                     End If
                 Next
                 For Each AddressBookCategoryRecord In AddressBookCategoryRecords
+                    If AllocatedAddressBookCategoryRecords.Exists(Function(p) p.Category_ID = AddressBookCategoryRecord.ID) Then Continue For
                     Dim AddressBookVsCategoryRecord = New AddressBookVsCategoryRecord With {.Category_ID = AddressBookCategoryRecord.ID, .Company_ID = AddressBookRecord.ID}
                     DB.DB.Add(AddressBookVsCategoryRecord)
                 Next
