@@ -251,7 +251,7 @@ Namespace Services
                         "PostCodes.CountryCode AS CountryCode from postcodes " & _
                         "inner join cities on postcodes.cityid = cities.id " & _
                         "left outer join STATES ON cities.stateid = states.id  " & _
-                        "where " & WhereString.Substring(0, WhereString.Length - 4)
+                        If(WhereString = String.Empty, "", "where " & WhereString.Substring(0, WhereString.Length - 4))
 
             ' A fresh CountryRecord's RegionFile is used when resolution failed.
             Using DB As New DBs.DBRegion(CountryRecord.RegionFile, False)
@@ -305,7 +305,7 @@ Namespace Services
                     ' CA uses a fixed five-character prefix. Other countries split at the first
                     ' digit.
                     Dim PrefixLength As Integer = IIf(CountryRecord.ID.Equals("CA", StringComparison.InvariantCultureIgnoreCase), 5, 0)
-                    PostCodeSections = GetPrefixPostCode("", PrefixLength)
+                    PostCodeSections = GetPrefixPostCode(PostCode, PrefixLength)
                 End If
                 ' LIKE without wildcards means the name must match the whole pattern. Any % or _
                 ' supplied by the caller still acts as a wildcard.
@@ -345,12 +345,12 @@ Namespace Services
 
             While Reader.Read
                 Dim postcodeQuery As New PostCodeQuery
-                If Not Reader.IsDBNull(0) Then postcodeQuery.CountryCode = Reader("CountryCode")
-                If Not Reader.IsDBNull(1) Then postcodeQuery.CityName = Reader("CityName")
-                If Not Reader.IsDBNull(5) Then postcodeQuery.PostCodeFrom = Reader("PostCodeFrom")
-                If Not Reader.IsDBNull(4) Then postcodeQuery.PostCodePrefix = Reader("PostCodePrefix")
-                If Not Reader.IsDBNull(6) Then postcodeQuery.PostCodeTo = Reader("PostCodeTo")
-                If Not Reader.IsDBNull(3) Then postcodeQuery.StateName = Reader("StateName")
+                If Not Reader.IsDBNull(Reader.GetOrdinal("CountryCode")) Then postcodeQuery.CountryCode = Reader("CountryCode")
+                If Not Reader.IsDBNull(Reader.GetOrdinal("CityName")) Then postcodeQuery.CityName = Reader("CityName")
+                If Not Reader.IsDBNull(Reader.GetOrdinal("PostCodeFrom")) Then postcodeQuery.PostCodeFrom = Reader("PostCodeFrom")
+                If Not Reader.IsDBNull(Reader.GetOrdinal("PostCodePrefix")) Then postcodeQuery.PostCodePrefix = Reader("PostCodePrefix")
+                If Not Reader.IsDBNull(Reader.GetOrdinal("PostCodeTo")) Then postcodeQuery.PostCodeTo = Reader("PostCodeTo")
+                If Not Reader.IsDBNull(Reader.GetOrdinal("StateName")) Then postcodeQuery.StateName = Reader("StateName")
 
                 ' A single code shows as "prefix from". A range shows as "prefix from-to".
                 If postcodeQuery.PostCodeFrom = postcodeQuery.PostCodeTo Then
