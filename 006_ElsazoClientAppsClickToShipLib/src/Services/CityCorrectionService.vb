@@ -67,14 +67,14 @@ Namespace Services
                     SearchOptions.FilterOptions.Add(New FilterByOptions("CountryCode", FilterByOptions.FilterOperatorOptions.EqualsTo, City.CountryCode))
                     SearchOptions.FilterOptions.Add(New FilterByOptions("InvalidCityName", FilterByOptions.FilterOperatorOptions.EqualsTo, City.InvalidCityName))
                     SearchOptions.FilterOptions.Add(New FilterByOptions("ValidCityName", FilterByOptions.FilterOperatorOptions.EqualsTo, City.ValidCityName))
-                    SearchOptions.FilterOptions.Add(New FilterByOptions("Type", FilterByOptions.FilterOperatorOptions.EqualsTo, City.Type))
+                    SearchOptions.FilterOptions.Add(New FilterByOptions("Type", FilterByOptions.FilterOperatorOptions.EqualsTo, CInt(CityCorrectionType.UserDefined)))
                     If oData.DB.SelectAll(Of CityCorrection)(SearchOptions).FirstOrDefault() Is Nothing Then
                         Dim NewCity As New CityCorrection
                         NewCity.CountryCode = City.CountryCode
                         NewCity.InvalidCityName = City.InvalidCityName
                         NewCity.ValidCityName = City.ValidCityName
                         NewCity.Type = CityCorrectionType.UserDefined
-                        oData.DB.Add(City)
+                        oData.DB.Add(NewCity)
                     End If
                 Next
             End Using
