@@ -16,11 +16,18 @@ Namespace Services
                 Dim ReadsomeData As New List(Of AddressBookRecord)
                 Dim cmd As New CommandManager(DB.DB, sql)
                 Dim dr = cmd.ExecuteReader
-                While dr.Read = True
-                    Dim ABRec As New AddressBookRecord
-                    ABRec.Initialize(dr)
-                    ReadsomeData.Add(ABRec)
-                End While
+                Try
+                    While dr.Read = True
+                        Dim ABRec As New AddressBookRecord
+                        ABRec.Initialize(dr)
+                        ReadsomeData.Add(ABRec)
+                    End While
+                Finally
+                    Dim drDisposable As IDisposable = TryCast(CObj(dr), IDisposable)
+                    If drDisposable IsNot Nothing Then drDisposable.Dispose()
+                    Dim cmdDisposable As IDisposable = TryCast(CObj(cmd), IDisposable)
+                    If cmdDisposable IsNot Nothing Then cmdDisposable.Dispose()
+                End Try
 
                 Return ReadsomeData.Find(Function(x) x.First_Name = "ROBIN")
 
