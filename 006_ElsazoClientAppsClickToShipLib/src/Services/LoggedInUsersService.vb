@@ -17,8 +17,10 @@ Namespace Services
 
         Public Shared Sub Save(ByRef LoggedInUserRecord As LoggedInUserRecord)
             Using DBMain As New Elsazo.ClientApps.ClicktoShip.DBs.DBMain
-                'Deleting all for the same machine
-                DBMain.DB.DeleteAll(Of LoggedInUserRecord)(New SearchOptions("MachineName", LoggedInUserRecord.MachineName))
+                'Deleting all others for the same machine
+                For Each Other In DBMain.DB.SelectAll(Of LoggedInUserRecord)("MachineName", LoggedInUserRecord.MachineName)
+                    If Other.ID <> LoggedInUserRecord.ID Then DBMain.DB.Delete(Other)
+                Next
                 ' An ID of 0 marks a new record; any other ID is updated in place.
                 If LoggedInUserRecord.ID = 0 Then
                     DBMain.DB.Add(LoggedInUserRecord)
