@@ -45,13 +45,13 @@ Public Class OfflineRefreshStockRequestsService
             Return Response
         End Try
         ' The // paths match the first such element anywhere in the document. A missing element
-        ' throws here instead of giving an error code.
-        Key = xmlDoc.DocumentElement.SelectSingleNode("//Key").InnerText.Trim
-        ProductGroup = xmlDoc.DocumentElement.SelectSingleNode("//ProductGroup").InnerText.Trim
+        ' gives Nothing and is reported as a missing field.
+        Key = NodeText(xmlDoc, "//Key")
+        ProductGroup = NodeText(xmlDoc, "//ProductGroup")
 
-        FromWaybill = xmlDoc.DocumentElement.SelectSingleNode("//FromWaybill").InnerText.Trim
-        ToWaybill = xmlDoc.DocumentElement.SelectSingleNode("//ToWaybill").InnerText.Trim
-        ValidTo = xmlDoc.DocumentElement.SelectSingleNode("//ValidTo").InnerText.Trim
+        FromWaybill = NodeText(xmlDoc, "//FromWaybill")
+        ToWaybill = NodeText(xmlDoc, "//ToWaybill")
+        ValidTo = NodeText(xmlDoc, "//ValidTo")
 
         ' Values are trimmed, so whitespace-only fields count as missing.
         If String.IsNullOrEmpty(Key) OrElse String.IsNullOrEmpty(ProductGroup) OrElse String.IsNullOrEmpty(FromWaybill) OrElse String.IsNullOrEmpty(ToWaybill) OrElse String.IsNullOrEmpty(ValidTo) Then
@@ -104,6 +104,12 @@ Public Class OfflineRefreshStockRequestsService
 
         Return Response
 
+    End Function
+
+    Private Shared Function NodeText(xmlDoc As XmlDocument, XPath As String) As String
+        Dim Node As XmlNode = xmlDoc.DocumentElement.SelectSingleNode(XPath)
+        If Node Is Nothing Then Return Nothing
+        Return Node.InnerText.Trim
     End Function
 
 End Class
