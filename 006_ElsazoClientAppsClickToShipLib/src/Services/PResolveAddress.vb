@@ -157,7 +157,7 @@ Namespace Services
 
                                 Dim PostCodeSections As AddressPrefixPostCodeSections = AddressService.GetPrefixPostCode(AddressResolverData.ZipCode, IIf(CountryRecord.ID.Equals("CA", StringComparison.InvariantCultureIgnoreCase), 5, 0))
 
-                                If Not String.IsNullOrEmpty(PostCodeSections.PrefixNumber.ToString) Then
+                                If PostCodeSections.PrefixNumber <> -1 Then
                                     If Not String.IsNullOrEmpty(PostCodeSections.PrefixString) Then
                                         ' The range is compared here as quoted text in SQL. The
                                         ' rows are filtered again numerically after they are read.
@@ -185,7 +185,7 @@ Namespace Services
 
                                 Dim PostCodeSections As AddressPrefixPostCodeSections = AddressService.GetPrefixPostCode(AddressResolverData.ZipCode, IIf(CountryRecord.ID.Equals("CA", StringComparison.InvariantCultureIgnoreCase), 5, 0))
 
-                                If Not String.IsNullOrEmpty(PostCodeSections.PrefixNumber.ToString) Then
+                                If PostCodeSections.PrefixNumber <> -1 Then
                                     If Not String.IsNullOrEmpty(PostCodeSections.PrefixString) Then
                                         PrefixPostCode = String.Format(" AND A.PostCodeFrom <= '{0}' AND A.PostCodeTo >= '{0}' AND A.PostCodePrefix = '{1}' ", PostCodeSections.PrefixNumber, PostCodeSections.PrefixString)
                                     Else
