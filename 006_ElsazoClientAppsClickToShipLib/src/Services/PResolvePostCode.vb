@@ -102,17 +102,18 @@ Namespace Services
 
             End Using
             RegionFile = CountryRecord.RegionFile
+            Dim CountryID As String = CountryRecord.ID
             ' A country whose PcMask is NONE falls through to the Else branch. City and state are
             ' cleared there and nothing is reported.
             If CountryRecord.PcMask.Equals("NONE", StringComparison.InvariantCultureIgnoreCase) = False Then
                 ' CA splits off the first five characters of the code as the prefix. Other
                 ' countries split at the first digit.
-                Dim dr As AddressPrefixPostCodeSections = GetPrefixPostCode(_PostCode, IIf(_CountryCode.Equals("CA", StringComparison.InvariantCultureIgnoreCase), 5, 0))
+                Dim dr As AddressPrefixPostCodeSections = GetPrefixPostCode(_PostCode, IIf(CountryID.Equals("CA", StringComparison.InvariantCultureIgnoreCase), 5, 0))
                 Using DB As New DBRegion(RegionFile, False)
-                    If _CountryCode.Equals("CA", StringComparison.InvariantCultureIgnoreCase) = True Then
+                    If CountryID.Equals("CA", StringComparison.InvariantCultureIgnoreCase) = True Then
                         ' SqlText doubles single quotes so each value stays inside its quoted
                         ' literal.
-                        Dim qArgs As String = "select cities.countryCode AS CountryCode, cities.name AS CityName , states.name AS StateName , Postcodes.PostCodePrefix as PostCodePrefix, PostCodes.PostCodeFrom as PostCodeFrom from postcodes inner join cities on postcodes.cityid = cities.id left outer join STATES ON cities.stateid = states.id  where postcodes.countrycode = '" & SqlText(_CountryCode) & "' AND POSTCODES.PostCodeFrom <= '" & SqlText(dr.PrefixNumber) & "' AND POSTCODES.PostCodeTo >= '" & SqlText(dr.PrefixNumber) & "' and Postcodes.PostCodePrefix = '" & SqlText(dr.PrefixString) & "'"
+                        Dim qArgs As String = "select cities.countryCode AS CountryCode, cities.name AS CityName , states.name AS StateName , Postcodes.PostCodePrefix as PostCodePrefix, PostCodes.PostCodeFrom as PostCodeFrom from postcodes inner join cities on postcodes.cityid = cities.id left outer join STATES ON cities.stateid = states.id  where postcodes.countrycode = '" & SqlText(CountryID) & "' AND POSTCODES.PostCodeFrom <= '" & SqlText(dr.PrefixNumber) & "' AND POSTCODES.PostCodeTo >= '" & SqlText(dr.PrefixNumber) & "' and Postcodes.PostCodePrefix = '" & SqlText(dr.PrefixString) & "'"
                         Using Reader As System.Data.IDataReader = DB.DB.ExecuteReader(qArgs)
                             Me.PostCodes = PopulatePostCodesQuery(Reader)
                         End Using
@@ -130,7 +131,7 @@ Namespace Services
                             Exit Sub
                         End If
                     Else
-                        Dim qArgs As String = "select cities.countryCode AS CountryCode, cities.name AS CityName , states.name AS StateName , Postcodes.PostCodePrefix as PostCodePrefix, PostCodes.PostCodeFrom as PostCodeFrom from postcodes inner join cities on postcodes.cityid = cities.id left outer join STATES ON cities.stateid = states.id  where postcodes.countrycode = '" & SqlText(_CountryCode) & "' AND POSTCODES.PostCodeFrom <= '" & SqlText(dr.PrefixNumber) & "' AND POSTCODES.PostCodeTo >= '" & SqlText(dr.PrefixNumber) & "'"
+                        Dim qArgs As String = "select cities.countryCode AS CountryCode, cities.name AS CityName , states.name AS StateName , Postcodes.PostCodePrefix as PostCodePrefix, PostCodes.PostCodeFrom as PostCodeFrom from postcodes inner join cities on postcodes.cityid = cities.id left outer join STATES ON cities.stateid = states.id  where postcodes.countrycode = '" & SqlText(CountryID) & "' AND POSTCODES.PostCodeFrom <= '" & SqlText(dr.PrefixNumber) & "' AND POSTCODES.PostCodeTo >= '" & SqlText(dr.PrefixNumber) & "'"
 
                         Using Reader As System.Data.IDataReader = DB.DB.ExecuteReader(qArgs)
                             Me.PostCodes = PopulatePostCodesQuery(Reader)
