@@ -7,8 +7,8 @@ Public Class SchemesService
 
 
     ''' <summary>
-    ''' Tokens and tree roots are tested against this string with String.Contains, which is a
-    ''' substring test and not an exact match on one comma-separated entry.
+    ''' Tokens and tree roots are tested against this string for an exact match on one
+    ''' comma-separated entry.
     ''' </summary>
     Private Shared AllowedValues As String = "+,-,*,/,REGEX,REGEXBOL,MOD,ATN,__POS,__ATN"
 
@@ -160,6 +160,7 @@ Public Class SchemesService
 
 
                 If Not output.Equals("") Then
+                    SchemeMatched = False
                     For Each _SchemeProperty In FilteredSchemesProperties
                         ' An expected result containing "|" is itself a formula, evaluated on the
                         ' same stripped number. Otherwise it is compared as literal text.
@@ -228,7 +229,7 @@ Public Class SchemesService
                     Dim subTree As Tree = New Tree(token)
                     osStack.Push(subTree)
 
-                ElseIf AllowedOperators.Contains(token) Then
+                ElseIf Array.IndexOf(AllowedOperators.Split(","c), token) >= 0 Then
                     ' If it's an operator of any kind:
                     '          Create a subtree that has the operator as it's root element.  VB.NET (as in most languages
                     '          build this tree with the root node at the top of the structure was it branches out as it
@@ -244,16 +245,16 @@ Public Class SchemesService
                     End If
 
                     ' Push straight away when the stack is empty, when the top is "(", or when the
-                    ' new operator binds tighter. Equal priority is not reduced here, so
-                    ' 10|-|4|-|3 groups as 10-(4-3) = 9.
+                    ' new operator binds tighter. Equal arithmetic priority is reduced first, so
+                    ' 10|-|4|-|3 groups as (10-4)-3 = 3.
                     If sIn = "" Or sIn.Equals("(") Or Priority(sIn) < Priority(token) Then
                         osStack.Push(subTree)
                     Else
                         Dim Connect As Boolean
                         If osStack.Count > 0 Then
-                            ' Only an operator of strictly higher priority than the new one is
+                            ' An operator of higher priority, or of equal arithmetic priority, is
                             ' folded into a subtree before the new one is pushed.
-                            If sIn <> "(" And Priority(sIn) > +Priority(token) Then
+                            If sIn <> "(" And (Priority(sIn) > Priority(token) Or (Priority(sIn) = Priority(token) And Priority(token) > 0)) Then
                                 Connect = True
                             Else
                                 Connect = False
@@ -267,7 +268,7 @@ Public Class SchemesService
                             PopConnectPush(Opsstack:=osStack, TreeStack:=treeStack)
 
                             If osStack.Count > 0 Then
-                                If osStack.Peek.ToString <> "(" And Priority(osStack.Peek.ToString) > Priority(token) Then
+                                If CType(osStack.Peek, Tree).RootValueString <> "(" And (Priority(CType(osStack.Peek, Tree).RootValueString) > Priority(token) Or (Priority(CType(osStack.Peek, Tree).RootValueString) = Priority(token) And Priority(token) > 0)) Then
                                     Connect = True
                                 Else
                                     Connect = False
@@ -354,7 +355,7 @@ Public Class SchemesService
 
         Try
             ' Roots not found in the operator list are leaves and return their text unchanged.
-            If Not AllowedExpressions.Contains(T.RootValueString) Then
+            If Array.IndexOf(AllowedExpressions.Split(","c), T.RootValueString) < 0 Then
                 Return T.RootValueString
 
             Else
@@ -457,6 +458,7 @@ Public Class SchemesService
 
         SearchCriteria = InputValue.ToUpper + "="
         MappingValuesToValidate = MappingValuesToValidate.ToUpper
+        If MappingValuesToValidate.IndexOf(SearchCriteria) < 0 Then Return ""
 
         ' The +2 skips the key and the "=", so keys are one character long. For input "b" in
         ' "A=10,B=11," this leaves "11,".
