@@ -336,6 +336,7 @@ Namespace Services
 
 
                     ' Save system settings
+                    Try
                     SaveSettings(SystemSettingRecord, _DB)
 
                     ' Write the account record
@@ -354,6 +355,10 @@ Namespace Services
 
                     _DB.DB.CompleteTransaction()
                     _DBAddressBook.DB.CompleteTransaction()
+                    Catch
+                        _CachedSettings = Nothing
+                        Throw
+                    End Try
 
 
                     ' This runs after both transactions complete. It makes a second remote call
