@@ -20,8 +20,8 @@ Namespace Services
             If _AddressBookID = AddressBookID Then
                 GetAll = _ShipperDepartments
             Else
-                _AddressBookID = AddressBookID
                 GetAllRecords(AddressBookID)
+                _AddressBookID = AddressBookID
                 GetAll = _ShipperDepartments
             End If
         End Function
