@@ -253,12 +253,11 @@ Public Class ShortCodeApiService
         Public Property Address2 As String
 
         ''' <summary>
-        ''' The post code is deserialized as a number. A JSON value of "01234" becomes 1234, losing
-        ''' the leading zero. A non-numeric string makes deserialization throw, and that surfaces
-        ''' from GetAddress as the general "Error retrieving address information" exception.
+        ''' The post code is deserialized as text. A JSON value of "01234" stays "01234", and
+        ''' post codes containing letters are kept as they are.
         ''' </summary>
         <JsonProperty("postCode")>
-        Public Property PostCode As Integer?
+        Public Property PostCode As String
 
         <JsonProperty("latitude")>
         Public Property Latitude As Double?
@@ -428,8 +427,8 @@ Public Class ShortCodeApiService
 
                             ' Build address from response fields
                             Dim postCodeStr = String.Empty
-                            If apiResponse.PostCode.HasValue Then
-                                postCodeStr = apiResponse.PostCode.Value.ToString()
+                            If Not String.IsNullOrWhiteSpace(apiResponse.PostCode) Then
+                                postCodeStr = apiResponse.PostCode.Trim()
                             End If
 
                             ' Build full address from Address1 and Address2
