@@ -56,7 +56,7 @@ Public Class UserService
     Friend Shared Sub SaveUserRecord(UserRecord As UserRecord, DB As DBMain)
 
         If UserRecord.ID <> 0 Then
-            Dim CurrentPassword As String = UserService.GetByUserLoginUserRecord(UserRecord.User_Login).Password
+            Dim CurrentPassword As String = DB.DB.SelectAll(Of UserRecord)("ID", UserRecord.ID).FirstOrDefault.Password
             If String.Equals(CurrentPassword, UserRecord.Password) Then
                 UserRecord.Password = CurrentPassword
             Else
