@@ -167,7 +167,7 @@ Namespace Services
                 Case DBs.Enums.ModeEnum.KMDomestic
 
                     If Services.Contains("COD") Then
-                        If CodValue = 0 Then
+                        If CodValue <= 0 Then
                             _ErrorCodes.Add(New ErrorCode("CODValueShouldBeGreaterThanZero", Nothing))
                         Else
                             If ProductGroup = "EXP" Then
@@ -183,7 +183,7 @@ Namespace Services
                     End If
                 Case Else
                     If Services.Contains("COD") Then
-                        If CodValue = 0 Then
+                        If CodValue <= 0 Then
                             _ErrorCodes.Add(New ErrorCode("CODValueShouldBeGreaterThanZero", Nothing))
                         Else
                             If ProductGroup = "EXP" Then
@@ -220,7 +220,14 @@ Namespace Services
             Select Case DataType
 
                 Case Enums.DataType.ControlDate
-                    If CDate(ControlText).Date < Date.Today Then
+                    Dim ParsedDate As Date
+                    If String.IsNullOrEmpty(ControlText) Then
+                        If Not AllowEmpty Then
+                            _ErrorCodes.Add(New ErrorCode("ValueCannotBeEmpty", {FriendlyName}))
+                        End If
+                    ElseIf Not Date.TryParse(ControlText, ParsedDate) Then
+                        _ErrorCodes.Add(New ErrorCode("ValueInvalidDateFormat", {FriendlyName}))
+                    ElseIf ParsedDate.Date < Date.Today Then
                         _ErrorCodes.Add(New ErrorCode("ValueCannotBeInThePast", {FriendlyName}))
                     End If
 
