@@ -179,7 +179,7 @@ Namespace Services
             ' Shpr_Acct_No. A blank IOSS is stored as an empty string.
             If Not String.IsNullOrWhiteSpace(_WaybillRecord.Shpr_Acct_No) Then
                 Dim account = AccountService.GetByNumberAccountRecord(_WaybillRecord.Shpr_Acct_No)
-                _WaybillRecord.Shipper_IOSS = If(String.IsNullOrWhiteSpace(account.IOSS), String.Empty, account.IOSS)
+                _WaybillRecord.Shipper_IOSS = If(account Is Nothing OrElse String.IsNullOrWhiteSpace(account.IOSS), String.Empty, account.IOSS)
             End If
 
             ' Payment methods other than "3" and "C" leave the account fields as they are.
@@ -431,7 +431,7 @@ Namespace Services
                 ' Example: 250 waybills give Ceiling(2.5) = 3 requests of 100, 100 and 50. Zero
                 ' waybills give no request.
                 Dim ChunksCount As Integer = Math.Ceiling(ReturnedWaybillRecords.Count() / QtyPerChunk)
-                Dim Client As New Proxy.Client(DB)
+                Using Client As New Proxy.Client(DB)
 
                 For i As Integer = 1 To ChunksCount
                     Dim Chunk As List(Of WaybillRecord) = ReturnedWaybillRecords.Skip(((i - 1) * QtyPerChunk)).Take(QtyPerChunk).ToList()
@@ -450,6 +450,7 @@ Namespace Services
                     ' reached.
                     Client.ManifestWaybillsWithCommercialInvoicesAndItems(SettingsService.GetClientInfo(DB), ManifestRecord, Chunk, ChunkCommInvoices, ChunkCommInvoicesItems)
                 Next
+                End Using
 
                 ' The caller's list is replaced only after the transaction is completed.
                 DB.DB.CompleteTransaction()
@@ -733,10 +734,11 @@ Namespace Services
                     _DepartmentContactRecords = AddressBookService.GetDepartmentsContancts(_AddressBookRecord.ID)
                     If _DepartmentContactRecords Is Nothing Then
                         _DepartmentContactRecord = New DepartmentContactRecord()
-                    End If
+                    Else
                     ' Single needs exactly one default contact and throws
                     ' InvalidOperationException for none or several.
                     _DepartmentContactRecord = _DepartmentContactRecords.Where(Function(o) o.Dept_Default).Single
+                    End If
                 Else
                     _AddressBookRecord = AddressBookService.GetDefaultShipper(_DepartmentContactRecords, Nothing)
                     _DepartmentContactRecord = _DepartmentContactRecords.Where(Function(o) o.Dept_Default).Single
@@ -2011,7 +2013,7 @@ Namespace Services
                     .WaybillNumber = _WaybillRecord.Waybill_No
                     .LastUpdate = IIf(_WaybillRecord.Tracking_LastStatus Is DBNull.Value, "", _WaybillRecord.Tracking_LastStatus)
                     .DeliveredOn = IIf(Not _WaybillRecord.Tracking_LastActionDate.HasValue, Nothing, _WaybillRecord.Tracking_LastActionDate)
-                    .DeliveredTo = IIf(_WaybillRecord.Tracking_DeliveredTo Is DBNull.Value, "", _WaybillRecord.Tracking_LastStatus)
+                    .DeliveredTo = IIf(_WaybillRecord.Tracking_DeliveredTo Is DBNull.Value, "", _WaybillRecord.Tracking_DeliveredTo)
                     ' A Nothing zip compares equal to String.Empty in VB, so it also prints the
                     ' city alone. Otherwise the result is zip, a space, then city.
                     If _WaybillRecord.Shpr_Zip = String.Empty Then
@@ -2103,8 +2105,8 @@ Namespace Services
             Dim _TaxID = String.Empty
             Dim _AccountRecord As AccountRecord
 
-            ' Only the last waybill's shipper-account tax ID remains after this loop, and that
-            ' value goes to every label.
+            ' Only the last waybill's shipper-account tax ID remains after this loop; the export
+            ' label form looks up each waybill's own tax ID below.
             For Each WR As WaybillRecord In WaybillRecords
                 _AccountRecord = AccountService.GetByNumberAccountRecord(WR.Shpr_Acct_No)
                 If _AccountRecord IsNot Nothing Then
@@ -2120,7 +2122,12 @@ Namespace Services
             ' Only the "Label4x6IntExport" form receives the tax ID.
             Select Case SettingsService.GetSettings.Waybill_Form
                 Case "Label4x6IntExport"
-                    _WaybillReportCollection = GetWaybillReportDataSource(WaybillRecords, _TaxID)
+                    _WaybillReportCollection = New List(Of WaybillReport)
+                    For Each WR As WaybillRecord In WaybillRecords
+                        _AccountRecord = AccountService.GetByNumberAccountRecord(WR.Shpr_Acct_No)
+                        _TaxID = If(_AccountRecord IsNot Nothing, _AccountRecord.TaxID, String.Empty)
+                        _WaybillReportCollection.AddRange(GetWaybillReportDataSource(New List(Of WaybillRecord)({WR}), _TaxID))
+                    Next
                 Case Else
                     _WaybillReportCollection = GetWaybillReportDataSource(WaybillRecords)
             End Select
@@ -2175,10 +2182,10 @@ Namespace Services
 
                         Case PrintingMode.Normal
                             ' In IndividualItemForm the data source holds NoOfPieces rows plus the
-                            ' extra copies, so this skip matches it only when Waybill_Copies is 1.
+                            ' extra copies, so this skip covers only the extra copies.
                             ' Changing the copy logic in one place requires the same change in the
                             ' other.
-                            pageCounter += (_Settings.Waybill_Copies - 1) * NoOfPieces + _Settings.Waybill_ExtraCopies
+                            pageCounter += _Settings.Waybill_ExtraCopies
 
                         Case PrintingMode.Custom
                             pageCounter += _Settings.Waybill_Copies * NoOfPieces + _Settings.Waybill_ExtraCopies
@@ -2334,7 +2341,7 @@ Namespace Services
                 .ShipperReference = WaybillRecord.Shpr_Ref_No
                 .LastUpdate = IIf(WaybillRecord.Tracking_LastStatus Is Nothing, "", WaybillRecord.Tracking_LastStatus)
                 .DeliveredOn = IIf(WaybillRecord.Tracking_LastActionDate Is Nothing, Nothing, WaybillRecord.Tracking_LastActionDate)
-                .DeliveredTo = IIf(WaybillRecord.Tracking_DeliveredTo Is Nothing, "", WaybillRecord.Tracking_LastStatus)
+                .DeliveredTo = IIf(WaybillRecord.Tracking_DeliveredTo Is Nothing, "", WaybillRecord.Tracking_DeliveredTo)
                 .Remarks = WaybillRecord.Comments
                 .TunisiaTaxID = AccountVAT
                 If WaybillRecord.Shpr_Zip = String.Empty Then
@@ -2583,7 +2590,6 @@ Namespace Services
                     Else
                         .Product = _ProductRecords.Where(Function(o) o.ProductGroup_Code = "EXP").First.Product_Code
                     End If
-                    .Product = SS.Def_Exp_Product
                 End If
 
             End With
