@@ -16,8 +16,8 @@ Friend Class DBConnectionStringHelper
     Friend Shared Function GetConnectionString(DBProvider As DBProvider, DBName As DBFileEnum, DBLocation As String) As String
         Dim ConnectionString = String.Empty
 
-        ' The database name used below comes from the one-argument GetDBName. That overload
-        ' follows the configured engine, not this DBProvider argument.
+        ' The database name used below comes from the two-argument GetDBName. That overload
+        ' follows this DBProvider argument, not the configured engine.
         Select Case DBProvider
             Case DBProvider.VistaDB
                 ConnectionString = GetVistaDBConnectionString(DBName, DBLocation)
@@ -152,7 +152,7 @@ Friend Class DBConnectionStringHelper
         connectionBuilder.OpenMode = CType(7, VistaDBDatabaseOpenMode)
         connectionBuilder.Password = DBPassword.Password
 
-        Dim FileName = GetDBName(DBName)
+        Dim FileName = GetDBName(DBName, DBProvider.VistaDB)
         ' An empty folder falls back to the configured Location. Example: folder "C:\Data" with
         ' MainDB gives the data source "C:\Data\Main.dat".
         connectionBuilder.DataSource = Path.Combine(If(String.IsNullOrEmpty(DatabaseFolder), DBSettings.GetDBConnectionInformation().Location, DatabaseFolder), FileName)
@@ -166,7 +166,7 @@ Friend Class DBConnectionStringHelper
         Dim DataSourceFormat As String = "Data Source={0};Initial Catalog={1};{2}Pooling=false;"
         Dim WindowsAuth As String = "Integrated Security=true;"
         Dim SQLServerAuth As String = "User Id={0};Password={1};"
-        Dim FileName = GetDBName(DBName)
+        Dim FileName = GetDBName(DBName, DBProvider.SQLServer)
         ' Example: host "srv", MainDB and Windows authentication give "Data Source=srv;Initial
         ' Catalog=CTS_Main;Integrated Security=true;Pooling=false;". With any other authentication
         ' mode, the configured user name and password fill "User Id=...;Password=...;".
