@@ -5,7 +5,7 @@ Namespace DataEntities
 <DataContract>
 <TableInfo("UpgradeTasks", "ID", True)>
 Public Class UpgradeTaskRecord
-  Private _ComponentSize As Integer
+  Private _ComponentSize As Long
 
   <DataMember>
   Public Property ID As Integer
@@ -22,8 +22,7 @@ Public Class UpgradeTaskRecord
   <DataMember>
   Public Property ComponentName As String
   ''' <summary>
-  ''' The value is stored in an Integer field. Anything above 2,147,483,647 or below
-  ''' Integer.MinValue makes the setter throw OverflowException.
+  ''' The value is stored in a Long field, so the full 64-bit range is kept.
   ''' </summary>
   <DataMember>
   Public Property ComponentSize As Long
@@ -31,7 +30,7 @@ Public Class UpgradeTaskRecord
       Return _ComponentSize
     End Get
     Set(value As Long)
-      _ComponentSize = CInt(value)
+      _ComponentSize = value
     End Set
   End Property
   <DataMember>
