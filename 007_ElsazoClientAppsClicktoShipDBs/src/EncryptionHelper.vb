@@ -39,6 +39,9 @@ Public Class EncryptionHelper
 
     'write output file
     File.WriteAllBytes(inputFilePath, combinedBytes)
+
+    'remove the unencrypted backup once the encrypted file is written
+    File.Delete(backupPath)
   End Sub
 
   Public Shared Sub DecryptFile(ByVal inputFilePath As String, ByVal password As String)
