@@ -381,6 +381,9 @@ Namespace Services
                     ' AddServicesToRUHEntity is also called without main, so it works without the
                     ' connection opened here.
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     ' The version is recorded last, so it only moves once every earlier step in
                     ' the branch has been reached. A step added to this branch belongs above this
                     ' call.
@@ -612,6 +615,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6005 Then
@@ -813,6 +819,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6006 Then
@@ -1009,6 +1018,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version >= 6007 AndAlso dbMainSettings.Version <= 6010 Then
@@ -1197,6 +1209,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6011 Then
@@ -1382,6 +1397,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6012 Then
@@ -1495,6 +1513,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6013 Then
@@ -1566,6 +1587,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6014 Then
@@ -1633,6 +1657,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6015 Then
@@ -1696,6 +1723,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6016 Then
@@ -1754,6 +1784,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
 
@@ -1811,6 +1844,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6018 Then
@@ -1866,6 +1902,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6019 Then
@@ -1920,6 +1959,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6020 Then
@@ -1968,6 +2010,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6021 Then
@@ -2013,6 +2058,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6022 Then
@@ -2054,6 +2102,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6023 Then
@@ -2094,6 +2145,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf (dbMainSettings.Version = 6024) OrElse (dbMainSettings.Version = 6025) Then
@@ -2131,6 +2185,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6026 Then
@@ -2164,6 +2221,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf (dbMainSettings.Version = 6027) OrElse (dbMainSettings.Version = 6028) OrElse (dbMainSettings.Version = 6029) Then
@@ -2192,6 +2252,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6030 Then
@@ -2218,6 +2281,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6031 Then
@@ -2243,6 +2309,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf (dbMainSettings.Version = 6032) OrElse (dbMainSettings.Version = 6033) Then
@@ -2265,6 +2334,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf (dbMainSettings.Version = 6034) OrElse (dbMainSettings.Version = 6035) Then
@@ -2285,6 +2357,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6036 Then
@@ -2305,6 +2380,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf dbMainSettings.Version = 6037 Then
@@ -2324,6 +2402,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf (dbMainSettings.Version = 6038) OrElse (dbMainSettings.Version = 6039) OrElse (dbMainSettings.Version = 6040) Then
@@ -2341,6 +2422,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
                 ElseIf (dbMainSettings.Version = 6041) Then
                     ' 6041 runs the same list as 6038 to 6040.
@@ -2355,6 +2439,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
                 ElseIf (dbMainSettings.Version = 6042) Then
 
@@ -2370,6 +2457,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
 
                 ElseIf (dbMainSettings.Version = 6043) Then
@@ -2384,6 +2474,9 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
                 ElseIf (dbMainSettings.Version = 6044) Then
                     ' 6044 runs the same list as 6043.
@@ -2395,10 +2488,13 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
+                    AddShortCodeFields(main)
+                    AddShortCodeFieldsToGlobalDB()
+                    AddShortCodeImportDefinitions(main)
                     UpdateMainDBVersion(main)
                 ElseIf (dbMainSettings.Version = 6045) Then
-                    ' 6045 runs the same list as 6044, then the three short-code steps before the
-                    ' version is recorded.
+                    ' 6045 runs the same list as 6044, ending with the three short-code steps
+                    ' before the version is recorded.
                     AddExporterTypeImportDefinition(main)
                     AddImportWayBillItemsSystemSettings(main)
                     AddWayBillItemsImportDefinitions(main)
@@ -2407,9 +2503,8 @@ Namespace Services
                     AddEORIFields(main)
                     AddIOSSImportDefinitions(main)
                     AddServicesToRUHEntity()
-                    ' The short-code steps appear only in the branches for 6045, 6046 and 6047.
-                    ' The branches for lower versions end with AddServicesToRUHEntity and the
-                    ' version update.
+                    ' The short-code steps appear in every branch up to 6047. In each branch that
+                    ' runs AddServicesToRUHEntity they follow it, just before the version update.
                     AddShortCodeFields(main)
                     ' AddShortCodeFieldsToGlobalDB takes no connection from this method; only the
                     ' two steps around it work through main.
