@@ -52,7 +52,7 @@ Namespace Services
         ''' </summary>
         Private Shared Sub UpdateCommercialInvoicePrompt(DbMain As DBMain)
             'Update Commercial Invoice Prompt preference
-            DbMain.DB.ExecuteNonQuery("UPDATE System_Settings SET CommInv_Prompt = 1, ManifestToFile_EmailTo = 'manifests@carrier.example'")
+            DbMain.DB.ExecuteNonQuery("UPDATE System_Settings SET CommInv_Prompt = 1")
 
         End Sub
         ''' <summary>
