@@ -143,22 +143,29 @@ Namespace Services
         End Sub
 
         Private Shared Sub AddShortCodeFieldsToGlobalDB()
-            ' One Try covers all six statements, so the first failure skips the rest, including
-            ' the NOT NULL changes.
+            ' Each of the six statements runs in its own Try, so one failure does not skip the
+            ' rest, including the NOT NULL changes.
             Try
                 Using GlobalDB As New DBGlobal
 
-                    GlobalDB.DB.ExecuteNonQuery("ALTER TABLE Countries ADD ShortCodeEnabled BIT NULL")
-                    GlobalDB.DB.ExecuteNonQuery("ALTER TABLE Countries ADD ShortCodeEnforced BIT NULL")
+                    ExecuteGlobalStatement(GlobalDB, "ALTER TABLE Countries ADD ShortCodeEnabled BIT NULL")
+                    ExecuteGlobalStatement(GlobalDB, "ALTER TABLE Countries ADD ShortCodeEnforced BIT NULL")
 
-                    GlobalDB.DB.ExecuteNonQuery("UPDATE Countries SET ShortCodeEnabled = 0 WHERE ShortCodeEnabled IS NULL")
-                    GlobalDB.DB.ExecuteNonQuery("UPDATE Countries SET ShortCodeEnforced = 0 WHERE ShortCodeEnforced IS NULL")
+                    ExecuteGlobalStatement(GlobalDB, "UPDATE Countries SET ShortCodeEnabled = 0 WHERE ShortCodeEnabled IS NULL")
+                    ExecuteGlobalStatement(GlobalDB, "UPDATE Countries SET ShortCodeEnforced = 0 WHERE ShortCodeEnforced IS NULL")
 
-                    GlobalDB.DB.ExecuteNonQuery("ALTER TABLE Countries ALTER COLUMN ShortCodeEnabled BIT NOT NULL")
-                    GlobalDB.DB.ExecuteNonQuery("ALTER TABLE Countries ALTER COLUMN ShortCodeEnforced BIT NOT NULL")
+                    ExecuteGlobalStatement(GlobalDB, "ALTER TABLE Countries ALTER COLUMN ShortCodeEnabled BIT NOT NULL")
+                    ExecuteGlobalStatement(GlobalDB, "ALTER TABLE Countries ALTER COLUMN ShortCodeEnforced BIT NOT NULL")
 
                 End Using
 
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        Private Shared Sub ExecuteGlobalStatement(GlobalDB As DBGlobal, sql As String)
+            Try
+                GlobalDB.DB.ExecuteNonQuery(sql)
             Catch ex As Exception
             End Try
         End Sub
