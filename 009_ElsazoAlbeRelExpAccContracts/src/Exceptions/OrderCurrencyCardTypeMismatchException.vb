@@ -17,6 +17,7 @@ Namespace Exceptions
 
         Public Sub New(ByVal si As SerializationInfo, ByVal sc As StreamingContext)
             MyBase.New(si, sc)
+            Me.TotalInUSD = si.GetDouble("TotalInUSD")
         End Sub
 
         Public Sub New(Message As String, TotalInUSD As String)
@@ -26,6 +27,7 @@ Namespace Exceptions
 
         Public Overrides Sub GetObjectData(info As System.Runtime.Serialization.SerializationInfo, context As System.Runtime.Serialization.StreamingContext)
             MyBase.GetObjectData(info, context)
+            info.AddValue("TotalInUSD", Me.TotalInUSD)
         End Sub
     End Class
 
