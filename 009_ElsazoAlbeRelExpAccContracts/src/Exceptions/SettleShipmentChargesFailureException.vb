@@ -24,6 +24,8 @@ Namespace Exceptions
         ''' </summary>
         Public Sub New(ByVal si As SerializationInfo, ByVal sc As StreamingContext)
             MyBase.New(si, sc)
+            Me.IsOrderAuthorized = si.GetBoolean("IsOrderAuthorized")
+            Me.IsOrderCaptured = si.GetBoolean("IsOrderCaptured")
         End Sub
 
         Public Sub New(Message As String, IsOrderAuthorized As Boolean, IsOrderCaptured As Boolean)
@@ -35,6 +37,8 @@ Namespace Exceptions
         Public Overrides Sub GetObjectData(info As System.Runtime.Serialization.SerializationInfo,
                                            context As System.Runtime.Serialization.StreamingContext)
             MyBase.GetObjectData(info, context)
+            info.AddValue("IsOrderAuthorized", Me.IsOrderAuthorized)
+            info.AddValue("IsOrderCaptured", Me.IsOrderCaptured)
         End Sub
     End Class
 
