@@ -585,7 +585,7 @@ Partial Public Class AWBLaser_ATH
         '
         Me.XrBarCode1.Alignment = DevExpress.XtraPrinting.TextAlignment.TopJustify
         Me.XrBarCode1.AutoModule = True
-        Me.XrBarCode1.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "WaybillNumber", "{0:#,#}")})
+        Me.XrBarCode1.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "WaybillNumber", "{0:#}")})
         Me.XrBarCode1.Font = New System.Drawing.Font("Arial", 11.0!)
         Me.XrBarCode1.LocationFloat = New DevExpress.Utils.PointFloat(567.0834!, 8.000017!)
         Me.XrBarCode1.Module = 1.0!
