@@ -318,7 +318,7 @@ Partial Public Class AWBLaser_DAM
         Me.PrintTime1.BackColor = System.Drawing.Color.White
         Me.PrintTime1.BorderColor = System.Drawing.Color.Black
         Me.PrintTime1.CanGrow = False
-        Me.PrintTime1.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "ShipmentDate", "{0:HH:MM}")})
+        Me.PrintTime1.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "ShipmentDate", "{0:HH:mm}")})
         Me.PrintTime1.Font = New System.Drawing.Font("Arial", 6.5!, System.Drawing.FontStyle.Bold)
         Me.PrintTime1.ForeColor = System.Drawing.Color.Black
         Me.PrintTime1.LocationFloat = New DevExpress.Utils.PointFloat(340.4584!, 482.0!)
