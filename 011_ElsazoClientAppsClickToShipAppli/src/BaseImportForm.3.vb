@@ -282,6 +282,12 @@ Partial Public Class BaseImportForm
                         Else
                             Dim vConditions As New Text.StringBuilder
 
+                            If _FullTemplateRecord.Conditions Is Nothing Then
+                                _FullTemplateRecord.Conditions = New List(Of TemplateConditionRecord)
+                            Else
+                                _FullTemplateRecord.Conditions.Clear()
+                            End If
+
                             If lstConditions.SelectedItems.Count > 0 Then
 
                                 For Each Value As String In lstConditions.SelectedItems
