@@ -134,7 +134,7 @@ Partial Public Class BaseImportForm
             ReceiverEmailRecord.Image = Nothing
             ' Find out if we need to set the ReceiverEmail as required.
             Dim NotifyShipperUponShippingRecord As ImportFieldDefinitionExtendedRecord = _ImportFieldDefinitionsExtended.Where(Function(o) o.ID = NotifyReceiverUponShippingID).FirstOrDefault()
-            Dim NotifyShipperUponReceivingRecord As ImportFieldDefinitionExtendedRecord = _ImportFieldDefinitionsExtended.Where(Function(o) o.ID = NotifyShipperUponReceivingID).FirstOrDefault()
+            Dim NotifyShipperUponReceivingRecord As ImportFieldDefinitionExtendedRecord = _ImportFieldDefinitionsExtended.Where(Function(o) o.ID = NotifyReceiverUponReceivingID).FirstOrDefault()
             ' A notification counts as on when it maps a real source column, or when its user
             ' value is exactly "True".
             If (Not String.IsNullOrEmpty(NotifyShipperUponShippingRecord.SrcFldName) AndAlso NotifyShipperUponShippingRecord.SrcFldName <> "(none)") OrElse
