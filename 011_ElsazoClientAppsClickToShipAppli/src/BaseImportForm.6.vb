@@ -33,7 +33,7 @@ Partial Public Class BaseImportForm
 
         Dim editBox As TextEdit = CType(sender, TextEdit)
 
-        Dim editBoxValue As String = editBox.EditValue.ToString()
+        Dim editBoxValue As String = If(editBox.EditValue Is Nothing, Nothing, editBox.EditValue.ToString())
 
         If String.IsNullOrEmpty(record.RelatedFieldsIDs) Then
             Exit Sub
@@ -179,6 +179,7 @@ Partial Public Class BaseImportForm
 
         repReadWriteEdit.ValidateOnEnterKey = False
         ' The related-field handler is attached here, each time an editor is requested for a cell.
+        RemoveHandler repReadWriteEdit.Validating, AddressOf repReadWriteEdit_Validating
         AddHandler repReadWriteEdit.Validating, AddressOf repReadWriteEdit_Validating
 
         If record Is Nothing Then
