@@ -12,9 +12,10 @@ Partial Public Class BaseImportForm
     Inherits Form
 
     Private Sub lstTables_SelectedIndexChanging(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles lstTables.SelectedIndexChanging
-        ' Prompts only when a template is selected and its SourceTableName is empty. Yes drops the
+        ' Prompts only when a template is selected and a table other than its set SourceTableName
+        ' is picked, so reselecting the saved table on entering the page asks nothing. Yes drops the
         ' template's conditions and details. No cancels the table change.
-        If Not lstTemplates.SelectedIndex = -1 AndAlso String.IsNullOrEmpty(_FullTemplateRecord.Template.SourceTableName) Then
+        If Not lstTemplates.SelectedIndex = -1 AndAlso Not String.IsNullOrEmpty(_FullTemplateRecord.Template.SourceTableName) AndAlso lstTables.SelectedIndex <> -1 AndAlso CStr(lstTables.SelectedItem) <> _FullTemplateRecord.Template.SourceTableName Then
             If MessageBox.Show(Me, ResourcesHelper.DataTableChangeMessage, ResourcesHelper.ClickToShipMessage, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                 _FullTemplateRecord.Conditions = New List(Of TemplateConditionRecord)
                 _FullTemplateRecord.Details = New List(Of TemplateDetailRecord)
