@@ -14,6 +14,7 @@ Namespace Controls
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             If brush Is Nothing OrElse brush.Color <> Me.ForeColor Then
+                If brush IsNot Nothing Then brush.Dispose()
                 brush = New SolidBrush(Me.ForeColor)
             End If
 
@@ -29,6 +30,14 @@ Namespace Controls
             rec.Height = rec.Height - 4
 
             e.Graphics.FillRectangle(brush, 2, 2, rec.Width, rec.Height)
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso brush IsNot Nothing Then
+                brush.Dispose()
+                brush = Nothing
+            End If
+            MyBase.Dispose(disposing)
         End Sub
     End Class
 End Namespace
