@@ -94,8 +94,7 @@ Friend Class RegistrationForm
             txtProxyServer.Text = _Settings.Proxy_ServerName
         End If
 
-        rdDontUseProxy.Checked = True
-        txtProxyServer.Enabled = False
+        txtProxyServer.Enabled = rdSpecificProxy.Checked
 
         ValidationProvider1.AddHandlers()
 
