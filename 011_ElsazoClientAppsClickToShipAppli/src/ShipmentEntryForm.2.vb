@@ -21,6 +21,7 @@ Partial Class ShipmentEntryForm
     Private _ClearScreenAfterPrinting As Boolean = False
     Private _WaybillID As Integer = 0
     Private _IsDirty As Boolean = False
+    Private _EditRefused As Boolean = False
 
     Private Sub ApplyAutoScale()
         ' WinForms scales by the current DPI over AutoScaleDimensions. On a 96 DPI screen, a base
@@ -77,7 +78,7 @@ Partial Class ShipmentEntryForm
             Else
                 llReference.Font = New Font(llReference.Font, FontStyle.Regular)
                 RemoveHandler cmbShipperReferences.Validating, AddressOf ValidationProvider1.RequireToBeFilled
-                ValidationProvider1.SetError(txtShipmentReference, String.Empty)
+                ValidationProvider1.SetError(cmbShipperReferences, String.Empty)
             End If
 
             If systemSettings.IsShipperDepartmentRequired Then
@@ -210,6 +211,7 @@ Partial Class ShipmentEntryForm
     Public Function ShowEdit(ByVal WaybillID As Integer, ByVal RowIndex As Integer) As Boolean
         'Edit existing WaybillRecord
         EditWaybill(WaybillID, RowIndex)
+        If _EditRefused Then Return False
 
         ' Set after EditWaybill returns. _updatehappened, returned below, is False unless
         ' something else sets it while the dialog is open.
@@ -234,6 +236,7 @@ Partial Class ShipmentEntryForm
     Public Function ShowEdit(ByVal Waybill As WaybillRecord, ByVal ParentForm As Form) As Boolean
         'Edit existing WaybillRecord
         EditWaybill(0, -1, Waybill)
+        If _EditRefused Then Return False
 
         _FirstTime = True
 
@@ -273,10 +276,12 @@ Partial Class ShipmentEntryForm
 
         ' Only PrintedFlag = 1 is refused, and the check runs before any field or binding is
         ' touched. Every other flag value opens for editing.
+        _EditRefused = (WaybillRecord Is Nothing OrElse WaybillRecord.PrintedFlag = 1)
         If WaybillRecord IsNot Nothing AndAlso WaybillRecord.PrintedFlag = 1 Then
-            MessageBox.Show(Me, ResourcesHelper.PrintedShipmentCannotBeModifiedMessage, ResourcesHelper.ClickToShipMessage, MessageBoxButtons.OK, MessageBoxIcon.Question)
+            MessageBox.Show(Me, ResourcesHelper.PrintedShipmentCannotBeModifiedMessage, ResourcesHelper.ClickToShipMessage, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
+        If _EditRefused Then Exit Sub
 
         _curr_rowhandle = RowHandle
 
