@@ -210,7 +210,7 @@ Partial Friend Class ShipmentEntryForm
     End Sub
 
     Private Sub MakeGoodsDescriptionFieldsMandatory()
-        lblDescription.Font = New System.Drawing.Font(lblCustomsValue.Font, System.Drawing.FontStyle.Bold)
+        lblDescription.Font = New System.Drawing.Font(lblDescription.Font, System.Drawing.FontStyle.Bold)
         AddHandler txtShptDescription.Validating, AddressOf ValidationProvider1.RequireToBeFilled
     End Sub
 
