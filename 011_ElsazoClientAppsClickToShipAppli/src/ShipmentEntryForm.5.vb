@@ -433,7 +433,7 @@ Partial Class ShipmentEntryForm
 
             If listOfReferenceAddressBookRecords.Count > 0 Then
                 'obtaining references from an IEnumerable :
-                Dim _x As AddressBookFlatRecord = listOfReferenceAddressBookRecords.Where(Function(o) o.DefaultDept()).First()
+                Dim _x As AddressBookFlatRecord = If(listOfReferenceAddressBookRecords.Where(Function(o) o.DefaultDept()).FirstOrDefault(), listOfReferenceAddressBookRecords(0))
 
                 CurrentWaybillRecord.Rcpt_Addr1 = _x.Address
                 CurrentWaybillRecord.Rcpt_City = _x.City
