@@ -150,6 +150,14 @@ Partial Class ShipmentEntryForm
     Private Sub ValidateSelectedAccount()
         Dim record As WaybillRecord = WaybillRecordBindingSource.Current
         If record.Product_Group IsNot Nothing Then
+            ' Every method's rules are detached first, so only the current rule stays attached, once.
+            RemoveHandler lstAccounts.Validating, AddressOf ValidationProvider1.RequireAllowedASCCDOMAccount
+            RemoveHandler lstAccounts.Validating, AddressOf ValidationProvider1.RequireAllowedASCCEXPAccount
+            RemoveHandler lstAccounts.Validating, AddressOf ValidationProvider1.RequireAllowedThrdPartyDOMAccount
+            RemoveHandler lstAccounts.Validating, AddressOf ValidationProvider1.RequireAllowedThrdPartyEXPAccount
+            RemoveHandler lstAccounts.Validating, AddressOf ValidationProvider1.RequireAllowedARCCDOMAccount
+            RemoveHandler lstAccounts.Validating, AddressOf ValidationProvider1.RequireAllowedARCCEXPAccount
+            ValidationProvider1.SetError(Me.lstAccounts, String.Empty)
             If cmbPaymentMethod.SelectedValue = "P" Then
                 If record.Product_Group = "DOM" Then
                     AddHandler lstAccounts.Validating, AddressOf ValidationProvider1.RequireAllowedASCCDOMAccount
@@ -209,7 +217,7 @@ Partial Class ShipmentEntryForm
         ' This list is indexed with lstAccounts.SelectedIndex, so that index must be valid and the
         ' combo items must be in the same order as this list.
         Dim lstFilteredAccounts = CType(AccountRecordBindingSource.DataSource, List(Of AccountRecord))
-        If lstFilteredAccounts IsNot Nothing Then
+        If lstFilteredAccounts IsNot Nothing AndAlso lstAccounts.SelectedIndex <> -1 Then
             currentAccount = lstFilteredAccounts(lstAccounts.SelectedIndex)
         End If
 
@@ -219,23 +227,23 @@ Partial Class ShipmentEntryForm
             ' consignee billing clear them. Each case empties the account number fields of the
             ' other two methods.
             Case "3"
-                currentWaybillRecord.AccountEntity = currentAccount.Entity
-                currentWaybillRecord.Account_CountryCode = currentAccount.CountryCode
+                currentWaybillRecord.AccountEntity = currentAccount?.Entity
+                currentWaybillRecord.Account_CountryCode = currentAccount?.CountryCode
                 currentWaybillRecord.Shpr_Acct_No = String.Empty
                 currentWaybillRecord.Rcpt_Acct_No = String.Empty
-                currentWaybillRecord.ThirdParty_Acc_No = currentAccount.Number
+                currentWaybillRecord.ThirdParty_Acc_No = currentAccount?.Number
             Case "P"
                 currentWaybillRecord.AccountEntity = String.Empty
                 currentWaybillRecord.Account_CountryCode = String.Empty
-                currentWaybillRecord.Shpr_Acct_No = currentAccount.Number
-                currentWaybillRecord.Shipper_IOSS = currentAccount.IOSS
+                currentWaybillRecord.Shpr_Acct_No = currentAccount?.Number
+                currentWaybillRecord.Shipper_IOSS = currentAccount?.IOSS
                 currentWaybillRecord.Rcpt_Acct_No = String.Empty
                 currentWaybillRecord.ThirdParty_Acc_No = String.Empty
             Case "C"
                 currentWaybillRecord.AccountEntity = String.Empty
                 currentWaybillRecord.Account_CountryCode = String.Empty
                 currentWaybillRecord.Shpr_Acct_No = String.Empty
-                currentWaybillRecord.Rcpt_Acct_No = currentAccount.Number
+                currentWaybillRecord.Rcpt_Acct_No = currentAccount?.Number
                 currentWaybillRecord.ThirdParty_Acc_No = String.Empty
         End Select
 
@@ -468,7 +476,8 @@ Partial Class ShipmentEntryForm
                     Me._ShipperEORIValidationHandler = ValidationProvider1.RequireEORIFormat(cmbShipperCountry.SelectedValue.ToString())
                     AddHandler Me._txtShprInfo_EORI.Validating, Me._ShipperEORIValidationHandler
 
-                    Dim CurrentAccount = AccountService.GetByNumberAccountRecord(lstAccounts.SelectedValue.ToString())
+                    Dim CurrentAccount As AccountRecord = Nothing
+                    If lstAccounts.SelectedValue IsNot Nothing Then CurrentAccount = AccountService.GetByNumberAccountRecord(lstAccounts.SelectedValue.ToString())
                     ' A blank account EORI leaves the shipper EORI as it is.
                     If CurrentAccount IsNot Nothing AndAlso Not String.IsNullOrWhiteSpace(CurrentAccount.EORI) Then
                         Dim currentWaybillRecord As WaybillRecord = CType(WaybillRecordBindingSource.Current, WaybillRecord)
