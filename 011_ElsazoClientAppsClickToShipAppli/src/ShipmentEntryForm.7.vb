@@ -54,6 +54,7 @@ Partial Class ShipmentEntryForm
             AddHandler txtShortCode.Validating, _ShortCodeValidationHandler
 
             If Country.ShortCodeEnforced Then
+                RemoveHandler txtShortCode.Validating, AddressOf ValidationProvider1.RequireToBeFilled
                 AddHandler txtShortCode.Validating, AddressOf ValidationProvider1.RequireToBeFilled
                 ' Bold marks the short code as required. Regular marks it as optional.
                 lblShortCode.Font = New System.Drawing.Font(lblShortCode.Font, System.Drawing.FontStyle.Bold)
