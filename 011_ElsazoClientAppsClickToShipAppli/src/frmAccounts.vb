@@ -59,10 +59,11 @@ Public Class frmAccounts
                 vRes = AddressBookService.SaveAddressBookRecord(vAddRec, vLstDeptRec, vLstDeptCatRec, False, Nothing)
                 If vRes.HasErrors Then
                     ShowErrorMessage(ResourcesHelper.GetErrorMessages(vRes.ErrorCodes), ResourcesHelper.ClickToShipMessage)
+                    BindAccountsGrid()
                     Return
                 End If
             End If
-            ' On any error above the grid is not rebound.
+            ' If the account removal fails the grid is not rebound.
             BindAccountsGrid()
         End If
     End Sub
