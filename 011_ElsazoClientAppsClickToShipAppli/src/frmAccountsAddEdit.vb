@@ -36,9 +36,8 @@ Public Class frmAccountsAddEdit
         End If
 
         AddHandler _txtIOSS.Validating, AddressOf ValidationProvider1.RequireIOSSFormat
-        ' The EORI format is checked against the settings country, not the country selected in
-        ' cmbCountry.
-        AddHandler _txtEORI.Validating, ValidationProvider1.RequireEORIFormat(SettingsService.GetSettings.Country_Code)
+        ' The EORI format is checked against the country selected in cmbCountry at validation time.
+        AddHandler _txtEORI.Validating, Sub(s, ev) ValidationProvider1.RequireEORIFormat(If(cmbCountry.SelectedValue, String.Empty)).Invoke(s, ev)
     End Sub
 
     ''' <summary>
