@@ -24,9 +24,10 @@ Public Class frmAdditionalProperties_IN
     If Waybill.InvoiceNumber.IsNotNullOrEmpty Then txtInvoiceNumber.Text = Waybill.InvoiceNumber
     If Waybill.InvoiceDate.IsNotNullOrEmpty Then dtpInvoiceData.Value = Waybill.InvoiceDate.ToDateTime
     ' The CheckedChanged handler is attached only after this block, so checking the box here skips
-    ' its bold font and non-zero check.
+    ' its bold font; the non-zero check is attached here directly.
     If Waybill.TaxPaid Then
       chkbTaxAmountPaid.Checked = True
+      AddHandler txtTaxAmount.Validating, AddressOf ValidationProvider1.RequireNonZeroValue
       txtTaxAmount.Properties.ReadOnly = False
       txtTaxAmount.Text = Waybill.TaxAmount
     End If
