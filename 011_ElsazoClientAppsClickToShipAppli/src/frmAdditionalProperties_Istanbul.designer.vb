@@ -66,7 +66,7 @@ Partial Class frmAdditionalProperties_Istanbul
         'tlpFields
         '
         resources.ApplyResources(Me.tlpFields, "tlpFields")
-        Me.tlpFields.Controls.Add(Me.txtConsigneeTaxID, 0, 2)
+        Me.tlpFields.Controls.Add(Me.txtConsigneeTaxID, 1, 2)
         Me.tlpFields.Controls.Add(Me.txtShipperTaxID, 1, 1)
         Me.tlpFields.Controls.Add(Me.lblShipperTaxID, 0, 1)
         Me.tlpFields.Controls.Add(Me.lblNote, 0, 0)
