@@ -21,7 +21,8 @@ Public Class frmAdditionalProperties_Istanbul
 
         Waybill.ShipperTaxID = txtShipperTaxID.Text.Trim
         Waybill.ConsigneeTaxID = txtConsigneeTaxID.Text.Trim
-        ' TaxPaid is kept as it was, unlike the receiver-only dialog.
+        ' TaxPaid is cleared together with the tax amount, as in the receiver-only dialog.
+        Waybill.TaxPaid = False
         Waybill.TaxAmount = 0
         Waybill.InvoiceDate = String.Empty
         Waybill.InvoiceNumber = String.Empty
