@@ -34,8 +34,8 @@ Public Class frmAdditionalProperties_NZ
         Handles btnOK.Click
 
         'save parameters
-        Waybill.ShipperTaxID = txtShipperTaxID.Text.Trim()
-        Waybill.TaxPaid = chkbTaxAmountPaid.Checked
+        Waybill.ShipperTaxID = If(chkAnswer.Checked, txtShipperTaxID.Text.Trim(), String.Empty)
+        Waybill.TaxPaid = chkAnswer.Checked AndAlso chkbTaxAmountPaid.Checked
         ' Tax amount and invoice fields are reset on every OK, because this dialog does not
         ' collect them.
         Waybill.TaxAmount = 0
