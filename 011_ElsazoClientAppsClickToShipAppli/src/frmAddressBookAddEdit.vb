@@ -155,7 +155,7 @@ Public Class frmAddressBookAddEdit
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bbiSave.ItemClick
 
         ' Set before ValidateChildren so that txtPostCode_Validated skips the postcode lookup, and
-        ' its selection dialog, while saving. It is reset only when validation fails.
+        ' its selection dialog, while saving. It is reset whenever the save does not go ahead.
         _SaveClicked = True
 
         If Me.ValidateChildren = False Then
@@ -167,8 +167,9 @@ Public Class frmAddressBookAddEdit
         ValidationProvider1.SetError(cmbAccounts, String.Empty)
         ' A default shipper must use the customer's own account number from settings. Any other
         ' account is refused before the record is touched.
-        If chkbDefaultShipper.Checked = True AndAlso cmbAccounts.SelectedValue <> SettingsService.GetSettings().Customer_AcctNo Then
+        If chkbDefaultShipper.Checked = True AndAlso If(_DisableSave, _AccountNumber, cmbAccounts.SelectedValue) <> SettingsService.GetSettings().Customer_AcctNo Then
             ValidationProvider1.SetError(cmbAccounts, ResourcesHelper.DefaultShipperWithRegisteredAccountMessage)
+            _SaveClicked = False
             Exit Sub
         End If
 
@@ -208,6 +209,7 @@ Public Class frmAddressBookAddEdit
                     Exit Sub
                 End If
             End Using
+            _SaveClicked = False
         Else
             _IsDefaultShipper = chkbDefaultShipper.Checked
             _IsDefaultConsignee = chkbDefaultConsignee.Checked
@@ -226,13 +228,14 @@ Public Class frmAddressBookAddEdit
         If grdvContacts.GetSelectedRows().Length = 0 Then Exit Sub
 
         ' The default contact cannot be removed, so the list keeps its single default. The first
-        ' selected row index is used directly as the list index.
-        If _DepartmentContactRecords(grdvContacts.GetSelectedRows()(0)).Dept_Default Then
+        ' selected row is resolved to its list index, which differs once the grid is sorted.
+        Dim SelectedIndex As Integer = grdvContacts.GetDataSourceRowIndex(grdvContacts.GetSelectedRows()(0))
+        If _DepartmentContactRecords(SelectedIndex).Dept_Default Then
             ShowErrorMessage(ResourcesHelper.CannotDeleteDefaultContactMessage, ResourcesHelper.ClickToShipMessage)
             Exit Sub
         End If
 
-        _DepartmentContactRecords.RemoveAt(grdvContacts.GetSelectedRows()(0))
+        _DepartmentContactRecords.RemoveAt(SelectedIndex)
 
         BindContacts()
 
@@ -541,7 +544,7 @@ Public Class frmAddressBookAddEdit
                 ' Blank or missing department names are skipped and duplicates are left out. The
                 ' list feeds the department choices in the contact dialog.
                 If ContactRecord.Dept_Name IsNot Nothing AndAlso ContactRecord.Dept_Name.Trim <> String.Empty AndAlso Not DepartmentsList.Contains(ContactRecord.Dept_Name.Trim) Then
-                    DepartmentsList.Add(ContactRecord.Dept_Name)
+                    DepartmentsList.Add(ContactRecord.Dept_Name.Trim)
                 End If
 
             Next
@@ -588,9 +591,8 @@ Public Class frmAddressBookAddEdit
 
         If grdvContacts.GetSelectedRows().Length = 0 Then Exit Sub
 
-        ' The focused row handle is used as the list index both for reading and for replacing the
-        ' contact.
-        Dim FocusedRowHandle As Integer = grdvContacts.FocusedRowHandle
+        ' The focused row's list index is used both for reading and for replacing the contact.
+        Dim FocusedRowHandle As Integer = grdvContacts.GetFocusedDataSourceRowIndex()
 
         Dim DepartmentsList As List(Of String) = BuildDepartmentsList()
 
