@@ -89,6 +89,7 @@ Public Class frmApplicationSettings
         ' stays open.
         If ValidateChildren() Then
 
+            If _Settings Is Nothing Then _Settings = New SystemSettingRecord()
 
             With _Settings
                 .DisableAutoManifest = chkbPromptManifesting.Checked
