@@ -97,7 +97,8 @@ Public Class frmBaseCallDialog
         btnOK.Enabled = True
 
         ' Any non-Nothing result counts as failure and must be an Exception for the cast below.
-        If e.Result Is Nothing Then
+        Dim workResult As Object = If(e.Error IsNot Nothing, e.Error, e.Result)
+        If workResult Is Nothing Then
             _ExecutionResult = True
         End If
 
@@ -108,14 +109,14 @@ Public Class frmBaseCallDialog
             pbProgress.Image = My.Resources.ErrorImage_64
             ' On failure the progress log is replaced by the error message alone.
             _ProgressText = New StringBuilder
-            _Error = DirectCast(e.Result, Exception).Message
+            _Error = DirectCast(workResult, Exception).Message
             _ProgressText.AppendLine(_Error)
             btnReportError.Enabled = True
         End If
 
         txtProgress.Text = _ProgressText.ToString
         If _AutoClose And _ExecutionResult Then Close()
-        If _CloseOnFailure Then Close()
+        If _CloseOnFailure And Not _ExecutionResult Then Close()
 
     End Sub
 
