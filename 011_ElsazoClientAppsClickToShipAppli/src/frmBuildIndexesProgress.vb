@@ -18,6 +18,7 @@ Public Class frmBuildIndexesProgress
     Private _DBProgressHandler As IProgress(Of Integer)
     'To avoid sort concurrency issue because the queue is thread safe we are using ConcurrentDictionary object for it.
     Private _DBProgress As ConcurrentDictionary(Of DBFileEnum, Integer)
+    Private _FinishedDBs As New ConcurrentDictionary(Of DBFileEnum, Boolean)
     Private _ProgressCompleted As Object = False
     Private _DBProgressText As String
 
@@ -71,6 +72,7 @@ Public Class frmBuildIndexesProgress
                                                   Dim Value As Integer = Nothing
                                                   ' Removing the entry drops the finished database
                                                   ' from the progress text.
+                                                  Me._FinishedDBs(_RegionFile) = True
                                                   Me._DBProgress.TryRemove(_RegionFile, Value)
                                                   Me._ProgressHandler.Report(_RegionFile)
                                               End Sub)
@@ -101,7 +103,16 @@ Public Class frmBuildIndexesProgress
     ''' </summary>
     Public Sub ReportDBProgress(DBFile As DBFileEnum, Percentage As Integer)
 
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Action(Of DBFileEnum, Integer)(AddressOf Me.ReportDBProgress), DBFile, Percentage)
+            Return
+        End If
+
         Me._DBProgress(DBFile) = Percentage
+        If Me._FinishedDBs.ContainsKey(DBFile) Then
+            Dim Value As Integer = Nothing
+            Me._DBProgress.TryRemove(DBFile, Value)
+        End If
         Me._ProgressStatement = Me.DBProgressText
         Me.txtProgress.Text = Me._ProgressStatement
 
