@@ -244,6 +244,7 @@ Public Class frmCalculateRate
             If SelectedServiceRecord.Service.Trim().Equals("INSR", System.StringComparison.InvariantCultureIgnoreCase) Then
                 txtInsuranceAmount.Enabled = True
                 cmbInsuranceCurrency.Enabled = True
+                AddHandler txtInsuranceAmount.Validating, AddressOf txtInsuranceAmount_Validating
             End If
 
         Else
@@ -257,6 +258,8 @@ Public Class frmCalculateRate
             If SelectedServiceRecord.Service.Trim().Equals("INSR", System.StringComparison.InvariantCultureIgnoreCase) Then
                 txtInsuranceAmount.Enabled = False
                 cmbInsuranceCurrency.Enabled = False
+                RemoveHandler txtInsuranceAmount.Validating, AddressOf txtInsuranceAmount_Validating
+                ValidationProvider1.SetError(txtInsuranceAmount, String.Empty)
             End If
         End If
     End Sub
@@ -266,6 +269,11 @@ Public Class frmCalculateRate
         ValidationProvider1.RequireToBeFilled(sender, e)
         ValidationProvider1.RequireNumeric(sender, e)
         ValidationProvider1.RequireNonZeroValue(sender, e)
+    End Sub
+
+    Private Sub txtInsuranceAmount_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        ValidationProvider1.RequireToBeFilled(sender, e)
+        ValidationProvider1.RequireNumeric(sender, e)
     End Sub
 
 #End Region
@@ -350,6 +358,8 @@ Public Class frmCalculateRate
             txtCODAmount.Text = "0"
             txtCODAmount.Enabled = False
             cmbCODCurrency.Enabled = False
+            RemoveHandler txtInsuranceAmount.Validating, AddressOf txtInsuranceAmount_Validating
+            ValidationProvider1.SetError(txtInsuranceAmount, String.Empty)
             txtInsuranceAmount.Text = "0"
             txtInsuranceAmount.Enabled = False
             cmbInsuranceCurrency.Enabled = False
@@ -464,6 +474,7 @@ Public Class frmCalculateRate
                     _RateResults.Add(RateResult)
                 Next
             Else
+                If _Items Is Nothing Then Exit Sub
                 'get selected account
                 Dim CurrentAccount As AccountRecord = AccountService.GetByNumberAccountRecord(cmbAccounts.Text)
                 Dim CustomerAccountsWeightFactors As New List(Of CustomerAccountWeightFactor)
@@ -720,12 +731,12 @@ Public Class frmCalculateRate
                 Exit Sub
             End If
         End If
-        ' The first selected row is taken as the index into _RateResults, which is the grid's data
-        ' source.
+        ' The first selected row is resolved to its RateResult through the grid's data source.
         Dim Indices() As Integer = grdvRates.GetSelectedRows()
         If Indices.Length = 0 Then Exit Sub
         'get the rate record
-        Dim SelectedRateResult As RateResult = _RateResults(Indices(0))
+        Dim SelectedRateResult As RateResult = TryCast(grdvRates.GetRow(Indices(0)), RateResult)
+        If SelectedRateResult Is Nothing Then Exit Sub
         'set the product group
         Dim CurrentProductGroup As String = If(cmbDestinationCountries.SelectedValue = _Countries.Find(Function(Record As CountryRecord) Record.Country_Name = txtOriginCountry.Text).ID, "DOM", "EXP")
         ' The shipper contact is the account's default department contact.
