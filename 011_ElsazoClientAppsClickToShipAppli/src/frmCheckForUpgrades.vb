@@ -47,9 +47,7 @@ Public Class frmCheckForUpgrades
                 _SystemSettingRecord.LastCheckForUpgrades = Date.Now
                 Services.SettingsService.SaveSettings(_SystemSettingRecord)
 
-                If _RequiredTasks IsNot Nothing AndAlso _RequiredTasks.Count > 0 Then
-                    bbiUpgrade.Enabled = True
-                End If
+                bbiUpgrade.Enabled = _RequiredTasks IsNot Nothing AndAlso _RequiredTasks.Count > 0
 
             End If
         End Using
