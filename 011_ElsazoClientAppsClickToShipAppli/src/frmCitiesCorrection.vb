@@ -23,9 +23,9 @@ Public Class frmCitiesCorrection
         For Each RecordCountry_City In _Waybills.GroupBy(Function(Record) Record.Rcpt_Country & " ||!!@@## " & Record.Rcpt_City)
             Dim CityCorrectionRecordView As New CityCorrectionRecordView
 
-            ' RemoveEmptyEntries drops an empty part, so both country and city must be non-empty
-            ' for index 1 to exist.
-            Dim CountryCode_CityName() As String = RecordCountry_City.Key.Split(New String() {" ||!!@@## "}, StringSplitOptions.RemoveEmptyEntries)
+            ' Empty parts are kept, so index 1 exists even when the country or the city is
+            ' empty.
+            Dim CountryCode_CityName() As String = RecordCountry_City.Key.Split(New String() {" ||!!@@## "}, StringSplitOptions.None)
 
             CityCorrectionRecordView.CountryCode = CountryCode_CityName(0)
             CityCorrectionRecordView.InvalidCityName = CountryCode_CityName(1)
