@@ -117,7 +117,7 @@ Partial Class frmCommercialInvoiceItemAddEdit
         'tlpFields
         '
         resources.ApplyResources(Me.tlpFields, "tlpFields")
-        Me.tlpFields.Controls.Add(Me.txtReference, 0, 5)
+        Me.tlpFields.Controls.Add(Me.txtReference, 1, 5)
         Me.tlpFields.Controls.Add(Me.lblReference, 0, 5)
         Me.tlpFields.Controls.Add(Me.lblDescription, 0, 0)
         Me.tlpFields.Controls.Add(Me.cmbCountries, 1, 6)
