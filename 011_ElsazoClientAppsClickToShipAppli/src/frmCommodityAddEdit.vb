@@ -29,10 +29,12 @@ Public Class frmCommodityAddEdit
             ' The trimmed name goes onto the record before the duplicate check, since
             ' CommodityExists takes the record, not the text.
             If Nothing Is _CommodityListRecord Then _CommodityListRecord = New DataEntities.CommodityListRecord()
+            Dim previousName As String = _CommodityListRecord.Commodity_Name
             _CommodityListRecord.Commodity_Name = txtReference.Text.Trim()
 
             ' True means the name is already stored, so the dialog stays open.
             If ValidateCommodity() Then
+                _CommodityListRecord.Commodity_Name = previousName
                 ValidationProvider1.SetError(txtReference, ResourcesHelper.CommodityExistsMessage)
             Else
                 ' Clears a duplicate message left from an earlier attempt.
