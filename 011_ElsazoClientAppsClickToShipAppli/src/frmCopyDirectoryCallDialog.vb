@@ -23,7 +23,6 @@ Public Class frmCopyDirectoryCallDialog
     End Sub
 
     Protected Overrides Sub backgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
-        MyBase.backgroundWorker_DoWork(sender, e)
         Try
             MyBase.backgroundWorker_DoWork(sender, e)
             CopyDirectory(_SourcePath, _DestPath, _OverWrite)
