@@ -87,7 +87,7 @@ Partial Class frmDatabasePath
         'btnBrowse
         '
         resources.ApplyResources(Me.btnBrowse, "btnBrowse")
-        Me.btnBrowse.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnBrowse.DialogResult = System.Windows.Forms.DialogResult.None
         Me.ValidationProvider1.SetError(Me.btnBrowse, resources.GetString("btnBrowse.Error"))
         Me.ValidationProvider1.SetIconAlignment(Me.btnBrowse, CType(resources.GetObject("btnBrowse.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
         Me.ValidationProvider1.SetIconPadding(Me.btnBrowse, CType(resources.GetObject("btnBrowse.IconPadding"), Integer))
