@@ -43,7 +43,7 @@ Public Class frmExportTemplateSetupOrderColumns
     Private Sub btnMoveDown_Click(sender As Object, e As EventArgs) Handles btnMoveDown.Click
         grdvColumns.Focus()
         Dim focusedRow As Integer = grdvColumns.FocusedRowHandle
-        If (focusedRow < grdvColumns.DataRowCount - 1) Then
+        If (focusedRow >= 0 AndAlso focusedRow < grdvColumns.DataRowCount - 1) Then
             With _FieldsToOrder
                 Dim temp As Int32 = .Item(focusedRow).Order
                 .Item(focusedRow).Order = .Item(focusedRow + 1).Order
