@@ -33,8 +33,6 @@ Public Class frmGetAddressBookCallDialog
 
     Protected Overrides Sub backgroundWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
 
-        MyBase.backgroundWorker_DoWork(sender, e)
-
         Try
 
             MyBase.backgroundWorker_DoWork(sender, e)
