@@ -468,6 +468,7 @@ Public Class frmImportWaybillsProgress
 
         If CurrentImportedWaybills Is Nothing Then
             CurrentImportedWaybills = New List(Of WaybillRecordView)
+            frmMain.grdvShipmentEntry.GridControl.DataSource = CurrentImportedWaybills
         End If
 
         ' UserState is Nothing for rows that failed, so those rows add nothing to the grid.
