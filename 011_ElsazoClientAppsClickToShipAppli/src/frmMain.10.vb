@@ -253,16 +253,21 @@ Partial Public Class frmMain
     Private Sub bgwPickupsRecords_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwPickupsRecords.DoWork
         ' The pickups page and the new-pickup link stay hidden until RunWorkerCompleted restores
         ' them.
-        Me.lnkQuickLinksNewPickup.Enabled = False
-        Me.rpPickups.Visible = False
-        Me.grdPickups.SuspendLayout()
-        FillPickups()
-        Me.grdPickups.ResumeLayout()
+        Me.Invoke(New MethodInvoker(Sub()
+                                        Me.lnkQuickLinksNewPickup.Enabled = False
+                                        Me.rpPickups.Visible = False
+                                        Me.grdPickups.SuspendLayout()
+                                        FillPickups()
+                                        Me.grdPickups.ResumeLayout()
+                                    End Sub))
     End Sub
 
     Private Sub bgwPickupsRecords_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwPickupsRecords.RunWorkerCompleted
         Me.rpPickups.Visible = True
         Me.lnkQuickLinksNewPickup.Enabled = True
+        If e.Error IsNot Nothing Then
+            ShowErrorMessage(e.Error.Message, ResourcesHelper.ClickToShipMessage)
+        End If
     End Sub
 
 #End Region
