@@ -450,6 +450,8 @@ Partial Public Class frmMain
             For Each objItem As LanguageRecord In languagesList
                 Dim objCheckItem As BarCheckItem
 
+                cultureFound = False
+
                 ' Codes are matched against the two-letter ISO language name of the current
                 ' culture, for example "en".
                 If Thread.CurrentThread.CurrentCulture.TwoLetterISOLanguageName = objItem.Code Then
