@@ -262,14 +262,19 @@ Partial Public Class frmMain
 
     Private Sub bgwAddressBookRecords_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles bgwAddressBookRecords.RunWorkerCompleted
         rpAddressBook.Visible = True
+        If e.Error IsNot Nothing Then
+            ShowErrorMessage(e.Error.Message, ResourcesHelper.ClickToShipMessage)
+        End If
     End Sub
 
     Private Sub bgwAddressBookRecords_DoWork(sender As Object, e As DoWorkEventArgs) Handles bgwAddressBookRecords.DoWork
         ' The address book page is hidden while loading and shown again when the worker completes.
-        rpAddressBook.Visible = False
-        grdAddressBook.SuspendLayout()
-        FillAddressBook()
-        grdAddressBook.ResumeLayout()
+        Me.Invoke(New MethodInvoker(Sub()
+                                        rpAddressBook.Visible = False
+                                        grdAddressBook.SuspendLayout()
+                                        FillAddressBook()
+                                        grdAddressBook.ResumeLayout()
+                                    End Sub))
     End Sub
 
 #End Region
