@@ -539,9 +539,13 @@ Partial Public Class frmMain
         ' Short codes are checked before the dialog, which receives the same record objects.
         ValidateShortCodesForManifesting(_WaybillsToManifest)
 
+        Dim Manifested As Boolean = False
+
         Using OpenDialog As New frmManifestingCallDialog(Me, _WaybillsToManifest, ManifestToFile, FileName)
 
             If OpenDialog.Execute(True, False) Then
+
+                Manifested = True
 
                 ' Runs again on the same records after a successful manifest. Waybills flagged in
                 ' the first pass now carry a validation error and are skipped.
@@ -579,8 +583,8 @@ Partial Public Class frmMain
 
         End Using
 
-        ' The email offer follows the dialog whatever Execute returned.
-        If ManifestToFile Then
+        ' The email offer follows the dialog only when Execute succeeded.
+        If ManifestToFile AndAlso Manifested Then
 
             If MessageBox.Show(ResourcesHelper.ManifestFileEmailConfirmationMessage, ResourcesHelper.ClickToShipMessage, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
