@@ -117,8 +117,8 @@ Partial Public Class frmMain
         _SelectAll = Not _SelectAll
         Dim Resources As New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
         If _SelectAll = False Then
-            Dim RowsSelected As Integer = Me.grdvShipmentEntry.SelectedRowsCount - 1
-            For i As Int32 = 0 To RowsSelected
+            Dim RowsSelected As Int32() = Me.grdvShipmentEntry.GetSelectedRows()
+            For Each i As Int32 In RowsSelected
                 Me.grdvShipmentEntry.UnselectRow(i)
             Next
             Me.bbiShipmentEntrySelectAll.Caption = Resources.GetString("SelectAll")
