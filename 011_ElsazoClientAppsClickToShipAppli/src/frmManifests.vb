@@ -35,6 +35,7 @@ Public Class frmManifests
         rpt = WaybillService.GetManifestReport(selectedRow)
         ' Modal, so the cursor reset below runs only after the preview closes.
         rpt.ShowPreviewDialog()
+        rpt.Dispose()
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
 
