@@ -243,14 +243,14 @@ Public Class frmPickup
             ' A fresh record replaces the loaded one. Any loaded value not copied from a control
             ' below keeps the PickupRecord default.
             _PickupRecord = New PickupRecord
-            _PickupRecord.acct_no = cmbAccounts.SelectedValue.ToString()
+            _PickupRecord.acct_no = Convert.ToString(cmbAccounts.SelectedValue)
             _PickupRecord.Pickup_Company = txtCompany.Text.Trim
             _PickupRecord.Pickup_Contact = txtContact.Text.Trim
             _PickupRecord.Pickup_Phone = txtPhone.Text.Trim
             _PickupRecord.Pickup_TelExt = txtExtension.Text.Trim
             _PickupRecord.Pickup_Mobile = txtMobile.Text.Trim
             _PickupRecord.Pickup_Address1 = txtAddress.Text.Trim
-            _PickupRecord.Pickup_Country = cmbCountries.SelectedValue.ToString()
+            _PickupRecord.Pickup_Country = Convert.ToString(cmbCountries.SelectedValue)
             _PickupRecord.Pickup_State = txtState.Text.Trim
             _PickupRecord.Pickup_City = txtCity.Text.Trim
             _PickupRecord.Pickup_Zip = txtPostCode.Text.Trim
