@@ -166,10 +166,14 @@ Public Class frmPieces
 
             CalculateTotal()
 
+        Else
+            _DimensionsXML = String.Empty
+            _ItemsTotals = New ItemsTotalsRecord
+
         End If
 
-        ' The dialog returns OK even with no rows. In that case DimensionsXML and ItemsTotals keep
-        ' their earlier values.
+        ' The dialog returns OK even with no rows. In that case DimensionsXML is empty and
+        ' ItemsTotals holds empty totals.
         Me.DialogResult = Windows.Forms.DialogResult.OK
 
     End Sub
