@@ -72,6 +72,9 @@ Public Class frmPiecesForRateCalculator
         For Each entry In bsItems.List
             _Items.Add(DirectCast(entry, ItemRecord))
         Next
+        If cmbWeightUnits.SelectedValue IsNot Nothing Then
+            _SelectedWeightUnit = CStr(cmbWeightUnits.SelectedValue)
+        End If
         Me.DialogResult = DialogResult.OK
     End Sub
 
