@@ -50,10 +50,10 @@ Public Class frmPrintManifestReportCallDialog
 
             lManifestReport = WaybillService.GetManifestReport(_Waybills)
 
-            ' The handler has to be attached before Print so Manifest_Copies applies to this job.
-            AddHandler lManifestReport.PrintingSystem.StartPrint, AddressOf ReportOnStartPrint
-
             If lManifestReport IsNot Nothing Then
+                ' The handler has to be attached before Print so Manifest_Copies applies to this job.
+                AddHandler lManifestReport.PrintingSystem.StartPrint, AddressOf ReportOnStartPrint
+
                 ' A new PrintDocument names the system default printer, which is used when
                 ' Manifest_Printer is empty.
                 Dim lPrintDoc As New PrintDocument
