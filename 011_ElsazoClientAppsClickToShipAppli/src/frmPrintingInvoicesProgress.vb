@@ -160,7 +160,12 @@ Public Class frmPrintingInvoicesProgress
 
         AddHandler lCommInvoiceReport.PrintingSystem.StartPrint, AddressOf ReportOnStartPrint
 
-        lCommInvoiceReport.Print()
+        Try
+            lCommInvoiceReport.Print()
+        Finally
+            RemoveHandler lCommInvoiceReport.PrintingSystem.StartPrint, AddressOf ReportOnStartPrint
+            lCommInvoiceReport.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
