@@ -52,13 +52,13 @@ Partial Public Class frmQuotations
     End Sub
 
     Private Sub DeleteQuotes()
-        Dim Rows As List(Of Integer) = gvQuotations.GetSelectedRows.ToList()
+        Dim Rows As List(Of Integer) = gvQuotations.GetSelectedRows.Where(Function(RowHandle) Not gvQuotations.IsGroupRow(RowHandle)).ToList()
         ' With nothing selected no prompt is shown. The prompt defaults to No, so a stray Enter
         ' keeps the quotations.
         If Rows.Count > 0 AndAlso MessageBox.Show(Me, ResourcesHelper.DeletetionConfirmationMessage, ResourcesHelper.ClickToShipMessage, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
             Dim QuoteIDs As New List(Of Integer)
             For Each RowIndex As Integer In Rows
-                QuoteIDs.Add(_QuoteHeaderRecords(RowIndex).ID)
+                QuoteIDs.Add(CType(gvQuotations.GetRow(RowIndex), QuoteHeaderRecord).ID)
             Next
             QuotesService.DeleteAll(QuoteIDs)
             ' The list is fetched again rather than edited, so the grid shows what the service
@@ -69,10 +69,10 @@ Partial Public Class frmQuotations
     End Sub
 
     Private Sub ViewQuote()
-        Dim Rows As List(Of Integer) = gvQuotations.GetSelectedRows.ToList
+        Dim Rows As List(Of Integer) = gvQuotations.GetSelectedRows.Where(Function(RowHandle) Not gvQuotations.IsGroupRow(RowHandle)).ToList
         If Rows.Count > 0 Then
             ' The grid allows multiple selection, but only the first selected quotation is opened.
-            Dim QuoteHeaderID As Integer = _QuoteHeaderRecords(Rows.First).ID
+            Dim QuoteHeaderID As Integer = CType(gvQuotations.GetRow(Rows.First), QuoteHeaderRecord).ID
             Using frmView As New frmQuotationsView
                 frmView.QuoteHeaderID = QuoteHeaderID
                 frmView.ShowDialog(Me)
@@ -81,11 +81,13 @@ Partial Public Class frmQuotations
     End Sub
 
     Private Sub PrintQuote()
-        Dim Rows As List(Of Integer) = gvQuotations.GetSelectedRows.ToList
+        Dim Rows As List(Of Integer) = gvQuotations.GetSelectedRows.Where(Function(RowHandle) Not gvQuotations.IsGroupRow(RowHandle)).ToList
         If Rows.Count > 0 Then
             ' Only the first selected quotation is shown, in a modal preview.
-            Dim QuoteHeaderID As Integer = _QuoteHeaderRecords(Rows.First).ID
-            QuotesService.GetQuotationReport(QuoteHeaderID).ShowPreviewDialog()
+            Dim QuoteHeaderID As Integer = CType(gvQuotations.GetRow(Rows.First), QuoteHeaderRecord).ID
+            Using QuoteReport = QuotesService.GetQuotationReport(QuoteHeaderID)
+                QuoteReport.ShowPreviewDialog()
+            End Using
         End If
     End Sub
 
