@@ -59,7 +59,10 @@ Public Class frmQuotationsView
             LoadAddressBook()
             Dim _DepartmentContact As DepartmentContactRecord = _Contacts.Find(Function(o As DepartmentContactRecord) o.Dept_Default)
             ' Only the first selected row is used, even though the view allows multiple selection.
-            Dim _QuoteDetailRecord As QuoteDetailRecord = _FullQuotationRecord.QuoteDetails(_SelectedRows(0))
+            Dim _QuoteDetailRecord As QuoteDetailRecord = TryCast(grdvDetails.GetRow(_SelectedRows(0)), QuoteDetailRecord)
+            If _QuoteDetailRecord Is Nothing Then
+                Exit Sub
+            End If
             Dim _SystemSettingRecord As SystemSettingRecord = SettingsService.GetSettings()
             Dim _WaybillRecord As New WaybillRecord
             _WaybillRecord.Shpr_Acct_No = _FullQuotationRecord.QuoteHeader.AccountNumber
@@ -135,7 +138,12 @@ Public Class frmQuotationsView
     Private Sub bbiPrint_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPrint.ItemClick
         ' The header ID is taken from the loaded record, so printing works whether the form was
         ' opened by ID or by reference.
-        QuotesService.GetQuotationReport(_FullQuotationRecord.QuoteHeader.ID).ShowPreviewDialog()
+        If _FullQuotationRecord Is Nothing Then
+            Exit Sub
+        End If
+        Using QuoteReport = QuotesService.GetQuotationReport(_FullQuotationRecord.QuoteHeader.ID)
+            QuoteReport.ShowPreviewDialog()
+        End Using
     End Sub
 
     Private Sub bbiCancel_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiCancel.ItemClick
@@ -164,8 +172,8 @@ Public Class frmQuotationsView
         ' When no quotation was found, every field stays empty and the grid has no source.
         If _FullQuotationRecord IsNot Nothing Then
             txtReference.Text = _FullQuotationRecord.QuoteHeader.Reference
-            ' "hh" is a 12-hour clock with no AM/PM marker.
-            txtEntryDateTime.Text = String.Format("{0} at {1}", _FullQuotationRecord.QuoteHeader.EntryDateTime.ToString("MMM dd, yyyy"), _FullQuotationRecord.QuoteHeader.EntryDateTime.ToString("hh:mm:ss"))
+            ' "hh" is a 12-hour clock and "tt" adds the AM/PM marker.
+            txtEntryDateTime.Text = String.Format("{0} at {1}", _FullQuotationRecord.QuoteHeader.EntryDateTime.ToString("MMM dd, yyyy"), _FullQuotationRecord.QuoteHeader.EntryDateTime.ToString("hh:mm:ss tt"))
             txtComments.Text = _FullQuotationRecord.QuoteHeader.Comments
             txtAccountNumber.Text = _FullQuotationRecord.QuoteHeader.AccountNumber
             txtOriginCountry.Text = _FullQuotationRecord.QuoteHeader.OriginCountry
@@ -192,8 +200,8 @@ Public Class frmQuotationsView
             ' as "1,234.50 USD".
             txtCODAmount.Text = String.Format("{0} {1}", FormatNumber(_FullQuotationRecord.QuoteHeader.CODAmount, 2), _FullQuotationRecord.QuoteHeader.CODCurrency)
             txtInsuranceAmount.Text = String.Format("{0} {1}", FormatNumber(_FullQuotationRecord.QuoteHeader.InsuranceAmount, 2), _FullQuotationRecord.QuoteHeader.InsuranceCurrency)
-            ' The double-click handler reads QuoteDetails by the selected row index, so it relies
-            ' on this same list being the grid source.
+            ' The double-click handler reads the selected row's QuoteDetailRecord from the grid, so
+            ' it relies on this same list being the grid source.
             grdDetails.DataSource = _FullQuotationRecord.QuoteDetails
             grdDetails.RefreshDataSource()
         End If
