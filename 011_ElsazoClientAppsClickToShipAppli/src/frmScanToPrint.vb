@@ -234,6 +234,7 @@ Public Class frmScanToPrint
 
                     r.PrinterName = _Settings.Waybill_Printer
                     r.Print()
+                    r.Dispose()
 
                     Dim canContinue As Boolean = False
                     Dim printCommInvoiceBasedOnDutiableProduct As Boolean = False
@@ -281,6 +282,7 @@ Public Class frmScanToPrint
                         r.PrinterName = _Settings.Manifest_Printer
                         AddHandler r.PrintingSystem.StartPrint, AddressOf CommercialInvoiceReportOnStartPrint
                         r.Print()
+                        r.Dispose()
                     End If
 
                     If _Settings.EnableItemPrinting Then
@@ -288,6 +290,7 @@ Public Class frmScanToPrint
                         If itemReport IsNot Nothing Then
                             itemReport.PrinterName = _Settings.ItemPrinter
                             itemReport.Print()
+                            itemReport.Dispose()
                         End If
                     End If
 
@@ -360,6 +363,7 @@ Public Class frmScanToPrint
 
                     r.PrinterName = _Settings.Waybill_Printer
                     r.Print()
+                    r.Dispose()
 
                     'download the comm invoice and print it
                     If _Settings.AlwaysPrintCommInvoice Then
@@ -372,6 +376,7 @@ Public Class frmScanToPrint
                             rCommInv.PrinterName = _Settings.Manifest_Printer
                             AddHandler rCommInv.PrintingSystem.StartPrint, AddressOf CommercialInvoiceReportOnStartPrint
                             rCommInv.Print()
+                            rCommInv.Dispose()
 
                         Else
                             Dim canContinue As Boolean = False
@@ -412,6 +417,7 @@ Public Class frmScanToPrint
                                 rCommInv.PrinterName = _Settings.Manifest_Printer
                                 AddHandler rCommInv.PrintingSystem.StartPrint, AddressOf CommercialInvoiceReportOnStartPrint
                                 rCommInv.Print()
+                                rCommInv.Dispose()
                             End If
 
                         End If
@@ -423,6 +429,7 @@ Public Class frmScanToPrint
                         If itemReport IsNot Nothing Then
                             itemReport.PrinterName = _Settings.ItemPrinter
                             itemReport.Print()
+                            itemReport.Dispose()
                         End If
                     End If
                     txtValue.Text = String.Empty
