@@ -205,17 +205,17 @@ Public Class frmShipmentDefaults
             ' one listed.
             If _Printers.Contains(_Settings.Waybill_Printer) Then
                 Me.cmbWaybillPrinter.Text = _Settings.Waybill_Printer
-            Else
+            ElseIf _Printers.Count > 0 Then
                 Me.cmbWaybillPrinter.SelectedIndex = 0
             End If
             If _Printers.Contains(_Settings.ItemPrinter) Then
                 Me.cmbItemPrinter.Text = _Settings.ItemPrinter
-            Else
+            ElseIf _Printers.Count > 0 Then
                 Me.cmbItemPrinter.SelectedIndex = 0
             End If
             If _Printers.Contains(_Settings.Manifest_Printer) Then
                 Me.cmbManifestPrinter.Text = _Settings.Manifest_Printer
-            Else
+            ElseIf _Printers.Count > 0 Then
                 Me.cmbManifestPrinter.SelectedIndex = 0
             End If
             Me.cmbWaybillForm.SelectedValue = _Settings.Waybill_Form
@@ -274,10 +274,14 @@ Public Class frmShipmentDefaults
 #Region "Control Events"
     Private Sub llCommodities_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llCommodities.LinkClicked
         Using frmCommodities As New frmCommodities
+            Dim SelectedCommodity As String = CStr(Me.cmbCommodities.SelectedValue)
             frmCommodities.ShowDialog(Me)
             ' The list is re-read after the dialog closes so commodities added or removed there
             ' appear in the combo.
             BindCommodities()
+            If _Commodities.Exists(Function(Record) Record.Commodity_Name = SelectedCommodity) Then
+                Me.cmbCommodities.SelectedValue = SelectedCommodity
+            End If
         End Using
     End Sub
 
