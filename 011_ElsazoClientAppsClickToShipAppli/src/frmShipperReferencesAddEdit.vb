@@ -29,10 +29,12 @@ Public Class frmShipperReferencesAddEdit
             ' The trimmed text is written onto the record first, because ShipperReferenceExists
             ' checks the record rather than the text box.
             If Nothing Is _ShipperReferenceRecord Then _ShipperReferenceRecord = New DataEntities.ShipperReferenceRecord()
+            Dim PreviousText As String = _ShipperReferenceRecord.Text
             _ShipperReferenceRecord.Text = txtReference.Text.Trim()
 
             ' True means the text is already stored; the error is shown and nothing is saved.
             If ValidateShipperReference() Then
+                _ShipperReferenceRecord.Text = PreviousText
                 ValidationProvider1.SetError(txtReference, ResourcesHelper.ShipperReferenceExistsMessage)
             Else
                 ValidationProvider1.SetError(txtReference, String.Empty)
