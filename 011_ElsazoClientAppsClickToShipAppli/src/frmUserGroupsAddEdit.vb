@@ -108,8 +108,8 @@ Public Class frmUserGroupsAddEdit
             Dim moduleId As ModuleRecord = _Modules(lstModules.SelectedIndex)
             Dim modulePermissions As List(Of PermissionRecordView) = _Permissions.FindAll(Function(Record As PermissionRecord) Record.Module_ID = moduleId.ID)
 
-            ' The grid is rebound only when the module has at least one permission.
-            If modulePermissions IsNot Nothing AndAlso modulePermissions.Count > 0 Then
+            ' The grid is rebound for every module, including one with no permissions.
+            If modulePermissions IsNot Nothing Then
                 grdPermissions.DataSource = modulePermissions
                 grdPermissions.RefreshDataSource()
             End If
