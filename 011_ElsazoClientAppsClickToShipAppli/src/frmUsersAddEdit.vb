@@ -91,6 +91,8 @@ Public Class frmUsersAddEdit
 				Return True
 			End If
 		End If
+		ValidationProvider1.SetError(txtPassword, "Password is required")
+		Return False
 	End Function
 
 	Private Sub BindUserGroups()
