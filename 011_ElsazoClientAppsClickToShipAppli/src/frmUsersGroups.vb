@@ -143,6 +143,7 @@ Public Class frmUsersGroups
                 If dlg.ShowDialog(Me) = DialogResult.OK Then
                     GetGroups()
                     BindGroupsGrid()
+                    BindUsersGrid()
                 End If
             End Using
         End If
