@@ -249,14 +249,14 @@ Friend Class PSubmitPickupRequest
         Dim _PostCodes As List(Of SysPostCode) = Nothing
         Using dal As New DAL
             sysCompanyEntity = dal.GetEntity(Entity)
-            ' Only the lead-time check uses this entity-local time. The date window checks
-            ' below use the server's own clock.
+            ' The past-date and lead-time checks use this entity-local time. The seven-day
+            ' window check below uses the server's own clock.
             clientDate = dal.GetEntityLocalTime(Date.Now, Entity)
             _PostCodes = dal.GetPostCodes(CountryCode, City, StateOrProvinceCode, PostCode, 100, "EXP", "PDX", "", "PKUP", 0, "", 0, "")
         End Using
 
         '1. Pickup Date cannot be earlier that the current date
-        If PickupDate < Date.Now.Date Then
+        If PickupDate < clientDate.Date Then
             Return PickupValidationResult.PickupDateInThePast
         End If
 
