@@ -238,11 +238,11 @@ Friend Class DAL : Inherits DbContext
 	End Sub
 
 	Public Function GetCitiesVariations(Skip As Integer, Take As Integer, Type As Integer) As List(Of CityVariation)
-		' Skip and Take page over rows sorted by country code, and GetCitiesVaraitionsCount gives
-		' the total for the same Type.
+		' Skip and Take page over rows sorted by country code, then city and variation name, and
+		' GetCitiesVaraitionsCount gives the total for the same Type.
 		Return (From _CityNameVariation In Me.SysData.SysCityNameVariations
 				Join _City In Me.SysData.SysCities On _CityNameVariation.CityId Equals _City.Id
-				Order By _City.CountryCode
+				Order By _City.CountryCode, _City.Id, _CityNameVariation.Name
 				Where _CityNameVariation.Type = Type
 				Select New CityVariation With {.CountryCode = _City.CountryCode, .InvalidCityName = _CityNameVariation.Name, .ValidCityName = _City.Name}).Skip(Skip).Take(Take).ToList()
 	End Function
