@@ -154,7 +154,7 @@ Public Class Helpers
         End If
 
         If FieldSize > 0 Then
-            Return Node.InnerText.Substring(0, CInt(FieldSize))
+            Return Node.InnerText.Substring(0, CInt(Math.Min(FieldSize, Node.InnerText.Length)))
         Else
             Return Node.InnerText
         End If
