@@ -35,7 +35,7 @@ Friend Class PLogClientInfo : Inherits BaseProcess
         ' Errors are logged and swallowed, so this process never reports a failure to its
         ' caller.
         Try
-            Dim proxy As CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService) = New CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService)(GetType(AlbeRel.PackCentral.Contracts.IClientService).FullName)
+            Using proxy As CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService) = New CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService)(GetType(AlbeRel.PackCentral.Contracts.IClientService).FullName)
             Dim info As AlbeRel.PackCentral.Contracts.PackClientInfoLogRecord = New AlbeRel.PackCentral.Contracts.PackClientInfoLogRecord()
             info.Activity = _Activity
             info.AppVersion = _ClientInfo.ApplicationVersion
@@ -45,6 +45,7 @@ Friend Class PLogClientInfo : Inherits BaseProcess
             ' The timestamp is the server's local time, not UTC.
             info.TS = DateTime.Now
             proxy.Instance.LogClientInfo(info)
+            End Using
         Catch ex As Exception
             Helpers.LogExceptions(ex.Message, "LogClientInfo", Enums.ApplicationModule.WebService)
         End Try
