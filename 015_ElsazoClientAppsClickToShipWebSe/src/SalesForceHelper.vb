@@ -27,9 +27,11 @@ Class SalesForceHelper
 
       ' PostRequest sends through this shared Client, so it must be assigned before any
       ' PostRequest call.
-      Client = New HttpClient With {
-      .BaseAddress = New Uri(SalesForceApi)
-      }
+      If Client Is Nothing Then
+        Client = New HttpClient With {
+        .BaseAddress = New Uri(SalesForceApi)
+        }
+      End If
 
       Dim additionalHeaders As New List(Of Tuple(Of String, String))
 
