@@ -30,7 +30,7 @@ Public Class Service_6_0
 #Region " Service Implementation "
 
     Public Function AddAccount(ClientInfo As BusinessEntities.ClientInfo, AccountNumber As String, AccountPin As String, Entity As String, ByRef AddAccountRecord As Elsazo.ClientApps.ClickToShip.Lib.BusinessEntities.AddAccountRecord) As Contracts.CallResponse Implements IService_6_0.AddAccount
-        Dim oCoreClient = New CoreClient(Of IClientService)()
+        Using oCoreClient = New CoreClient(Of IClientService)()
         Dim oResponse = New Contracts.CallResponse()
         Dim stage As String = String.Empty
 
@@ -58,8 +58,11 @@ Public Class Service_6_0
                     AddAccountRecord.EXP_ARCC = addAccountRecordPC.EXP_ARCC
                     AddAccountRecord.EXP_ASCC = addAccountRecordPC.EXP_ASCC
                     AddAccountRecord.EXP_ThrdParty = addAccountRecordPC.EXP_ThrdParty
+                    oResponse.Result = True
+                Else
+                    oResponse.Result = False
+                    oResponse.Description = "Customer could not be validated"
                 End If
-                oResponse.Result = True
                 Return oResponse
             Else
                 Throw New Exception("You need to check for upgrades")
@@ -70,6 +73,7 @@ Public Class Service_6_0
             oResponse.Description = ex.Message
             Return oResponse
         End Try
+        End Using
     End Function
 
     Public Sub CancelPickup(ClientInfo As BusinessEntities.ClientInfo, PickupRecord As DataEntities.PickupRecord) Implements IService_6_0.CancelPickup
@@ -169,6 +173,15 @@ Public Class Service_6_0
             End Using
         Catch ex As Exception
             LogError(ex.Message & " while " & stage, "ManifestWaybillsWithCommercialInvoices")
+            Try
+                Dim attachments As Dictionary(Of String, Byte()) = New Dictionary(Of String, Byte())
+                attachments.Add("Manfiest.xml", System.Text.Encoding.Default.GetBytes(WCFHelper.Serialize(ManifestRecord)))
+                attachments.Add("Shipments.xml", System.Text.Encoding.Default.GetBytes(WCFHelper.Serialize(WaybillRecords)))
+
+                Helpers.SendEmail({"ClickToShip WS Shipments Failure", "Shipments failed to be manifested while " + stage + ", due to:" + vbCrLf + ex.Message}, attachments)
+            Catch ex_IN As Exception
+                LogError(ex_IN.Message, "ManifestWaybillsWithCommercialInvoices")
+            End Try
         End Try
     End Sub
 
@@ -226,6 +239,15 @@ Public Class Service_6_0
             End Using
         Catch ex As Exception
             LogError(ex.Message & " while " & stage, "ManifestWaybillsWithCommercialInvoicesAndItems")
+            Try
+                Dim attachments As Dictionary(Of String, Byte()) = New Dictionary(Of String, Byte())
+                attachments.Add("Manfiest.xml", System.Text.Encoding.Default.GetBytes(WCFHelper.Serialize(ManifestRecord)))
+                attachments.Add("Shipments.xml", System.Text.Encoding.Default.GetBytes(WCFHelper.Serialize(WaybillRecords)))
+
+                Helpers.SendEmail({"ClickToShip WS Shipments Failure", "Shipments failed to be manifested while " + stage + ", due to:" + vbCrLf + ex.Message}, attachments)
+            Catch ex_IN As Exception
+                LogError(ex_IN.Message, "ManifestWaybillsWithCommercialInvoicesAndItems")
+            End Try
         End Try
     End Sub
 
@@ -299,7 +321,7 @@ Public Class Service_6_0
 
     Public Sub SendAddressBook(ClientInfo As BusinessEntities.ClientInfo, ZippedAddressBookDatabase() As Byte) Implements IService_6_0.SendAddressBook
         Try
-            Dim cc = New CoreClient(Of IClientService)
+            Using cc = New CoreClient(Of IClientService)
             Dim AddressBookRecord = New PackClientAddressBookRecord
             LogClientInfo(ClientInfo, ClientInfoActivity.SendAddressBook)
 
@@ -307,13 +329,14 @@ Public Class Service_6_0
             AddressBookRecord.RegistrationGUID = ClientInfo.RegistrationGuid
             AddressBookRecord.BackupReference = Guid.NewGuid
             cc.Instance.SendAddressBook(AddressBookRecord, ClientInfo.RegistrationGuid)
+            End Using
         Catch ex As Exception
             LogError(ex.Message, "SendAddressBook")
         End Try
     End Sub
 
     Public Function GetAddressBook(ClientInfo As BusinessEntities.ClientInfo, RestoreReference As Guid, ByRef ZippedAddressBookDatabase() As Byte) As Contracts.CallResponse Implements IService_6_0.GetAddressBook
-        Dim cc = New CoreClient(Of IClientService)
+        Using cc = New CoreClient(Of IClientService)
         Dim Response = New Contracts.CallResponse
         Dim Stage As String = ""
 
@@ -329,11 +352,12 @@ Public Class Service_6_0
             Response.Description = ex.Message
             Return Response
         End Try
+        End Using
     End Function
 
     Public Sub LogClientInfo(ClientInfo As BusinessEntities.ClientInfo, Activity As Integer)
         Try
-            Dim cc = New CoreClient(Of IClientService)
+            Using cc = New CoreClient(Of IClientService)
             Dim Record = New PackClientInfoLogRecord
             Record.Activity = Activity
             Record.AppVersion = ClientInfo.ApplicationVersion
@@ -342,6 +366,7 @@ Public Class Service_6_0
             Record.RegGuid = ClientInfo.RegistrationGuid
             Record.TS = Date.Now
             cc.Instance.LogClientInfo(Record)
+            End Using
         Catch ex As Exception
             LogError(ex.Message, "LogClientInfo")
         End Try
@@ -381,8 +406,9 @@ Public Class Service_6_0
 
     Public Sub UpdateRegistrationEmail(ClientInfo As BusinessEntities.ClientInfo, EmailAddress As String) Implements IService_6_0.UpdateRegistrationEmail
         Try
-            Dim cc = New CoreClient(Of IClientService)
+            Using cc = New CoreClient(Of IClientService)
             cc.Instance.UpdateRegistrationEmail(ClientInfo.RegistrationGuid, EmailAddress)
+            End Using
         Catch ex As Exception
             LogError(ex.Message, "UpdateRegistrationEmail")
         End Try
