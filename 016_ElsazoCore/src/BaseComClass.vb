@@ -44,6 +44,7 @@ Public MustInherit Class BaseComClass
 	''' when the key or that value is missing. This replaces any key the constructor opened.
 	''' </summary>
 	Protected Function GetRegSetting(ByVal ProxyRegistryKey As String, Optional ByVal DefaultValue As String = "")
+		If _RegKey IsNot Nothing Then _RegKey.Close()
 		_RegKey = Registry.LocalMachine.OpenSubKey(_RegRoot & ProxyRegistryKey, False)
 		If _RegKey Is Nothing Then Return DefaultValue
 		Return _RegKey.GetValue("", DefaultValue)
