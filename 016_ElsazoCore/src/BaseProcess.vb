@@ -100,6 +100,7 @@ Public MustInherit Class BaseProcess
 
     Private Sub ExecuteWithNoCache(ByVal ExceptionHandlingOption As ExceptionHandlingOption, ByVal Async As Boolean)
         If _CurrentExceptionHandlingOption = ExceptionHandlingOption.DontHandleException Then
+            Try
 
             If Me.GetType().GetCustomAttributes(GetType(ProcessTxOptions), True).Length > 0 Then
                 Dim Opts As ProcessTxOptions = Me.GetType().GetCustomAttributes(GetType(ProcessTxOptions), True)(0)
@@ -113,6 +114,9 @@ Public MustInherit Class BaseProcess
                 Validate()
                 Process()
             End If
+            Finally
+                CleanupTasks()
+            End Try
 
 
         Else
@@ -155,6 +159,7 @@ Public MustInherit Class BaseProcess
         Dim cachedObj As Object
         Dim returnValue As Object
         Dim key As String = ""
+        Dim executed As Boolean = False
 
         Try
             Dim cache As ICacheClient2 = CacheClientHelper.GetCacheClient2("baseprocess", Nothing)
@@ -170,6 +175,7 @@ Public MustInherit Class BaseProcess
 
 
             If cachedObj Is Nothing Then
+                executed = True
                 ExecuteWithNoCache(ExceptionHandlingOption, Async)
                 Try
                     cachedObj = GetReturnValue()
@@ -189,7 +195,7 @@ Public MustInherit Class BaseProcess
                 SetReturnValue(returnValue)
             End If
 
-        Catch ex As Exception
+        Catch ex As Exception When Not executed
             ProcessLogger.Warn("Error during call ExecuteWithCache: " & Me.GetType().ToString(), ex)
             ExecuteWithNoCache(ExceptionHandlingOption, Async)
         End Try
@@ -331,7 +337,13 @@ Public MustInherit Class BaseProcess
 
     Private Sub Start()
         _AsynchronousExecution = True
-        Execute(CurrentExceptionHandlingOption, False)
+        Try
+            Execute(CurrentExceptionHandlingOption, False)
+        Catch ex As Exception
+            If _CurrentExceptionHandlingOption = ExceptionHandlingOption.DontHandleException Then
+                ProcessLogger.Error(CurrentAction, ex)
+            End If
+        End Try
     End Sub
 
     Private _CurrentExceptionHandlingOption As ExceptionHandlingOption = ExceptionHandlingOption.HandleExceptionAndRethrow
