@@ -52,6 +52,7 @@ Partial Public Class CoreClient(Of TContract As Class)
     Public Shared Property Configuration As CoreClientConfig = New CoreClientConfig
 
     Private _instance As TContract
+    Private _factory As ServiceModel.ChannelFactory(Of TContract)
     Public ReadOnly Property Instance As TContract
         Get
             Return _instance
@@ -89,7 +90,11 @@ Partial Public Class CoreClient(Of TContract As Class)
                 If regKey Is Nothing Then
                     Throw New Exception(String.Format("Contract '{0}' url is empty.", GetType(TContract).FullName))
                 End If
-                CreateWcfInstance(GetServiceUrl(regKey), Nothing, GetCallContext(CallContext))
+                Try
+                    CreateWcfInstance(GetServiceUrl(regKey), Nothing, GetCallContext(CallContext))
+                Finally
+                    regKey.Close()
+                End Try
             End If
         Else
             CreateByConfig(CoreClient(Of TContract).Configuration, CallContext)
@@ -113,7 +118,11 @@ Partial Public Class CoreClient(Of TContract As Class)
             If regKey Is Nothing Then
                 Throw New Exception(String.Format("Contract '{0}' url is empty.", RegistryKey))
             End If
-            CreateWcfInstance(GetServiceUrl(regKey), GetBinding(Binding), GetCallContext(CallContext))
+            Try
+                CreateWcfInstance(GetServiceUrl(regKey), GetBinding(Binding), GetCallContext(CallContext))
+            Finally
+                regKey.Close()
+            End Try
         End If
 
     End Sub
@@ -141,7 +150,11 @@ Partial Public Class CoreClient(Of TContract As Class)
                         If regKey Is Nothing Then
                             Throw New Exception(String.Format("Contract '{0}' url is empty.", Configuration.RegistryKey))
                         End If
-                        CreateWcfInstance(GetServiceUrl(regKey), Configuration.Binding, GetCallContext(CallContext))
+                        Try
+                            CreateWcfInstance(GetServiceUrl(regKey), Configuration.Binding, GetCallContext(CallContext))
+                        Finally
+                            regKey.Close()
+                        End Try
                     End If
                 ElseIf Configuration.Uri IsNot Nothing Then
                     CreateWcfInstance(Configuration.Uri.ToString, Configuration.Binding, GetCallContext(CallContext))
@@ -228,6 +241,7 @@ Partial Public Class CoreClient(Of TContract As Class)
                 Throw New NotImplementedException
         End Select
         o = New ServiceModel.ChannelFactory(Of TContract)(Binding, endpoint)
+        _factory = o
         ' These contract behaviours are added before CreateChannel, which opens the factory
         ' and applies them.
         ServiceBuilder.ConfigureMaxItemsInObjectGraph(o.Endpoint.Contract)
@@ -258,7 +272,7 @@ Partial Public Class CoreClient(Of TContract As Class)
     ''' </summary>
     Private Function GetCallContext(ByVal CallContext As CallContext) As CallContext
         If CallContext Is Nothing Then
-            If CoreClient(Of TContract).Configuration.CallContextCallBack IsNot Nothing Then
+            If CoreClient(Of TContract).Configuration IsNot Nothing AndAlso CoreClient(Of TContract).Configuration.CallContextCallBack IsNot Nothing Then
                 Return CoreClient(Of TContract).Configuration.CallContextCallBack.Invoke()
             Else
                 Return CallContext.Current
@@ -313,6 +327,20 @@ Partial Public Class CoreClient(Of TContract As Class)
 
                 End If
                 _instance = Nothing
+                If _factory IsNot Nothing Then
+                    Try
+                        If _factory.State = ServiceModel.CommunicationState.Opened Then
+                            _factory.Close()
+                        Else
+                            _factory.Abort()
+                        End If
+                    Finally
+                        If _factory.State <> ServiceModel.CommunicationState.Closed Then
+                            _factory.Abort()
+                        End If
+                        _factory = Nothing
+                    End Try
+                End If
             End If
         End If
         ' Marked disposed on every call, so later calls do nothing.
