@@ -335,7 +335,12 @@ Public Class CryptoHelper
         Dim store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
         store.Open(OpenFlags.ReadOnly)
 
-        Dim publicRsa = DirectCast(store.Certificates.Find(X509FindType.FindByThumbprint, ThumbPrint, False)(0).PublicKey.Key, RSACryptoServiceProvider)
+        Dim publicRsa As RSACryptoServiceProvider
+        Try
+            publicRsa = DirectCast(store.Certificates.Find(X509FindType.FindByThumbprint, ThumbPrint, False)(0).PublicKey.Key, RSACryptoServiceProvider)
+        Finally
+            store.Close()
+        End Try
 
         '' Encrypting data is a public operation, which doesn't require the private key. If you want to have the data encrypted
         '' using the public key but decrypted by someone else with the private key, store the public key in a file (export it
@@ -350,7 +355,12 @@ Public Class CryptoHelper
         Dim store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
         store.Open(OpenFlags.ReadOnly)
 
-        Dim privateRsa = DirectCast(store.Certificates.Find(X509FindType.FindByThumbprint, ThumbPrint, False)(0).PrivateKey, RSACryptoServiceProvider)
+        Dim privateRsa As RSACryptoServiceProvider
+        Try
+            privateRsa = DirectCast(store.Certificates.Find(X509FindType.FindByThumbprint, ThumbPrint, False)(0).PrivateKey, RSACryptoServiceProvider)
+        Finally
+            store.Close()
+        End Try
 
         Dim decrypted = Encoding.UTF8.GetString(privateRsa.Decrypt(Encrypted, False))
 
