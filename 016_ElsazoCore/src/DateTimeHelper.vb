@@ -21,7 +21,7 @@ Public Class DateTimeHelper
 
         BizTalkDate = Split(DateString, "T")
 
-        If UBound(BizTalkDate) > 0 AndAlso IsDate(BizTalkDate(0).ToString) And Len(BizTalkDate(1).ToString) > 4 Then
+        If UBound(BizTalkDate) > 0 AndAlso IsDate(BizTalkDate(0).ToString) AndAlso Len(BizTalkDate(1).ToString) > 4 Then
             'get base date
             DateResolved = DateSerial(Left(BizTalkDate(0), 4), Mid(BizTalkDate(0), 6, 2), _
             Mid(BizTalkDate(0), 9, 2))
