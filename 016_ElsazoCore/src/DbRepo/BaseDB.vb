@@ -418,6 +418,7 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
 
         ' This must stay after the reader is consumed, because output values are read from the
         ' same parameter objects that were added above.
+        If StoredProcedureInfo.Parameters IsNot Nothing Then
         For Each SPP In (From Record In StoredProcedureInfo.Parameters
                          Where Record.Direction = StoredProcedureParameterDirectionEnum.Out).ToList
             ' Uses the same "@" prefix rule as the parameter creation above, so the lookup finds
@@ -425,6 +426,7 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
             Dim ParameterObject As IDbDataParameter = CommandObject.Parameters(String.Concat(If(SPP.Name.Contains("@"), String.Empty, "@"), SPP.Name))
             SPP.Value = ParameterObject.Value
         Next
+        End If
 
         Return Entities
 
@@ -554,10 +556,10 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
                         strWhere = String.Format(strWhere & " ({0} like @{1}) AND ", columnName, p.ParameterName)
                         p.Value = "%" & so.FilterFor
                         cmd.Parameters.Add(p)
-                    ' The value must be exactly a List(Of T). Its items are written into the SQL
-                    ' text, not passed as parameters. Strings and Guids are quoted with embedded
-                    ' quotes doubled, so List(Of String) {"a", "O'x"} gives "('a','O''x')". Other
-                    ' types use their text form, so {1, 2} gives "(1,2)".
+                    ' The value must be exactly a List(Of T). Whole numbers are written into the SQL
+                    ' text, so {1, 2} gives "(1,2)" and a long list of IDs needs no parameter per item.
+                    ' Any other item is passed as its own parameter, so {"a", "b"} for Code in
+                    ' position 1 gives "(@Code1_1,@Code1_2)".
                     Case FilterByOptions.FilterOperatorOptions.EqualsToList
                         Dim ValueType = so.FilterFor.GetType
                         Dim ValueGenericArguments() As Type = ValueType.GetGenericArguments()
@@ -566,16 +568,20 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
                             Throw New Exception(String.Format("The value for the filter {0} is not a generic list", columnName))
                         Else
                             Dim sbNvarChar As New System.Text.StringBuilder
-                            If ValueGenericArguments.Contains(Type.GetType("System.String")) OrElse
-                                ValueGenericArguments.Contains(Type.GetType("System.Guid")) Then
-                                For Each lis In so.FilterFor
-                                    sbNvarChar.Append(String.Concat("'", lis.ToString.Replace("'", "''"), "'", ","))
-                                Next
-                            Else
-                                For Each lis In so.FilterFor
+                            Dim itemPos As Integer = 0
+                            For Each lis In so.FilterFor
+                                If TypeOf lis Is Integer OrElse TypeOf lis Is Long OrElse TypeOf lis Is Short Then
                                     sbNvarChar.Append(String.Concat(lis, ","))
-                                Next
-                            End If
+                                    Continue For
+                                End If
+                                itemPos += 1
+                                Dim lp = Me.CreateParameterObject(cmd)
+                                lp.Direction = ParameterDirection.Input
+                                lp.ParameterName = p.ParameterName & "_" & CStr(itemPos)
+                                lp.Value = If(lis IsNot Nothing, lis, DBNull.Value)
+                                cmd.Parameters.Add(lp)
+                                sbNvarChar.Append(String.Concat("@", lp.ParameterName, ","))
+                            Next
                             strWhere = String.Format(strWhere & " ({0} IN ({1})) AND ", columnName, sbNvarChar.ToString.TrimEnd(CType(",", Char)))
                         End If
                 End Select
@@ -747,6 +753,7 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
             Next
         Next
 
+        Try
         While DataReader.Read
             Dim rec As TEntity = New TEntity
             For i As Integer = 0 To DataReader.FieldCount - 1
@@ -759,8 +766,9 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
             Next
             lst.Add(rec)
         End While
-
-        DataReader.Close()
+        Finally
+            DataReader.Close()
+        End Try
 
         Return lst
 
