@@ -22,7 +22,8 @@ Public Class DynamicCsvObject
 	Public Overrides Function TryGetMember(ByVal Binder As System.Dynamic.GetMemberBinder, ByRef Result As Object) As Boolean
 		' The member name is upper-cased, so Fields keys must be upper-case or they never match.
 		If _Fields.ContainsKey(Binder.Name.ToUpperInvariant) Then
-			Result = _RowValues(_Fields(Binder.Name.ToUpperInvariant))
+			Dim Index As Integer = _Fields(Binder.Name.ToUpperInvariant)
+			If Index < _RowValues.Length Then Result = _RowValues(Index) Else Result = Nothing
 			Return True
 		End If
 
