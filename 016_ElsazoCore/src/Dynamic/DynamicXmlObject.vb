@@ -38,10 +38,9 @@ Public Class DynamicXmlObject
 		If String.IsNullOrEmpty(XmlString) Then
 			Throw New ArgumentException("XmlString is empty.")
 		End If
-		' Removes "&#x" followed by at most one digit, one capital A-F letter, a ';' and a '^', in
-		' that order. For example, "&#x1F;" is removed whole. Lowercase hex letters are not
-		' matched.
-		Dim Pattern As String = "&#x([0-9]?[A-F]?[;]?[\^]?)"
+		' Removes "&#x" followed by any run of hex digits (either case), a ';' and a '^', in
+		' that order. For example, "&#x1F;" is removed whole.
+		Dim Pattern As String = "&#x([0-9A-Fa-f]*[;]?[\^]?)"
 		Dim Expression As New Regex(Pattern)
 		Dim CleanXml As String = Expression.Replace(XmlString, "")
 		' DTDs are prohibited and there is no resolver, so no DTD or external entity is read.
