@@ -57,7 +57,7 @@ Public Class ExceptionMarshallingMessageInspector
 
                 ' Move to the fault data and read using the NDC serializer
                 If Not reader.Read Then Return Nothing
-                Return (New NetDataContractSerializer()).ReadObject(reader)
+                Return (New NetDataContractSerializer() With {.Binder = New ExceptionTypeBinder()}).ReadObject(reader)
             End Using
 
         Catch ex As FileNotFoundException
@@ -66,6 +66,26 @@ Public Class ExceptionMarshallingMessageInspector
             Throw New InaccessibleExceptionTypeException
         End Try
     End Function
+
+    ''' <summary>
+    ''' Limits fault detail contents to exception types and the simple values they carry
+    ''' </summary>
+    Private NotInheritable Class ExceptionTypeBinder
+        Inherits SerializationBinder
+
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            ' The serializer writes "0" as the assembly of mscorlib's types, e.g. System.String.
+            Dim t = If(assemblyName = "0", GetType(Object).Assembly.GetType(typeName, True), Type.GetType(typeName & ", " & assemblyName, True))
+            If IsAllowed(t) Then Return t
+            Throw New SerializationException("Type not permitted in fault detail: " & typeName)
+        End Function
+
+        Private Shared Function IsAllowed(t As Type) As Boolean
+            If t.IsArray Then Return IsAllowed(t.GetElementType())
+            If t.IsPrimitive OrElse t Is GetType(String) OrElse GetType(Exception).IsAssignableFrom(t) Then Return True
+            Return t.Assembly Is GetType(Exception).Assembly AndAlso t.FullName.StartsWith("System.Collections.ListDictionaryInternal", StringComparison.Ordinal)
+        End Function
+    End Class
 
 #End Region
 
