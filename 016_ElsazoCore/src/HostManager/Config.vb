@@ -44,6 +44,7 @@ Namespace HostManager
                 End If
 
                 Dim regValue = regRoot.GetValue("ServicesDomain")
+                regRoot.Close()
 
                 If String.IsNullOrWhiteSpace(regValue) Then
                     Throw New ArgumentNullException("ServicesDomain")
@@ -75,6 +76,7 @@ Namespace HostManager
                 End If
 
                 Dim regValue = regRoot.GetValue("DatabasesDomain")
+                regRoot.Close()
 
                 If String.IsNullOrWhiteSpace(regValue) Then
                     Throw New ArgumentNullException("DatabasesDomain")
@@ -109,6 +111,7 @@ Namespace HostManager
                 End If
 
                 Dim regValue = regRoot.GetValue("Environment")
+                regRoot.Close()
 
                 If String.IsNullOrWhiteSpace(regValue) Then
                     Throw New ArgumentNullException("Environment")
