@@ -14,11 +14,12 @@ Public Class IOHelper
         Dim ReturnValue As String = "application/unknown"
         Dim ext As String = System.IO.Path.GetExtension(FileName).ToLower()
 
-        Dim registryKey As RegistryKey = Registry.ClassesRoot.OpenSubKey(ext)
+        Using registryKey As RegistryKey = Registry.ClassesRoot.OpenSubKey(ext)
 
         If (registryKey IsNot Nothing) AndAlso (registryKey.GetValue("Content Type") IsNot Nothing) Then
             ReturnValue = registryKey.GetValue("Content Type").ToString()
         End If
+        End Using
 
         Return ReturnValue
     End Function
@@ -27,12 +28,13 @@ Public Class IOHelper
     ''' Returns the known extension for a repressed Content Type.
     ''' </summary>
     Public Shared Function GetFileExtension(ByVal ContentType As String) As String
-        Dim registryKey As RegistryKey = Registry.ClassesRoot.OpenSubKey("MIME\Database\Content Type\" + ContentType)
+        Using registryKey As RegistryKey = Registry.ClassesRoot.OpenSubKey("MIME\Database\Content Type\" + ContentType)
         If registryKey Is Nothing Then
             Return String.Empty
         Else
             Return CStr(registryKey.GetValue("Extension", String.Empty))
         End If
+        End Using
     End Function
 
 End Class
