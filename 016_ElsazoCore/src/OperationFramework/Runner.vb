@@ -90,6 +90,7 @@ Namespace OperationFramework
                 ' The expression is compiled again on every call.
                 returnValue = command.Compile()(_op)
             Catch ex As Exception
+                Throw
             End Try
             Return returnValue
 
