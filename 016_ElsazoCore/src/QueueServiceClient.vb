@@ -36,8 +36,9 @@ Public Class QueueServiceClient(Of TContract As Class)
         Using client As New CoreClient(Of ILBService)(LBServiceRegistryKeyName, Nothing, Nothing)
             Dim service As ILBService = client.Instance
             Dim lbHost As String = service.GetCurrentHost()
-            Dim key As RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(_regroot & LBServiceRegistryKeyName, False)
-            Return New Uri("net.msmq://" & lbHost & "/private/" & key.GetValue("LocalQueueName"))
+            Using key As RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(_regroot & LBServiceRegistryKeyName, False)
+                Return New Uri("net.msmq://" & lbHost & "/private/" & key.GetValue("LocalQueueName"))
+            End Using
         End Using
 
     End Function
