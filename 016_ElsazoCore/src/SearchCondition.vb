@@ -38,7 +38,7 @@ Public Class SearchCondition
         Return OutCondition
     End Function
     ''' <summary>
-    ''' Keeps only matching criteria, as new FilterByOptions with the prefix cut off; the first
+    ''' Keeps only matching criteria, as new FilterByOptions with the prefix cut off when RemoveStartingWith is True; the first
     ''' matching prefix in array order wins. "Customer.Name" with "customer." gives "Name".
     ''' </summary>
     Public Function Keep(ByVal StartingWith As String(), Optional ByVal RemoveStartingWith As Boolean = True) As SearchCondition
@@ -46,7 +46,7 @@ Public Class SearchCondition
         For Each Crit As FilterByOptions In Criteria
             For Each Prefix As String In StartingWith
                 If Crit.MemberName.StartsWith(Prefix, StringComparison.InvariantCultureIgnoreCase) Then
-                    Dim KeepCrit As New FilterByOptions(Crit.MemberName.Remove(0, Prefix.Length), Crit.FilterOperator, Crit.FilterFor)
+                    Dim KeepCrit As New FilterByOptions(If(RemoveStartingWith, Crit.MemberName.Remove(0, Prefix.Length), Crit.MemberName), Crit.FilterOperator, Crit.FilterFor)
                     OutCondition.Criteria.Add(KeepCrit)
                     Exit For
                 End If
