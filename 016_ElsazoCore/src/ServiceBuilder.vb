@@ -31,7 +31,7 @@ Public Class ServiceBuilder
     ''' <remarks>Normally used for inter sever communication.</remarks>
     Public Shared Function CreateNetTcpBinding(Optional ByVal SecureTransport As Boolean = False) As NetTcpBinding
         Dim Binding As New NetTcpBinding()
-        Binding.Security.Mode = SecurityMode.None
+        Binding.Security.Mode = If(SecureTransport, SecurityMode.Transport, SecurityMode.None)
         Binding.MaxReceivedMessageSize = Integer.MaxValue
         Binding.SendTimeout = TimeSpan.FromMinutes(10)
         Binding.ReceiveTimeout = TimeSpan.FromMinutes(10)
