@@ -12,6 +12,7 @@ Public Class ServiceClient(Of TContract)
     Protected Const _RegRoot As String = "SOFTWARE\ElsazoFramework\Proxy\"
 
     Private _proxy As TContract
+    Private _factory As ServiceModel.ChannelFactory(Of TContract)
     Private disposedValue As Boolean = False
 
     Public ReadOnly Property Proxy As TContract
@@ -29,15 +30,19 @@ Public Class ServiceClient(Of TContract)
         End If
         ' GetValue returns Object for the provider name. An absent value arrives as Nothing,
         ' so no authorization behavior is attached.
-        Me.Create(GetServiceUrl(Key), Key.GetValue("AuthorizationProvider"), UserId, Nothing)
+        Try
+            Me.Create(GetServiceUrl(Key), Key.GetValue("AuthorizationProvider"), UserId, Nothing)
+        Finally
+            Key.Close()
+        End Try
     End Sub
     Public Sub New(ServiceUri As Uri, Optional AuthorizationProvider As Type = Nothing, Optional UserId As String = Nothing)
-        ' Type.ToString gives the namespace-qualified type name, which Create later passes to
+        ' AssemblyQualifiedName gives the type name with its assembly, which Create later passes to
         ' Type.GetType, the same as a name read from the registry.
-        Me.Create(ServiceUri.OriginalString, If(AuthorizationProvider Is Nothing, Nothing, AuthorizationProvider.ToString), UserId, Nothing)
+        Me.Create(ServiceUri.OriginalString, If(AuthorizationProvider Is Nothing, Nothing, AuthorizationProvider.AssemblyQualifiedName), UserId, Nothing)
     End Sub
     Public Sub New(Binding As ServiceModel.Channels.Binding, ServiceUri As Uri, Optional AuthorizationProvider As Type = Nothing, Optional UserId As String = Nothing)
-        Me.Create(ServiceUri.OriginalString, If(AuthorizationProvider Is Nothing, Nothing, AuthorizationProvider.ToString), UserId, Binding)
+        Me.Create(ServiceUri.OriginalString, If(AuthorizationProvider Is Nothing, Nothing, AuthorizationProvider.AssemblyQualifiedName), UserId, Binding)
     End Sub
 
     Public Sub New(Binding As ServiceModel.Channels.Binding, ProxyRegistryKeyName As String, Optional UserId As String = Nothing)
@@ -45,7 +50,11 @@ Public Class ServiceClient(Of TContract)
         If (Key Is Nothing) Then
             Throw New NotImplementedException
         End If
-        Me.Create(GetServiceUrl(Key), Key.GetValue("AuthorizationProvider"), UserId, Binding)
+        Try
+            Me.Create(GetServiceUrl(Key), Key.GetValue("AuthorizationProvider"), UserId, Binding)
+        Finally
+            Key.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -90,6 +99,7 @@ Public Class ServiceClient(Of TContract)
         End Select
 
         Factory = New ServiceModel.ChannelFactory(Of TContract)(Binding, EndPoint)
+        Me._factory = Factory
         ' Contract behaviors must be added before CreateChannel, because the factory cannot be
         ' changed once it opens.
         ServiceBuilder.ConfigureMaxItemsInObjectGraph(Factory.Endpoint.Contract)
@@ -157,6 +167,14 @@ Public Class ServiceClient(Of TContract)
                     End Try
                 End If
                 Me._proxy = Nothing
+                If Me._factory IsNot Nothing Then
+                    Try
+                        Me._factory.Close()
+                    Catch
+                        Me._factory.Abort()
+                    End Try
+                    Me._factory = Nothing
+                End If
             End If
         End If
         Me.disposedValue = True
