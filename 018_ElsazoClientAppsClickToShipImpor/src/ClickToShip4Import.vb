@@ -35,8 +35,11 @@ Public Class ClickToShip4Import
                             "Tel_No AS [Company Phone], Fax_No AS [Company Fax], E_Mail AS [E Mail] FROM AddressBook INNER JOIN DepartmentsContacts ON DepartmentsContacts.Shipper_UniqueID = AddressBook.Company_ID"
 
         Dim Adapt As New SqlDataAdapter(SQL, _Connection)
-        Adapt.Fill(DT)
-        CloseConnection()
+        Try
+            Adapt.Fill(DT)
+        Finally
+            CloseConnection()
+        End Try
         Return DT
     End Function
 
