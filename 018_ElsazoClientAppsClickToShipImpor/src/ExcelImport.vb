@@ -40,9 +40,11 @@ Public Class ExcelImport
             ' name.
             Dim ssr As IRow = sheet.GetRow(0)
 
-            For Each cell As ICell In ssr
-                table.Columns.Add(cell.ToString())
-            Next
+            If ssr IsNot Nothing Then
+                For Each cell As ICell In ssr
+                    table.Columns.Add(cell.ToString())
+                Next
+            End If
 
             ' Enumerating a sheet yields only rows that exist in the file, so blank rows are
             ' skipped. Row 0 is the header.
@@ -103,9 +105,11 @@ Public Class ExcelImport
             Dim workbook As IWorkbook = WorkbookFactory.Create(fs)
             Dim sheet As ISheet = workbook.GetSheet(TableName)
             Dim ssr As IRow = sheet.GetRow(0)
-            For Each cell As ICell In ssr
-                Result.Add(cell.ToString(), String.Empty)
-            Next
+            If ssr IsNot Nothing Then
+                For Each cell As ICell In ssr
+                    Result.Add(cell.ToString(), String.Empty)
+                Next
+            End If
         End Using
         Return Result
     End Function
