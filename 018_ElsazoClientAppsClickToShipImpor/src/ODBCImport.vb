@@ -19,6 +19,7 @@ Public Class ODBCImport
         Dim DT As New DataTable
 
         OpenConnection()
+        Try
 
         'Retrieve the results
         Dim SQL As String = String.Format("SELECT * FROM [{0}]", TableName)
@@ -45,7 +46,9 @@ Public Class ODBCImport
             Adapt.SelectCommand.Parameters.AddWithValue("@Value", ConditionValue)
         End If
         Adapt.Fill(DT)
-        CloseConnection()
+        Finally
+            CloseConnection()
+        End Try
         Return DT
     End Function
 
@@ -55,32 +58,38 @@ Public Class ODBCImport
     ''' </summary>
     Public Overrides Function GetTablesList() As String()
         OpenConnection()
+        Try
         _Tables = Manager.GetTables(_Connection)
+        Finally
+            CloseConnection()
+        End Try
         Dim TableNames As New List(Of String)
         For Each TN As Table In _Tables
             TableNames.Add(TN.Name)
         Next
-        CloseConnection()
         Return TableNames.ToArray
     End Function
 
     Public Overrides Function GetColumnsList(TableName As String) As Dictionary(Of String, String)
         OpenConnection()
+        Try
         ' The table name must match exactly, including case.
         Dim T As Table = _Tables.Find(Function(Record As Table)
                                           Return Record.Name = TableName
                                       End Function)
+        Dim Items As New Dictionary(Of String, String)
         If T IsNot Nothing Then
             Manager.GetTableWithColumns(_Connection, T)
+            For Each Field As Column In T.Columns
+                ' Type names are upper-cased, the same case that GetDataTable compares condition
+                ' types in.
+                Items.Add(Field.Name, Field.Type.ToString.ToUpper)
+            Next
         End If
-        Dim Items As New Dictionary(Of String, String)
-        For Each Field As Column In T.Columns
-            ' Type names are upper-cased, the same case that GetDataTable compares condition
-            ' types in.
-            Items.Add(Field.Name, Field.Type.ToString.ToUpper)
-        Next
-        CloseConnection()
         Return Items
+        Finally
+            CloseConnection()
+        End Try
     End Function
 
     Public Overrides Function GetDataSources() As String()
