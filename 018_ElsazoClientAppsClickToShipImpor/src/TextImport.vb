@@ -36,12 +36,15 @@ Public Class TextImport
     Public Overrides Function GetDataTable(Optional ByVal TableName As String = "", Optional ByVal Condition As DataEntities.TemplateConditionRecord = Nothing, Optional ByVal Value As Object = Nothing) As System.Data.DataTable
 
         Dim ReturnValue As DataTable = New DataTable
+        Try
         OpenConnection()
         ' The brackets let names with spaces or dots through. Any "]" is removed so the name
         ' cannot end the bracket early, and Nothing becomes "".
         Dim DA As OleDbDataAdapter = New OleDbDataAdapter(String.Format("SELECT * FROM [{0}]", If(TableName, "").Replace("]", "")), _Connection)
         DA.Fill(ReturnValue)
-        CloseConnection()
+        Finally
+            CloseConnection()
+        End Try
         Return ReturnValue
 
     End Function
