@@ -165,4 +165,20 @@ Public Class Part007DBsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' One upgrade run (one start) from 6003: the manifest recipient stays as the user left it, and
+    ''' the short-code columns that the waybills of that session are saved with are there already.
+    ''' </summary>
+    <Fact>
+    Public Sub FirstUpgradeRun_KeepsTheManifestRecipient_AndAddsTheShortCodeFields()
+        DBs.Services.DBSettingsService.RunTempQueries()
+
+        Assert.Equal(6047, MainVersion())
+        Using Main As New DBs.DBMain()
+            Assert.Equal("", CStr(Main.DB.ExecuteScalar("SELECT ManifestToFile_EmailTo FROM System_Settings")))
+            Assert.Equal(0L, CLng(Main.DB.ExecuteScalar("SELECT COUNT(*) FROM Waybills WHERE ShortCode IS NULL")))
+            Assert.Equal(1L, CLng(Main.DB.ExecuteScalar("SELECT COUNT(*) FROM ImportFieldDefinitions WHERE ID = 72")))
+        End Using
+    End Sub
+
 End Class
