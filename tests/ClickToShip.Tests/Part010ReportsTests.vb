@@ -65,4 +65,29 @@ Public Class Part010ReportsTests
         Assert.Equal({"2001 2001", "2002 2002"}, PrintedRows(Report, "WaybillNumber"))
     End Sub
 
+    ''' <summary>
+    ''' The DAM waybill prints the shipment time as hours and minutes.
+    ''' </summary>
+    <Fact>
+    Public Sub DamWaybill_PrintsTheShipmentTimeInHoursAndMinutes()
+        Dim Settings = SettingsService.GetSettings
+        Dim Form As String = Settings.Waybill_Form
+        Try
+            Settings.Waybill_Form = "AWBLaser_DAM"
+            SettingsService.SaveSettings(Settings)
+            Dim Shipment = Waybill("3001", "")
+            Shipment.Ts = New Date(2026, 7, 15, 14, 25, 0)
+            Dim Report = WaybillService.GetWaybillReport(Shipment)
+            Dim Label = Report.Bands.SelectMany(Function(B) B.Controls).First(Function(C) C.Name = "PrintTime1")
+            Dim Printed As String = Nothing
+            AddHandler Label.BeforePrint, Sub() Printed = Label.Text
+            Report.CreateDocument()
+
+            Assert.Equal("14:25", Printed)
+        Finally
+            Settings.Waybill_Form = Form
+            SettingsService.SaveSettings(Settings)
+        End Try
+    End Sub
+
 End Class
