@@ -120,4 +120,42 @@ Public Class PartContractsBTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub GetLocalTime_FindsAnEntityAddedAfterALookupMissedIt()
+        Using ctx = NewContext(NewCountry("L2", 2D))
+            Dim serverTime As New DateTime(2026, 1, 10, 10, 0, 0, DateTimeKind.Utc)
+            Dim helper = ctx.SysData().CompanyHelper()
+            Assert.Equal(Date.MinValue, helper.GetLocalTime(serverTime, "LTD"))
+            Assert.Equal(Date.MinValue, helper.GetLocalTime(serverTime, "104"))
+
+            ctx.Set(Of SysCompany).Add(NewCompany(104, "LTD", "L2", Nothing))
+            ctx.SaveChanges()
+
+            Assert.Equal(New DateTime(2026, 1, 10, 12, 0, 0), helper.GetLocalTime(serverTime, "LTD"))
+            Assert.Equal(New DateTime(2026, 1, 10, 12, 0, 0), helper.GetLocalTime(serverTime, "104"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ResolveAddress_PutsTheMaskHyphenIntoACodeEnteredWithoutIt()
+        Dim country = NewCountry("P2", 0D)
+        country.PostCodeOption = "A"
+        country.PostCodeMask1 = "AA-NNN"
+        Using ctx = NewContext(country)
+            Dim city As New SysCity With {.Id = 2, .Name = "HYTOWN", .CountryCode = "P2"}
+            Dim offering As New SysServiceOffering With {.CountryCode = "P2", .Company = NewCompany(202, "PCB", "P2", Nothing), .Code = "HYT",
+                                                         .ProductGroups = "EXP", .ProductTypes = "PDX", .ServiceMode = "DLV"}
+            Dim postCode As New SysPostCode With {.CountryCode = "P2", .City = city, .PostCodePrefix = "AB-", .PostCodeFrom = "1", .PostCodeTo = "9"}
+            postCode.ServiceOfferings.Add(offering)
+            ctx.Set(Of SysPostCode).Add(postCode)
+            ctx.SaveChanges()
+
+            Dim address As New AddressResolveData With {.CountryCode = "P2", .CityName = "HYTOWN", .ZipCode = "AB123",
+                                                        .ProductGroups = "EXP", .ProductTypes = "PDX", .ServiceMode = "DLV"}
+            ctx.SysData().AddressHelper().ResolveAddress(address)
+            Assert.Equal(AddressResolveStatus.Success, address.Status)
+            Assert.Equal("AB-123", address.ZipCode)
+        End Using
+    End Sub
+
 End Class
