@@ -371,4 +371,44 @@ Public Class Part006LibTests
         Assert.Equal({"Ann", "Bob"}, Contacts.Select(Function(C) C.Dept_ContactName).OrderBy(Function(N) N))
     End Sub
 
+    ''' <summary>
+    ''' As frmUsersAddEdit saves a user whose login was changed.
+    ''' </summary>
+    <Fact>
+    Public Sub User_WithAChangedLogin_IsSaved_AndLogsInUnderTheNewOne()
+        Dim User As New UserRecord With {.User_Name = "Packer", .User_Login = "packer", .Password = "pw1", .Active = True, .Group_ID = 1}
+        UserService.SaveUserRecord(User)
+        User.User_Login = "packer2"
+        UserService.SaveUserRecord(User)
+
+        Assert.Equal(CTSLib.Enums.LoginEnum.Success, UserService.PerformLogin("packer2", "pw1"))
+    End Sub
+
+    <Fact>
+    Public Sub AddressBook_CompanySavedAgainWithItsCategory_KeepsOneLink()
+        Dim Category As New AddressBookCategoryRecord With {.Name = "Suppliers"}
+        AddressBookService.SaveAddressBookCategoryRecord(Category)
+        Dim Company As New AddressBookRecord With {.Company_Name = "Aqaba Supplies", .Address_Line_1 = "3 Port Rd", .City = "Irbid", .Country_Code = "JO", .Tel_No = "032000000"}
+        Dim Contacts As New List(Of DepartmentContactRecord) From {New DepartmentContactRecord With {.Dept_ContactName = "Lina", .Dept_ContactPhone = "032000001", .Dept_Default = True}}
+        Assert.False(AddressBookService.SaveAddressBookRecord(Company, Contacts, New List(Of AddressBookCategoryRecord) From {Category}).HasErrors)
+
+        Dim Categories As New List(Of AddressBookCategoryRecord)
+        Dim Saved = AddressBookService.GetByIDAddressBookRecord(Company.ID, Contacts, Categories)
+        Saved.Tel_No = "032000009"
+        Assert.False(AddressBookService.SaveAddressBookRecord(Saved, Contacts, Categories).HasErrors)
+
+        Assert.Equal("Suppliers", AddressBookService.GetByAddressBookIDCategoryRecords(Company.ID).Single.Name)
+    End Sub
+
+    <Fact>
+    Public Sub AddressBook_DefaultShipperRefusedForItsCountry_LeavesTheDefaultShipper()
+        AddShipperAccountAndStock()
+        Dim Foreign As New AddressBookRecord With {.Company_Name = "Thames Co", .Address_Line_1 = "1 Strand", .City = "London", .Country_Code = "GB", .Tel_No = "0203", .Default_Shpr = True}
+        Dim Response = AddressBookService.SaveAddressBookRecord(Foreign, New List(Of DepartmentContactRecord) From {
+            New DepartmentContactRecord With {.Dept_ContactName = "Tom", .Dept_ContactPhone = "3", .Dept_Default = True}})
+
+        Assert.Equal("CannotSetAsDefaultShipper", Response.ErrorCodes.Single.Code)
+        Assert.Equal("Shipper Co", AddressBookService.GetDefaultShipper(Nothing, Nothing).Company_Name)
+    End Sub
+
 End Class
