@@ -149,4 +149,23 @@ Public Class Part015AsmxRestTests
                                                        ShortCodeApiService.IsShortCodeEnabled("AE"), ShortCodeApiService.IsShortCodeEnforced("AE"), ShortCodeApiService.IsShortCodeEnabled("JO")})
     End Sub
 
+    ''' <summary>
+    ''' The operation the desktop program manifests through is one-way as well: its failure goes to support too.
+    ''' </summary>
+    <Fact>
+    Public Sub ManifestWaybillsWithCommercialInvoicesAndItems_ThatTheBackOfficeRefuses_SendsTheSupportEmail()
+        Dim Before = IO.Directory.GetFiles(IO.Path.Combine(_Host.HostFolder, "run", "mail"), "*.xml")
+        Dim Marker = "Manifest " & Guid.NewGuid().ToString("N")
+        Using V6 As New ServiceModel.ChannelFactory(Of CTSLib.Contract.IService_6_0)(New ServiceModel.BasicHttpBinding, "http://127.0.0.1/packcentral/Service_6_0.svc")
+            V6.CreateChannel().ManifestWaybillsWithCommercialInvoicesAndItems(New ClientInfo With {.RegistrationGuid = Guid.NewGuid(), .ApplicationVersion = 6048, .Entity = "AMM"},
+                New ManifestRecord With {.Name = Marker}, New List(Of WaybillRecord), New Dictionary(Of String, Byte()), New Dictionary(Of String, List(Of WaybillItemRecord)))
+        End Using
+
+        Dim Message = WaitForMail(Before, Marker)
+        Assert.NotNull(Message)
+        Dim Parameters = Message.Descendants.Single(Function(o) o.Name.LocalName = "Parameters").Elements.Select(Function(o) o.Value).ToList()
+        Assert.Equal("ClickToShip WS Shipments Failure", Parameters(0))
+        Assert.Contains("No waybills to manifest.", Parameters(1))
+    End Sub
+
 End Class
