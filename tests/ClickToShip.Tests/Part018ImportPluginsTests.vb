@@ -243,4 +243,25 @@ Public Class Part018ImportPluginsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A workbook's empty sheet, which GetTablesList offers, gives no columns and no rows.
+    ''' </summary>
+    <Fact>
+    Public Sub ExcelImport_EmptySheet_HasNoColumnsAndNoRows()
+        Dim Workbook As New NPOI.XSSF.UserModel.XSSFWorkbook()
+        Workbook.CreateSheet("Waybills").CreateRow(0).CreateCell(0).SetCellValue("Rcpt_Country")
+        Workbook.CreateSheet("Notes")
+        Dim FilePath As String = IO.Path.Combine(_Folder, "sheets.xlsx")
+        Using Stream As New IO.FileStream(FilePath, IO.FileMode.Create)
+            Workbook.Write(Stream)
+        End Using
+
+        Dim Plugin = CreatePlugin(1, "Microsoft Excel")
+        Plugin.SetProperty("FilePath", FilePath)
+        Assert.Equal({"Waybills", "Notes"}, Plugin.GetTablesList())
+        Assert.Empty(Plugin.GetColumnsList("Notes"))
+        Dim Table As DataTable = Plugin.GetDataTable("Notes")
+        Assert.Equal({0, 0}, {Table.Columns.Count, Table.Rows.Count})
+    End Sub
+
 End Class
