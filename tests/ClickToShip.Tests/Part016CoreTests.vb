@@ -70,4 +70,54 @@ Public Class Part016CoreTests
         Assert.Equal("Contract 'ClickToShip.Tests.NoSuchContract' url is empty.", ex.Message)
     End Sub
 
+    Public Class Item
+        Public Property ID As Long
+        Public Property Name As String
+        Public Property Price As Double
+    End Class
+
+    Private Class ItemsDB
+        Inherits DbRepo.BaseDb(Of Mono.Data.Sqlite.SqliteConnection)
+
+        Public Sub New()
+            MyBase.New("Data Source=:memory:")
+            ExecuteNonQuery("CREATE TABLE Item (ID INTEGER PRIMARY KEY, Name TEXT, Price REAL)")
+            ExecuteNonQuery("INSERT INTO Item (Name, Price) VALUES ('Box', 2), ('Tube', 2.5), ('Crate {0}', 5), ('Bag', 2.5)")
+        End Sub
+
+        Public Overrides ReadOnly Property IdentityCommand As String
+            Get
+                Return "SELECT last_insert_rowid()"
+            End Get
+        End Property
+    End Class
+
+    Private Shared Function NamesWhere(db As ItemsDB, ParamArray filters As FilterByOptions()) As String()
+        Dim search As New SearchOptions
+        For Each f In filters
+            search.FilterOptions.Add(f)
+        Next
+        search.OrderOptions.Add(New OrderByOptions("ID", OrderByOptions.Order.Ascending))
+        Return db.SelectAll(Of Item)(search).Select(Function(i) i.Name).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub SelectAll_EqualsToList_MatchesTextAndDecimalItemsAsGiven()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            ' A culture that writes 2.5 as "2,5".
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            ' Mono's ServiceHost.Open (the CoreClient test) leaves a completed ambient transaction on its thread.
+            Using noAmbient As New Transactions.TransactionScope(Transactions.TransactionScopeOption.Suppress), db As New ItemsDB
+                Assert.Equal({"Tube", "Crate {0}"}, NamesWhere(db,
+                    New FilterByOptions("Name", FilterByOptions.FilterOperatorOptions.EqualsToList, New List(Of Object) From {"Tube", "Crate {0}"}),
+                    New FilterByOptions("Price", FilterByOptions.FilterOperatorOptions.GreaterThan, 1)))
+                Assert.Equal({"Tube", "Bag"}, NamesWhere(db, New FilterByOptions("Price", FilterByOptions.FilterOperatorOptions.EqualsToList, New List(Of Decimal) From {2.5D})))
+                Assert.Equal({"Box", "Bag"}, NamesWhere(db, New FilterByOptions("ID", FilterByOptions.FilterOperatorOptions.EqualsToList, New List(Of Integer) From {1, 4})))
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
 End Class
