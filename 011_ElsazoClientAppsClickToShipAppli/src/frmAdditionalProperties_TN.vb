@@ -10,8 +10,8 @@ Public Class frmAdditionalProperties_TN
     End Sub
 
     ''' <summary>
-    ''' Confirming always zeroes the tax amount and blanks the invoice fields, even if the ID is
-    ''' unchanged. Setting DialogResult ends ShowDialog.
+    ''' Confirming always clears the tax-paid flag, zeroes the tax amount and blanks the invoice
+    ''' fields, even if the ID is unchanged. Setting DialogResult ends ShowDialog.
     ''' </summary>
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
 
@@ -19,6 +19,7 @@ Public Class frmAdditionalProperties_TN
         Waybill.ShipperTaxID = Me.txtShipperTaxID.Text.Trim
 
         'Tax Amount
+        Waybill.TaxPaid = False
         Waybill.TaxAmount = 0
 
         Waybill.InvoiceDate = String.Empty
