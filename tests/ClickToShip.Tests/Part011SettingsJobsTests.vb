@@ -110,4 +110,20 @@ Public Class Part011SettingsJobsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' frmAccountsAddEdit: the EORI number is checked against the account's country, not the
+    ''' installation's.
+    ''' </summary>
+    <Fact>
+    Public Sub AccountsAddEdit_EORIOfTheAccountsCountry_Passes()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Dim Country As String = If(SettingsService.GetSettings.Country_Code = "AE", "JO", "AE")
+        Using Form As New App.frmAccountsAddEdit()
+            Form.Show()
+            Form.cmbCountry.SelectedValue = Country
+            Form.txtEORI.Text = Country & "100200300"
+            Assert.False(Part011ShipmentEntryTests.Refuses(Form.txtEORI))
+        End Using
+    End Sub
+
 End Class

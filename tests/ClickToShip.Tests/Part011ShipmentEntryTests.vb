@@ -250,6 +250,123 @@ Public Class Part011ShipmentEntryTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' ShipmentEntryForm's receiver country changed twice to one that enforces the short code, then
+    ''' to one where it is optional: an empty short code then passes.
+    ''' </summary>
+    <Fact>
+    Public Sub ReceiverCountryEnforcingTheShortCodeTwiceThenOptional_TakesAnEmptyShortCode()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Using Form As New App.ShipmentEntryForm()
+            Form.WaybillRecordBindingSource.DataSource = New WaybillRecord()
+            Form.Show()
+            Dim ApplyShortCode = GetType(App.ShipmentEntryForm).GetMethod("ApplyShortCodeSettingsForConsignee", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            For Each Enforced In {True, True, False}
+                ApplyShortCode.Invoke(Form, {New CountryRecord With {.ShortCodeEnabled = True, .ShortCodeEnforced = Enforced}})
+            Next
+            Form.txtShortCode.Text = ""
+            Assert.False(Refuses(Form.txtShortCode))
+        End Using
+    End Sub
+
+    ''' <summary>Raises the box's own Validating checks alone; True when one of them refuses.</summary>
+    Friend Shared Function Refuses(Box As System.Windows.Forms.Control) As Boolean
+        Dim e As New System.ComponentModel.CancelEventArgs()
+        GetType(System.Windows.Forms.Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Box, {e})
+        Return e.Cancel
+    End Function
+
+    ''' <summary>
+    ''' The import wizard's table page with a saved text template: entering it reselects the
+    ''' template's table without a question; picking the folder's other table asks once, and No keeps
+    ''' the saved table.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportWizard_TemplatesTableIsReselectedWithoutAQuestion_AnotherTableAsksOnce()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Dim Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N"))).FullName
+        IO.File.WriteAllText(IO.Path.Combine(Folder, "orders.csv"), "Reference" & vbCrLf & "R1" & vbCrLf)
+        IO.File.WriteAllText(IO.Path.Combine(Folder, "returns.csv"), "Reference" & vbCrLf & "R2" & vbCrLf)
+        Dim PluginID As Integer = ImportingService.GetImportPlugins(1).Single(Function(P) P.Name = "Text File").ID
+        ImportingService.SaveTemplate(New TemplateRecord With {.Name = "Orders file", .ImportType = 1, .DataSourceType = PluginID, .FileName = IO.Path.Combine(Folder, "orders.csv"), .SourceTableName = "orders#csv", .HasHeader = True, .DelimiterCharacter = ","}, Nothing, Nothing)
+        Dim Prompts As New List(Of System.Windows.Forms.Form)
+        Dim PromptsOnEntering As Integer = -1
+        Dim Selected As Object = Nothing
+        Using Form As New App.WaybillsImportForm()
+            Using Answerer As New System.Windows.Forms.Timer With {.Interval = 100}, Clicker As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler Answerer.Tick, Sub()
+                                              For Each Prompt In System.Windows.Forms.Application.OpenForms.OfType(Of System.Windows.Forms.Form)().Where(Function(F) F IsNot Form AndAlso Not Prompts.Contains(F)).ToList()
+                                                  Prompts.Add(Prompt)
+                                                  Prompt.DialogResult = System.Windows.Forms.DialogResult.No
+                                              Next
+                                          End Sub
+                AddHandler Clicker.Tick, Sub()
+                                             Clicker.Stop()
+                                             Dim NextButton = Form.wzImport.Controls.OfType(Of System.Windows.Forms.FlowLayoutPanel)().Single().Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(B) B.Text = "&Next >")
+                                             Form.lstTemplates.SelectedIndex = Form.lstTemplates.FindStringExact("Orders file")
+                                             Form.wzImport.SelectedPage = Form.wpSourceType
+                                             NextButton.PerformClick()
+                                             NextButton.PerformClick()
+                                             PromptsOnEntering = Prompts.Count
+                                             Form.lstTables.SelectedItem = "returns#csv"
+                                             Selected = Form.lstTables.SelectedItem
+                                             Form.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                                         End Sub
+                Answerer.Start()
+                Clicker.Start()
+                Form.ShowDialog()
+            End Using
+        End Using
+        ImportingService.DeleteTemplate(ImportingService.GetTemplates(1, False).Single(Function(T) T.Name = "Orders file").ID)
+        IO.Directory.Delete(Folder, True)
+        Assert.Equal(0, PromptsOnEntering)
+        Assert.Equal(1, Prompts.Count)
+        Assert.Equal("orders#csv", Selected)
+    End Sub
+
+    ''' <summary>
+    ''' The import wizard's mapping grid built from a saved template: the receiver e-mail is required
+    ''' when the template maps Notify receiver upon receiving, not when it maps only Notify shipper
+    ''' upon receiving.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportTemplate_ReceiverEmail_IsRequiredByTheReceiversNotificationOnly()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Dim Definitions = ImportingService.GetImportFieldsDefinitions(1)
+        Dim Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim FormType = GetType(App.BaseImportForm)
+        Dim EmailRequired = Function(Mapped As Integer) As Boolean
+                                Using Form As New App.WaybillsImportForm()
+                                    FormType.GetField("_SourceFields", Flags).SetValue(Form, New Dictionary(Of String, String) From {{"Notify", ""}})
+                                    CType(FormType.GetField("_FullTemplateRecord", Flags).GetValue(Form), FullTemplateRecord).Details = New List(Of TemplateDetailRecord) From {
+                                        New TemplateDetailRecord With {.FieldID = Mapped, .FieldCategoryID = Definitions.Single(Function(D) D.ID = Mapped).FieldCategoryID, .SourceFieldName = "Notify"}}
+                                    FormType.GetMethod("BuildColumnsGridDataSource", Flags).Invoke(Form, {Definitions})
+                                    Return CType(FormType.GetField("_ImportFieldDefinitionsExtended", Flags).GetValue(Form), List(Of ImportFieldDefinitionExtendedRecord)).Single(Function(R) R.ID = 12).Required
+                                End Using
+                            End Function
+        Assert.False(EmailRequired(54))
+        Assert.True(EmailRequired(56))
+    End Sub
+
+    ''' <summary>
+    ''' frmAdditionalProperties_IN opened for a waybill with tax paid: with the tax amount emptied, OK
+    ''' is refused and the waybill keeps its amount.
+    ''' </summary>
+    <Fact>
+    Public Sub IndianTaxDialog_TaxPaidWithTheAmountEmptied_IsRefused()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Dim Waybill As New WaybillRecord With {.TaxPaid = True, .TaxAmount = 12.5F, .InvoiceNumber = "INV-1", .ShipperTaxID = "27AAAPL1234C1ZV", .InvoiceDate = Date.Today.ToShortDateString()}
+        Using Form As New App.frmAdditionalProperties_IN()
+            Form.Waybill = Waybill
+            Form.Show()
+            Form.txtTaxAmount.Text = ""
+            Form.btnOK.PerformClick()
+            Assert.NotEqual(System.Windows.Forms.DialogResult.OK, Form.DialogResult)
+        End Using
+        Assert.True(Waybill.TaxPaid)
+        Assert.Equal(12.5F, Waybill.TaxAmount)
+    End Sub
+
 End Class
 
 ''' <summary>
