@@ -62,6 +62,31 @@ Public Class Part011AddressBookTrackingPickupsTests
         Assert.Equal({"PU000001"}, PickupService.GetAllPickupRecords().Select(Function(o) o.Collection_Reference))
     End Sub
 
+    ''' <summary>
+    ''' frmAddressBookAddEdit: with the contacts sorted by name, deleting the selected contact removes
+    ''' that contact.
+    ''' </summary>
+    <Fact>
+    Public Sub AddressBookEntry_DeletedContactOfASortedGrid_IsTheSelectedOne()
+        Dim Entry As New AddressBookRecord With {.Company_Name = "Cedar Trading", .Company_Ref = "CEDAR", .Address_Line_1 = "3 Hill Street", .City = "Amman", .Country_Code = "JO", .Tel_No = "065000001"}
+        Assert.False(AddressBookService.SaveAddressBookRecord(Entry, New List(Of DepartmentContactRecord) From {
+            New DepartmentContactRecord With {.Dept_Name = "Sales", .Dept_ContactName = "Basel", .Dept_ContactPhone = "0791110003"},
+            New DepartmentContactRecord With {.Dept_Name = "Sales", .Dept_ContactName = "Carla", .Dept_ContactPhone = "0791110004"},
+            New DepartmentContactRecord With {.Dept_Name = "Sales", .Dept_ContactName = "Amal", .Dept_ContactPhone = "0791110005", .Dept_Default = True}}).HasErrors)
+        Using Form As New App.frmAddressBookAddEdit()
+            Form.ID = Entry.ID
+            Form.Show()
+            Form.colContactName.SortOrder = DevExpress.Data.ColumnSortOrder.Ascending
+            Form.grdvContacts.FocusedRowHandle = 1
+            Form.grdvContacts.ClearSelection()
+            Form.grdvContacts.SelectRow(1)
+            Assert.Equal("Basel", CType(Form.grdvContacts.GetRow(1), DepartmentContactRecord).Dept_ContactName)
+
+            GetType(App.frmAddressBookAddEdit).GetMethod("btnDeleteContact_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Form, {Nothing, Nothing})
+
+            Assert.Equal({"Amal", "Carla"}, Form.DepartmentContactRecords.Select(Function(o) o.Dept_ContactName).OrderBy(Function(o) o))
+        End Using
+    End Sub
 End Class
 
 ''' <summary>

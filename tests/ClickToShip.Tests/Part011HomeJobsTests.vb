@@ -134,4 +134,22 @@ Public Class Part011HomeJobsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' frmCommodityAddEdit: an edited commodity given the name of another one is refused, and the
+    ''' record the list holds keeps its own name.
+    ''' </summary>
+    <Fact>
+    Public Sub EditedCommodity_RefusedAsADuplicate_KeepsItsName()
+        LookupListsService.SaveCommodityRecord(New CommodityListRecord With {.Commodity_Name = "Textiles"})
+        LookupListsService.SaveCommodityRecord(New CommodityListRecord With {.Commodity_Name = "Toys"})
+        Dim Toys = LookupListsService.GetByCommodityCommodityRecord("Toys")
+        Using Form As New App.frmCommodityAddEdit()
+            Form.CommodityListRecord = Toys
+            Form.Show()
+            Form.txtReference.Text = "Textiles"
+            Form.btnOK.PerformClick()
+            Assert.True(Form.Visible)
+        End Using
+        Assert.Equal("Toys", Toys.Commodity_Name)
+    End Sub
 End Class

@@ -367,6 +367,20 @@ Public Class Part011ShipmentEntryTests
         Assert.Equal(12.5F, Waybill.TaxAmount)
     End Sub
 
+    '' <summary>
+    ''' The import's frmCitiesCorrection: a waybill imported without a receiver city gets its row to
+    ''' correct, with the country and an empty city.
+    ''' </summary>
+    <Fact>
+    Public Sub CitiesCorrection_AWaybillWithoutACity_GetsItsRow()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        Using Form As New App.frmCitiesCorrection()
+            Form.Waybills = New List(Of WaybillRecord) From {New WaybillRecord With {.Rcpt_Country = "JO", .Rcpt_City = ""}}
+            Form.Show()
+            Dim Row = Assert.Single(CType(Form.grdCities.DataSource, List(Of App.PresentationEntities.CityCorrectionRecordView)))
+            Assert.Equal({"JO", ""}, {Row.CountryCode, Row.InvalidCityName})
+        End Using
+    End Sub
 End Class
 
 ''' <summary>
