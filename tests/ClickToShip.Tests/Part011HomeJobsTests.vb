@@ -152,4 +152,51 @@ Public Class Part011HomeJobsTests
         End Using
         Assert.Equal("Toys", Toys.Commodity_Name)
     End Sub
+
+    ''' <summary>
+    ''' frmQuotations' Delete after the grid is sorted by comments: the quotation on the selected
+    ''' row goes and the other stays.
+    ''' </summary>
+    <Fact>
+    Public Sub QuotationsSortedInTheGrid_DeleteTakesTheSelectedRowsQuotation()
+        App.MainModule.SelectedLanguage = New CTSLib.Entities.LanguageRecord With {.Code = "en"}
+        If AccountService.GetByNumberAccountRecord("1001") Is Nothing Then AccountService.SaveAccountRecord(Part015WebServicesTests.LocalAccount("1001", "Shipper"))
+        Dim IDs As New List(Of Integer)
+        For Each Comment In {"Quotation A", "Quotation B"}
+            Dim Quotation As New FullQuotationRecord(
+                New QuoteHeaderRecord With {.AccountNumber = "1001", .EntryDateTime = Date.Now, .OriginCountry = "JO", .OriginCity = "Amman",
+                                            .DestinationCountry = "IN", .DestinationCity = "Mumbai", .DestinationPostCode = "400001", .ProductGroup = "EXP",
+                                            .Services = "", .Comments = Comment, .OriginPostCode = "", .OriginState = "", .DestinationState = "", .CODCurrency = "", .InsuranceCurrency = ""},
+                New List(Of QuoteDetailRecord) From {New QuoteDetailRecord With {.ProductType = "PPX", .Pieces = 1, .WeightUnit = "KG", .GrossWeightValue = 1,
+                                                                                    .ChargeableWeightValue = 1, .RateValue = 10, .RateCurrencyCode = "USD", .Dimensions = ""}})
+            QuotesService.Save(Quotation)
+            IDs.Add(Quotation.QuoteHeader.ID)
+        Next
+        Try
+            Using Quotations As New App.frmQuotations(), Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+                ' Answers Yes to the deletion prompt from inside its modal loop.
+                AddHandler Answer.Tick, Sub()
+                                            For Each Open In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(F) F IsNot Quotations).ToArray()
+                                                For Each Yes In Open.Controls.OfType(Of System.Windows.Forms.Button)().Where(Function(B) B.Text.Replace("&", "") = "Yes").ToArray()
+                                                    Yes.PerformClick()
+                                                Next
+                                            Next
+                                        End Sub
+                Quotations.Show()
+                Quotations.colComments.SortOrder = DevExpress.Data.ColumnSortOrder.Descending
+                Quotations.gvQuotations.ClearSelection()
+                Quotations.gvQuotations.FocusedRowHandle = 0
+                Quotations.gvQuotations.SelectRow(0)
+                Assert.Equal(IDs(1), CType(Quotations.gvQuotations.GetRow(0), QuoteHeaderRecord).ID)
+                Answer.Start()
+                GetType(App.frmQuotations).GetMethod("DeleteQuotes", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Quotations, Nothing)
+                Answer.Stop()
+            End Using
+            Assert.Null(QuotesService.GetOne(IDs(1)))
+            Assert.NotNull(QuotesService.GetOne(IDs(0)))
+        Finally
+            QuotesService.DeleteAll(IDs)
+        End Try
+    End Sub
+
 End Class

@@ -367,7 +367,7 @@ Public Class Part011ShipmentEntryTests
         Assert.Equal(12.5F, Waybill.TaxAmount)
     End Sub
 
-    '' <summary>
+    ''' <summary>
     ''' The import's frmCitiesCorrection: a waybill imported without a receiver city gets its row to
     ''' correct, with the country and an empty city.
     ''' </summary>
@@ -381,6 +381,27 @@ Public Class Part011ShipmentEntryTests
             Assert.Equal({"JO", ""}, {Row.CountryCode, Row.InvalidCityName})
         End Using
     End Sub
+
+    ''' <summary>
+    ''' frmPieces opened on a shipment's two pieces: with every row deleted, OK hands back no
+    ''' dimensions and empty totals.
+    ''' </summary>
+    <Fact>
+    Public Sub Pieces_AllRowsDeletedThenOK_HandBackNoDimensionsAndEmptyTotals()
+        Dim Items As New List(Of ItemRecord) From {New ItemRecord With {.Pieces = 2, .Length = 10, .Width = 10, .Height = 10, .GrossWeight = 3}}
+        Using Pieces As New App.frmPieces()
+            Pieces.DimensionsXML = WaybillService.ConvertItemsToDimensionsXml(Items, "KG")
+            Pieces.WeightUnit = "KG"
+            Pieces.Show()
+            Assert.Equal(2, Pieces.ItemsTotals.TotalPieces)
+            Pieces.bsPieces.Clear()
+            Pieces.btnOK.PerformClick()
+            Assert.Equal(String.Empty, Pieces.DimensionsXML)
+            Assert.Equal(0, Pieces.ItemsTotals.TotalPieces)
+            Assert.Equal(0, Pieces.ItemsTotals.TotalGrossWeight)
+        End Using
+    End Sub
+
 End Class
 
 ''' <summary>
