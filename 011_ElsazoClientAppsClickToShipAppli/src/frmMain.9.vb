@@ -110,15 +110,17 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub bgwPendingShipmentsRecords_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwPendingShipmentsRecords.DoWork
 
-        lnkQuickLinksNewShipment.Enabled = False
-        lnkQuickLinksImportShipments.Enabled = False
-        lnkQuickLinksIssueEndOfDayManifest.Enabled = False
+        Me.Invoke(New MethodInvoker(Sub()
+                                        lnkQuickLinksNewShipment.Enabled = False
+                                        lnkQuickLinksImportShipments.Enabled = False
+                                        lnkQuickLinksIssueEndOfDayManifest.Enabled = False
 
-        rpShipmentEntry.Visible = False
+                                        rpShipmentEntry.Visible = False
 
-        grdShipmentEntry.SuspendLayout()
-        FillPendingShipments()
-        grdShipmentEntry.ResumeLayout()
+                                        grdShipmentEntry.SuspendLayout()
+                                        FillPendingShipments()
+                                        grdShipmentEntry.ResumeLayout()
+                                    End Sub))
 
     End Sub
 
@@ -128,6 +130,9 @@ Partial Public Class frmMain
         lnkQuickLinksIssueEndOfDayManifest.Enabled = True
 
         rpShipmentEntry.Visible = True
+        If e.Error IsNot Nothing Then
+            ShowErrorMessage(e.Error.Message, ResourcesHelper.ClickToShipMessage)
+        End If
 
     End Sub
 
@@ -580,22 +585,27 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub bgwManifestedShipmentsRecords_DoWork(sender As Object, e As DoWorkEventArgs) Handles bgwManifestedShipmentsRecords.DoWork
-        rpShipmentLog.Visible = False
+        Me.Invoke(New MethodInvoker(Sub()
+                                        rpShipmentLog.Visible = False
 
-        grdShipmentLog.SuspendLayout()
+                                        grdShipmentLog.SuspendLayout()
 
-        ' Same three-day window as Refresh View, loaded silently so no dialog opens during
-        ' background loading.
-        Dim dvDateFrom As Date = Now.Date.AddDays(-3).Date
-        Dim dvDateTo As Date = Now.Date
+                                        ' Same three-day window as Refresh View, loaded silently so no dialog opens during
+                                        ' background loading.
+                                        Dim dvDateFrom As Date = Now.Date.AddDays(-3).Date
+                                        Dim dvDateTo As Date = Now.Date
 
-        FillManifestedShipments(dvDateFrom, dvDateTo, True)
+                                        FillManifestedShipments(dvDateFrom, dvDateTo, True)
 
-        grdShipmentLog.ResumeLayout()
+                                        grdShipmentLog.ResumeLayout()
+                                    End Sub))
     End Sub
 
     Private Sub bgwManifestedShipmentsRecords_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles bgwManifestedShipmentsRecords.RunWorkerCompleted
         rpShipmentLog.Visible = True
+        If e.Error IsNot Nothing Then
+            ShowErrorMessage(e.Error.Message, ResourcesHelper.ClickToShipMessage)
+        End If
     End Sub
 
     Private Sub FillTrackingRequests()
