@@ -306,7 +306,14 @@ Public Class Service_5_0
             End Using
         Catch ex As Exception
             Helpers.LogExceptions("Manifest Waybills", ex.ToString & " while " & oDetails, 5)
-
+            Try
+                Dim oAttachments As New Dictionary(Of String, Byte())
+                oAttachments.Add("Manfiest.xml", System.Text.Encoding.Default.GetBytes(WCFHelper.Serialize(Of ManifestRecord)(ManifestRecord)))
+                oAttachments.Add("Shipments.xml", System.Text.Encoding.Default.GetBytes(WCFHelper.Serialize(Of List(Of WaybillRecord))(WaybillRecords)))
+                Helpers.SendEmail({"ClickToShip WS 5.0 Shipments Failure", "Shipments failed to be manifested while " & oDetails & ", due to:" & vbNewLine & ex.Message}, oAttachments)
+            Catch ex2 As Exception
+                Helpers.LogExceptions("Manifest Waybills", ex.ToString & " while " & oDetails, 5)
+            End Try
         End Try
     End Sub
 
