@@ -77,24 +77,24 @@ Friend Class PSendEmailClient
         End If
 
         ' Each flag is True when that list is Nothing or empty.
-        Dim _Valid_To As Boolean = False
-        Dim _Valid_Cc As Boolean = False
-        Dim _Valid_Bcc As Boolean = False
+        Dim _Empty_To As Boolean = False
+        Dim _Empty_Cc As Boolean = False
+        Dim _Empty_Bcc As Boolean = False
 
         If _ClientEmail.ToAddresses Is Nothing OrElse _ClientEmail.ToAddresses.Count = 0 Then
-            _Valid_To = True
+            _Empty_To = True
         End If
 
         If _ClientEmail.CcAddresses Is Nothing OrElse _ClientEmail.CcAddresses.Count = 0 Then
-            _Valid_Cc = True
+            _Empty_Cc = True
         End If
 
         If _ClientEmail.BccAddresses Is Nothing OrElse _ClientEmail.BccAddresses.Count = 0 Then
-            _Valid_Bcc = True
+            _Empty_Bcc = True
         End If
 
         ' At least one of To, Cc or Bcc must hold an address. Any one of them is enough.
-        If _Valid_To AndAlso _Valid_Cc AndAlso _Valid_Bcc Then
+        If _Empty_To AndAlso _Empty_Cc AndAlso _Empty_Bcc Then
             Throw New Elsazo.OutboundEmail.Client.Exceptions.OutboundEmailClientException("No email addresses provided")
         End If
 

@@ -82,25 +82,25 @@ Friend Class PSendTemplateEmailClient
             Throw New Elsazo.OutboundEmail.Client.Exceptions.OutboundEmailClientException($"One or more parameters are missing ({_strBuilder.ToString().Trim().TrimEnd(","c)})")
         End If
 
-        Dim _Valid_To As Boolean = False
-        Dim _Valid_Cc As Boolean = False
-        Dim _Valid_Bcc As Boolean = False
+        Dim _Empty_To As Boolean = False
+        Dim _Empty_Cc As Boolean = False
+        Dim _Empty_Bcc As Boolean = False
 
         ' These flags mark empty recipient lists. The email is rejected below only if all three
         ' are empty.
         If _ClientEmail.ToAddresses Is Nothing OrElse _ClientEmail.ToAddresses.Count = 0 Then
-            _Valid_To = True
+            _Empty_To = True
         End If
 
         If _ClientEmail.CcAddresses Is Nothing OrElse _ClientEmail.CcAddresses.Count = 0 Then
-            _Valid_Cc = True
+            _Empty_Cc = True
         End If
 
         If _ClientEmail.BccAddresses Is Nothing OrElse _ClientEmail.BccAddresses.Count = 0 Then
-            _Valid_Bcc = True
+            _Empty_Bcc = True
         End If
 
-        If _Valid_To AndAlso _Valid_Cc AndAlso _Valid_Bcc Then
+        If _Empty_To AndAlso _Empty_Cc AndAlso _Empty_Bcc Then
             Throw New Elsazo.OutboundEmail.Client.Exceptions.OutboundEmailClientException("No email addresses provided")
         End If
 
