@@ -82,8 +82,8 @@ Friend Class PPrepareEmailRecord
         _Email.Subject = _ClientEmail.Subject
         If _ClientEmail.ToAddresses IsNot Nothing AndAlso _ClientEmail.ToAddresses.Count > 0 Then
             Dim tAddressList As New List(Of Contracts.Address)
-            For Each tRAdd In _ClientEmail.ToAddresses
-                tAddressList.Add(New Contracts.Address With {.DisplayText = tRAdd.DisplayText, .EmailAddress = tRAdd.EmailAddress})
+            For Each tAddress In _ClientEmail.ToAddresses
+                tAddressList.Add(New Contracts.Address With {.DisplayText = tAddress.DisplayText, .EmailAddress = tAddress.EmailAddress})
             Next
             _Email.ToAddresses = tAddressList
         End If
