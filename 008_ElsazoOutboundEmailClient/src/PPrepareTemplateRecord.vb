@@ -28,7 +28,7 @@ Friend Class PPrepareTemplateRecord
         With _TemplateData
 
             .Guid = _ClientTemplateData.Guid
-            .Parameters = If(_ClientTemplateData.Parameters Is Nothing, Nothing, _ClientTemplateData.Parameters)
+            .Parameters = _ClientTemplateData.Parameters
             .XMLData = _ClientTemplateData.XMLData
             .TemplateType = _ClientTemplateData.TemplateType
 
