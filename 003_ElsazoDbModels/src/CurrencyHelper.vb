@@ -61,7 +61,7 @@ Public Class CurrencyHelper
 
         Dim pCompany As SysCompany = Nothing
         Dim CurrencyFrom As SysCurrencyRate = Nothing
-        Dim CurrencyToo As SysCurrencyRate = Nothing
+        Dim CurrencyTo As SysCurrencyRate = Nothing
         Dim CompanyId As Integer
 
         'sql is based on filtering by date
@@ -89,7 +89,7 @@ Public Class CurrencyHelper
                 ' Newest company row dated on or before midnight today. There is no lower
                 ' bound, so an old rate is still used if nothing newer exists.
                 CurrencyFrom = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate <= TodayDate And _r.CurrencyCode = CurrencyCode And _r.CompanyId = CompanyId).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
-                CurrencyToo = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate <= TodayDate And _r.CurrencyCode = CurrencyCodeTo And _r.CompanyId = CompanyId).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
+                CurrencyTo = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate <= TodayDate And _r.CurrencyCode = CurrencyCodeTo And _r.CompanyId = CompanyId).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
 
             End If
 
@@ -100,18 +100,18 @@ Public Class CurrencyHelper
                 CurrencyFrom = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate <= TodayDate And _r.CurrencyCode = CurrencyCode And _r.CompanyId Is Nothing).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
             End If
 
-            If CurrencyToo Is Nothing Then
-                CurrencyToo = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate <= TodayDate And _r.CurrencyCode = CurrencyCodeTo And _r.CompanyId Is Nothing).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
+            If CurrencyTo Is Nothing Then
+                CurrencyTo = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate <= TodayDate And _r.CurrencyCode = CurrencyCodeTo And _r.CompanyId Is Nothing).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
             End If
 
             ' If either rate is missing the result is Nothing, never 0. Callers must check
             ' HasValue.
-            If CurrencyFrom IsNot Nothing AndAlso CurrencyToo IsNot Nothing Then
+            If CurrencyFrom IsNot Nothing AndAlso CurrencyTo IsNot Nothing Then
 
                 ' Both rates are against the same base. For example, from XRate 20 and to
                 ' XRate 1 turn Amount 100 into 1 / 20 * 100 = 5. The division runs in XRate's
                 ' type before it becomes Double.
-                Return System.Convert.ToDouble(CurrencyToo.XRate / CurrencyFrom.XRate) * Amount
+                Return System.Convert.ToDouble(CurrencyTo.XRate / CurrencyFrom.XRate) * Amount
 
             Else
                 Return Nothing
@@ -121,7 +121,7 @@ Public Class CurrencyHelper
 
             'Look for a rate from the day before the requested date up to the requested date
 
-            Dim TodayD As Date = RateDate.AddDays(-1).Date
+            Dim FromDate As Date = RateDate.AddDays(-1).Date
 
             ' The window runs from midnight of the day before RateDate up to RateDate itself.
             ' RateDate at 15:00 on day D searches day D-1 00:00 through day D 15:00.
@@ -132,23 +132,23 @@ Public Class CurrencyHelper
 
                 ' Within the window the newest row wins. No row in those roughly two days
                 ' means a fallback or Nothing, even if older rates exist.
-                CurrencyFrom = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= TodayD And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCode And _r.CompanyId = CompanyId).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
-                CurrencyToo = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= TodayD And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCodeTo And _r.CompanyId = CompanyId).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
+                CurrencyFrom = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= FromDate And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCode And _r.CompanyId = CompanyId).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
+                CurrencyTo = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= FromDate And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCodeTo And _r.CompanyId = CompanyId).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
 
             End If
 
             'Global rate
             If CurrencyFrom Is Nothing Then
-                CurrencyFrom = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= TodayD And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCode And _r.CompanyId Is Nothing).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
+                CurrencyFrom = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= FromDate And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCode And _r.CompanyId Is Nothing).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
             End If
 
-            If CurrencyToo Is Nothing Then
-                CurrencyToo = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= TodayD And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCodeTo And _r.CompanyId Is Nothing).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
+            If CurrencyTo Is Nothing Then
+                CurrencyTo = _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= FromDate And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCodeTo And _r.CompanyId Is Nothing).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefault
             End If
 
-            If CurrencyFrom IsNot Nothing AndAlso CurrencyToo IsNot Nothing Then
+            If CurrencyFrom IsNot Nothing AndAlso CurrencyTo IsNot Nothing Then
 
-                Return System.Convert.ToDouble(CurrencyToo.XRate / CurrencyFrom.XRate) * Amount
+                Return System.Convert.ToDouble(CurrencyTo.XRate / CurrencyFrom.XRate) * Amount
 
             Else
                 Return Nothing
@@ -201,11 +201,11 @@ Public Class CurrencyHelper
 
         Dim pCompany As SysCompany = Nothing
         Dim CurrencyFrom As SysCurrencyRate = Nothing
-        Dim CurrencyToo As SysCurrencyRate = Nothing
+        Dim CurrencyTo As SysCurrencyRate = Nothing
         Dim CompanyId As Integer
 
         ' A default RateDate means the newest rate on or before midnight today, with no lower bound.
-        Dim TodayD As Date = If(RateDate = Nothing, Date.MinValue, RateDate.AddDays(-1).Date)
+        Dim FromDate As Date = If(RateDate = Nothing, Date.MinValue, RateDate.AddDays(-1).Date)
         If RateDate = Nothing Then RateDate = Now.Date
 
         ' ResultObject is read only when Result is True.
@@ -220,25 +220,25 @@ Public Class CurrencyHelper
 
             ' These queries are awaited one after another. Entity Framework 6 does not allow
             ' two operations at once on one context.
-            CurrencyFrom = Await _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= TodayD And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCode And _r.CompanyId = CompanyId).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefaultAsync
-            CurrencyToo = Await _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= TodayD And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCodeTo And _r.CompanyId = CompanyId).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefaultAsync
+            CurrencyFrom = Await _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= FromDate And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCode And _r.CompanyId = CompanyId).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefaultAsync
+            CurrencyTo = Await _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= FromDate And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCodeTo And _r.CompanyId = CompanyId).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefaultAsync
 
         End If
 
         'Global rate
         If CurrencyFrom Is Nothing Then
-            CurrencyFrom = Await _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= TodayD And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCode And _r.CompanyId Is Nothing).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefaultAsync
+            CurrencyFrom = Await _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= FromDate And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCode And _r.CompanyId Is Nothing).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefaultAsync
         End If
 
-        If CurrencyToo Is Nothing Then
-            CurrencyToo = Await _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= TodayD And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCodeTo And _r.CompanyId Is Nothing).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefaultAsync
+        If CurrencyTo Is Nothing Then
+            CurrencyTo = Await _dal.SysCurrencyRates.Where(Function(_r) _r.RateDate >= FromDate And _r.RateDate <= RateDate And _r.CurrencyCode = CurrencyCodeTo And _r.CompanyId Is Nothing).OrderByDescending(Function(_r) _r.RateDate).FirstOrDefaultAsync
         End If
 
         ' Either rate missing gives Nothing. Otherwise the math is the same to/from ratio
         ' times Amount as the blocking version.
-        If CurrencyFrom IsNot Nothing AndAlso CurrencyToo IsNot Nothing Then
+        If CurrencyFrom IsNot Nothing AndAlso CurrencyTo IsNot Nothing Then
 
-            Return System.Convert.ToDouble(CurrencyToo.XRate / CurrencyFrom.XRate) * Amount
+            Return System.Convert.ToDouble(CurrencyTo.XRate / CurrencyFrom.XRate) * Amount
 
         Else
             Return Nothing
