@@ -54,77 +54,77 @@ Public Class PersonHelper
     End Function
 
     ''' <summary>
-    ''' Returns the people who fill PersonType for a person or company. Paramerter is read only
+    ''' Returns the people who fill PersonType for a person or company. Parameter is read only
     ''' for EMPLOYEE. PersonType must not be Nothing.
     ''' </summary>
-    Public Function GetPersonsByType(LookupMode As KeyPersonLookupMode, PersonId As Integer, CompanyId As Integer?, PersonType As String, Paramerter As Object) As IEnumerable(Of SysData.SysPerson)
-        Dim _sm As New SysCompany
-        Dim _rl As New List(Of SysPerson)
+    Public Function GetPersonsByType(LookupMode As KeyPersonLookupMode, PersonId As Integer, CompanyId As Integer?, PersonType As String, Parameter As Object) As IEnumerable(Of SysData.SysPerson)
+        Dim Company As New SysCompany
+        Dim Persons As New List(Of SysPerson)
 
         ' EMPLOYEE and SELF do not need the company, so only other types look up the person's
-        ' company. If neither branch runs, _sm stays a new unsaved SysCompany and the country
+        ' company. If neither branch runs, Company stays a new unsaved SysCompany and the country
         ' lookups match against its default CountryCode.
         If LookupMode = KeyPersonLookupMode.ByPerson And Not {"EMPLOYEE", "SELF"}.Contains(PersonType.ToUpper) Then
-            Dim _p = _dal.SysPersons.Find(PersonId)
-            If _p Is Nothing Then Throw New Exception(String.Format("Could not lookup {0} Company {1} PersonId {2}", PersonType, _sm.Name, PersonId))
-            _sm = _dal.SysCompanies.Single(Function(_e) _e.Id = _p.CompanyId)
+            Dim Person = _dal.SysPersons.Find(PersonId)
+            If Person Is Nothing Then Throw New Exception(String.Format("Could not lookup {0} Company {1} PersonId {2}", PersonType, Company.Name, PersonId))
+            Company = _dal.SysCompanies.Single(Function(_e) _e.Id = Person.CompanyId)
         ElseIf LookupMode = KeyPersonLookupMode.ByCompany And CompanyId.HasValue Then
-            _sm = _dal.SysCompanies.Single(Function(_e) _e.Id = CompanyId)
+            Company = _dal.SysCompanies.Single(Function(_e) _e.Id = CompanyId)
         End If
 
         Select Case PersonType.ToUpper
             Case "COUNTRY_MANAGER"
                 ' Single throws if no country or more than one country has this code.
-                _rl.Add(_dal _
+                Persons.Add(_dal _
                 .SysCountries _
-                .Where(Function(o) o.Code = _sm.CountryCode) _
+                .Where(Function(o) o.Code = Company.CountryCode) _
                 .Select(Function(o) o.Manager) _
                 .Single)
             Case "REGIONAL_MANAGER"
-                _rl.Add(_dal _
+                Persons.Add(_dal _
                     .SysCountries _
-                    .Where(Function(o) o.Code = _sm.CountryCode) _
+                    .Where(Function(o) o.Code = Company.CountryCode) _
                     .Select(Function(o) o.AdministrativeRegion.Manager) _
                     .Single)
             Case "DIRECT_MANAGER", "DIRECT_MANAGER_IF_LESS_THAN"
-                Dim _m As SysPerson
+                Dim Person As SysPerson
                 ' In ByCompany mode this returns an empty list straight away and never reaches
                 ' the exception below.
-                If LookupMode = KeyPersonLookupMode.ByCompany Then Return _rl
-                _m = _dal.SysPersons.Find(PersonId)
+                If LookupMode = KeyPersonLookupMode.ByCompany Then Return Persons
+                Person = _dal.SysPersons.Find(PersonId)
                 ' Single throws if the person has no manager record.
-                _rl.Add(_dal.SysPersons.Single(Function(p) p.Id = _m.ManagerId))
+                Persons.Add(_dal.SysPersons.Single(Function(p) p.Id = Person.ManagerId))
 
                 Exit Select
             Case "EMPLOYEE"
                 ' This only matches a boxed Integer. A Long or Short falls to the last Else,
                 ' returns no result and ends in the exception.
-                If TypeOf Paramerter Is Integer Then
-                    Dim pkid As Integer = Convert.ToInt32(Paramerter)
-                    Dim _found = _dal.SysPersons.SingleOrDefault(Function(_e) _e.Id = pkid)
-                    If _found Is Nothing Then
+                If TypeOf Parameter Is Integer Then
+                    Dim pkid As Integer = Convert.ToInt32(Parameter)
+                    Dim Found = _dal.SysPersons.SingleOrDefault(Function(_e) _e.Id = pkid)
+                    If Found Is Nothing Then
 
                         Exit Select
                     Else
-                        _rl.Add(_found)
+                        Persons.Add(Found)
                     End If
-                ElseIf TypeOf (Paramerter) Is Guid Then
-                    Dim pkid As New Guid(Paramerter.ToString)
-                    Dim _found = _dal.SysPersons.SingleOrDefault(Function(_e) _e.Guid = pkid)
-                    If _found Is Nothing Then
+                ElseIf TypeOf (Parameter) Is Guid Then
+                    Dim pkid As New Guid(Parameter.ToString)
+                    Dim Found = _dal.SysPersons.SingleOrDefault(Function(_e) _e.Guid = pkid)
+                    If Found Is Nothing Then
                         Exit Select
                     Else
-                        _rl.Add(_found)
+                        Persons.Add(Found)
                     End If
-                ElseIf TypeOf (Paramerter) Is String Then
-                    Dim pUsername As String = Paramerter.ToString
+                ElseIf TypeOf (Parameter) Is String Then
+                    Dim pUsername As String = Parameter.ToString
                     ' A string parameter is matched against the linked user's AccountName, not
                     ' a person name.
                     Dim pPerson = _dal.SysPersons.SingleOrDefault(Function(_e) _e.User.AccountName = pUsername)
                     If pPerson Is Nothing Then
                         Exit Select
                     Else
-                        _rl.Add(pPerson)
+                        Persons.Add(pPerson)
                     End If
                 Else
 
@@ -132,29 +132,29 @@ Public Class PersonHelper
                 End If
 
             Case "SELF"
-                Dim _p = _dal.SysPersons.Find(PersonId)
-                If _p Is Nothing Then
+                Dim Person = _dal.SysPersons.Find(PersonId)
+                If Person Is Nothing Then
 
                 Else
-                    _rl.Add(_p)
+                    Persons.Add(Person)
                 End If
             Case Else
                 ' Any other type is treated as a company key-person code and compared exactly
                 ' as passed, not upper-cased. It filters on the company resolved above.
-                _rl = (From p In _dal.SysPersons
+                Persons = (From p In _dal.SysPersons
                        Join c In _dal.DbContext.Set(Of SysCompanyKeyPerson)() On p.Id Equals c.PersonId
-                       Where c.Company.Id = _sm.Id And c.PersonTypeCode = PersonType
+                       Where c.Company.Id = Company.Id And c.PersonTypeCode = PersonType
                        Select p).ToList
         End Select
 
         ' An empty result throws for every type except the ByCompany direct-manager case.
         ' Callers therefore always get at least one element.
-        If _rl.Count = 0 Then
-            Throw New Exception(String.Format("Could not lookup {0} Company {1} PersonId {2}", PersonType, _sm.Name,
+        If Persons.Count = 0 Then
+            Throw New Exception(String.Format("Could not lookup {0} Company {1} PersonId {2}", PersonType, Company.Name,
                                               PersonId))
         Else
 
-            Return _rl
+            Return Persons
         End If
     End Function
 
@@ -162,65 +162,65 @@ Public Class PersonHelper
     ''' Async twin of GetPersonsByType with the same rules. Any change to one must be made to
     ''' the other.
     ''' </summary>
-    Public Async Function GetPersonsByTypeAsync(LookupMode As KeyPersonLookupMode, PersonId As Integer, CompanyId As Integer?, PersonType As String, Paramerter As Object) As Task(Of IEnumerable(Of SysData.SysPerson))
-        Dim _sm As New SysCompany
-        Dim _rl As New List(Of SysPerson)
+    Public Async Function GetPersonsByTypeAsync(LookupMode As KeyPersonLookupMode, PersonId As Integer, CompanyId As Integer?, PersonType As String, Parameter As Object) As Task(Of IEnumerable(Of SysData.SysPerson))
+        Dim Company As New SysCompany
+        Dim Persons As New List(Of SysPerson)
 
         If LookupMode = KeyPersonLookupMode.ByPerson And Not {"EMPLOYEE", "SELF"}.Contains(PersonType.ToUpper) Then
-            Dim _p = Await _dal.SysPersons.FindAsync(PersonId)
-            If _p Is Nothing Then Throw New Exception(String.Format("Could not lookup {0} Company {1} PersonId {2}", PersonType, _sm.Name, PersonId))
-            _sm = Await _dal.SysCompanies.SingleAsync(Function(_e) _e.Id = _p.CompanyId)
+            Dim Person = Await _dal.SysPersons.FindAsync(PersonId)
+            If Person Is Nothing Then Throw New Exception(String.Format("Could not lookup {0} Company {1} PersonId {2}", PersonType, Company.Name, PersonId))
+            Company = Await _dal.SysCompanies.SingleAsync(Function(_e) _e.Id = Person.CompanyId)
         ElseIf LookupMode = KeyPersonLookupMode.ByCompany And CompanyId.HasValue Then
-            _sm = Await _dal.SysCompanies.SingleAsync(Function(_e) _e.Id = CompanyId)
+            Company = Await _dal.SysCompanies.SingleAsync(Function(_e) _e.Id = CompanyId)
         End If
 
         Select Case PersonType.ToUpper
             Case "COUNTRY_MANAGER"
-                Dim _m = Await (_dal _
+                Dim Manager = Await (_dal _
                 .SysCountries _
-                .Where(Function(o) o.Code = _sm.CountryCode) _
+                .Where(Function(o) o.Code = Company.CountryCode) _
                 .Select(Function(o) o.Manager) _
                 ).SingleAsync
-                _rl.Add(_m)
+                Persons.Add(Manager)
             Case "REGIONAL_MANAGER"
-                Dim _m = Await (_dal _
+                Dim Manager = Await (_dal _
                     .SysCountries _
-                    .Where(Function(o) o.Code = _sm.CountryCode) _
+                    .Where(Function(o) o.Code = Company.CountryCode) _
                     .Select(Function(o) o.AdministrativeRegion.Manager) _
                     ).SingleAsync
-                _rl.Add(_m)
+                Persons.Add(Manager)
             Case "DIRECT_MANAGER", "DIRECT_MANAGER_IF_LESS_THAN"
-                Dim _m As SysPerson
-                If LookupMode = KeyPersonLookupMode.ByCompany Then Return _rl
-                _m = Await _dal.SysPersons.FindAsync(PersonId)
-                _rl.Add(Await _dal.SysPersons.SingleAsync(Function(p) p.Id = _m.ManagerId))
+                Dim Person As SysPerson
+                If LookupMode = KeyPersonLookupMode.ByCompany Then Return Persons
+                Person = Await _dal.SysPersons.FindAsync(PersonId)
+                Persons.Add(Await _dal.SysPersons.SingleAsync(Function(p) p.Id = Person.ManagerId))
 
                 Exit Select
             Case "EMPLOYEE"
-                If TypeOf Paramerter Is Integer Then
-                    Dim pkid As Integer = Convert.ToInt32(Paramerter)
-                    Dim _found = Await _dal.SysPersons.SingleOrDefaultAsync(Function(_e) _e.Id = pkid)
-                    If _found Is Nothing Then
+                If TypeOf Parameter Is Integer Then
+                    Dim pkid As Integer = Convert.ToInt32(Parameter)
+                    Dim Found = Await _dal.SysPersons.SingleOrDefaultAsync(Function(_e) _e.Id = pkid)
+                    If Found Is Nothing Then
 
                         Exit Select
                     Else
-                        _rl.Add(_found)
+                        Persons.Add(Found)
                     End If
-                ElseIf TypeOf (Paramerter) Is Guid Then
-                    Dim pkid As New Guid(Paramerter.ToString)
-                    Dim _found = Await _dal.SysPersons.SingleOrDefaultAsync(Function(_e) _e.Guid = pkid)
-                    If _found Is Nothing Then
+                ElseIf TypeOf (Parameter) Is Guid Then
+                    Dim pkid As New Guid(Parameter.ToString)
+                    Dim Found = Await _dal.SysPersons.SingleOrDefaultAsync(Function(_e) _e.Guid = pkid)
+                    If Found Is Nothing Then
                         Exit Select
                     Else
-                        _rl.Add(_found)
+                        Persons.Add(Found)
                     End If
-                ElseIf TypeOf (Paramerter) Is String Then
-                    Dim pUsername As String = Paramerter.ToString
+                ElseIf TypeOf (Parameter) Is String Then
+                    Dim pUsername As String = Parameter.ToString
                     Dim pPerson = Await _dal.SysPersons.SingleOrDefaultAsync(Function(_e) _e.User.AccountName = pUsername)
                     If pPerson Is Nothing Then
                         Exit Select
                     Else
-                        _rl.Add(pPerson)
+                        Persons.Add(pPerson)
                     End If
                 Else
 
@@ -228,25 +228,25 @@ Public Class PersonHelper
                 End If
 
             Case "SELF"
-                Dim _p = Await _dal.SysPersons.FindAsync(PersonId)
-                If _p Is Nothing Then
+                Dim Person = Await _dal.SysPersons.FindAsync(PersonId)
+                If Person Is Nothing Then
 
                 Else
-                    _rl.Add(_p)
+                    Persons.Add(Person)
                 End If
             Case Else
-                _rl = Await (From p In _dal.SysPersons
+                Persons = Await (From p In _dal.SysPersons
                              Join c In _dal.DbContext.Set(Of SysCompanyKeyPerson)() On p.Id Equals c.PersonId
-                             Where c.Company.Id = _sm.Id And c.PersonTypeCode = PersonType
+                             Where c.Company.Id = Company.Id And c.PersonTypeCode = PersonType
                              Select p).ToListAsync
         End Select
 
-        If _rl.Count = 0 Then
-            Throw New Exception(String.Format("Could not lookup {0} Company {1} PersonId {2}", PersonType, _sm.Name,
+        If Persons.Count = 0 Then
+            Throw New Exception(String.Format("Could not lookup {0} Company {1} PersonId {2}", PersonType, Company.Name,
                                               PersonId))
         Else
 
-            Return _rl
+            Return Persons
         End If
     End Function
 
