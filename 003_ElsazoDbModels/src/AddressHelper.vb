@@ -200,8 +200,7 @@ Partial Public Class AddressHelper
                        o.City.CountryCode = CountryCode).ToList
         ' Exactly one Default variation per country is required; none or several give Nothing.
         If nvs.Count = 1 Then
-            Dim nv = nvs.Single
-            Return nv.City
+            Return nvs.Single.City
         Else
             Return Nothing
         End If

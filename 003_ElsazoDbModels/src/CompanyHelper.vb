@@ -372,9 +372,8 @@ Partial Public Class CompanyHelper
     End Function
 
     Public Async Function GetCompaniesByIpv4RangeAsync(IPAddress As IPAddress) As Task(Of IEnumerable(Of SysCompany))
-        Dim Q = Me.GetCompaniesByIpv4RangeQry(IPAddress)
         ' The query runs asynchronously on the same context as the synchronous version.
-        Return Await Q.ToListAsync
+        Return Await Me.GetCompaniesByIpv4RangeQry(IPAddress).ToListAsync
     End Function
 
 #End Region

@@ -115,8 +115,7 @@ Public Class CountryHelper
     End Function
 
     Public Async Function GetCountryByIpv4RangeAsync(IPAddress As IPAddress) As Task(Of SysCountry)
-        Dim _cntr As SysCountry = Await GetCountryByIpv4RangeQry(IPAddress).SingleOrDefaultAsync
-        Return _cntr
+        Return Await GetCountryByIpv4RangeQry(IPAddress).SingleOrDefaultAsync
     End Function
 
 End Class

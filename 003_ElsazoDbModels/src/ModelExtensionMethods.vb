@@ -393,8 +393,7 @@ Public Module ModelExtensionMethods
 		' Relationship entries hold the two end keys as values 0 and 1. Value 0 becomes the
 		' trail key, and both ends are resolved to objects for the audit. GetObjectByKey can
 		' query the database when an end is not already tracked.
-		Dim added = objectContext.ObjectStateManager.GetObjectStateEntries(relationshipState).Where(Function(e) e.IsRelationship).[Select](Function(e) Tuple.Create(DirectCast(getValue(e, 0), EntityKey), Tuple.Create(objectContext.GetObjectByKey(getValue(e, 0)), objectContext.GetObjectByKey(getValue(e, 1)))))
-		Return added
+		Return objectContext.ObjectStateManager.GetObjectStateEntries(relationshipState).Where(Function(e) e.IsRelationship).[Select](Function(e) Tuple.Create(DirectCast(getValue(e, 0), EntityKey), Tuple.Create(objectContext.GetObjectByKey(getValue(e, 0)), objectContext.GetObjectByKey(getValue(e, 1)))))
 	End Function
 
 	<System.Runtime.CompilerServices.Extension>
@@ -404,9 +403,7 @@ Public Module ModelExtensionMethods
 											 ByVal Optional PageSize As Integer = 0,
 											 ByVal Optional PageIndex As Integer = 0) As IEnumerable(Of AuditTrail)
 
-		Dim DbSet = DbContext.Set(Of AuditTrail)
-
-		Return DbSet.Search(SearchQuery, OrderByList, PageSize, PageIndex)
+		Return DbContext.Set(Of AuditTrail).Search(SearchQuery, OrderByList, PageSize, PageIndex)
 
 	End Function
 

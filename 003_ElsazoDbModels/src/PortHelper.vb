@@ -26,8 +26,7 @@ Public Class PortHelper
     Public Function GetLocalTime(ServerTime As Date, PortCode As String) As Date
         Dim port As SysCountryPort = Nothing
         If TryGetPort(PortCode, port) Then
-            Dim portTimeZone = port.TimeZone
-            Dim tz As Double? = CType(portTimeZone, Double?)
+            Dim tz As Double? = CType(port.TimeZone, Double?)
             If tz Is Nothing OrElse tz = -99 Then
                 ' Offsets are in hours, so 5.5 becomes 330 minutes and 12:00 UTC gives 17:30
                 ' local. The country offset stands in when the port has none or holds -99.
@@ -44,8 +43,7 @@ Public Class PortHelper
     Public Function GetUTCTime(LocalTime As Date, PortCode As String) As Date
         Dim port As SysCountryPort = Nothing
         If TryGetPort(PortCode, port) Then
-            Dim portTimeZone = port.TimeZone
-            Dim tz As Double? = CType(portTimeZone, Double?)
+            Dim tz As Double? = CType(port.TimeZone, Double?)
             ' This is the same rule as in GetLocalTime, tested the other way round: only a present
             ' port offset other than -99 is used directly.
             If tz IsNot Nothing AndAlso tz <> -99 Then
@@ -76,8 +74,7 @@ Public Class PortHelper
     Public Async Function GetLocalTimeAsync(ServerTime As Date, PortCode As String) As Task(Of Date)
         Dim port As SysCountryPort = Nothing
         If TryGetPort(PortCode, port) Then
-            Dim portTimeZone = port.TimeZone
-            Dim tz As Double? = CType(portTimeZone, Double?)
+            Dim tz As Double? = CType(port.TimeZone, Double?)
             If tz Is Nothing OrElse tz = -99 Then
                 Return ServerTime.ToUniversalTime.AddMinutes(CType((Await _dal.SysCountries.FindAsync(port.CountryCode)).TimeZone, Double) * 60)
             Else
@@ -91,8 +88,7 @@ Public Class PortHelper
     Public Async Function GetUTCTimeAsync(LocalTime As Date, PortCode As String) As Task(Of Date)
         Dim port As SysCountryPort = Nothing
         If TryGetPort(PortCode, port) Then
-            Dim portTimeZone = port.TimeZone
-            Dim tz As Double? = CType(portTimeZone, Double?)
+            Dim tz As Double? = CType(port.TimeZone, Double?)
             If tz IsNot Nothing AndAlso tz <> -99 Then
                 Return LocalTime.AddMinutes(-tz * 60)
             Else
