@@ -102,10 +102,10 @@ Public Module ModelExtensionMethods
 				' disposing db2 leaves the caller's context usable.
 				Using db2 As New DbContext(DirectCast(DbContext, IObjectContextAdapter).ObjectContext, False)
 
-					Dim nextNum = New SqlParameter("TableName", TableName)
+					Dim TableNameParameter = New SqlParameter("TableName", TableName)
 					Dim NextNewId = New SqlParameter("CurrentID", 0)
 					NextNewId.Direction = ParameterDirection.Output
-					db2.Database.ExecuteSqlCommand("dbo.udp_GetNewID @TableName,@CurrentID out", nextNum, NextNewId)
+					db2.Database.ExecuteSqlCommand("dbo.udp_GetNewID @TableName,@CurrentID out", TableNameParameter, NextNewId)
 					ts.Complete()
 					Return NextNewId.Value
 
@@ -139,20 +139,20 @@ Public Module ModelExtensionMethods
 	<System.Runtime.CompilerServices.Extension>
 	Function GetDbSetting(DbContext As DbContext, SettingType As SettingType, SettingKey As String, SettingID As Integer, Optional ReturnDefault As Boolean = True) As String
 
-		Dim qs = DbContext.Set(Of DbSetting)
+		Dim Settings = DbContext.Set(Of DbSetting)
 
 		' And binds tighter than Or, so this matches the exact key, or the empty-key default
 		' row when ReturnDefault is True. Sorting keys descending puts the exact key before
 		' the empty one, so the specific row wins over the default.
-		Dim dbSet = qs.Where(Function(s) s.SettingType = SettingType And
+		Dim Setting = Settings.Where(Function(s) s.SettingType = SettingType And
 				  s.SettingID = SettingID And
 				  (
 					s.SettingKey = SettingKey Or s.SettingKey = String.Empty And ReturnDefault
 				  )).OrderByDescending(Function(s) s.SettingKey).FirstOrDefault
 		' When no row matches, the result is an empty string rather than Nothing.
 		GetDbSetting = String.Empty
-		If Not dbSet Is Nothing Then
-			GetDbSetting = dbSet.Value
+		If Not Setting Is Nothing Then
+			GetDbSetting = Setting.Value
 		End If
 
 	End Function
@@ -166,7 +166,7 @@ Public Module ModelExtensionMethods
 											 Optional ResetAt As Integer = 0,
 											 Optional ReturnDefault As Boolean = True) As Long
 
-		Dim DbSetting As String = String.Empty
+		Dim SettingValue As String = String.Empty
 
 		Dim _customTransactionOptions As New TransactionOptions
 
@@ -190,7 +190,7 @@ Public Module ModelExtensionMethods
 
 				If DbSettings.Count > 0 Then
 
-					DbSetting = DbSettings.FirstOrDefault.Value
+					SettingValue = DbSettings.FirstOrDefault.Value
 
 				End If
 
@@ -200,7 +200,7 @@ Public Module ModelExtensionMethods
 				' exists.
 				If DbSettings.Count = 0 And ReturnDefault Then
 
-					Dim dbSet2 = db2.Set(Of DbSetting).Where(Function(s) s.SettingType = SettingType And
+					Dim DefaultRows = db2.Set(Of DbSetting).Where(Function(s) s.SettingType = SettingType And
 				  (
 				  s.SettingID = SettingID
 				  ) _
@@ -209,16 +209,16 @@ Public Module ModelExtensionMethods
 					s.SettingKey = String.Empty And ReturnDefault
 				  )).ToList()
 
-					If dbSet2.Count = 1 Then
+					If DefaultRows.Count = 1 Then
 
-						DbSetting = CInt(dbSet2.FirstOrDefault.Value) + 1
+						SettingValue = CInt(DefaultRows.FirstOrDefault.Value) + 1
 
 						db2.Set(Of DbSetting).Add(New DbSetting With {
 						.SettingType = SettingType,
 						.SettingKey = SettingKey,
 						.SettingID = SettingID,
-						.Value = CInt(dbSet2.FirstOrDefault.Value) + 1,
-						.ControlType = dbSet2.FirstOrDefault.ControlType,
+						.Value = CInt(DefaultRows.FirstOrDefault.Value) + 1,
+						.ControlType = DefaultRows.FirstOrDefault.ControlType,
 						.CreatedBy = "System Generated",
 						.ModifiedBy = "System Generated",
 						.ModifiedDate = Now,
@@ -230,7 +230,7 @@ Public Module ModelExtensionMethods
 
 				ElseIf DbSettings.Count = 1 Then
 
-					Dim DbSetting2 = db2.Set(Of DbSetting).Where(Function(s) s.SettingType = SettingType And
+					Dim KeyedRows = db2.Set(Of DbSetting).Where(Function(s) s.SettingType = SettingType And
 				  (
 				  s.SettingID = SettingID
 				  ) _
@@ -242,18 +242,18 @@ Public Module ModelExtensionMethods
 					' This wraps around: with StartAt 1 and ResetAt 999, a stored 999 becomes
 					' 1, while otherwise 41 becomes 42. The number returned is always the one
 					' just stored.
-					If ResetAt > 0 And ResetAt = CInt(DbSetting) Then
+					If ResetAt > 0 And ResetAt = CInt(SettingValue) Then
 
-						DbSetting2.FirstOrDefault.Value = StartAt
+						KeyedRows.FirstOrDefault.Value = StartAt
 
-						DbSetting = DbSetting2.FirstOrDefault.Value
+						SettingValue = KeyedRows.FirstOrDefault.Value
 						db2.SaveChanges()
 
 					Else
 
-						DbSetting2.FirstOrDefault.Value = CInt(DbSettings.FirstOrDefault.Value) + 1
+						KeyedRows.FirstOrDefault.Value = CInt(DbSettings.FirstOrDefault.Value) + 1
 
-						DbSetting = DbSetting2.FirstOrDefault.Value
+						SettingValue = KeyedRows.FirstOrDefault.Value
 						db2.SaveChanges()
 
 					End If
@@ -261,7 +261,7 @@ Public Module ModelExtensionMethods
 				End If
 
 				ts.Complete()
-				GetDbSettingNewStackNumber = DbSetting
+				GetDbSettingNewStackNumber = SettingValue
 
 			End Using
 
