@@ -212,8 +212,8 @@ Partial Public Class AddressHelper
     ''' </summary>
     Public Function GetCityFromPhoneticMatch(CountryCode As String, CityName As String) As SysCity
         Try
-            Dim soundex As New Core.PhoneticMatch.Metaphone
-            Dim cn = soundex.CreateToken(CityName)
+            Dim metaphone As New Core.PhoneticMatch.Metaphone
+            Dim cn = metaphone.CreateToken(CityName)
             Dim citiesByPhoneticMatch = (From o In _dal.SysCityNameVariations.Include("City")
                                          Where o.Name = cn And o.Type = CityNameVariationType.PhoneticMatch And
                                              o.City.CountryCode = CountryCode).ToList
@@ -409,8 +409,8 @@ Partial Public Class AddressHelper
     Private Function GetCityFromCache(CountryCode As String, CityName As String) As String
         Try
             Dim key = CountryCode.ToLower + CityName.ToLower
-            Dim _cco = Core.CacheClientHelper.GetCacheClient2("Cities-Dictionary", Nothing)
-            Dim c = _cco.Get(key)
+            Dim cacheClient = Core.CacheClientHelper.GetCacheClient2("Cities-Dictionary", Nothing)
+            Dim c = cacheClient.Get(key)
             Dim ret = c.Value.ToString
             If ret IsNot Nothing Then
                 Return ret
@@ -484,8 +484,8 @@ Partial Public Class AddressHelper
 
     Public Async Function GetCityFromPhoneticMatchAsync(CountryCode As String, CityName As String) As Task(Of SysCity)
         Try
-            Dim soundex As New Core.PhoneticMatch.Metaphone
-            Dim cn = soundex.CreateToken(CityName)
+            Dim metaphone As New Core.PhoneticMatch.Metaphone
+            Dim cn = metaphone.CreateToken(CityName)
             Dim citiesByPhoneticMatch = Await (From o In _dal.SysCityNameVariations.Include("City")
                                                Where o.Name = cn And o.Type = CityNameVariationType.PhoneticMatch And
                                                    o.City.CountryCode = CountryCode).ToListAsync
