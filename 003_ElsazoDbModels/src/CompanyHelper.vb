@@ -319,17 +319,17 @@ Partial Public Class CompanyHelper
         If Not entities.GlobalAccess Then
 
             ' When Member is empty the result has no conditions, whatever the access code.
-            For Each random_member In Member
+            For Each MemberName In Member
 
                 Select Case ReturnAs
 
                     Case ReturnAllowedCompaniesAs.Code
 
-                        result.Conditions.Add(New SearchCondition(New FilterByOptions(random_member, FilterByOptions.FilterOperatorOptions.EqualsToList, entities.EntityCodes.ToArray)))
+                        result.Conditions.Add(New SearchCondition(New FilterByOptions(MemberName, FilterByOptions.FilterOperatorOptions.EqualsToList, entities.EntityCodes.ToArray)))
 
                     Case ReturnAllowedCompaniesAs.Id
 
-                        result.Conditions.Add(New SearchCondition(New FilterByOptions(random_member, FilterByOptions.FilterOperatorOptions.EqualsToList, entities.EntityIds.ToArray)))
+                        result.Conditions.Add(New SearchCondition(New FilterByOptions(MemberName, FilterByOptions.FilterOperatorOptions.EqualsToList, entities.EntityIds.ToArray)))
 
                     ' This is reached only for a value outside the enum, and only when at least
                     ' one member is given.
@@ -646,17 +646,17 @@ Partial Public Class CompanyHelper
         If Not entities.GlobalAccess Then
 
             ' One In condition is added for each member name, and none when no members are given.
-            For Each random_member In Member
+            For Each MemberName In Member
 
                 Select Case ReturnAs
 
                     Case ReturnAllowedCompaniesAs.Code
 
-                        result.Conditions.Add(New SearchCondition(New FilterByOptions(random_member, FilterByOptions.FilterOperatorOptions.EqualsToList, entities.EntityCodes.ToArray)))
+                        result.Conditions.Add(New SearchCondition(New FilterByOptions(MemberName, FilterByOptions.FilterOperatorOptions.EqualsToList, entities.EntityCodes.ToArray)))
 
                     Case ReturnAllowedCompaniesAs.Id
 
-                        result.Conditions.Add(New SearchCondition(New FilterByOptions(random_member, FilterByOptions.FilterOperatorOptions.EqualsToList, entities.EntityIds.ToArray)))
+                        result.Conditions.Add(New SearchCondition(New FilterByOptions(MemberName, FilterByOptions.FilterOperatorOptions.EqualsToList, entities.EntityIds.ToArray)))
 
                     Case Else
 
