@@ -44,7 +44,7 @@ Public Class PhoneHelper
             Return False
         End If
 
-        Dim strStartsWithZero As Boolean = False
+        Dim StartsWithZero As Boolean = False
         Dim PhoneNumberWithoutZerosAndDash As String = SysPhoneNumberResolveData.PhoneNumber
         If String.IsNullOrWhiteSpace(PhoneNumberWithoutZerosAndDash) Then
             SysPhoneNumberResolveData.ErrorDescription = "Phone number is required."
@@ -57,7 +57,7 @@ Public Class PhoneHelper
             PhoneNumberWithoutZerosAndDash(0) = "0"c AndAlso PhoneNumberWithoutZerosAndDash(1) <> "0"c Then
             ' The test runs on the raw text, so "0-12..." counts and "00..." does not. The later
             ' digit loop strips the zero itself.
-            strStartsWithZero = True
+            StartsWithZero = True
         End If
 
         Dim PhoneNumberOnlyNumbers As String = String.Empty
@@ -86,7 +86,7 @@ Public Class PhoneHelper
         ' skipped, and the digits must already carry the calling code.
         Call _dal.CountryHelper.TryGetCountry(SysPhoneNumberResolveData.CountryCode, Country)
 
-        If strStartsWithZero AndAlso Country IsNot Nothing Then
+        If StartsWithZero AndAlso Country IsNot Nothing Then
             ' The zero dropped by the digit loop is put back after the calling code. For example,
             ' "030 1234" with prefix 49 gives "4903012...".
             Dim NewPhoneRegionalCode = "0" & PhoneNumberOnlyNumbers
@@ -306,7 +306,7 @@ RetryExcceeded:
             Return New CallResponse(Of PhoneNumberResolveData) With {.ResultObject = Result, .Result = False}
         End If
 
-        Dim strStartsWithZero As Boolean = False
+        Dim StartsWithZero As Boolean = False
         Dim PhoneNumberWithoutZerosAndDash As String = Result.PhoneNumber
         If String.IsNullOrWhiteSpace(PhoneNumberWithoutZerosAndDash) Then
             Result.ErrorDescription = "Phone number is required."
@@ -317,7 +317,7 @@ RetryExcceeded:
         'ignore them
         If PhoneNumberWithoutZerosAndDash.Length > 1 AndAlso
             PhoneNumberWithoutZerosAndDash(0) = "0"c AndAlso PhoneNumberWithoutZerosAndDash(1) <> "0"c Then
-            strStartsWithZero = True
+            StartsWithZero = True
         End If
 
         Dim PhoneNumberOnlyNumbers As String = String.Empty
@@ -345,7 +345,7 @@ RetryExcceeded:
 
         Country = countryResponse.ResultObject
 
-        If strStartsWithZero AndAlso Country IsNot Nothing Then
+        If StartsWithZero AndAlso Country IsNot Nothing Then
             Dim NewPhoneRegionalCode = "0" & PhoneNumberOnlyNumbers
             NewPhoneRegionalCode = Country.InternationalCallingPrefix.ToString & NewPhoneRegionalCode
 
