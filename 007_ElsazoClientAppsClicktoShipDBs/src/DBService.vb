@@ -43,9 +43,9 @@ Public Class DBMain
     ''' <summary>
     ''' The constructor for the database class
     ''' </summary>
-    ''' <param name="StartTrasnaction">optional parameter indicates if should start a transaction for the database</param>
+    ''' <param name="StartTransaction">optional parameter indicates if should start a transaction for the database</param>
     ''' <remarks></remarks>
-    Public Sub New(Optional StartTrasnaction As Boolean = False)
+    Public Sub New(Optional StartTransaction As Boolean = False)
 
         'Check the DB Type
         _ProviderType = DBSettings.GetDBConnectionInformation().CurrentEngine
@@ -56,9 +56,9 @@ Public Class DBMain
             ' does not affect an existing instance. If the engine matches neither case, DB is
             ' left Nothing.
             Case DBProvider.VistaDB
-                Me.DB = New DBMainVistaDB(StartTrasnaction)
+                Me.DB = New DBMainVistaDB(StartTransaction)
             Case DBProvider.SQLServer
-                Me.DB = New DBMainSQLServer(StartTrasnaction)
+                Me.DB = New DBMainSQLServer(StartTransaction)
         End Select
 
     End Sub
@@ -98,15 +98,15 @@ Public Class DBGlobal
     ''' <summary>
     ''' The constructor for the database class
     ''' </summary>
-    ''' <param name="StartTrasnaction">optional parameter indicates if should start a transaction for the database</param>
+    ''' <param name="StartTransaction">optional parameter indicates if should start a transaction for the database</param>
     ''' <remarks></remarks>
-    Public Sub New(Optional StartTrasnaction As Boolean = False)
+    Public Sub New(Optional StartTransaction As Boolean = False)
         ' Same engine switch as DBMain, but the provider is not stored.
         Select Case DBSettings.GetDBConnectionInformation().CurrentEngine
             Case DBProvider.VistaDB
-                Me.DB = New DBGlobalVistaDB(StartTrasnaction)
+                Me.DB = New DBGlobalVistaDB(StartTransaction)
             Case DBProvider.SQLServer
-                Me.DB = New DBGlobalSQLServer(StartTrasnaction)
+                Me.DB = New DBGlobalSQLServer(StartTransaction)
         End Select
 
     End Sub
@@ -143,16 +143,16 @@ Public Class DBRegion
     ''' The constructor for the database class
     ''' </summary>
     ''' <param name="RegionCode">The region code that is used to identify the db</param>
-    ''' <param name="StartTrasnaction">optional parameter indicates if should start a transaction for the database</param>
+    ''' <param name="StartTransaction">optional parameter indicates if should start a transaction for the database</param>
     ''' <remarks></remarks>
-    Public Sub New(RegionCode As String, Optional StartTrasnaction As Boolean = False)
+    Public Sub New(RegionCode As String, Optional StartTransaction As Boolean = False)
         ' RegionCode is passed unchanged to the engine-specific class. DBSettingsService opens
         ' region D with "D".
         Select Case DBSettings.GetDBConnectionInformation().CurrentEngine
             Case DBProvider.VistaDB
-                Me.DB = New DBRegionVistaDB(RegionCode, StartTrasnaction)
+                Me.DB = New DBRegionVistaDB(RegionCode, StartTransaction)
             Case DBProvider.SQLServer
-                Me.DB = New DBRegionSQLServer(RegionCode, StartTrasnaction)
+                Me.DB = New DBRegionSQLServer(RegionCode, StartTransaction)
         End Select
 
     End Sub
@@ -188,14 +188,14 @@ Public Class DBAddressbook
     ''' <summary>
     ''' The constructor for the database class
     ''' </summary>
-    ''' <param name="StartTrasnaction">optional parameter indicates if should start a transaction for the database</param>
+    ''' <param name="StartTransaction">optional parameter indicates if should start a transaction for the database</param>
     ''' <remarks></remarks>
-    Public Sub New(Optional StartTrasnaction As Boolean = False)
+    Public Sub New(Optional StartTransaction As Boolean = False)
         Select Case DBSettings.GetDBConnectionInformation().CurrentEngine
             Case DBProvider.VistaDB
-                Me.DB = New DBAddressBookVistaDB(StartTrasnaction)
+                Me.DB = New DBAddressBookVistaDB(StartTransaction)
             Case DBProvider.SQLServer
-                Me.DB = New DBAddressBookSQLServer(StartTrasnaction)
+                Me.DB = New DBAddressBookSQLServer(StartTransaction)
         End Select
 
     End Sub
@@ -231,14 +231,14 @@ Public Class DBLocal
     ''' <summary>
     ''' The constructor for the database class
     ''' </summary>
-    ''' <param name="StartTrasnaction">optional parameter indicates if should start a transaction for the database</param>
+    ''' <param name="StartTransaction">optional parameter indicates if should start a transaction for the database</param>
     ''' <remarks></remarks>
-    Public Sub New(Optional StartTrasnaction As Boolean = False)
+    Public Sub New(Optional StartTransaction As Boolean = False)
         Select Case DBSettings.GetDBConnectionInformation().CurrentEngine
             Case DBProvider.VistaDB
-                Me.DB = New DBLocalVistaDB(StartTrasnaction)
+                Me.DB = New DBLocalVistaDB(StartTransaction)
             Case DBProvider.SQLServer
-                Me.DB = New DBLocalSQLServer(StartTrasnaction)
+                Me.DB = New DBLocalSQLServer(StartTransaction)
         End Select
 
     End Sub
