@@ -142,12 +142,12 @@ Friend Class DBSettings
   ''' <returns>a two letter ISO language code</returns>
   Friend Shared Function GetSelectedLanguageCode() As String
     LoadSettingsFile()
-    Dim _TmpNode As XmlNode = _SettingsNode.SelectSingleNode("//SelectedLanguage")
-    If _TmpNode Is Nothing Then
+    Dim languageNode As XmlNode = _SettingsNode.SelectSingleNode("//SelectedLanguage")
+    If languageNode Is Nothing Then
       ' A missing element defaults to English.
       Return "en"
     Else
-      Return _TmpNode.InnerText.Trim
+      Return languageNode.InnerText.Trim
     End If
   End Function
 
