@@ -33,7 +33,6 @@ Friend Class DBSettings
     If _XMLDocument Is Nothing Then
       _XMLDocument = New XmlDocument
       _XMLDocument.LoadXml(File.ReadAllText(FileName)) 'Loads settings file.
-      _XMLDocument.LoadXml(File.ReadAllText(FileName)) 'Loads settings file.
       _SettingsNode = _XMLDocument.DocumentElement
     End If
   End Sub
