@@ -1,4 +1,4 @@
-' Stands in for the upgrade server's contract, as 006 Proxy/ClickToShipServer/Reference.vb calls it: the three members Proxy/Client.2.vb uses.
+' Stands in for the upgrade server's contract, as 006 Proxy/ClickToShipServer/Reference.vb calls it: the three members Proxy/ClickToShipServerClient.vb uses.
 
 ''' <summary>
 ''' Name, namespace, actions and parameter names as the client's generated contract has them, so

@@ -1,4 +1,4 @@
-' Stands in for the upgrade server behind 006 Proxy/Client.2.vb: a ServiceHost on basicHttp that answers from a folder of release files.
+' Stands in for the upgrade server behind 006 Proxy/ClickToShipServerClient.vb: a ServiceHost on basicHttp that answers from a folder of release files.
 
 ''' <summary>
 ''' Compares the versions the client sends with the releases in the folder, and hands out a
