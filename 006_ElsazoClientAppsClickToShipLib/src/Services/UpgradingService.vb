@@ -133,11 +133,11 @@ Namespace Services
                 Dim StationID As Object = DB.DB.ExecuteScalar("SELECT Station_ID FROM System_Settings")
 
                 ' A Nothing result skips the cast and leaves the Guid at its default.
-                ' ApplicationVersion is the fixed number written here, not Program_Version from
+                ' ApplicationVersion is Constants.ApplicationVersion, not Program_Version from
                 ' System_Settings.
                 Return New ClientInfo With {.RegistrationGuid = If(RegistrationGuid Is Nothing, Nothing, CType(RegistrationGuid, Guid)),
                                             .Entity = StationID,
-                                            .ApplicationVersion = 6048,
+                                            .ApplicationVersion = Constants.ApplicationVersion,
                                             .OSWindowsVersion = SettingsService.GetOSVersion()}
             End Using
         End Function
