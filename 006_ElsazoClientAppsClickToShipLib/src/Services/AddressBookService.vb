@@ -570,8 +570,7 @@ Public Class AddressBookService
     ''' <returns></returns>
     Public Shared Function GetAllAddressBookCategoryRecords() As List(Of AddressBookCategoryRecord)
         Using DB As New ClicktoShip.DBs.DBAddressbook(False)
-            Dim AddressBookCategoryRecords = DB.DB.SelectAll(Of AddressBookCategoryRecord)()
-            Return AddressBookCategoryRecords
+            Return DB.DB.SelectAll(Of AddressBookCategoryRecord)()
         End Using
     End Function
 

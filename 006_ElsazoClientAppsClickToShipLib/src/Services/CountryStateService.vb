@@ -11,16 +11,14 @@ Namespace Services
             ' Opened with False, as for every read here; only the writes that call
             ' CompleteTransaction open DBMain with True.
             Using DB As New DBs.DBMain(False)
-                Dim CountriesRecords = DB.DB.SelectAll(Of BusinessEntities.Country)("Is_Hidden", 0)
-                Return CountriesRecords
+                Return DB.DB.SelectAll(Of BusinessEntities.Country)("Is_Hidden", 0)
             End Using
         End Function
 
         Public Shared Function LoadCountries(IncludeHiddenCountries As Boolean) As List(Of BusinessEntities.Country)
             Using DB As New DBs.DBMain(False)
                 If IncludeHiddenCountries = False Then
-                    Dim CountriesRecords = DB.DB.SelectAll(Of BusinessEntities.Country)("Is_Hidden", 0)
-                    Return CountriesRecords
+                    Return DB.DB.SelectAll(Of BusinessEntities.Country)("Is_Hidden", 0)
                 Else
                     Return DB.DB.SelectAll(Of BusinessEntities.Country)
                 End If
@@ -32,8 +30,7 @@ Namespace Services
                 If IncludeHiddenStateProvinces = False Then
                     ' Filters by country and by Is_hidden = 0; the other branch drops only the
                     ' hidden filter.
-                    Dim StateProvinceRecords = DB.DB.SelectAll(Of BusinessEntities.StateProvince)("Country_ID", CountryId, "Is_hidden", 0)
-                    Return StateProvinceRecords
+                    Return DB.DB.SelectAll(Of BusinessEntities.StateProvince)("Country_ID", CountryId, "Is_hidden", 0)
                 Else
                     Return DB.DB.SelectAll(Of BusinessEntities.StateProvince)("Country_ID", CountryId)
                 End If

@@ -12,9 +12,7 @@ Namespace Services
         ''' </summary>
         Public Shared Function GetSystemVersion() As Integer
             Using DB As New DBMain(False)
-                Dim returnvalue As Integer = 0
-                returnvalue = DB.DB.ExecuteScalar("SELECT Program_Version FROM System_Settings")
-                Return returnvalue
+                Return DB.DB.ExecuteScalar("SELECT Program_Version FROM System_Settings")
             End Using
         End Function
 
@@ -24,12 +22,9 @@ Namespace Services
                 ' InvalidOperationException when no AddressBookDB row has this ID.
                 Dim getDB As Integer = CInt(DB.DB.ExecuteScalar("SELECT Default_Address_Book FROM System_Settings"))
 
-                Dim returnValue As DBs.DataEntities.DBRecord
                 ' Loads every address book row and filters them in memory.
-                returnValue = (From RightDB In DB.DB.SelectAll(Of DBs.DataEntities.DBRecord)
-                               Where RightDB.ID = getDB).First
-
-                Return returnValue
+                Return (From RightDB In DB.DB.SelectAll(Of DBs.DataEntities.DBRecord)
+                        Where RightDB.ID = getDB).First
             End Using
         End Function
 

@@ -85,15 +85,13 @@ Namespace Services
         Public Shared Function GetAllUpgradeTasksByStatus(Status As UpgradeTaskStatusEnum) As List(Of UpgradeTaskRecord)
             Using DB As New DBMain(False)
                 ' Status is stored as an integer, so the enum is converted before filtering.
-                Dim UpgradeTaskRecords = DB.DB.SelectAll(Of UpgradeTaskRecord)("Status", Convert.ToInt32(Status))
-                Return UpgradeTaskRecords
+                Return DB.DB.SelectAll(Of UpgradeTaskRecord)("Status", Convert.ToInt32(Status))
             End Using
         End Function
 
         Public Shared Function GetAllDBRecords() As List(Of DBRecord)
             Using DB As New DBMain(False)
-                Dim DBRecords = DB.DB.SelectAll(Of DBRecord)()
-                Return DBRecords
+                Return DB.DB.SelectAll(Of DBRecord)()
             End Using
         End Function
 

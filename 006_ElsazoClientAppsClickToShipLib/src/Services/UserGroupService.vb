@@ -8,8 +8,7 @@ Namespace Services
         Public Shared Function GetAll() As List(Of UserGroupRecord)
             Using DB As New DBMain(False)
                 ' Loads every group and sorts them by Group_Name in memory.
-                Dim UserGroups = DB.DB.SelectAll(Of UserGroupRecord).OrderBy(Function(Record) Record.Group_Name).ToList
-                Return UserGroups
+                Return DB.DB.SelectAll(Of UserGroupRecord).OrderBy(Function(Record) Record.Group_Name).ToList
             End Using
         End Function
 

@@ -657,8 +657,7 @@ Namespace Services
         Public Shared Function GetByIDWaybillRecord(WaybillID As Integer) As WaybillRecord
 
             Using _DBMain As New DBMain(False)
-                Dim _Result = _DBMain.DB.SelectByKey(Of WaybillRecord)(WaybillID)
-                Return _Result
+                Return _DBMain.DB.SelectByKey(Of WaybillRecord)(WaybillID)
             End Using
 
         End Function
@@ -666,8 +665,7 @@ Namespace Services
         Public Shared Function GetByIDManifestRecord(ManifestID As Integer) As ManifestRecord
 
             Using _DBMain As New DBMain(False)
-                Dim _Result = _DBMain.DB.SelectByKey(Of ManifestRecord)(ManifestID)
-                Return _Result
+                Return _DBMain.DB.SelectByKey(Of ManifestRecord)(ManifestID)
             End Using
 
         End Function
