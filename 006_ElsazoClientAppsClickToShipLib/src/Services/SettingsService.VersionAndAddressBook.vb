@@ -20,11 +20,11 @@ Namespace Services
             Using DB As New DBs.DBMain(False)
                 ' CInt throws if the setting is null, and First below throws
                 ' InvalidOperationException when no AddressBookDB row has this ID.
-                Dim getDB As Integer = CInt(DB.DB.ExecuteScalar("SELECT Default_Address_Book FROM System_Settings"))
+                Dim DefaultAddressBookID As Integer = CInt(DB.DB.ExecuteScalar("SELECT Default_Address_Book FROM System_Settings"))
 
                 ' Loads every address book row and filters them in memory.
                 Return (From RightDB In DB.DB.SelectAll(Of DBs.DataEntities.DBRecord)
-                        Where RightDB.ID = getDB).First
+                        Where RightDB.ID = DefaultAddressBookID).First
             End Using
         End Function
 
