@@ -42,7 +42,7 @@ Friend Class Client
     Private Shared Function GetSettingsReleasingDB(DB As ClicktoShip.DBs.DBMain, DisposeDB As Boolean) As SystemSettingRecord
         Try
             Dim settings As SystemSettingRecord = SettingsService.GetSettings
-            CreateBasicHttpBinding(settings.WebServerSecureConnection, CBool(settings.Use_DefaultProxy), settings.Proxy_ServerName)
+            CreateBasicHttpBinding(settings.WebServerSecureConnection, settings.Use_DefaultProxy, settings.Proxy_ServerName)
             CreateEndPointAddress($"{If(settings.WebServerSecureConnection, "https://", "http://")}{settings.WebServerName}/packcentral/Service_6_0.svc")
             Return settings
         Catch

@@ -49,8 +49,8 @@ Namespace Services
         End Function
 
         Public Sub ValidatePickupTimes(PickupTime As Date, CloseTime As Date, Optional PickupDate As Date = Nothing, Optional ValidatePastTime As Boolean = True)
-            If (CDate(CStr(PickupDate.ToString("d") & " " & FormatDateTime(PickupTime, DateFormat.ShortTime))) > Date.Now) Or Not ValidatePastTime Then
-                If CDate(CStr(PickupDate.ToString("d") & " " & FormatDateTime(PickupTime, DateFormat.ShortTime))) > Today.AddDays(7) Then
+            If (CDate(PickupDate.ToString("d") & " " & FormatDateTime(PickupTime, DateFormat.ShortTime)) > Date.Now) Or Not ValidatePastTime Then
+                If CDate(PickupDate.ToString("d") & " " & FormatDateTime(PickupTime, DateFormat.ShortTime)) > Today.AddDays(7) Then
                     _ErrorCodes.Add(New ErrorCode("PickupTimeWithin7Days", Nothing))
                     Exit Sub
                 ElseIf Hour(PickupTime) <> 0 And Hour(CloseTime) <> 0 Then

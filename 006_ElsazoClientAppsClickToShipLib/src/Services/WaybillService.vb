@@ -67,7 +67,7 @@ Namespace Services
                             ' Blank and whitespace-only text leaves the default in place instead
                             ' of writing an empty string.
                             If Not String.IsNullOrEmpty(strValue) Then
-                                WaybillType.GetProperty(_TemplateDetailRecord.FieldName).SetValue(_WaybillRecord, CType(strValue, String))
+                                WaybillType.GetProperty(_TemplateDetailRecord.FieldName).SetValue(_WaybillRecord, strValue)
                             End If
                         Case GetType(System.Int32)
                             ' Decimal text is rounded to even by CType. Example: "3.5" gives 4 and
@@ -1440,11 +1440,11 @@ Namespace Services
                                 Dim sProductGroup As String = WaybillRecord.Product_Group
 
                                 If sProductGroup = "EXP" Then
-                                    If CInt(_AccountRecord.RangeTypeEXP) = RangeType.Prepaid Then
+                                    If _AccountRecord.RangeTypeEXP = RangeType.Prepaid Then
                                         bHasRangeValidation = True
                                     End If
                                 Else
-                                    If CInt(_AccountRecord.RangeTypeDOM) = RangeType.Prepaid Then
+                                    If _AccountRecord.RangeTypeDOM = RangeType.Prepaid Then
                                         bHasRangeValidation = True
                                     End If
                                 End If
