@@ -2690,10 +2690,10 @@ Namespace Services
 
             Select Case ProductGroup
                 Case "EXP"
-                    ' A RangeTypeEXP of 3 takes the number from the account's own range and sets
+                    ' A RangeTypeEXP of Stock takes the number from the account's own range and sets
                     ' range type 1. Any other value takes it from the general range for the
                     ' product group and sets range type 2.
-                    If Account.RangeTypeEXP = 3 Then
+                    If Account.RangeTypeEXP = Enums.RangeTypeOptions.Stock Then
                         ' prepaid
                         Dim _AccountRangeRecord As AccountRangeRecord = AccountRangeService.GetOne(Account.ID, ProductGroup, 1, True, DB)
                         If _AccountRangeRecord Is Nothing Then
@@ -2716,7 +2716,7 @@ Namespace Services
                                 ' as a single check digit (0 to 6). Example: counter 1234567 gives
                                 ' 1234567 mod 7 = 5, so the waybill number is "12345675".
                                 NewWaybill = LastValue.ToString & (LastValue Mod 7).ToString 'Verification digit
-                                TypeOfRange = 1
+                                TypeOfRange = Enums.RangeType.Prepaid
                             End If
                         End If
                     Else
@@ -2729,14 +2729,14 @@ Namespace Services
                             _WaybillRangeRecord.LastUsed = Date.Now
                             WaybillRangeService.SaveWaybillRange(_WaybillRangeRecord, DB)
                             NewWaybill = LastValue.ToString & (LastValue Mod 7).ToString 'Verification digit
-                            TypeOfRange = 2
+                            TypeOfRange = Enums.RangeType.Account
                         Else
                             _FR.AddErrorCode(New ErrorCode("NoStockAvailable"))
                             Return _FR
                         End If
                     End If
                 Case "DOM"
-                    If Account.RangeTypeDOM = 3 Then
+                    If Account.RangeTypeDOM = Enums.RangeTypeOptions.Stock Then
                         ' prepaid
                         Dim _AccountRangeRecord As AccountRangeRecord = AccountRangeService.GetOne(Account.ID, ProductGroup, 1, True, DB)
                         If _AccountRangeRecord Is Nothing Then
@@ -2756,7 +2756,7 @@ Namespace Services
                                 _AccountRangeRecord.LastUsed = Date.Now
                                 AccountRangeService.Save(_AccountRangeRecord, DB)
                                 NewWaybill = LastValue.ToString & (LastValue Mod 7).ToString 'Verification digit
-                                TypeOfRange = 1
+                                TypeOfRange = Enums.RangeType.Prepaid
                             End If
                         End If
 
@@ -2770,7 +2770,7 @@ Namespace Services
                             _WaybillRangeRecord.LastUsed = Date.Now
                             WaybillRangeService.SaveWaybillRange(_WaybillRangeRecord, DB)
                             NewWaybill = LastValue.ToString & (LastValue Mod 7).ToString 'Verification digit
-                            TypeOfRange = 2
+                            TypeOfRange = Enums.RangeType.Account
                         Else
                             _FR.AddErrorCode(New ErrorCode("NoStockAvailable"))
                             Return _FR
