@@ -168,11 +168,11 @@ Namespace Services
 
             If ctExportType Is Nothing Then Exit Sub
 
-            Dim phaseDLL As Assembly = Assembly.Load("ClickToShipLib")
+            Dim LibAssembly As Assembly = Assembly.Load("ClickToShipLib")
             ' The exporter is found by simple type name in the ClickToShipLib assembly. First
             ' throws if no type has that name. The type needs a public parameterless constructor
             ' and must implement IExportPlugin.
-            Dim classType = phaseDLL.GetTypes.First(Function(x) x.Name = ctExportType.ExporterClassName)
+            Dim classType = LibAssembly.GetTypes.First(Function(x) x.Name = ctExportType.ExporterClassName)
 
             Dim exportClass As IExportPlugin = Activator.CreateInstance(classType)
 
