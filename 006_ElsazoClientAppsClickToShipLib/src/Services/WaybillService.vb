@@ -1431,8 +1431,8 @@ Namespace Services
                             _FR.AddErrorCode(New ErrorCode("InvalidAWBScheme"))
                             Return _FR
                         Else
-                            Dim bHasWaybillNoAlreadyUsed As Integer = DB.DB.SelectAll(Of WaybillRecord)("Waybill_No", WaybillRecord.Waybill_No).Count
-                            If bHasWaybillNoAlreadyUsed > 0 Then
+                            Dim WaybillNoUseCount As Integer = DB.DB.SelectAll(Of WaybillRecord)("Waybill_No", WaybillRecord.Waybill_No).Count
+                            If WaybillNoUseCount > 0 Then
                                 _FR.AddErrorCode(New ErrorCode("ShipmentNumberExists"))
                                 Return _FR
                             Else
