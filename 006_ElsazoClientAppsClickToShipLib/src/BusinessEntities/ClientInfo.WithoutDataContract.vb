@@ -1,6 +1,6 @@
 Namespace BusinessEntities
     ''' <summary>
-    ''' Mirrors the proxy ClientInfo field by field, and Client.GetClientInfo copies each one, so a
+    ''' Mirrors the proxy ClientInfo field by field, and ClickToShipServerClient.GetClientInfo copies each one, so a
     ''' new field has to be added in both.
     ''' </summary>
     Public Class ClientInfo
