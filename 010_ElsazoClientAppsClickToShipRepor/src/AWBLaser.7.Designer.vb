@@ -1,4 +1,0 @@
-Partial Class AWBLaser
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class AWBLaserA5
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class

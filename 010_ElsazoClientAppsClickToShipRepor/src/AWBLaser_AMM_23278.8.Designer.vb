@@ -1,4 +1,0 @@
-Partial Class AWBLaser_AMM_23278
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class

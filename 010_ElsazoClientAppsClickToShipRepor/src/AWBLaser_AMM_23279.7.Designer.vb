@@ -1,4 +1,0 @@
-Partial Class AWBLaser_AMM_23279
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class AWBLaser_ATH
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class AWBLaser_DAM
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class AWBLaser_DXB_24000
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class

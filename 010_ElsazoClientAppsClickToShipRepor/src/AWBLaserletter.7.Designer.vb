@@ -1,4 +1,0 @@
-Partial Class AWBLaserletter
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class
