@@ -1,5 +1,5 @@
 ''' <summary>
-''' The Home and Settings jobs of the main window (issue 11, jobs 1-5) through the services their
+''' The Home and Settings jobs of the main window through the services their
 ''' forms call, on the class's own copies of the 007 databases.
 ''' </summary>
 <Collection("LocalDatabases")>
