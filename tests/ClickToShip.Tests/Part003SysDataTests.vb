@@ -3,7 +3,7 @@
 ''' database. CompanyHelper and CountryHelper cache by code for the whole process, so each test
 ''' uses codes of its own.
 ''' </summary>
-Public Class PartContractsBTests
+Public Class Part003SysDataTests
 
     ''' <summary>
     ''' A context with the SysData model, as 015's DAL builds it.
