@@ -400,9 +400,8 @@ Namespace DevExpress.XtraBars.Ribbon
                         BarItemLinkCollection.AddLink(_Body.Items, link, LargeLink(link), Me)
                     Next
                     If group.HasCaptionButton Then
-                        Dim g As RibbonPageGroup = group
                         Dim b As New ToolStripButton("…") With {.ToolTipText = group.Text}
-                        AddHandler b.Click, Sub(s, e) g.OnCaptionButtonClick()
+                        AddHandler b.Click, Sub(s, e) group.OnCaptionButtonClick()
                         _Body.Items.Add(b)
                     End If
                 Next
