@@ -118,12 +118,12 @@ Partial Public Class frmMain
 
                     If CommInvoice IsNot Nothing Then
 
-                        Dim rpt1 As XtraReport = WaybillService.GetCommInvoiceReport(CommInvoice, CommInvoiceItems)
+                        Dim rptInvoice As XtraReport = WaybillService.GetCommInvoiceReport(CommInvoice, CommInvoiceItems)
                         ' Commercial invoices go to the manifest printer, not the waybill printer.
                         ' The copy count is set when printing starts.
-                        rpt1.PrinterName = AppSettings.Manifest_Printer
-                        AddHandler rpt1.PrintingSystem.StartPrint, AddressOf CommercialInvoiceReportOnStartPrint
-                        rpt1.Print()
+                        rptInvoice.PrinterName = AppSettings.Manifest_Printer
+                        AddHandler rptInvoice.PrintingSystem.StartPrint, AddressOf CommercialInvoiceReportOnStartPrint
+                        rptInvoice.Print()
 
                     Else
 
@@ -177,10 +177,10 @@ Partial Public Class frmMain
                             ' record and its items.
                             CommInvoice = CommercialInvoiceService.GetByWaybillIDCommInvoiceRecord(CurrentShipment.ID, CommInvoiceItems)
 
-                            Dim rpt1 As XtraReport = WaybillService.GetCommInvoiceReport(CommInvoice, CommInvoiceItems)
-                            rpt1.PrinterName = AppSettings.Manifest_Printer
-                            AddHandler rpt1.PrintingSystem.StartPrint, AddressOf CommercialInvoiceReportOnStartPrint
-                            rpt1.Print()
+                            Dim rptInvoice As XtraReport = WaybillService.GetCommInvoiceReport(CommInvoice, CommInvoiceItems)
+                            rptInvoice.PrinterName = AppSettings.Manifest_Printer
+                            AddHandler rptInvoice.PrintingSystem.StartPrint, AddressOf CommercialInvoiceReportOnStartPrint
+                            rptInvoice.Print()
 
                         End If
 
@@ -190,14 +190,14 @@ Partial Public Class frmMain
 
                 If AppSettings.EnableItemPrinting Then
 
-                    Dim rpt2 As XtraReport = WaybillService.GetItemReport(CurrentShipment)
+                    Dim rptItems As XtraReport = WaybillService.GetItemReport(CurrentShipment)
 
                     ' A missing item report means there are no item labels to print for this
                     ' waybill.
-                    If rpt2 IsNot Nothing Then
+                    If rptItems IsNot Nothing Then
                         ' The item printer is read from fresh settings rather than AppSettings.
-                        rpt2.PrinterName = SettingsService.GetSettings().ItemPrinter
-                        rpt2.Print()
+                        rptItems.PrinterName = SettingsService.GetSettings().ItemPrinter
+                        rptItems.Print()
                     End If
 
                 End If
@@ -340,17 +340,17 @@ Partial Public Class frmMain
 
                 Else
 
-                    Dim sto As New List(Of WaybillRecord)
-                    Dim sto0 As WaybillRecord
+                    Dim _WaybillsToManifest As New List(Of WaybillRecord)
+                    Dim _WaybillToManifest As WaybillRecord
                     Dim selectedObjs As New List(Of WaybillRecordView)
                     Dim nErrorsCount As Integer = 0
                     For Each selRow As Integer In selRows
 
 
-                        sto0 = grdvShipmentEntry.GetRow(selRow)
+                        _WaybillToManifest = grdvShipmentEntry.GetRow(selRow)
 
-                        If sto0.Shpt_Status >= 1 Then
-                            selectedObjs.Add(sto0)
+                        If _WaybillToManifest.Shpt_Status >= 1 Then
+                            selectedObjs.Add(_WaybillToManifest)
                         Else
                             nErrorsCount += 1
                         End If
@@ -358,15 +358,15 @@ Partial Public Class frmMain
 
                     Next
 
-                    sto = selectedObjs.ConvertAll(AddressOf Helpers.ConvertToWaybillRecord)
+                    _WaybillsToManifest = selectedObjs.ConvertAll(AddressOf Helpers.ConvertToWaybillRecord)
 
                     If selectedObjs.Count > 0 Then
 
-                        sto = selectedObjs.ConvertAll(AddressOf Helpers.ConvertToWaybillRecord)
+                        _WaybillsToManifest = selectedObjs.ConvertAll(AddressOf Helpers.ConvertToWaybillRecord)
 
                         If nErrorsCount > 0 Then MessageBox.Show(String.Format(ResourcesHelper.NShipmentsWillNotBeManifestedMessage, nErrorsCount), ResourcesHelper.ClickToShipMessage, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                        RunManifesting(sto, ManifestToFile, FileName)
+                        RunManifesting(_WaybillsToManifest, ManifestToFile, FileName)
 
                         Exit Sub
 
@@ -400,16 +400,16 @@ Partial Public Class frmMain
                     selRows = grdvShipmentEntry.GetSelectedRows
 
                     Dim selectedObjs As New List(Of WaybillRecordView)
-                    Dim wro As WaybillRecord
+                    Dim _WaybillToManifest As WaybillRecord
 
                     Dim nErrorsCount As Int32 = 0
 
                     For Each selRow As Integer In selRows
 
-                        wro = grdvShipmentEntry.GetRow(selRow)
+                        _WaybillToManifest = grdvShipmentEntry.GetRow(selRow)
 
-                        If wro.Shpt_Status >= 1 Then
-                            selectedObjs.Add(wro)
+                        If _WaybillToManifest.Shpt_Status >= 1 Then
+                            selectedObjs.Add(_WaybillToManifest)
                         Else
                             nErrorsCount += 1
                         End If
@@ -445,17 +445,17 @@ Partial Public Class frmMain
                 ' their status.
                 If MessageBox.Show(String.Format(ResourcesHelper.EODManifestConfirmationMessage, selRows.Count), ResourcesHelper.ClickToShipMessage, MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.OK Then
 
-                    Dim sto As New List(Of WaybillRecord)
-                    Dim sto0 As WaybillRecord
+                    Dim _WaybillsToManifest As New List(Of WaybillRecord)
+                    Dim _WaybillToManifest As WaybillRecord
                     Dim selectedObjs As New List(Of WaybillRecordView)
                     Dim nErrorsCount As Integer = 0
                     For Each selRow As Integer In selRows
 
 
-                        sto0 = grdvShipmentEntry.GetRow(selRow)
+                        _WaybillToManifest = grdvShipmentEntry.GetRow(selRow)
 
-                        If sto0.Shpt_Status >= 1 Then
-                            selectedObjs.Add(sto0)
+                        If _WaybillToManifest.Shpt_Status >= 1 Then
+                            selectedObjs.Add(_WaybillToManifest)
                         Else
                             nErrorsCount += 1
                         End If
@@ -464,11 +464,11 @@ Partial Public Class frmMain
 
                     If selectedObjs.Count > 0 Then
 
-                        sto = selectedObjs.ConvertAll(AddressOf Helpers.ConvertToWaybillRecord)
+                        _WaybillsToManifest = selectedObjs.ConvertAll(AddressOf Helpers.ConvertToWaybillRecord)
 
                         If nErrorsCount > 0 Then MessageBox.Show(String.Format(ResourcesHelper.NShipmentsWillNotBeManifestedMessage, nErrorsCount), ResourcesHelper.ClickToShipMessage, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                        RunManifesting(sto, ManifestToFile, FileName)
+                        RunManifesting(_WaybillsToManifest, ManifestToFile, FileName)
 
                         Exit Sub
 
