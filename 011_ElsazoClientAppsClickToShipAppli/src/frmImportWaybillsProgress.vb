@@ -70,9 +70,8 @@ Public Class frmImportWaybillsProgress
 				' After this split, commInvDefs holds only the commercial invoice definitions and
 				' the member field keeps every other category, so the member no longer holds the
 				' invoice definitions once this has run.
-				Dim brrr As List(Of ImportFieldDefinitionExtendedRecord) = Me._ImportFieldDefinitionExtendedRecords
-				Dim commInvDefs As List(Of ImportFieldDefinitionExtendedRecord) = brrr.FindAll(Function(o) CType(o, ImportFieldDefinitionRecord).FieldCategoryID = CInt(ImportFieldCategory.CommercialInvoice))
-        Me._ImportFieldDefinitionExtendedRecords = Me._ImportFieldDefinitionExtendedRecords.FindAll(Function(o) CType(o, ImportFieldDefinitionRecord).FieldCategoryID <> CInt(ImportFieldCategory.CommercialInvoice))
+				Dim commInvDefs As List(Of ImportFieldDefinitionExtendedRecord) = Me._ImportFieldDefinitionExtendedRecords.FindAll(Function(o) o.FieldCategoryID = CInt(ImportFieldCategory.CommercialInvoice))
+        Me._ImportFieldDefinitionExtendedRecords = Me._ImportFieldDefinitionExtendedRecords.FindAll(Function(o) o.FieldCategoryID <> CInt(ImportFieldCategory.CommercialInvoice))
 				
 				Try
 					Dim RowNumber As Integer = 0
@@ -357,7 +356,7 @@ Public Class frmImportWaybillsProgress
         Dim ContainerObjectType As Type = ContainerObject.GetType
 
         'see if we have any special data mapper fields; these are used first
-		Dim SpecialMapFields As List(Of ImportFieldDefinitionExtendedRecord) = ImportFieldDefinitions.FindAll(Function(o) CType(o, ImportFieldDefinitionRecord).HasSpecialDataMappingLogic)
+		Dim SpecialMapFields As List(Of ImportFieldDefinitionExtendedRecord) = ImportFieldDefinitions.FindAll(Function(o) o.HasSpecialDataMappingLogic)
 
 					For Each ImportFieldDef As ImportFieldDefinitionExtendedRecord In ImportFieldDefinitions
 
@@ -382,22 +381,22 @@ Public Class frmImportWaybillsProgress
 									' reported.
 									If FieldValue IsNot Nothing AndAlso Not IsDBNull(FieldValue) Then
 
-											Select Case ContainerObjectType.GetProperty(CType(ImportFieldDef, ImportFieldDefinitionRecord).FieldName).PropertyType()
+											Select Case ContainerObjectType.GetProperty(ImportFieldDef.FieldName).PropertyType()
 
 													Case GetType(Single)
 												' Blank text becomes 0. Non-numeric text throws from
 												' CSng.
-												ContainerObjectType.GetProperty(CType(ImportFieldDef, ImportFieldDefinitionRecord).FieldName).SetValue(ContainerObject, CSng(If(Trim(FieldValue) = "", "0", FieldValue)), Nothing)
+												ContainerObjectType.GetProperty(ImportFieldDef.FieldName).SetValue(ContainerObject, CSng(If(Trim(FieldValue) = "", "0", FieldValue)), Nothing)
 													Case GetType(String)
 															Dim stringBuffer As String = FieldValue
 															stringBuffer = stringBuffer.Trim
 															' Blank text leaves the existing value, such as a
 															' placeholder default, untouched.
 															If Not String.IsNullOrEmpty(stringBuffer) Then
-															ContainerObjectType.GetProperty(CType(ImportFieldDef, ImportFieldDefinitionRecord).FieldName).SetValue(ContainerObject, stringBuffer, Nothing)
+															ContainerObjectType.GetProperty(ImportFieldDef.FieldName).SetValue(ContainerObject, stringBuffer, Nothing)
 															End If
 													Case GetType(Integer)
-												ContainerObjectType.GetProperty(CType(ImportFieldDef, ImportFieldDefinitionRecord).FieldName).SetValue(ContainerObject, CInt(If(Trim(FieldValue) = "", "0", FieldValue)), Nothing)
+												ContainerObjectType.GetProperty(ImportFieldDef.FieldName).SetValue(ContainerObject, CInt(If(Trim(FieldValue) = "", "0", FieldValue)), Nothing)
 
 													Case GetType(Boolean)
 															' F, False, N and No give False. T, True, Y and Yes
@@ -406,26 +405,26 @@ Public Class frmImportWaybillsProgress
 															Dim booleanBuffer As String = FieldValue.ToString.Trim
 
 															If String.IsNullOrEmpty(booleanBuffer) OrElse String.IsNullOrWhiteSpace(booleanBuffer) Then
-																	ContainerObjectType.GetProperty(CType(ImportFieldDef, ImportFieldDefinitionRecord).FieldName).SetValue(ContainerObject, False, Nothing)
+																	ContainerObjectType.GetProperty(ImportFieldDef.FieldName).SetValue(ContainerObject, False, Nothing)
 															ElseIf String.Equals(booleanBuffer, "F", StringComparison.InvariantCultureIgnoreCase) OrElse _
 																	String.Equals(booleanBuffer, CStr(False), StringComparison.InvariantCultureIgnoreCase) OrElse _
 																	String.Equals(booleanBuffer, "N", StringComparison.InvariantCultureIgnoreCase) OrElse _
 																	String.Equals(booleanBuffer, "No", StringComparison.InvariantCultureIgnoreCase) Then
-                                                                    ContainerObjectType.GetProperty(CType(ImportFieldDef, ImportFieldDefinitionRecord).FieldName).SetValue(ContainerObject, False, Nothing)
+                                                                    ContainerObjectType.GetProperty(ImportFieldDef.FieldName).SetValue(ContainerObject, False, Nothing)
                                                             ElseIf String.Equals(booleanBuffer, "T", StringComparison.InvariantCultureIgnoreCase) OrElse _
                                                                 String.Equals(booleanBuffer, CStr(True), StringComparison.InvariantCultureIgnoreCase) OrElse _
                                                                 String.Equals(booleanBuffer, "Y", StringComparison.InvariantCultureIgnoreCase) OrElse _
                                                                 String.Equals(booleanBuffer, "Yes", StringComparison.InvariantCultureIgnoreCase) Then
-                                                                ContainerObjectType.GetProperty(CType(ImportFieldDef, ImportFieldDefinitionRecord).FieldName).SetValue(ContainerObject, True, Nothing)
+                                                                ContainerObjectType.GetProperty(ImportFieldDef.FieldName).SetValue(ContainerObject, True, Nothing)
                                                             Else
-                                                                ContainerObjectType.GetProperty(CType(ImportFieldDef, ImportFieldDefinitionRecord).FieldName).SetValue(ContainerObject, False, Nothing)
+                                                                ContainerObjectType.GetProperty(ImportFieldDef.FieldName).SetValue(ContainerObject, False, Nothing)
                                                             End If
 
                                                     Case Else
-                                                        ContainerObjectType.GetProperty(CType(ImportFieldDef, ImportFieldDefinitionRecord).FieldName).SetValue(ContainerObject, FieldValue, Nothing)
+                                                        ContainerObjectType.GetProperty(ImportFieldDef.FieldName).SetValue(ContainerObject, FieldValue, Nothing)
                                             End Select
                                     Else
-                                        If CType(ImportFieldDef, ImportFieldDefinitionRecord).Required Then
+                                        If ImportFieldDef.Required Then
                                             Errors.Append(String.Concat(ImportFieldDef.DisplayName, ", "))
                                         End If
                                     End If
@@ -445,7 +444,7 @@ Public Class frmImportWaybillsProgress
                 ' value.
                 If ImportFieldDef.SrcFldName <> "(none)" OrElse Not String.IsNullOrEmpty(ImportFieldDef.UserSuppliedValue) Then
 
-                    Dim SpecialFieldMapper As IImportFieldMapper = ImportingService.LoadImportFieldMapper(CType(ImportFieldDef, ImportFieldDefinitionRecord).DataMapperClassName)
+                    Dim SpecialFieldMapper As IImportFieldMapper = ImportingService.LoadImportFieldMapper(ImportFieldDef.DataMapperClassName)
 
                     SpecialFieldMapper.Map(New ImportFieldMapperInput(ImportFieldDef.DisplayName, ImportFieldDef.SrcFldName, ImportFieldDef.UserSuppliedValue), DataRow, ContainerObject)
 
