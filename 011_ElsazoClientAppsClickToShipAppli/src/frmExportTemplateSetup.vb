@@ -44,12 +44,10 @@ Public Class frmExportTemplateSetup
 #Region " Private Methods "
 
     Private Function LoadExportFieldDefinitions() As List(Of ExportFieldDefinitionRecord)
-        Dim _ExportFields As List(Of ExportFieldDefinitionRecord) = Nothing
         Dim _SearchOptions As New SearchOptions()
         ' Limits the definitions to the export type set through ExportType.
         _SearchOptions.FilterOptions.Add(New FilterByOptions("ExportTypeID", FilterByOptions.FilterOperatorOptions.EqualsTo, CInt(_ExportType)))
-        _ExportFields = ExportService.SearchExportFieldDefinitions(_SearchOptions)
-        Return _ExportFields
+        Return ExportService.SearchExportFieldDefinitions(_SearchOptions)
     End Function
 
     Private Sub LoadFullExportTemplate()
