@@ -74,7 +74,7 @@ Partial Public Class frmMain
                 ' returns Nothing when none matches, and reading Checked would then throw. When
                 ' checked, this user gets the same manifest-on-close flow as the no-user branch
                 ' above.
-                If MainModule.LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 18).Checked Then ' Manifest on close
+                If MainModule.LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_manifest_waybills_online).Checked Then ' Manifest on close
 
                     'Check if there is unmanifested waybills and close window:
                     If _UnManifestedWBs.Count > 0 And Not _reinitializeRegistration = True Then

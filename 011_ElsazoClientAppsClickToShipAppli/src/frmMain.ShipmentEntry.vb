@@ -143,7 +143,7 @@ Partial Public Class frmMain
 
     Private Sub grdvShipmentEntry_DoubleClick(sender As Object, e As EventArgs) Handles grdvShipmentEntry.DoubleClick
         ' With no logged-in user the permission check is skipped and editing proceeds.
-        If LoggedInUser IsNot Nothing AndAlso LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 11).Checked = False Then
+        If LoggedInUser IsNot Nothing AndAlso LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_edit_an_existing_shipment).Checked = False Then
             Exit Sub
         End If
 
@@ -239,17 +239,17 @@ Partial Public Class frmMain
             MenuOptionCommercialInvoice.Enabled = IsDutiable
 
             If LoggedInUser IsNot Nothing Then
-                MenuOptionEdit.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 11).Checked
-                MenuOptionEmailNotifications.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 11).Checked
-                MenuOptionDuplicate.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 13).Checked
-                MenuOptionDelete.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 12).Checked
+                MenuOptionEdit.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_edit_an_existing_shipment).Checked
+                MenuOptionEmailNotifications.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_edit_an_existing_shipment).Checked
+                MenuOptionDuplicate.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_duplicate_shipments).Checked
+                MenuOptionDelete.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_delete_an_existing_shipment).Checked
                 ' The commercial invoice needs both permission 12 and a dutiable row.
-                MenuOptionCommercialInvoice.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 12).Checked AndAlso IsDutiable
-                MenuOptionPrint.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 14).Checked
-                MenuOptionPreview.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 15).Checked
-                MenuOptionSchedulePickup.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 26).Checked 'Schedule Pickup
-                MenuOptionManifestShipment.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 18).Checked 'Manifest Shipments
-                MenuOptionEmailNotifications.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 48).Checked 'Send Email Notifications
+                MenuOptionCommercialInvoice.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_delete_an_existing_shipment).Checked AndAlso IsDutiable
+                MenuOptionPrint.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_print_shipments).Checked
+                MenuOptionPreview.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_preview_shipments).Checked
+                MenuOptionSchedulePickup.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_submit_pickup).Checked 'Schedule Pickup
+                MenuOptionManifestShipment.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_manifest_waybills_online).Checked 'Manifest Shipments
+                MenuOptionEmailNotifications.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_use_the_bulk_Update_feature).Checked 'Send Email Notifications
             End If
 
             ' Pickup scheduling is always disabled offline, whatever the user's permission.
@@ -284,19 +284,19 @@ Partial Public Class frmMain
             Case Keys.Insert
                 ' When permission is denied, e.Handled stays False, so the grid's own key handling
                 ' still runs.
-                If LoggedInUser IsNot Nothing AndAlso LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 10).Checked = False Then
+                If LoggedInUser IsNot Nothing AndAlso LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_add_new_shipment).Checked = False Then
                     Exit Sub
                 End If
                 Me.NewShipment()
                 e.Handled = True
             Case Keys.Enter
-                If LoggedInUser IsNot Nothing AndAlso LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 11).Checked = False Then
+                If LoggedInUser IsNot Nothing AndAlso LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_edit_an_existing_shipment).Checked = False Then
                     Exit Sub
                 End If
                 Me.EditShipment()
                 e.Handled = True
             Case Keys.Delete
-                If LoggedInUser IsNot Nothing AndAlso LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 12).Checked = False Then
+                If LoggedInUser IsNot Nothing AndAlso LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_delete_an_existing_shipment).Checked = False Then
                     Exit Sub
                 End If
                 Me.DeleteShipments()

@@ -59,7 +59,7 @@ Partial Public Class frmMain
         bbiShipmentEntryCommercialInvoice.Enabled = False
 
         If Not (LoggedInUser Is Nothing) Then
-            EnableCreateCommericialInvoice = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 21).Checked
+            EnableCreateCommericialInvoice = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_add_and_edit_commercial_invoices).Checked
         End If
 
         ' When every row is selected, this block is skipped, so the invoice button stays disabled
@@ -253,8 +253,8 @@ Partial Public Class frmMain
                     If Not (LoggedInUser Is Nothing) Then
                         ' Track needs permission 30 and Export needs permission 22. With no
                         ' logged-in user, both stay enabled.
-                        _MenuItemTrack.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 30).Checked
-                        _MenuItemExport.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = 22).Checked
+                        _MenuItemTrack.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_track_by_shipments_numbers).Checked
+                        _MenuItemExport.Enabled = LoggedInUser.Permissions.Find(Function(Record) Record.Permission_ID = [Lib].Enums.PermissionEnum.Able_to_export_manifested_shipments_data).Checked
                     End If
 
                     ' Offline mode disables tracking whatever the permission says.
