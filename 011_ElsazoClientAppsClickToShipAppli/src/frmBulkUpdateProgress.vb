@@ -50,7 +50,7 @@ Public Class frmBulkUpdateProgress
 
                 '---- reset status to zero so that Shpt_Status History tracking doesn't track it as modified  -----
                 '---- and existing value is used in SaveWaybillRecord() function for update                   -----
-                WaybillRecord.Shpt_Status = 0
+                WaybillRecord.Shpt_Status = [Lib].Enums.WaybillStatus.New
 
                 ' Each waybill is saved on its own. After a failure, the waybills saved earlier
                 ' stay saved.

@@ -765,7 +765,7 @@ Public Class frmCalculateRate
             .Shpr_ContactID = Contact.ID
             ' A new shipment starts with status 0, prepaid payment "P", and all charges, tax and
             ' discount at 0.
-            .Shpt_Status = CByte(0)
+            .Shpt_Status = [Lib].Enums.WaybillStatus.New
             .Last_Modified = DateTime.Now
             .Ts = DateTime.Now
             .Sentby_Login = If(LoggedInUser IsNot Nothing, LoggedInUser.User.User_Login, "Admin")

@@ -304,7 +304,7 @@ Partial Public Class frmMain
         If _Waybill IsNot Nothing Then
 
             'Printed shipments can not be edited 
-            If _Waybill.PrintedFlag = 1 Then
+            If _Waybill.PrintedFlag = [Lib].Enums.PrintedFlag.Printed Then
                 ' A printed waybill is never opened for editing. The user may only start a new
                 ' shipment instead, and No is the default answer.
                 If MessageBox.Show(Me, ResourcesHelper.PrintedShipmentCannotBeModifiedCreateNewOneConfirmationMessage, ResourcesHelper.ClickToShipMessage, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
@@ -337,7 +337,7 @@ Partial Public Class frmMain
                     _DeleteCandidates.Add(_WayBill)
                 Else
                     ' skip printed waybills if setting is set to false
-                    If _WayBill.PrintedFlag <> 1 Then
+                    If _WayBill.PrintedFlag <> [Lib].Enums.PrintedFlag.Printed Then
                         _DeleteCandidates.Add(_WayBill)
                     End If
                 End If

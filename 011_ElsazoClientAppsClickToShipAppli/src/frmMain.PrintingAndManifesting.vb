@@ -251,7 +251,7 @@ Partial Public Class frmMain
 
                 For Each CurrentRecord As WaybillRecord In Waybills
 
-                    CurrentRecord.PrintedFlag = 1
+                    CurrentRecord.PrintedFlag = Enums.PrintedFlag.Printed
                     WaybillService.SaveWaybillRecord(CurrentRecord, False, False, False, False)
 
                 Next
@@ -310,7 +310,7 @@ Partial Public Class frmMain
 
                         ' Rows with Shpt_Status below 1 are left out and counted. The rest are
                         ' manifested after a notice giving that count.
-                        If (_WaybillToManifest.Shpt_Status < 1) Then
+                        If (_WaybillToManifest.Shpt_Status < Enums.WaybillStatus.ValidButPending) Then
                             nErrorsCount += 1
                         Else
                             selectedObjs.Add(_WaybillToManifest)
@@ -349,7 +349,7 @@ Partial Public Class frmMain
 
                         _WaybillToManifest = grdvShipmentEntry.GetRow(selRow)
 
-                        If _WaybillToManifest.Shpt_Status >= 1 Then
+                        If _WaybillToManifest.Shpt_Status >= Enums.WaybillStatus.ValidButPending Then
                             selectedObjs.Add(_WaybillToManifest)
                         Else
                             nErrorsCount += 1
@@ -408,7 +408,7 @@ Partial Public Class frmMain
 
                         _WaybillToManifest = grdvShipmentEntry.GetRow(selRow)
 
-                        If _WaybillToManifest.Shpt_Status >= 1 Then
+                        If _WaybillToManifest.Shpt_Status >= Enums.WaybillStatus.ValidButPending Then
                             selectedObjs.Add(_WaybillToManifest)
                         Else
                             nErrorsCount += 1
@@ -454,7 +454,7 @@ Partial Public Class frmMain
 
                         _WaybillToManifest = grdvShipmentEntry.GetRow(selRow)
 
-                        If _WaybillToManifest.Shpt_Status >= 1 Then
+                        If _WaybillToManifest.Shpt_Status >= Enums.WaybillStatus.ValidButPending Then
                             selectedObjs.Add(_WaybillToManifest)
                         Else
                             nErrorsCount += 1
