@@ -528,7 +528,7 @@ Partial Public Class frmMain
 
         Dim logo As Image = My.Resources.QuadetroLogo
         ' The logo sits below the date, at 10,30 and 120 by 20.
-        Dim resLogo As VisualBrick = CType(e.Graph.DrawImage(logo, New Rectangle(10, 30, 120, 20)), VisualBrick)
+        Dim resLogo As VisualBrick = e.Graph.DrawImage(logo, New Rectangle(10, 30, 120, 20))
 
         resLogo.BorderColor = Color.Transparent
 
