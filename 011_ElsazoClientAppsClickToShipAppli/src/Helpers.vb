@@ -211,15 +211,11 @@ Friend Class Helpers
     End Function
 
     Public Shared Function ConvertToWaybillRecord(WaybillRecordView As PresentationEntities.WaybillRecordView) As WaybillRecord
-        Dim WaybillView = CType(ObjectHelper.Clone(WaybillRecordView, GetType(WaybillRecord)), WaybillRecord)
-
-        Return WaybillView
+        Return CType(ObjectHelper.Clone(WaybillRecordView, GetType(WaybillRecord)), WaybillRecord)
 
     End Function
     Public Shared Function ConvertToCityCorrectionRecord(CityCorrectionRecordView As PresentationEntities.CityCorrectionRecordView) As CityCorrection
-        Dim CityCorrection = CType(ObjectHelper.Clone(CityCorrectionRecordView, GetType(CityCorrection)), CityCorrection)
-
-        Return CityCorrection
+        Return CType(ObjectHelper.Clone(CityCorrectionRecordView, GetType(CityCorrection)), CityCorrection)
 
     End Function
     Public Shared Function ConvertToPickupRecordView(PickupRecord As PickupRecord) As PresentationEntities.PickupRecordView
@@ -233,9 +229,7 @@ Friend Class Helpers
     End Function
 
     Public Shared Function ConvertToPickupRecord(PickupRecordView As PresentationEntities.PickupRecordView) As PickupRecord
-        Dim PickupRecord = CType(ObjectHelper.Clone(PickupRecordView, GetType(PickupRecord)), PickupRecord)
-
-        Return PickupRecord
+        Return CType(ObjectHelper.Clone(PickupRecordView, GetType(PickupRecord)), PickupRecord)
 
     End Function
 
