@@ -133,14 +133,14 @@ Partial Public Class BaseImportForm
             ReceiverEmailRecord.Required = False
             ReceiverEmailRecord.Image = Nothing
             ' Find out if we need to set the ReceiverEmail as required.
-            Dim NotifyShipperUponShippingRecord As ImportFieldDefinitionExtendedRecord = _ImportFieldDefinitionsExtended.Where(Function(o) o.ID = NotifyReceiverUponShippingID).FirstOrDefault()
-            Dim NotifyShipperUponReceivingRecord As ImportFieldDefinitionExtendedRecord = _ImportFieldDefinitionsExtended.Where(Function(o) o.ID = NotifyReceiverUponReceivingID).FirstOrDefault()
+            Dim NotifyReceiverUponShippingRecord As ImportFieldDefinitionExtendedRecord = _ImportFieldDefinitionsExtended.Where(Function(o) o.ID = NotifyReceiverUponShippingID).FirstOrDefault()
+            Dim NotifyReceiverUponReceivingRecord As ImportFieldDefinitionExtendedRecord = _ImportFieldDefinitionsExtended.Where(Function(o) o.ID = NotifyReceiverUponReceivingID).FirstOrDefault()
             ' A notification counts as on when it maps a real source column, or when its user
             ' value is exactly "True".
-            If (Not String.IsNullOrEmpty(NotifyShipperUponShippingRecord.SrcFldName) AndAlso NotifyShipperUponShippingRecord.SrcFldName <> "(none)") OrElse
-               (Not String.IsNullOrEmpty(CStr(NotifyShipperUponShippingRecord.UserSuppliedValue)) AndAlso NotifyShipperUponShippingRecord.UserSuppliedValue = "True") OrElse
-               (Not String.IsNullOrEmpty(NotifyShipperUponReceivingRecord.SrcFldName) AndAlso NotifyShipperUponReceivingRecord.SrcFldName <> "(none)") OrElse
-               (Not String.IsNullOrEmpty(CStr(NotifyShipperUponReceivingRecord.UserSuppliedValue)) AndAlso NotifyShipperUponReceivingRecord.UserSuppliedValue = "True") Then
+            If (Not String.IsNullOrEmpty(NotifyReceiverUponShippingRecord.SrcFldName) AndAlso NotifyReceiverUponShippingRecord.SrcFldName <> "(none)") OrElse
+               (Not String.IsNullOrEmpty(CStr(NotifyReceiverUponShippingRecord.UserSuppliedValue)) AndAlso NotifyReceiverUponShippingRecord.UserSuppliedValue = "True") OrElse
+               (Not String.IsNullOrEmpty(NotifyReceiverUponReceivingRecord.SrcFldName) AndAlso NotifyReceiverUponReceivingRecord.SrcFldName <> "(none)") OrElse
+               (Not String.IsNullOrEmpty(CStr(NotifyReceiverUponReceivingRecord.UserSuppliedValue)) AndAlso NotifyReceiverUponReceivingRecord.UserSuppliedValue = "True") Then
 
                 ReceiverEmailRecord.Required = True
                 ReceiverEmailRecord.Image = My.Resources.Green_Arrow_Right_16_n_p

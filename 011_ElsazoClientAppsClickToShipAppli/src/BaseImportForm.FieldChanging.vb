@@ -137,56 +137,56 @@ Partial Public Class BaseImportForm
         End If
 
         If importFieldDefinitionExtended.ID = NotifyReceiverUponShippingID Then
-            Dim _dfe0 = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = ReceiverEmailID)
+            Dim emailField = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = ReceiverEmailID)
             ' The requirement is reset first and then worked out again, so turning one
             ' notification off keeps the e-mail field required while the other notification is
             ' still on.
-            _dfe0.Required = False
-            _dfe0.Image = Nothing
-            Dim _dfe1 = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = NotifyReceiverUponReceivingID)
+            emailField.Required = False
+            emailField.Image = Nothing
+            Dim partnerNotification = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = NotifyReceiverUponReceivingID)
             ' While EditValueChanging runs, the edited record still holds its old value, so the
             ' edited field's new state is taken from e.NewValue and the other notification field's
             ' state from its record. For example, if 55 is set to "(none)" while 56 is mapped to a
             ' column, field 12 stays required.
-            If (Not String.IsNullOrEmpty(_dfe1.SrcFldName) AndAlso _dfe1.SrcFldName <> "(none)") OrElse (Not String.IsNullOrEmpty(_dfe1.UserSuppliedValue) AndAlso _dfe1.UserSuppliedValue = "True") OrElse (Not String.IsNullOrEmpty(e.NewValue) AndAlso e.NewValue <> "(none)") Then
-                _dfe0.Required = True
-                _dfe0.Image = My.Resources.Resources.Green_Arrow_Right_16_n_p
+            If (Not String.IsNullOrEmpty(partnerNotification.SrcFldName) AndAlso partnerNotification.SrcFldName <> "(none)") OrElse (Not String.IsNullOrEmpty(partnerNotification.UserSuppliedValue) AndAlso partnerNotification.UserSuppliedValue = "True") OrElse (Not String.IsNullOrEmpty(e.NewValue) AndAlso e.NewValue <> "(none)") Then
+                emailField.Required = True
+                emailField.Image = My.Resources.Resources.Green_Arrow_Right_16_n_p
             End If
             BindColumnsGrid()
         End If
 
         If importFieldDefinitionExtended.ID = NotifyReceiverUponReceivingID Then
-            Dim _dfe0 = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = ReceiverEmailID)
-            _dfe0.Required = False
-            _dfe0.Image = Nothing
-            Dim _dfe1 = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = NotifyReceiverUponShippingID)
-            If (Not String.IsNullOrEmpty(_dfe1.SrcFldName) AndAlso _dfe1.SrcFldName <> "(none)") OrElse (Not String.IsNullOrEmpty(_dfe1.UserSuppliedValue) AndAlso _dfe1.UserSuppliedValue = "True") OrElse (Not String.IsNullOrEmpty(e.NewValue) AndAlso e.NewValue <> "(none)") Then
-                _dfe0.Required = True
-                _dfe0.Image = My.Resources.Resources.Green_Arrow_Right_16_n_p
+            Dim emailField = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = ReceiverEmailID)
+            emailField.Required = False
+            emailField.Image = Nothing
+            Dim partnerNotification = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = NotifyReceiverUponShippingID)
+            If (Not String.IsNullOrEmpty(partnerNotification.SrcFldName) AndAlso partnerNotification.SrcFldName <> "(none)") OrElse (Not String.IsNullOrEmpty(partnerNotification.UserSuppliedValue) AndAlso partnerNotification.UserSuppliedValue = "True") OrElse (Not String.IsNullOrEmpty(e.NewValue) AndAlso e.NewValue <> "(none)") Then
+                emailField.Required = True
+                emailField.Image = My.Resources.Resources.Green_Arrow_Right_16_n_p
             End If
             BindColumnsGrid()
         End If
 
         If importFieldDefinitionExtended.ID = NotifyShipperUponShippingID Then
-            Dim _dfe0 = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = ShipperEmailID)
-            _dfe0.Required = False
-            _dfe0.Image = Nothing
-            Dim _dfe1 = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = NotifyShipperUponReceivingID)
-            If (Not String.IsNullOrEmpty(_dfe1.SrcFldName) AndAlso _dfe1.SrcFldName <> "(none)") OrElse (Not String.IsNullOrEmpty(_dfe1.UserSuppliedValue) AndAlso _dfe1.UserSuppliedValue = "True") OrElse (Not String.IsNullOrEmpty(e.NewValue) AndAlso e.NewValue <> "(none)") Then
-                _dfe0.Required = True
-                _dfe0.Image = My.Resources.Resources.Green_Arrow_Right_16_n_p
+            Dim emailField = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = ShipperEmailID)
+            emailField.Required = False
+            emailField.Image = Nothing
+            Dim partnerNotification = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = NotifyShipperUponReceivingID)
+            If (Not String.IsNullOrEmpty(partnerNotification.SrcFldName) AndAlso partnerNotification.SrcFldName <> "(none)") OrElse (Not String.IsNullOrEmpty(partnerNotification.UserSuppliedValue) AndAlso partnerNotification.UserSuppliedValue = "True") OrElse (Not String.IsNullOrEmpty(e.NewValue) AndAlso e.NewValue <> "(none)") Then
+                emailField.Required = True
+                emailField.Image = My.Resources.Resources.Green_Arrow_Right_16_n_p
             End If
             BindColumnsGrid()
         End If
 
         If importFieldDefinitionExtended.ID = NotifyShipperUponReceivingID Then
-            Dim _dfe0 = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = ShipperEmailID)
-            _dfe0.Required = False
-            _dfe0.Image = Nothing
-            Dim _dfe1 = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = NotifyShipperUponShippingID)
-            If (Not String.IsNullOrEmpty(_dfe1.SrcFldName) AndAlso _dfe1.SrcFldName <> "(none)") OrElse (Not String.IsNullOrEmpty(_dfe1.UserSuppliedValue) AndAlso _dfe1.UserSuppliedValue = "True") OrElse (Not String.IsNullOrEmpty(e.NewValue) AndAlso e.NewValue <> "(none)") Then
-                _dfe0.Required = True
-                _dfe0.Image = My.Resources.Resources.Green_Arrow_Right_16_n_p
+            Dim emailField = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = ShipperEmailID)
+            emailField.Required = False
+            emailField.Image = Nothing
+            Dim partnerNotification = _ImportFieldDefinitionsExtended.Find(Function(o As ImportFieldDefinitionExtendedRecord) o.ID = NotifyShipperUponShippingID)
+            If (Not String.IsNullOrEmpty(partnerNotification.SrcFldName) AndAlso partnerNotification.SrcFldName <> "(none)") OrElse (Not String.IsNullOrEmpty(partnerNotification.UserSuppliedValue) AndAlso partnerNotification.UserSuppliedValue = "True") OrElse (Not String.IsNullOrEmpty(e.NewValue) AndAlso e.NewValue <> "(none)") Then
+                emailField.Required = True
+                emailField.Image = My.Resources.Resources.Green_Arrow_Right_16_n_p
             End If
             BindColumnsGrid()
         End If

@@ -120,12 +120,12 @@ Partial Public Class BaseImportForm
             ReceiverEmailFld.Required = False
             ReceiverEmailFld.Image = Nothing
 
-            Dim RecUponShip = _ImportFieldDefinitionsExtended.Find(Function(o) o.ID = NotifyReceiverUponReceivingID)
+            Dim PartnerNotification = _ImportFieldDefinitionsExtended.Find(Function(o) o.ID = NotifyReceiverUponReceivingID)
             ' AndAlso binds tighter than OrElse. The e-mail is required if the partner flag is
             ' mapped to a column other than "(none)", or its UserSuppliedValue is "True", or this
             ' box is now checked. For example, unchecking 55 while 56 maps to "(none)" with no
             ' value leaves e-mail 12 optional.
-            If Not String.IsNullOrEmpty(RecUponShip.SrcFldName) AndAlso Not RecUponShip.SrcFldName = "(none)" OrElse (Not String.IsNullOrEmpty(RecUponShip.UserSuppliedValue) AndAlso RecUponShip.UserSuppliedValue = "True") OrElse IsCheck.Equals(True) Then
+            If Not String.IsNullOrEmpty(PartnerNotification.SrcFldName) AndAlso Not PartnerNotification.SrcFldName = "(none)" OrElse (Not String.IsNullOrEmpty(PartnerNotification.UserSuppliedValue) AndAlso PartnerNotification.UserSuppliedValue = "True") OrElse IsCheck.Equals(True) Then
                 ReceiverEmailFld.Required = True
                 ReceiverEmailFld.Image = My.Resources.Green_Arrow_Right_16_n_p
             End If
@@ -138,8 +138,8 @@ Partial Public Class BaseImportForm
             ReceiverEmailFld.Required = False
             ReceiverEmailFld.Image = Nothing
 
-            Dim RecUponShip = _ImportFieldDefinitionsExtended.Find(Function(o) o.ID = NotifyReceiverUponShippingID)
-            If Not String.IsNullOrEmpty(RecUponShip.SrcFldName) AndAlso Not RecUponShip.SrcFldName = "(none)" OrElse (Not String.IsNullOrEmpty(RecUponShip.UserSuppliedValue) AndAlso RecUponShip.UserSuppliedValue = "True") OrElse IsCheck.Equals(True) Then
+            Dim PartnerNotification = _ImportFieldDefinitionsExtended.Find(Function(o) o.ID = NotifyReceiverUponShippingID)
+            If Not String.IsNullOrEmpty(PartnerNotification.SrcFldName) AndAlso Not PartnerNotification.SrcFldName = "(none)" OrElse (Not String.IsNullOrEmpty(PartnerNotification.UserSuppliedValue) AndAlso PartnerNotification.UserSuppliedValue = "True") OrElse IsCheck.Equals(True) Then
                 ReceiverEmailFld.Required = True
                 ReceiverEmailFld.Image = My.Resources.Green_Arrow_Right_16_n_p
             End If
@@ -150,9 +150,9 @@ Partial Public Class BaseImportForm
             Dim ShipEmailFld = _ImportFieldDefinitionsExtended.Find(Function(o) o.ID = ShipperEmailID)
             ShipEmailFld.Required = False
             ShipEmailFld.Image = Nothing
-            Dim RecUponShip = _ImportFieldDefinitionsExtended.Find(Function(o) o.ID = NotifyShipperUponReceivingID)
+            Dim PartnerNotification = _ImportFieldDefinitionsExtended.Find(Function(o) o.ID = NotifyShipperUponReceivingID)
 
-            If Not String.IsNullOrEmpty(RecUponShip.SrcFldName) AndAlso Not RecUponShip.SrcFldName = "(none)" OrElse (Not String.IsNullOrEmpty(RecUponShip.UserSuppliedValue) AndAlso RecUponShip.UserSuppliedValue = "True") OrElse IsCheck.Equals(True) Then
+            If Not String.IsNullOrEmpty(PartnerNotification.SrcFldName) AndAlso Not PartnerNotification.SrcFldName = "(none)" OrElse (Not String.IsNullOrEmpty(PartnerNotification.UserSuppliedValue) AndAlso PartnerNotification.UserSuppliedValue = "True") OrElse IsCheck.Equals(True) Then
                 ShipEmailFld.Required = True
                 ShipEmailFld.Image = My.Resources.Green_Arrow_Right_16_n_p
             End If
@@ -164,9 +164,9 @@ Partial Public Class BaseImportForm
             ShipEmailFld.Required = False
             ShipEmailFld.Image = Nothing
 
-            Dim RecUponShip = _ImportFieldDefinitionsExtended.Find(Function(o) o.ID = NotifyShipperUponShippingID)
+            Dim PartnerNotification = _ImportFieldDefinitionsExtended.Find(Function(o) o.ID = NotifyShipperUponShippingID)
 
-            If Not String.IsNullOrEmpty(RecUponShip.SrcFldName) AndAlso Not RecUponShip.SrcFldName = "(none)" OrElse (Not String.IsNullOrEmpty(RecUponShip.UserSuppliedValue) AndAlso RecUponShip.UserSuppliedValue = "True") OrElse IsCheck.Equals(True) Then
+            If Not String.IsNullOrEmpty(PartnerNotification.SrcFldName) AndAlso Not PartnerNotification.SrcFldName = "(none)" OrElse (Not String.IsNullOrEmpty(PartnerNotification.UserSuppliedValue) AndAlso PartnerNotification.UserSuppliedValue = "True") OrElse IsCheck.Equals(True) Then
                 ShipEmailFld.Required = True
                 ShipEmailFld.Image = My.Resources.Green_Arrow_Right_16_n_p
             End If
