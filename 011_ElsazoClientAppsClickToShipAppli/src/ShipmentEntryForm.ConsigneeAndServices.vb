@@ -337,7 +337,7 @@ Partial Class ShipmentEntryForm
         End If
 
     End Sub
-    Private Sub BarButtonItem8_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) _
+    Private Sub bbiNew_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) _
         Handles bbiNew.ItemClick
         _IsDirty = False
         NewWaybill()

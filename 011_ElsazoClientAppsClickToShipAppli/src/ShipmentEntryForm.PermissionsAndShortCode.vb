@@ -231,7 +231,7 @@ Partial Class ShipmentEntryForm
     Private Sub txtShieldAmount_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtShieldAmount.KeyPress
         NumericTextBox(sender, e, True)
     End Sub
-    Private Sub llReference2_LinkClicked_1(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llReference2.LinkClicked
+    Private Sub llReference2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llReference2.LinkClicked
         Using frm As New frmCommodities
             frm.SelectedPage = 1
             frm.ShowDialog(Me)

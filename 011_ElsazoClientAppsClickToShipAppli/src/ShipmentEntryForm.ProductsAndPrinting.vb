@@ -34,7 +34,7 @@ Partial Friend Class ShipmentEntryForm
     ''' An unsaved waybill that is already printed closes without a prompt. Otherwise the user is
     ''' asked, and if the save fails the close is cancelled so the entry is not lost.
     ''' </summary>
-    Private Sub frmMain_ShipmentEntry_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub ShipmentEntryForm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Waybill As WaybillRecord
         Dim Proceed As Boolean = True
 
@@ -423,7 +423,7 @@ Partial Friend Class ShipmentEntryForm
 
     End Sub
 
-    Private Sub BarButtonItem4_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPickup.ItemClick
+    Private Sub btnPickup_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPickup.ItemClick
 
         ' A pickup needs a saved waybill ID, so a failed save stops here.
         If SaveWaybill(False, False) = False Then
@@ -457,7 +457,7 @@ Partial Friend Class ShipmentEntryForm
 
     End Sub
 
-    Private Sub BarButtonItem6_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCommercialInvoice.ItemClick
+    Private Sub btnCommercialInvoice_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCommercialInvoice.ItemClick
 
         ' The invoice is tied to the waybill ID, so the waybill must save first.
         If SaveWaybill(False, False) = False Then
