@@ -314,7 +314,7 @@ Partial Public Class BaseImportForm
     ''' Saves only when chkbTemplate is checked. It writes into the currently loaded template
     ''' record.
     ''' </summary>
-    Private Sub WizardControl1_FinishClick(sender As Object, e As EventArgs) Handles wzImport.FinishClick
+    Private Sub wzImport_FinishClick(sender As Object, e As EventArgs) Handles wzImport.FinishClick
         If chkbTemplate.Checked Then
 
             Dim template As TemplateRecord = _FullTemplateRecord.Template

@@ -32,7 +32,7 @@ Partial Public Class BaseImportForm
     ''' its target page. Every call first disables and hides all source controls and detaches their
     ''' validators, so only the ones the target page needs are turned back on below.
     ''' </summary>
-    Private Sub WizardControl1_SelectedPageChanging(ByVal sender As Object, ByVal e As DevExpress.XtraWizard.WizardPageChangingEventArgs) Handles wzImport.SelectedPageChanging
+    Private Sub wzImport_SelectedPageChanging(ByVal sender As Object, ByVal e As DevExpress.XtraWizard.WizardPageChangingEventArgs) Handles wzImport.SelectedPageChanging
 
         ' The summary labels come from this resource manager. The final step finds the batch row
         ' by the same localized "BatchName" text, so both sides must use the same key.
@@ -74,7 +74,7 @@ Partial Public Class BaseImportForm
                             ' the target page's setup, which would otherwise be skipped. The same
                             ' redirect pattern is used throughout.
                             e.Page = wpDelimiters
-                            WizardControl1_SelectedPageChanging(sender, e)
+                            wzImport_SelectedPageChanging(sender, e)
                         End If
 
 
@@ -157,7 +157,7 @@ Partial Public Class BaseImportForm
                             ' A plugin with no required properties has nothing to enter on this
                             ' page, so the wizard goes straight to table selection.
                             e.Page = wpSheetSelection
-                            WizardControl1_SelectedPageChanging(sender, e)
+                            wzImport_SelectedPageChanging(sender, e)
                         End If
 
                     Case wpSheetSelection.Name
@@ -218,7 +218,7 @@ Partial Public Class BaseImportForm
                     Case wpConditions.Name
                         If Not _ScanToPrint Then
                             e.Page = wpSummary
-                            WizardControl1_SelectedPageChanging(sender, e)
+                            wzImport_SelectedPageChanging(sender, e)
                             Exit Select
                         End If
 
@@ -261,7 +261,7 @@ Partial Public Class BaseImportForm
                             ' page instead of seeing a summary.
                             If Not GetDataTable() Then
                                 e.Page = wpMappingGrid
-                                WizardControl1_SelectedPageChanging(sender, e)
+                                wzImport_SelectedPageChanging(sender, e)
                                 Exit Select
                             End If
 
@@ -379,7 +379,7 @@ Partial Public Class BaseImportForm
 
 
                             e.Page = wpTemplate
-                            WizardControl1_SelectedPageChanging(sender, e)
+                            wzImport_SelectedPageChanging(sender, e)
 
                         End If
 
@@ -456,7 +456,7 @@ Partial Public Class BaseImportForm
                             ' A plugin with no required properties has no delimiters page, so
                             ' moving back lands on the source type page.
                             e.Page = wpSourceType
-                            WizardControl1_SelectedPageChanging(sender, e)
+                            wzImport_SelectedPageChanging(sender, e)
                         End If
 
                     ' Outside scan-to-print the conditions page is skipped backward too, to mirror
@@ -464,7 +464,7 @@ Partial Public Class BaseImportForm
                     Case wpConditions.Name
                         If Not _ScanToPrint Then
                             e.Page = wpMappingGrid
-                            WizardControl1_SelectedPageChanging(sender, e)
+                            wzImport_SelectedPageChanging(sender, e)
                         End If
 
                 End Select
