@@ -198,11 +198,11 @@ Friend Class Helpers
             End Select
         End If
         Select Case WaybillRecord.PrintedFlag
-            Case 0
+            Case [Lib].Enums.PrintedFlag.NotPrinted
                 WaybillView.PrintedFlagText = "Not Printed"
-            Case 1
+            Case [Lib].Enums.PrintedFlag.Printed
                 WaybillView.PrintedFlagText = "Printed"
-            Case 2
+            Case [Lib].Enums.PrintedFlag.ModifiedAfterBeingPrinted
                 WaybillView.PrintedFlagText = "Modified After Being Printed"
         End Select
 

@@ -34,7 +34,7 @@ Partial Class ShipmentEntryForm
     Private Sub PrintDocument_EndPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
         'Set the printed flag
         Dim _waybill = DirectCast(WaybillRecordBindingSource.Current, WaybillRecord)
-        _waybill.PrintedFlag = 1
+        _waybill.PrintedFlag = [Lib].Enums.PrintedFlag.Printed
         WaybillService.SaveWaybillRecord(_waybill, False, False, False, False)
 
         ' Rebinding the same record makes the bound controls show the new printed flag.

@@ -276,8 +276,8 @@ Partial Class ShipmentEntryForm
 
         ' Only PrintedFlag = 1 is refused, and the check runs before any field or binding is
         ' touched. Every other flag value opens for editing.
-        _EditRefused = (WaybillRecord Is Nothing OrElse WaybillRecord.PrintedFlag = 1)
-        If WaybillRecord IsNot Nothing AndAlso WaybillRecord.PrintedFlag = 1 Then
+        _EditRefused = (WaybillRecord Is Nothing OrElse WaybillRecord.PrintedFlag = [Lib].Enums.PrintedFlag.Printed)
+        If WaybillRecord IsNot Nothing AndAlso WaybillRecord.PrintedFlag = [Lib].Enums.PrintedFlag.Printed Then
             MessageBox.Show(Me, ResourcesHelper.PrintedShipmentCannotBeModifiedMessage, ResourcesHelper.ClickToShipMessage, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If

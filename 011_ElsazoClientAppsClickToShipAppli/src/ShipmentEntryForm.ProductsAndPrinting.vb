@@ -44,7 +44,7 @@ Partial Friend Class ShipmentEntryForm
         If _IsDirty Then
 
             'If printed already
-            If Waybill.PrintedFlag = 1 Then
+            If Waybill.PrintedFlag = [Lib].Enums.PrintedFlag.Printed Then
                 Proceed = True
 
                 'Save changes?
@@ -515,7 +515,7 @@ Partial Friend Class ShipmentEntryForm
         Waybill = WaybillRecordBindingSource.Current
 
         ' Printed waybills are read-only, so they are refused before any save.
-        If Waybill.PrintedFlag = 1 Then
+        If Waybill.PrintedFlag = [Lib].Enums.PrintedFlag.Printed Then
             MessageBox.Show(Me, ResourcesHelper.PrintedShipmentCannotBeModifiedMessage, ResourcesHelper.ClickToShipMessage, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -562,7 +562,7 @@ Partial Friend Class ShipmentEntryForm
         Dim Waybill As WaybillRecord
         Waybill = WaybillRecordBindingSource.Current
 
-        If Waybill.PrintedFlag = 1 Then
+        If Waybill.PrintedFlag = [Lib].Enums.PrintedFlag.Printed Then
             MessageBox.Show(Me, ResourcesHelper.PrintedShipmentCannotBeModifiedMessage, ResourcesHelper.ClickToShipMessage, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -594,7 +594,7 @@ Partial Friend Class ShipmentEntryForm
         Dim Waybill As WaybillRecord
         Waybill = WaybillRecordBindingSource.Current
 
-        If Waybill.PrintedFlag = 1 Then
+        If Waybill.PrintedFlag = [Lib].Enums.PrintedFlag.Printed Then
             MessageBox.Show(Me, ResourcesHelper.PrintedShipmentCannotBeModifiedMessage, ResourcesHelper.ClickToShipMessage, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -625,7 +625,7 @@ Partial Friend Class ShipmentEntryForm
 
         Waybill = WaybillRecordBindingSource.Current
 
-        If Waybill.PrintedFlag = 1 Then
+        If Waybill.PrintedFlag = [Lib].Enums.PrintedFlag.Printed Then
             ' The label can be printed only once, so a printed waybill cannot be reprinted from
             ' here.
             MessageBox.Show(Me, ResourcesHelper.PrintedShipmentCannotBeReprintedMessage, ResourcesHelper.ClickToShipMessage, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -167,11 +167,11 @@ Partial Friend Class ShipmentEntryForm
             CurrentRecord.Product_Group = prods.Find(Function(Prod As ProductRecord) Prod.Product_Code = CurrentRecord.Product).ProductGroup_Code
 
 
-            CurrentRecord.Shpt_Status = 0
+            CurrentRecord.Shpt_Status = [Lib].Enums.WaybillStatus.New
 
             ' The check runs only for flag 1. Once a change has been confirmed the flag is 2, so
             ' later saves of the same waybill do not ask again.
-            If CheckPrintedWaybill AndAlso CurrentRecord.PrintedFlag = 1 Then
+            If CheckPrintedWaybill AndAlso CurrentRecord.PrintedFlag = [Lib].Enums.PrintedFlag.Printed Then
                 'make sure the printed waybill is not modified
                 Dim originalwaybill As WaybillRecord = Nothing
 
@@ -296,7 +296,7 @@ Partial Friend Class ShipmentEntryForm
                     ' keeps the printed waybill unchanged.
                     If msgresponse = Windows.Forms.DialogResult.Yes Then
                         ' change flag to 2
-                        CurrentRecord.PrintedFlag = 2S
+                        CurrentRecord.PrintedFlag = [Lib].Enums.PrintedFlag.ModifiedAfterBeingPrinted
                     ElseIf msgresponse = Windows.Forms.DialogResult.No Then
                         Return False
                     End If
