@@ -244,7 +244,7 @@ Partial Public Class BaseImportForm
                 Else
                     ' Clears the cell value, so a mapped field keeps only its source mapping and
                     ' no user value.
-                    gridView.SetRowCellValue(e.RowHandle, e.Column, CType(Nothing, Object))
+                    gridView.SetRowCellValue(e.RowHandle, e.Column, Nothing)
                     e.RepositoryItem = repReadOnlyEdit
                 End If
         End Select
