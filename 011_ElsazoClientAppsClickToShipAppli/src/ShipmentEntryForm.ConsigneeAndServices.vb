@@ -433,23 +433,23 @@ Partial Class ShipmentEntryForm
 
             If listOfReferenceAddressBookRecords.Count > 0 Then
                 'obtaining references from an IEnumerable :
-                Dim _x As AddressBookFlatRecord = If(listOfReferenceAddressBookRecords.Where(Function(o) o.DefaultDept()).FirstOrDefault(), listOfReferenceAddressBookRecords(0))
+                Dim referenceRecord As AddressBookFlatRecord = If(listOfReferenceAddressBookRecords.Where(Function(o) o.DefaultDept()).FirstOrDefault(), listOfReferenceAddressBookRecords(0))
 
-                CurrentWaybillRecord.Rcpt_Addr1 = _x.Address
-                CurrentWaybillRecord.Rcpt_City = _x.City
-                CurrentWaybillRecord.Rcpt_Co_Dept = _x.ContactName
-                CurrentWaybillRecord.Rcpt_Country = _x.Country
-                CurrentWaybillRecord.Rcpt_Email = _x.Email
-                CurrentWaybillRecord.Rcpt_Fax = _x.Fax
-                CurrentWaybillRecord.Rcpt_ID = _x.ID
+                CurrentWaybillRecord.Rcpt_Addr1 = referenceRecord.Address
+                CurrentWaybillRecord.Rcpt_City = referenceRecord.City
+                CurrentWaybillRecord.Rcpt_Co_Dept = referenceRecord.ContactName
+                CurrentWaybillRecord.Rcpt_Country = referenceRecord.Country
+                CurrentWaybillRecord.Rcpt_Email = referenceRecord.Email
+                CurrentWaybillRecord.Rcpt_Fax = referenceRecord.Fax
+                CurrentWaybillRecord.Rcpt_ID = referenceRecord.ID
 
-                CurrentWaybillRecord.Rcpt_ContactID = _x.ContactID
-                CurrentWaybillRecord.Rcpt_Name = _x.CompanyName
+                CurrentWaybillRecord.Rcpt_ContactID = referenceRecord.ContactID
+                CurrentWaybillRecord.Rcpt_Name = referenceRecord.CompanyName
 
-                CurrentWaybillRecord.Rcpt_Phone1 = _x.Telephone
-                CurrentWaybillRecord.Rcpt_Phone2 = _x.ContactPhone
-                CurrentWaybillRecord.Rcpt_State = _x.State
-                CurrentWaybillRecord.Rcpt_Zip = _x.PostCode
+                CurrentWaybillRecord.Rcpt_Phone1 = referenceRecord.Telephone
+                CurrentWaybillRecord.Rcpt_Phone2 = referenceRecord.ContactPhone
+                CurrentWaybillRecord.Rcpt_State = referenceRecord.State
+                CurrentWaybillRecord.Rcpt_Zip = referenceRecord.PostCode
             Else
                 CurrentWaybillRecord.Rcpt_ID = 0
                 CurrentWaybillRecord.Rcpt_ContactID = 0

@@ -210,11 +210,11 @@ Public Class frmScanToPrint
                 If _Settings.EnableVoice AndAlso Not String.IsNullOrEmpty(_Settings.ScanToPrintVoiceField) Then
                     ' ScanToPrintVoiceField must name a property of WaybillRecord. A null or empty
                     ' value is spoken as "Empty".
-                    Dim vx As String = CStr(_Waybill.GetType.GetProperty(_Settings.ScanToPrintVoiceField).GetValue(_Waybill, Nothing))
-                    If String.IsNullOrEmpty(vx) Then
-                        vx = "Empty"
+                    Dim voiceText As String = CStr(_Waybill.GetType.GetProperty(_Settings.ScanToPrintVoiceField).GetValue(_Waybill, Nothing))
+                    If String.IsNullOrEmpty(voiceText) Then
+                        voiceText = "Empty"
                     End If
-                    Speak(vx)
+                    Speak(voiceText)
                 End If
 
                 ' In this path the preview opens for any status; the ClickToShip path previews
@@ -332,11 +332,11 @@ Public Class frmScanToPrint
             ' Here the voice field is spoken before the validation error check, so it is announced
             ' even for a waybill that then opens for editing.
             If _Settings.EnableVoice AndAlso Not String.IsNullOrEmpty(_Settings.ScanToPrintVoiceField) Then
-                Dim vx As String = CStr(_Waybill.GetType.GetProperty(_Settings.ScanToPrintVoiceField).GetValue(_Waybill, Nothing))
-                If String.IsNullOrEmpty(vx) Then
-                    vx = "Empty"
+                Dim voiceText As String = CStr(_Waybill.GetType.GetProperty(_Settings.ScanToPrintVoiceField).GetValue(_Waybill, Nothing))
+                If String.IsNullOrEmpty(voiceText) Then
+                    voiceText = "Empty"
                 End If
-                Speak(vx)
+                Speak(voiceText)
             End If
 
             _Counter += 1
