@@ -120,14 +120,14 @@ Public Class CoreLogger
             ' Nothing and drops messages.
             Dim log4NetLogManagerType As Type = Type.GetType("log4net.LogManager, log4net", False, True)
 
-            Dim log4JNetLogger As Object = Nothing
+            Dim log4NetLogger As Object = Nothing
             If (log4NetLogManagerType IsNot Nothing) Then
                 Dim paramTypes() As Type = New Type() {Name.GetType}.ToArray
                 Dim methodInfo = log4NetLogManagerType.GetMethod("GetLogger", paramTypes)
-                log4JNetLogger = methodInfo.Invoke(Nothing, New Object() {Name})
+                log4NetLogger = methodInfo.Invoke(Nothing, New Object() {Name})
             End If
 
-            Return New CoreLogger(log4JNetLogger)
+            Return New CoreLogger(log4NetLogger)
 
         Else
 

@@ -42,25 +42,25 @@ Public Class ServiceFactory
         serviceHostObj = MyBase.CreateServiceHost(serviceType, baseAddresses)
 
         'Throttling
-        Dim betBehavior As ServiceThrottlingBehavior = serviceHostObj.Description.Behaviors.Find(Of ServiceThrottlingBehavior)()
+        Dim throttlingBehavior As ServiceThrottlingBehavior = serviceHostObj.Description.Behaviors.Find(Of ServiceThrottlingBehavior)()
         ' Each behaviour is added only when the host has none of its type yet, so one already
         ' set in configuration is kept.
-        If betBehavior Is Nothing Then
-            betBehavior = New ServiceThrottlingBehavior()
+        If throttlingBehavior Is Nothing Then
+            throttlingBehavior = New ServiceThrottlingBehavior()
             ' Integer.MaxValue lifts WCF's concurrency limits.
-            betBehavior.MaxConcurrentCalls = Integer.MaxValue
-            betBehavior.MaxConcurrentSessions = Integer.MaxValue
-            betBehavior.MaxConcurrentInstances = Integer.MaxValue
-            serviceHostObj.Description.Behaviors.Add(betBehavior)
+            throttlingBehavior.MaxConcurrentCalls = Integer.MaxValue
+            throttlingBehavior.MaxConcurrentSessions = Integer.MaxValue
+            throttlingBehavior.MaxConcurrentInstances = Integer.MaxValue
+            serviceHostObj.Description.Behaviors.Add(throttlingBehavior)
             logger.Debug("Added ServiceThrottlingBehavior to service " & serviceType.ToString)
         End If
 
         'Logging
-        Dim bet2 As WcfCallLoggingBehavior = serviceHostObj.Description.Behaviors.Find(Of WcfCallLoggingBehavior)()
-        If bet2 Is Nothing Then
+        Dim callLoggingBehavior As WcfCallLoggingBehavior = serviceHostObj.Description.Behaviors.Find(Of WcfCallLoggingBehavior)()
+        If callLoggingBehavior Is Nothing Then
             logger.Debug("Attempting to add WcfCallLoggingBehavior to service " & serviceType.ToString)
-            bet2 = New WcfCallLoggingBehavior()
-            serviceHostObj.Description.Behaviors.Add(bet2)
+            callLoggingBehavior = New WcfCallLoggingBehavior()
+            serviceHostObj.Description.Behaviors.Add(callLoggingBehavior)
         End If
 
         Dim ebehavior As WcfExceptionLogging = serviceHostObj.Description.Behaviors.Find(Of WcfExceptionLogging)()

@@ -248,9 +248,9 @@ Public MustInherit Class BaseDb(Of TConnectionProvider As {Class, IDbConnection,
     Public Sub DeleteAll(ByVal EntityList As Object) Implements Elsazo.Core.DbRepo.IBaseDB.DeleteAll
 
         Dim ListType = EntityList.GetType
-        Dim ListGeneracArguments() As Type = ListType.GetGenericArguments()
+        Dim ListGenericArguments() As Type = ListType.GetGenericArguments()
 
-        Dim EntityTypeList = GetType(List(Of )).MakeGenericType(ListGeneracArguments)
+        Dim EntityTypeList = GetType(List(Of )).MakeGenericType(ListGenericArguments)
 
         If ListType Is EntityTypeList Then
 
