@@ -47,7 +47,7 @@ Public Class ExceptionMarshallingErrorHandler
             Dim messageFault As System.ServiceModel.Channels.MessageFault = _
                 System.ServiceModel.Channels.MessageFault.CreateFault(New System.ServiceModel.FaultCode("Sender"), _
                                                                       New System.ServiceModel.FaultReason([error].Message), _
-                                                                      CType([error], Object), _
+                                                                      [error], _
                                                                       New NetDataContractSerializer())
 
             ' The detail is written with NetDataContractSerializer. The exception type must be
