@@ -573,7 +573,7 @@ Public Class Service_6_0
     '' </summary>
     Private Function ConvertToCentralWaybillRecord(UseAccountEntityAsOriginEntity As Boolean, AccountEntity As String, ClientWaybills As List(Of WaybillRecord),
                                                    ApplicationVersion As Integer, PackRegistrationGuid As Guid) As List(Of PackWaybillRecord)
-        Dim ClientWaybills2 = New List(Of PackWaybillRecord)
+        Dim CentralWaybills = New List(Of PackWaybillRecord)
         For Each record As WaybillRecord In ClientWaybills
 
             Dim CentralWaybillRecord = New PackWaybillRecord
@@ -684,52 +684,52 @@ Public Class Service_6_0
             CentralWaybillRecord.Insurance_Value = record.ShieldAmount
             CentralWaybillRecord.Insurance_Cur = record.ShieldCurrency
 
-            Dim aflds = New List(Of ShipmentAdditionalField)
+            Dim additionalFields = New List(Of ShipmentAdditionalField)
             If Not String.IsNullOrEmpty(record.ShipperTaxID) Then _
-                aflds.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "ShipperTaxIDVATEINNumber", .Value = record.ShipperTaxID})
+                additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "ShipperTaxIDVATEINNumber", .Value = record.ShipperTaxID})
 
             If Not String.IsNullOrEmpty(record.ConsigneeTaxID) Then _
-                aflds.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "ConsigneeTaxIDVATEINNumber", .Value = record.ConsigneeTaxID})
+                additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "ConsigneeTaxIDVATEINNumber", .Value = record.ConsigneeTaxID})
 
             If Not String.IsNullOrEmpty(record.InvoiceNumber) Then _
-                aflds.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "InvoiceNumber", .Value = record.InvoiceNumber})
+                additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "InvoiceNumber", .Value = record.InvoiceNumber})
 
             If Not String.IsNullOrEmpty(record.InvoiceDate) Then _
-                aflds.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "InvoiceDate", .Value = record.InvoiceDate})
+                additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "InvoiceDate", .Value = record.InvoiceDate})
 
             If Not String.IsNullOrEmpty(record.ShortCode) Then _
-                aflds.Add(New ShipmentAdditionalField With {.CategoryName = "ShipmentProfile", .Code = "AddressShortCode", .Value = record.ShortCode})
+                additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "ShipmentProfile", .Code = "AddressShortCode", .Value = record.ShortCode})
             'Ticket [HD.3418]
             'now this data is added to waybill at cts, so that it can be synced when customer registered with cts server 
             If record.TaxPaid = True Then
 
-                aflds.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "TaxPaid", .Value = record.TaxPaid})
+                additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "TaxPaid", .Value = record.TaxPaid})
                 If record.TaxAmount > 0 Then
-                    aflds.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "TaxAmount", .Value = Math.Round(record.TaxAmount, 2)})
+                    additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "TaxAmount", .Value = Math.Round(record.TaxAmount, 2)})
                 End If
 
             End If
 
             If Not String.IsNullOrEmpty(record.ExporterType) Then _
-                aflds.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "ExporterType", .Value = record.ExporterType})
+                additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "ExporterType", .Value = record.ExporterType})
             ' IOSS [CR.10319]
             If Not String.IsNullOrEmpty(record.Shipper_IOSS) Then _
-                 aflds.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "IOSS", .Value = record.Shipper_IOSS})
+                 additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "IOSS", .Value = record.Shipper_IOSS})
 
             ' EORI [CR.10319]
             If Not String.IsNullOrEmpty(record.ShipperEORI) Then _
-                aflds.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "ShipperEORI", .Value = record.ShipperEORI})
+                additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "ShipperEORI", .Value = record.ShipperEORI})
             If Not String.IsNullOrEmpty(record.ConsigneeEORI) Then _
-                aflds.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "ConsigneeEORI", .Value = record.ConsigneeEORI})
+                additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "ConsigneeEORI", .Value = record.ConsigneeEORI})
 
 
-            If aflds.Count > 0 Then
-                CentralWaybillRecord.AdditionalProperties = JsonConvert.SerializeObject(aflds)
+            If additionalFields.Count > 0 Then
+                CentralWaybillRecord.AdditionalProperties = JsonConvert.SerializeObject(additionalFields)
             End If
 
-            ClientWaybills2.Add(CentralWaybillRecord)
+            CentralWaybills.Add(CentralWaybillRecord)
         Next
-        Return ClientWaybills2
+        Return CentralWaybills
     End Function
 
 
