@@ -699,7 +699,6 @@ Public Class Service_6_0
 
             If Not String.IsNullOrEmpty(record.ShortCode) Then _
                 additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "ShipmentProfile", .Code = "AddressShortCode", .Value = record.ShortCode})
-            'Ticket [HD.3418]
             'now this data is added to waybill at cts, so that it can be synced when customer registered with cts server 
             If record.TaxPaid = True Then
 
@@ -712,11 +711,11 @@ Public Class Service_6_0
 
             If Not String.IsNullOrEmpty(record.ExporterType) Then _
                 additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "ExporterType", .Value = record.ExporterType})
-            ' IOSS [CR.10319]
+            ' IOSS
             If Not String.IsNullOrEmpty(record.Shipper_IOSS) Then _
                  additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "IOSS", .Value = record.Shipper_IOSS})
 
-            ' EORI [CR.10319]
+            ' EORI
             If Not String.IsNullOrEmpty(record.ShipperEORI) Then _
                 additionalFields.Add(New ShipmentAdditionalField With {.CategoryName = "CustomsClearance", .Code = "ShipperEORI", .Value = record.ShipperEORI})
             If Not String.IsNullOrEmpty(record.ConsigneeEORI) Then _
