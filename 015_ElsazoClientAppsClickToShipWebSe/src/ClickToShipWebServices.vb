@@ -155,7 +155,7 @@ Friend Class PSubmitPickupRequest
 
         Dim packPickupRecord As New PackPickupRecord
         Dim packWaybillRecords As New List(Of PackWaybillRecord)
-        Dim impand As Boolean = False
+        Dim useAccountEntityAsOriginEntity As Boolean = False
 
         Try
 
@@ -169,16 +169,16 @@ Friend Class PSubmitPickupRequest
                     Dim pRegistration As PackRegistrationRecord = client.Instance.GetPackRegistration(_ClientInfo.RegistrationGuid)
 
                     If pRegistration IsNot Nothing Then
-                        ' The customer setting is read only for a positive customer id. impand
+                        ' The customer setting is read only for a positive customer id. useAccountEntityAsOriginEntity
                         ' stays False when the registration or setting is missing, or when the
                         ' value does not parse as a Boolean.
                         If pRegistration.Regs_CRMCustID > 0 Then
                             Using fclient As New CoreClient(Of Elsazo.AlbeRel.Core.Contracts.ISettingService)(GetType(Elsazo.AlbeRel.Core.Contracts.ISettingService).FullName, Nothing, Nothing)
                                 Dim setting As Elsazo.AlbeRel.Core.Contracts.SystemCustomerSettingRecord = fclient.Instance.GetCustomerSetting(1, _ClientInfo.Entity, pRegistration.Regs_CRMCustID, 12, False)
-                                Dim bval As Boolean = False
+                                Dim boolValue As Boolean = False
                                 If setting IsNot Nothing Then
-                                    If Boolean.TryParse(setting.Value, bval) = True Then
-                                        impand = bval
+                                    If Boolean.TryParse(setting.Value, boolValue) = True Then
+                                        useAccountEntityAsOriginEntity = boolValue
                                     End If
                                 End If
                             End Using
@@ -189,7 +189,7 @@ Friend Class PSubmitPickupRequest
                     ' the first converted waybill decides the calendar and settings. An empty
                     ' waybill list makes First throw, which ends in the Catch with Result
                     ' False.
-                    packWaybillRecords = Helpers.ConvertToCentralWaybillRecord(impand, _ClientInfo.Entity, _WaybillRecords, _ClientInfo.ApplicationVersion, _ClientInfo.RegistrationGuid)
+                    packWaybillRecords = Helpers.ConvertToCentralWaybillRecord(useAccountEntityAsOriginEntity, _ClientInfo.Entity, _WaybillRecords, _ClientInfo.ApplicationVersion, _ClientInfo.RegistrationGuid)
                     packPickupRecord = Helpers.ConvertToCentralPickupRequest(_PickupRequestRecord, _VehicleType)
 
                     Dim validationResult As PickupValidationResult = PickupValidationResult.Valid
