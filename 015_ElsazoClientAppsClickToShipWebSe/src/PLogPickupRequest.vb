@@ -48,9 +48,9 @@ Friend Class PLogPickupRequest
             ' You need to check for upgrades
             If Helpers.ValidateVersion(_ClientInfo) Then
 
-                ' Receiver phone numbers are left out of the central waybills unless the customer
-                ' setting parses as True.
-                Dim includePhoneNumber As Boolean = False
+                ' The central waybills keep their own origin entity unless the customer setting
+                ' parses as True; then the account's entity is their origin.
+                Dim useAccountEntityAsOriginEntity As Boolean = False
 
                 Helpers.LogClientInfo(_ClientInfo, Elsazo.ClientApps.Lib.Framework.Common.Enumerations.LogLevel.Info)
 
@@ -59,18 +59,18 @@ Friend Class PLogPickupRequest
                 Using service = New CoreClient(Of IClientService)(GetType(IClientService).FullName, Nothing, Nothing)
                     Dim packRecord As PackRegistrationRecord = service.Instance.GetPackRegistration(_ClientInfo.RegistrationGuid)
                     ' The setting is read only for registrations with a positive CRM customer id.
-                    ' Otherwise phone numbers stay excluded.
+                    ' Otherwise the waybills keep their own origin entity.
                     If packRecord IsNot Nothing AndAlso packRecord.Regs_CRMCustID > 0 Then
                         Using settings = New CoreClient(Of ISettingService)(GetType(ISettingService).FullName, Nothing, Nothing)
                             Dim value = settings.Instance.GetCustomerSetting(1, _ClientInfo.Entity, packRecord.Regs_CRMCustID, 12, False)
                             Dim boolValue As Boolean = False
                             If value IsNot Nothing AndAlso Boolean.TryParse(value.Value, boolValue) Then
-                                includePhoneNumber = boolValue
+                                useAccountEntityAsOriginEntity = boolValue
                             End If
                         End Using
                     End If
 
-                    Dim centralWaybills = Helpers.ConvertToCentralWaybillRecord(includePhoneNumber, _ClientInfo.Entity, _WaybillRecords, _ClientInfo.ApplicationVersion, _ClientInfo.RegistrationGuid)
+                    Dim centralWaybills = Helpers.ConvertToCentralWaybillRecord(useAccountEntityAsOriginEntity, _ClientInfo.Entity, _WaybillRecords, _ClientInfo.ApplicationVersion, _ClientInfo.RegistrationGuid)
                     ' The pickup record must not be Nothing, because Vehicle_Type is read from it.
                     ' A failure here is reported through CallResponse.
                     Dim centralPickUpRequest = Helpers.ConvertToCentralPickupRequest(_PickupRequestRecord, _PickupRequestRecord.Vehicle_Type)
