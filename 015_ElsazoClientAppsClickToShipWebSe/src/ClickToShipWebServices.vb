@@ -163,7 +163,7 @@ Friend Class PSubmitPickupRequest
 
 #Region "Log Pickup"
 
-                Helpers.LogClientInfo(_ClientInfo, 10)
+                Helpers.LogClientInfo(_ClientInfo, ClientInfoActivity.LogPickupRequest)
 
                 Using client As New CoreClient(Of IClientService)(GetType(IClientService).FullName, Nothing, Nothing)
                     Dim pRegistration As PackRegistrationRecord = client.Instance.GetPackRegistration(_ClientInfo.RegistrationGuid)

@@ -62,7 +62,7 @@ Friend Class PGetWaybillRange : Inherits BaseProcess
       ' An outdated client gets Result False with the upgrade message as Description, and no
       ' service call is made.
       If Helpers.ValidateVersion(_ClientInfo) Then
-        LogClientInfo(_ClientInfo, 8)
+        LogClientInfo(_ClientInfo, ClientInfoActivity.GetWaybillRange)
         Dim Waybill As String
         Using Service = New CoreClient(Of Elsazo.AlbeRel.PackCentral.Contracts.IClientService)(GetType(Elsazo.AlbeRel.PackCentral.Contracts.IClientService).FullName, Nothing, Nothing)
           Waybill = Service.Instance.GetWaybillRange(_ClientInfo.RegistrationGuid, _ClientInfo.Entity, WaybillRangeRecord.Product, 0, _WaybillCount)

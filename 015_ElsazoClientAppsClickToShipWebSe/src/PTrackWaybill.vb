@@ -60,7 +60,7 @@ Friend Class PTrackWaybill
 
         Try
             If ValidateVersion(_ClientInfo) Then
-                LogClientInfo(_ClientInfo, 15)
+                LogClientInfo(_ClientInfo, ClientInfoActivity.TrackWaybill)
                 Using objClientService As New CoreClient(Of IClientService)(GetType(IClientService).FullName, CType(Nothing, System.ServiceModel.Channels.Binding), CType(Nothing, CallContext))
                     AccountNumber = objClientService.Instance.GetByGuidAccountNumber(_ClientInfo.RegistrationGuid)
                 End Using

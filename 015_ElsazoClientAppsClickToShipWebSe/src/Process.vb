@@ -43,7 +43,7 @@ Friend Class PCheckForUpdates
     Protected Overrides Sub Process()
         _CallResponse = New Common.Contracts.CallResponse
         Try
-            Helpers.LogClientInfo(_ClientInfo, 5)
+            Helpers.LogClientInfo(_ClientInfo, ClientInfoActivity.CheckForUpgrades)
             ' If the list has no record of one of these types, Find returns Nothing and the
             ' version checks below throw. The Catch then reports failure.
             Dim ClientRecord As DataEntities.UpgradeTaskRecord = UpgradeTaskRecords.Find(Function(Record) Record.ComponentType = ComponentType.ClientApp)
