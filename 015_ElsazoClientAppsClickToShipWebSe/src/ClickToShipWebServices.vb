@@ -174,7 +174,7 @@ Friend Class PSubmitPickupRequest
                         ' value does not parse as a Boolean.
                         If pRegistration.Regs_CRMCustID > 0 Then
                             Using fclient As New CoreClient(Of Elsazo.AlbeRel.Core.Contracts.ISettingService)(GetType(Elsazo.AlbeRel.Core.Contracts.ISettingService).FullName, Nothing, Nothing)
-                                Dim setting As Elsazo.AlbeRel.Core.Contracts.SystemCustomerSettingRecord = fclient.Instance.GetCustomerSetting(1, _ClientInfo.Entity, pRegistration.Regs_CRMCustID, 12, False)
+                                Dim setting As Elsazo.AlbeRel.Core.Contracts.SystemCustomerSettingRecord = fclient.Instance.GetCustomerSetting(SystemCustomerSettingTypes.PackCentralWS, _ClientInfo.Entity, pRegistration.Regs_CRMCustID, 12, False)
                                 Dim boolValue As Boolean = False
                                 If setting IsNot Nothing Then
                                     If Boolean.TryParse(setting.Value, boolValue) = True Then
@@ -363,7 +363,7 @@ Friend Class PSubmitPickupRequest
         '5. PickupTime must be at least the configured number of minutes after the current time at origin
         Dim currentClientDate As String = Nothing
         Using settingClient As New CoreClient(Of Elsazo.AlbeRel.Alerting.Contracts.ISettingService)(GetType(Elsazo.AlbeRel.Alerting.Contracts.ISettingService).FullName, Nothing, Nothing)
-            currentClientDate = CStr(settingClient.Instance.GetSetting(1, CStr(sysCompanyEntity.Id), 164, True))
+            currentClientDate = CStr(settingClient.Instance.GetSetting(SystemSettingTypes.PublicWebSite, CStr(sysCompanyEntity.Id), 164, True))
         End Using
         If String.IsNullOrEmpty(currentClientDate) = False Then
             ' DateDiff with "n" counts minute boundaries between the entity's local time and

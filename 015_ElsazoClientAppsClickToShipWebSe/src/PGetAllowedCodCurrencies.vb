@@ -53,7 +53,7 @@ Friend Class PGetAllowedCodCurrencies
           Dim CurrentEntity As SysCompany = D.GetEntity(_Entity)
           ' Result is set before the call, but the catch resets it to False if the call throws.
           _CallResponse.Result = True
-          _CallResponse.AdditionalData = CStr(AlertingService.Instance.GetSetting(1, CStr(CurrentEntity.Id), _SettingId, True))
+          _CallResponse.AdditionalData = CStr(AlertingService.Instance.GetSetting(SystemSettingTypes.PublicWebSite, CStr(CurrentEntity.Id), _SettingId, True))
           _CallResponse.Description = String.Empty
         End Using
       End Using

@@ -60,7 +60,7 @@ Friend Class PGetAutoManifestingAfterPrintingCustomerSetting
       ' and Result is True.
       If PackRegistrationRecord IsNot Nothing AndAlso PackRegistrationRecord.Regs_CRMCustID <> 0 Then
         Using Service As New CoreClient(Of Elsazo.AlbeRel.Core.Contracts.ISettingService)(GetType(Elsazo.AlbeRel.Core.Contracts.ISettingService).FullName, Nothing, Nothing)
-          Dim Setting As SystemCustomerSettingRecord = Service.Instance.GetCustomerSetting(1, _ClientInfo.Entity, PackRegistrationRecord.Regs_CRMCustID, 15, False)
+          Dim Setting As SystemCustomerSettingRecord = Service.Instance.GetCustomerSetting(SystemCustomerSettingTypes.PackCentralWS, _ClientInfo.Entity, PackRegistrationRecord.Regs_CRMCustID, 15, False)
           If Setting IsNot Nothing Then
             Dim Result As Boolean = False
             ' Boolean.TryParse accepts "True" or "false" in any case, but "1" or "yes" fail and

@@ -55,7 +55,7 @@ Friend Class PGetShowHideReceiverPhonesCustomerSetting
             ' A CRM customer id of zero means there is no customer to look the setting up for.
             If record IsNot Nothing AndAlso record.Regs_CRMCustID <> 0 Then
                 Using settings = New CoreClient(Of ISettingService)(GetType(ISettingService).FullName, Nothing, Nothing)
-                    Dim value = settings.Instance.GetCustomerSetting(1, _ClientInfo.Entity, record.Regs_CRMCustID, 25, False)
+                    Dim value = settings.Instance.GetCustomerSetting(SystemCustomerSettingTypes.PackCentralWS, _ClientInfo.Entity, record.Regs_CRMCustID, 25, False)
                     If value IsNot Nothing Then
                         Dim boolValue As Boolean = False
                         ' Boolean.TryParse accepts "True" or "false" in any case, with

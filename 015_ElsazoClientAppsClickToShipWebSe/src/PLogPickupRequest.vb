@@ -62,7 +62,7 @@ Friend Class PLogPickupRequest
                     ' Otherwise the waybills keep their own origin entity.
                     If packRecord IsNot Nothing AndAlso packRecord.Regs_CRMCustID > 0 Then
                         Using settings = New CoreClient(Of ISettingService)(GetType(ISettingService).FullName, Nothing, Nothing)
-                            Dim value = settings.Instance.GetCustomerSetting(1, _ClientInfo.Entity, packRecord.Regs_CRMCustID, 12, False)
+                            Dim value = settings.Instance.GetCustomerSetting(SystemCustomerSettingTypes.PackCentralWS, _ClientInfo.Entity, packRecord.Regs_CRMCustID, 12, False)
                             Dim boolValue As Boolean = False
                             If value IsNot Nothing AndAlso Boolean.TryParse(value.Value, boolValue) Then
                                 useAccountEntityAsOriginEntity = boolValue

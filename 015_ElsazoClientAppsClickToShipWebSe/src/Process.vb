@@ -204,12 +204,12 @@ Friend Class PGetEntityLocalSettings
             Using SettingsServiceClient As New CoreClient(Of AlbeRel.Alerting.Contracts.ISettingService)(GetType(AlbeRel.Alerting.Contracts.ISettingService).FullName, Nothing, Nothing)
                 ' Convert.ToInt32 turns a missing value into 0, but text that is not a number
                 ' throws and fails the whole call.
-                ExpDimFactor = Convert.ToInt32(SettingsServiceClient.Instance.GetSetting(1, Entity.Id, 199, True))
-                DomDimFactor = Convert.ToInt32(SettingsServiceClient.Instance.GetSetting(1, Entity.Id, 200, True))
+                ExpDimFactor = Convert.ToInt32(SettingsServiceClient.Instance.GetSetting(SystemSettingTypes.PublicWebSite, Entity.Id, SystemSettings.DimentionalFactor, True))
+                DomDimFactor = Convert.ToInt32(SettingsServiceClient.Instance.GetSetting(SystemSettingTypes.PublicWebSite, Entity.Id, SystemSettings.DomesticDimensionalFactor, True))
                 ' ToString on a missing value throws, so an absent cutoff time or weight unit
                 ' fails the call. No empty default is used.
-                CutoffTime = SettingsServiceClient.Instance.GetSetting(1, Entity.Id, 163, True).ToString
-                DefaultWeightUnit = SettingsServiceClient.Instance.GetSetting(1, Entity.Id, 12, True).ToString
+                CutoffTime = SettingsServiceClient.Instance.GetSetting(SystemSettingTypes.PublicWebSite, Entity.Id, SystemSettings.CutOffTime, True).ToString
+                DefaultWeightUnit = SettingsServiceClient.Instance.GetSetting(SystemSettingTypes.PublicWebSite, Entity.Id, 12, True).ToString
             End Using
             ' The settings object is built only after all four reads succeed. On failure
             ' EntitySettings stays Nothing.
