@@ -61,7 +61,7 @@ Friend Class PTrackWaybill
         Try
             If ValidateVersion(_ClientInfo) Then
                 LogClientInfo(_ClientInfo, ClientInfoActivity.TrackWaybill)
-                Using objClientService As New CoreClient(Of IClientService)(GetType(IClientService).FullName, CType(Nothing, System.ServiceModel.Channels.Binding), CType(Nothing, CallContext))
+                Using objClientService As New CoreClient(Of IClientService)(GetType(IClientService).FullName, Nothing, Nothing)
                     AccountNumber = objClientService.Instance.GetByGuidAccountNumber(_ClientInfo.RegistrationGuid)
                 End Using
                 Using objDAL As New DAL
