@@ -44,9 +44,9 @@ Public Class ClickToShip4Import
     End Function
 
     Public Overrides Function GetTablesList() As String()
-        Dim Tablse As New List(Of String)
-        Tablse.Add("Contacts")
-        Return Tablse.ToArray
+        Dim Tables As New List(Of String)
+        Tables.Add("Contacts")
+        Return Tables.ToArray
     End Function
 
     Public Overrides Function GetDataSources() As String()
