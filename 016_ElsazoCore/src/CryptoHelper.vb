@@ -346,9 +346,7 @@ Public Class CryptoHelper
         '' using the public key but decrypted by someone else with the private key, store the public key in a file (export it
         '' to a file first from this machine). Without the private key, on the other machine you should publicKey = New RSACryptoServiceProvider(); 
         '' and call .FromXmlString with the XML from the file containing the public key to get a public key usable for encryption.
-        Dim encrypted = publicRsa.Encrypt(Encoding.UTF8.GetBytes(ToBeEncrypted), False)
-
-        Return encrypted
+        Return publicRsa.Encrypt(Encoding.UTF8.GetBytes(ToBeEncrypted), False)
     End Function
 
     Public Shared Function DecryptUsingCertificate(ThumbPrint As String, Encrypted As Byte()) As String
@@ -362,9 +360,7 @@ Public Class CryptoHelper
             store.Close()
         End Try
 
-        Dim decrypted = Encoding.UTF8.GetString(privateRsa.Decrypt(Encrypted, False))
-
-        Return decrypted
+        Return Encoding.UTF8.GetString(privateRsa.Decrypt(Encrypted, False))
     End Function
 
     'Computes the MD5 hash code of the String. 

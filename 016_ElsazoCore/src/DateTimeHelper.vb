@@ -7,8 +7,7 @@ Public Class DateTimeHelper
     ''' <param name="DateValue">The date value.</param>
     Public Shared Function GetBizTalkDate(DateValue As Date) As String
         'format for BizTalk is YYYY-MM-DDThh:mm:ss
-        Dim bizTalkDateText As String = Format(DateValue, "yyyy-MM-ddTHH:mm:ss")
-        Return bizTalkDateText
+        Return Format(DateValue, "yyyy-MM-ddTHH:mm:ss")
     End Function
 
     ''' <summary>
