@@ -103,17 +103,17 @@ Public Class XMLHelper
 
         Dim Document As New XmlDocument
         Dim NewElement As XmlElement
-        Dim XMLComment As XmlProcessingInstruction
+        Dim XMLDeclaration As XmlProcessingInstruction
         Dim ResponseNode As XmlNode
 
         NewElement = Document.CreateElement("WelraNoDocument")
         ' The declaration is built as a processing instruction and the whole document is
         ' parsed from text, so the root is preceded by an XML declaration that names UTF-8.
-        XMLComment = Document.CreateProcessingInstruction("xml", "version = '1.0' encoding='UTF-8' standalone='yes'")
+        XMLDeclaration = Document.CreateProcessingInstruction("xml", "version = '1.0' encoding='UTF-8' standalone='yes'")
         'Microsoft used UTF-16 as the default for the built-in XmlDocument but the MSMQ only seems to accept UTF-8 so we need to use a declaration at the top to ensure
         'that the correct encoding type is used.
 
-        Document.LoadXml(XMLComment.OuterXml & NewElement.OuterXml)
+        Document.LoadXml(XMLDeclaration.OuterXml & NewElement.OuterXml)
 
         'First thing we need to do is create a response node under Xml Document element
         'and load all of the data for the root access response node.
@@ -149,35 +149,35 @@ Public Class XMLHelper
 
         Dim Document As New XmlDocument
         Dim NewElement As XmlElement
-        Dim XMLComment As XmlProcessingInstruction
-        Dim ResponseNode As XmlNode
+        Dim XMLDeclaration As XmlProcessingInstruction
+        Dim RequestNode As XmlNode
 
         NewElement = Document.CreateElement("WelraNoDocument")
         ' The processing instruction is parsed from text together with the root so that the
         ' document starts with a declaration naming UTF-8.
-        XMLComment = Document.CreateProcessingInstruction("xml", "version = '1.0' encoding='UTF-8' standalone='yes'")
+        XMLDeclaration = Document.CreateProcessingInstruction("xml", "version = '1.0' encoding='UTF-8' standalone='yes'")
         'Microsoft used UTF-16 as the default for the built-in XmlDocument but the MSMQ only seems to accept UTF-8 so we need to use a declaration at the top to ensure
         'that the correct encoding type is used.
 
-        Document.LoadXml(XMLComment.OuterXml & NewElement.OuterXml)
+        Document.LoadXml(XMLDeclaration.OuterXml & NewElement.OuterXml)
 
         'First thing we need to do is create a request node under Xml Document element
         'and load all of the data for the root access request node.
 
-        ResponseNode = AddElement(Document, Document.DocumentElement, "AccessRequest")
+        RequestNode = AddElement(Document, Document.DocumentElement, "AccessRequest")
 
         'Now we need to add all the properties as elements of the access request node.
 
-        AddElement(Document, ResponseNode, "DocumentType", DocumentType)
-        AddElement(Document, ResponseNode, "EntityID", EntityID)
-        AddElement(Document, ResponseNode, "EntityPIN", EntityPin)
-        AddElement(Document, ResponseNode, "Version", "1.00")
-        AddElement(Document, ResponseNode, "TimeStamp", Now.ToString(("s")))
-        AddElement(Document, ResponseNode, "Reference1", Reference1)
-        AddElement(Document, ResponseNode, "Reference2", Reference2)
-        AddElement(Document, ResponseNode, "Reference3", Reference3)
-        AddElement(Document, ResponseNode, "Reference4", Reference4)
-        AddElement(Document, ResponseNode, "Reference5", Reference5)
+        AddElement(Document, RequestNode, "DocumentType", DocumentType)
+        AddElement(Document, RequestNode, "EntityID", EntityID)
+        AddElement(Document, RequestNode, "EntityPIN", EntityPin)
+        AddElement(Document, RequestNode, "Version", "1.00")
+        AddElement(Document, RequestNode, "TimeStamp", Now.ToString(("s")))
+        AddElement(Document, RequestNode, "Reference1", Reference1)
+        AddElement(Document, RequestNode, "Reference2", Reference2)
+        AddElement(Document, RequestNode, "Reference3", Reference3)
+        AddElement(Document, RequestNode, "Reference4", Reference4)
+        AddElement(Document, RequestNode, "Reference5", Reference5)
 
         Return Document
 
