@@ -62,16 +62,16 @@ Friend Class PGetNews
             orderByOptions.Add(New OrderByOptions("TS", Elsazo.Core.OrderByOptions.Order.Descending))
 
 
-            Dim cr As New List(Of FilterByOptions)
+            Dim criteria As New List(Of FilterByOptions)
             ' All sub categories go into one InList criterion, so an article matching any one
             ' of them is returned.
-            cr.Add(New FilterByOptions("SubCategory", FilterByOptions.FilterOperatorOptions.EqualsToList, SubCategories))
+            criteria.Add(New FilterByOptions("SubCategory", FilterByOptions.FilterOperatorOptions.EqualsToList, SubCategories))
 
-            search.Conditions.Add(New SearchCondition() With {.Criteria = cr})
+            search.Conditions.Add(New SearchCondition() With {.Criteria = criteria})
             Dim articleRecords As List(Of Article) = Nothing
 
-            Using cnt = New CoreClient(Of IContentService)(GetType(IContentService).FullName, Nothing, Nothing)
-                articleRecords = cnt.Instance.SearchArticles(search, orderByOptions, Nothing, 5, Nothing, 0)
+            Using contentClient = New CoreClient(Of IContentService)(GetType(IContentService).FullName, Nothing, Nothing)
+                articleRecords = contentClient.Instance.SearchArticles(search, orderByOptions, Nothing, 5, Nothing, 0)
             End Using
 
             If articleRecords IsNot Nothing AndAlso articleRecords.Count > 0 Then
