@@ -394,14 +394,12 @@ Public Class Service
     End Function
 
     Private Function GetRecordSetFromXML(strXML As String) As ADODB.Recordset
-        Dim rs As ADODB.Recordset
         Dim stream As ADODB.Stream = New ADODB.Stream() ' < as this will create the ADODB.Stream type
-        Dim rsx As ADODB.Recordset = New ADODB.Recordset()
+        Dim rs As ADODB.Recordset = New ADODB.Recordset()
         stream.Open()
         stream.WriteText(strXML)
         stream.Position = 0
-        rsx.Open(stream)
-        rs = rsx
+        rs.Open(stream)
 
         Return rs
     End Function
