@@ -67,7 +67,7 @@ Friend Class DAL : Inherits DbContext
 		Return Me.SysData.SysCompanies.Where(Function(Record) Record.CountryCode = CountryCode).ToList()
 	End Function
 
-	Public Function GetCitiesVaraitionsCount(Type As Integer) As Integer
+	Public Function GetCitiesVariationsCount(Type As Integer) As Integer
 		Return Me.SysData.SysCityNameVariations.Count(Function(o) o.Type = Type)
 	End Function
 
@@ -239,7 +239,7 @@ Friend Class DAL : Inherits DbContext
 
 	Public Function GetCitiesVariations(Skip As Integer, Take As Integer, Type As Integer) As List(Of CityVariation)
 		' Skip and Take page over rows sorted by country code, then city and variation name, and
-		' GetCitiesVaraitionsCount gives the total for the same Type.
+		' GetCitiesVariationsCount gives the total for the same Type.
 		Return (From _CityNameVariation In Me.SysData.SysCityNameVariations
 				Join _City In Me.SysData.SysCities On _CityNameVariation.CityId Equals _City.Id
 				Order By _City.CountryCode, _City.Id, _CityNameVariation.Name

@@ -45,7 +45,7 @@ Friend Class PGetCitiesVariationsCount
       Dim Count As Integer = 0
       Using DBManager As DAL = New DAL()
         ' This passes the same argument 1 as PGetCitiesVariations, so both read the same set.
-        Count = DBManager.GetCitiesVaraitionsCount(1)
+        Count = DBManager.GetCitiesVariationsCount(1)
       End Using
       _CallResponse.Result = True
       _CallResponse.Description = String.Empty
