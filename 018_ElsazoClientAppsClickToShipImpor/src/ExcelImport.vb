@@ -38,10 +38,10 @@ Public Class ExcelImport
             ' Columns.Add(name) creates String columns, so booleans and numbers below are
             ' stored as text. A duplicate header text throws; an empty one gets an automatic
             ' name.
-            Dim ssr As IRow = sheet.GetRow(0)
+            Dim headerRow As IRow = sheet.GetRow(0)
 
-            If ssr IsNot Nothing Then
-                For Each cell As ICell In ssr
+            If headerRow IsNot Nothing Then
+                For Each cell As ICell In headerRow
                     table.Columns.Add(cell.ToString())
                 Next
             End If
@@ -104,9 +104,9 @@ Public Class ExcelImport
         Using fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim workbook As IWorkbook = WorkbookFactory.Create(fs)
             Dim sheet As ISheet = workbook.GetSheet(TableName)
-            Dim ssr As IRow = sheet.GetRow(0)
-            If ssr IsNot Nothing Then
-                For Each cell As ICell In ssr
+            Dim headerRow As IRow = sheet.GetRow(0)
+            If headerRow IsNot Nothing Then
+                For Each cell As ICell In headerRow
                     Result.Add(cell.ToString(), String.Empty)
                 Next
             End If
