@@ -93,9 +93,9 @@ Public Class ODBCImport
     End Function
 
     Public Overrides Function GetDataSources() As String()
-        Dim DNS() As DataSourceName = Manager.GetUserDSNList()
+        Dim UserDSNList() As DataSourceName = Manager.GetUserDSNList()
         Dim DSNs As New List(Of String)
-        For Each DS As DataSourceName In DNS
+        For Each DS As DataSourceName In UserDSNList
             DSNs.Add(DS.Name)
         Next
         Return DSNs.ToArray
