@@ -14,7 +14,7 @@ Public Class Part015WebServices
         Do Until IO.File.Exists(IO.Path.Combine(Folder, "ClickToShip.sln"))
             Folder = IO.Path.GetDirectoryName(Folder.TrimEnd(IO.Path.DirectorySeparatorChar))
         Loop
-        HostFolder = IO.Path.Combine(Folder, "015_ElsazoClientAppsClickToShipWebSe", "host")
+        HostFolder = IO.Path.Combine(Folder, "Elsazo.ClientApps.ClickToShip.WebServices", "host")
         If Not Listening(80) Then
             RunScript("start.sh")
             _Started = True
