@@ -704,6 +704,7 @@ Public Class frmCalculateRate
                 frmItems.SelectedWeightUnit = cmbWeightUnits.Text
                 If frmItems.ShowDialog(Me) = DialogResult.OK Then
                     _Items = frmItems.Items
+                    cmbWeightUnits.SelectedValue = frmItems.SelectedWeightUnit
                 End If
             End Using
         End If
