@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The permissions frmMain.ApplyPermissions reads, under the names it uses, each joined to the
 ''' Permissions row (006 PermissionEnum, 1..50) whose control it enables. The other files compare
-''' the same numbers directly.
+''' PermissionEnum itself.
 ''' </summary>
 Friend Enum ePermission
     ERR_manual_software_updates = [Lib].Enums.PermissionEnum.Able_to_use_the_Check_for_Upgrades_feature
