@@ -23,10 +23,7 @@ Namespace Services
                         ReadsomeData.Add(ABRec)
                     End While
                 Finally
-                    Dim drDisposable As IDisposable = TryCast(CObj(dr), IDisposable)
-                    If drDisposable IsNot Nothing Then drDisposable.Dispose()
-                    Dim cmdDisposable As IDisposable = TryCast(CObj(cmd), IDisposable)
-                    If cmdDisposable IsNot Nothing Then cmdDisposable.Dispose()
+                    dr.Dispose()
                 End Try
 
                 Return ReadsomeData.Find(Function(x) x.First_Name = "ROBIN")
