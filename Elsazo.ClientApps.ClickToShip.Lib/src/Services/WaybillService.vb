@@ -2103,17 +2103,6 @@ Namespace Services
             Dim _TaxID = String.Empty
             Dim _AccountRecord As AccountRecord
 
-            ' Only the last waybill's shipper-account tax ID remains after this loop; the export
-            ' label form looks up each waybill's own tax ID below.
-            For Each WR As WaybillRecord In WaybillRecords
-                _AccountRecord = AccountService.GetByNumberAccountRecord(WR.Shpr_Acct_No)
-                If _AccountRecord IsNot Nothing Then
-                    _TaxID = _AccountRecord.TaxID
-                Else
-                    _TaxID = String.Empty
-                End If
-            Next
-
             Dim _WaybillReportCollection As List(Of WaybillReport)
             _WaybillReportCollection = Nothing
 
