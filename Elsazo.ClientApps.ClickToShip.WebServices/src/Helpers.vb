@@ -196,9 +196,8 @@ Public Class Helpers
         ' A service client is opened for each check and disposed by Using when the result is
         ' returned.
         Using CTSCtx = New CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService)(GetType(AlbeRel.PackCentral.Contracts.IClientService).FullName, Nothing, Nothing)
-            ' The client passes only when its version is strictly greater than the minimum. A
-            ' version equal to the minimum returns False.
-            Return CTSCtx.Instance.GetAppMinSupportedVersion(ClientInfo.Entity, ClientInfo.RegistrationGuid) < ClientInfo.ApplicationVersion
+            ' The client passes when its version is the minimum or later.
+            Return CTSCtx.Instance.GetAppMinSupportedVersion(ClientInfo.Entity, ClientInfo.RegistrationGuid) <= ClientInfo.ApplicationVersion
         End Using
     End Function
 

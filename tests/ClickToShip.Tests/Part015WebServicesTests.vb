@@ -224,4 +224,17 @@ Public Class Part015WebServicesTests
         Assert.True(False, "the service log has no " & Message)
     End Sub
 
+    <Fact>
+    Public Sub CalculateRateNew_FromAClientAtTheMinimumSupportedVersion_IsAnswered()
+        ' The PackCentral stand-in's minimum supported version (Seed.xml) is 6000.
+        Dim Client As New ClientInfo With {.RegistrationGuid = Guid.NewGuid(), .ApplicationVersion = 6000, .Entity = "AMM"}
+        Dim Record As New RateCalculateRecord With {.AccountNumber = Account, .OriginEntity = "AMM", .OriginCity = "Amman", .OriginCountry = "JO", .DestEntity = "DXB",
+            .DestCity = "Dubai", .DestCountryCode = "AE", .ProductGroup = "EXP", .ProductType = "PPX", .Weight = 2.5, .WeightUnit = "KG", .PickupDate = Date.Today}
+        Using V6 As New ServiceModel.ChannelFactory(Of CTSLib.Contract.IService_6_0)(New ServiceModel.BasicHttpBinding, "http://127.0.0.1/packcentral/Service_6_0.svc")
+            Dim Response = V6.CreateChannel().CalculateRateNew(Client, Record)
+            Assert.True(Response.Result, Response.Description)
+        End Using
+        Assert.Equal(30.0, Record.Amount)
+    End Sub
+
 End Class
