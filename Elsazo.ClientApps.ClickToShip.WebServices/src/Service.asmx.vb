@@ -184,8 +184,7 @@ Public Class Service
                 If calculateResult Then
                     xmlOutPut.LoadXml("<Charges></Charges>")
                     xmlCharges = xmlOutPut.DocumentElement
-                    If objAlbeRelAcc.CalculateHAWBCharge(objADO) Then
-                    End If
+                    calculateResult = objAlbeRelAcc.CalculateHAWBCharge(objADO)
 
                 End If
 

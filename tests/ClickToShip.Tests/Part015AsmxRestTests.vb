@@ -168,4 +168,16 @@ Public Class Part015AsmxRestTests
         Assert.Contains("No waybills to manifest.", Parameters(1))
     End Sub
 
+    <Fact>
+    Public Sub CalculateHAWBCharges_ForAProductWithoutARate_GivesNoAmount()
+        Dim Charges = Function(ProductType As String) XElement.Parse(Result(SoapCall("CalculateHAWBCharges", P("HAWBDetails",
+            "<CalculateRateSheet><Account>100200</Account><OriginEntity>AMM</OriginEntity><OriginCountryCode>JO</OriginCountryCode><OriginCity>Amman</OriginCity><OriginState /><OriginZipCode />" &
+            "<DestEntity /><DestCountryCode>AE</DestCountryCode><DestCity>Dubai</DestCity><DestState /><DestZipCode /><ProductGroup>EXP</ProductGroup>" &
+            $"<ProductType>{ProductType}</ProductType><Weight>2.5</Weight><WeightUnit>KG</WeightUnit><PickupDate>2025-01-02</PickupDate></CalculateRateSheet>"))))
+        ' The account's own rate: 15 + 5 for each of 3 started kilograms.
+        Assert.Equal("30.000", Charges("PPX").<Amount>.Value)
+        ' Ground parcels (GPX) have no rate: the charge is not calculated, and no amount is made up.
+        Assert.Empty(Charges("GPX").<Amount>)
+    End Sub
+
 End Class
