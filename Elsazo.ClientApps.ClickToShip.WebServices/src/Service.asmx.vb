@@ -378,7 +378,7 @@ Public Class Service
         Try
             objDBLib = CreateObject("DBLib.Main")
 
-            If CType(objDBLib.GetRS("SELECT Entity FROM Entities WITH (NOLOCK) WHERE Entity='" & Replace(CStr(EntityCode), "'", "''") & "' AND Type=1 AND SubType=1"), ADODB.Recordset).EOF = False Then
+            If CType(objDBLib.GetRS("SELECT Entity FROM Entities WITH (NOLOCK) WHERE Entity='" & Replace(CStr(EntityCode), "'", "''") & "' AND Type=1 AND SubType=1"), ADODB.Recordset).EOF = True Then
                 Return False
             End If
 

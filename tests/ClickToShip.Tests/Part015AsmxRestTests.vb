@@ -169,6 +169,15 @@ Public Class Part015AsmxRestTests
     End Sub
 
     <Fact>
+    Public Sub IsPartner_IsTrue_ForAPartnerEntity_AndFalseForTheOthers()
+        ' EntityCode is an Object: the string goes with its type, as a client of the service sends it.
+        Dim IsPartner = Function(Entity As String) Result(SoapCall("IsPartner", New XElement(Tempuri + "EntityCode", New XAttribute(XNamespace.Xmlns + "xsd", "http://www.w3.org/2001/XMLSchema"),
+            New XAttribute(XNamespace.Get("http://www.w3.org/2001/XMLSchema-instance") + "type", "xsd:string"), Entity)))
+        ' Beirut is the seeded partner; Amman is an own office, XYZ no entity at all.
+        Assert.Equal({"true", "false", "false"}, {IsPartner("BEY"), IsPartner("AMM"), IsPartner("XYZ")})
+    End Sub
+
+    <Fact>
     Public Sub CalculateHAWBCharges_ForAProductWithoutARate_GivesNoAmount()
         Dim Charges = Function(ProductType As String) XElement.Parse(Result(SoapCall("CalculateHAWBCharges", P("HAWBDetails",
             "<CalculateRateSheet><Account>100200</Account><OriginEntity>AMM</OriginEntity><OriginCountryCode>JO</OriginCountryCode><OriginCity>Amman</OriginCity><OriginState /><OriginZipCode />" &
