@@ -389,7 +389,7 @@ Public Class Service_6_0
                     CalculateRateRecord.Currency = centralRateCalculationRecord.Currency
                     CalculateRateRecord.UsedAccountRate = centralRateCalculationRecord.UsedAccountRate
 
-                    oResponse.Result = True
+                    oResponse.Result = response.Result
                     oResponse.Description = response.Description
                     Return oResponse
                 End Using
