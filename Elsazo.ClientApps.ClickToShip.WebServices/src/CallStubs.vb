@@ -44,15 +44,15 @@ Friend Class PCalculateRateNew
             If (Helpers.ValidateVersion(_ClientInfo)) Then
                 Using objPCPClient As New CoreClient(Of Elsazo.AlbeRel.PackCentral.Contracts.IClientService)(GetType(Elsazo.AlbeRel.PackCentral.Contracts.IClientService).FullName, Nothing, Nothing)
                     Dim objPackRateCalculateRecord = Helpers.ConvertToPackRateCalculationEntity(_RateCalculateRecord)
-                    objPCPClient.Instance.CalculateHAWBCharges(objPackRateCalculateRecord)
+                    Dim oPackResponse = objPCPClient.Instance.CalculateHAWBCharges(objPackRateCalculateRecord)
                     ' Only these three fields are taken from the calculated entity; nothing
                     ' else it receives reaches the caller's record.
                     _RateCalculateRecord.Amount = objPackRateCalculateRecord.Amount
                     _RateCalculateRecord.Currency = objPackRateCalculateRecord.Currency
                     _RateCalculateRecord.UsedAccountRate = objPackRateCalculateRecord.UsedAccountRate
 
-                    _CallResponse.Result = True
-                    _CallResponse.Description = _CallResponse.Description
+                    _CallResponse.Result = oPackResponse.Result
+                    _CallResponse.Description = oPackResponse.Description
                 End Using
             Else
                 Throw New System.Exception("You need to check for upgrades")
