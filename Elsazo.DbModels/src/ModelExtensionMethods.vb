@@ -176,7 +176,9 @@ Public Module ModelExtensionMethods
 		' cannot both read and return the same value.
 		Using ts = New TransactionScope(TransactionScopeOption.RequiresNew, _customTransactionOptions)
 
-			Using db2 As New DbContext(DirectCast(DbContext, IObjectContextAdapter).ObjectContext, False)
+			' A second object context over the caller's connection tracks only the setting rows, so
+			' its saves store none of the caller's pending changes.
+			Using db2 As New DbContext(New ObjectContext(DirectCast(DbContext, IObjectContextAdapter).ObjectContext.Connection), True)
 
 				Dim DbSettings = db2.Set(Of DbSetting).Where(Function(s) s.SettingType = SettingType And
 				  (

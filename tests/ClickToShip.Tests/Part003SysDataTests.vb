@@ -24,6 +24,18 @@ Public Class Part003SysDataTests
         End Sub
     End Class
 
+    ''' <summary>
+    ''' The same context with System_Settings mapped as well, for the stack numbers.
+    ''' </summary>
+    Private Class SettingsContext
+        Inherits SysDataContext
+
+        Protected Overrides Sub OnModelCreating(ModelBuilder As System.Data.Entity.DbModelBuilder)
+            MyBase.OnModelCreating(ModelBuilder)
+            Models.BuildDbSettingsModel(ModelBuilder)
+        End Sub
+    End Class
+
     Private Shared Function NewCountry(Code As String, TimeZone As Decimal) As SysCountry
         Return New SysCountry With {.Code = Code, .Name = "Country " & Code, .ISOCode = Code & "X", .ISONumber = "999",
                                     .CurrencyCode = "USD", .GeoZoneCode = "Z1", .TimeZone = TimeZone,
@@ -155,6 +167,23 @@ Public Class Part003SysDataTests
             ctx.SysData().AddressHelper().ResolveAddress(address)
             Assert.Equal(AddressResolveStatus.Success, address.Status)
             Assert.Equal("AB-123", address.ZipCode)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GetDbSettingNewStackNumber_StoresOnlyItsOwnRow_AndLeavesTheCallersChangesPending()
+        Using ctx As New SettingsContext
+            ctx.Set(Of DbSetting).Add(New DbSetting With {.SettingType = SettingType.EntityLevelSetting, .SettingKey = "WB", .SettingID = 7, .Value = "41"})
+            ctx.SaveChanges()
+
+            ' The caller adds a zone and asks for the next number before its own save.
+            Dim zone As New SysGeoZone With {.Code = "SZ", .Description = "Pending"}
+            ctx.Set(Of SysGeoZone).Add(zone)
+            Assert.Equal(42L, ctx.GetDbSettingNewStackNumber(SettingType.EntityLevelSetting, "WB", 7))
+
+            Assert.Equal(System.Data.Entity.EntityState.Added, ctx.Entry(zone).State)
+            Assert.False(ctx.Set(Of SysGeoZone).AsNoTracking().Any(Function(z) z.Code = "SZ"))
+            Assert.Equal("42", ctx.Set(Of DbSetting).AsNoTracking().Single(Function(s) s.SettingKey = "WB").Value)
         End Using
     End Sub
 
