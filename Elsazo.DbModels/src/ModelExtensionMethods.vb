@@ -166,7 +166,8 @@ Public Module ModelExtensionMethods
 											 Optional ResetAt As Integer = 0,
 											 Optional ReturnDefault As Boolean = True) As Long
 
-		Dim SettingValue As String = String.Empty
+		' When no keyed row exists and none is seeded from a default row, nothing is stored and 0 comes back.
+		Dim SettingValue As String = "0"
 
 		Dim _customTransactionOptions As New TransactionOptions
 

@@ -187,4 +187,13 @@ Public Class Part003SysDataTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub GetDbSettingNewStackNumber_GivesZeroForAKeyWithNoRowAndNoDefault()
+        Using ctx As New SettingsContext
+            Assert.Equal(0L, ctx.GetDbSettingNewStackNumber(SettingType.EntityLevelSetting, "NONE", 8))
+            Assert.Equal(0L, ctx.GetDbSettingNewStackNumber(SettingType.EntityLevelSetting, "NONE", 8, ReturnDefault:=False))
+            Assert.False(ctx.Set(Of DbSetting).Any())
+        End Using
+    End Sub
+
 End Class
