@@ -36,7 +36,10 @@ Public MustInherit Class BaseProcess
                     authProvider = OperationContext.Current.IncomingMessageHeaders.GetHeader(Of String)("authorizationProvider", "ns")
                 End If
 
-                Dim authService As Object = Activator.CreateInstance(Type.GetType(authProvider))
+                ' The provider's name comes with the message: only an authorization provider is made.
+                Dim providerType As Type = Type.GetType(authProvider)
+                If Not GetType(IAuthorizationProvider).IsAssignableFrom(providerType) Then Throw New Exception(String.Format("'{0}' is not an authorization provider.", authProvider))
+                Dim authService As Object = Activator.CreateInstance(providerType)
                 Dim authenticatedUserObj As Object = authService.ResolveUserID(userID)
 
                 Try

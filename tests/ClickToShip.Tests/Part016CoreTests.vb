@@ -120,4 +120,82 @@ Public Class Part016CoreTests
         End Try
     End Sub
 
+    Public Class UserProvider
+        Implements IAuthorizationProvider
+
+        Public Function GetUserID() As String Implements IAuthorizationProvider.GetUserID
+            Return Nothing
+        End Function
+
+        Public Function ResolveUserID(UserID As String) As AuthorizedUser Implements IAuthorizationProvider.ResolveUserID
+            Return New AuthorizedUser With {.UserID = UserID}
+        End Function
+
+        Public ReadOnly Property ServerSideReplacement As String Implements IAuthorizationProvider.ServerSideReplacement
+            Get
+                Return Nothing
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>Resolves a user the same way, but is no authorization provider.</summary>
+    Public Class UserLookup
+        Public Function ResolveUserID(UserID As String) As AuthorizedUser
+            Return New AuthorizedUser With {.UserID = UserID}
+        End Function
+    End Class
+
+    Private Class WhoProcess
+        Inherits BaseProcess
+
+        Public Who As String
+
+        Protected Overrides Sub Validate()
+        End Sub
+
+        Protected Overrides Sub Process()
+            Who = CurrentAuthorizedUser.UserID
+        End Sub
+    End Class
+
+    <ServiceBehavior(InstanceContextMode:=InstanceContextMode.Single)>
+    Private Class WhoSubscriber
+        Implements IQMSubscriber
+
+        Public Sub SessionStarted(MessageTypeID As Short) Implements IQMSubscriber.SessionStarted
+        End Sub
+
+        Public Sub SessionEnded(MessageTypeID As Short) Implements IQMSubscriber.SessionEnded
+        End Sub
+
+        Public Function Dispatch(MessageTypeID As Short, MessageID As Guid, MessageBody As String) As String Implements IQMSubscriber.Dispatch
+            Using p As New WhoProcess
+                Try
+                    p.Execute()
+                    Return p.Who
+                Catch ex As Exception
+                    Return "refused"
+                End Try
+            End Using
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub CurrentAuthorizedUser_IsResolvedOnlyByTheAuthorizationProviderThatTheClientNames()
+        Dim address = "http://127.0.0.1:18016/qm"
+
+        Using host As New ServiceHost(New WhoSubscriber(), New Uri(address))
+            host.AddServiceEndpoint(GetType(IQMSubscriber), New BasicHttpBinding(), "")
+            host.Open()
+
+            Using client As New ServiceClient(Of IQMSubscriber)(New Uri(address), GetType(UserProvider), "jordan")
+                Assert.Equal("jordan", client.Proxy.Dispatch(1, Guid.NewGuid(), ""))
+            End Using
+            Using client As New ServiceClient(Of IQMSubscriber)(New Uri(address), GetType(UserLookup), "jordan")
+                Assert.Equal("refused", client.Proxy.Dispatch(1, Guid.NewGuid(), ""))
+            End Using
+            host.Close()
+        End Using
+    End Sub
+
 End Class
