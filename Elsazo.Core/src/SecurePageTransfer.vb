@@ -17,7 +17,8 @@ Imports System.Text.Encoding
 Public Class SecurePageTransfer
 
 
-    Private Shared ReadOnly _key As String = "YOUR_SECRET_KEY"
+    ' The site's own key from appSettings "SecurePageTransferKey"; without it, the built-in key that links already issued carry.
+    Private Shared ReadOnly _key As String = If(System.Configuration.ConfigurationManager.AppSettings("SecurePageTransferKey"), "YOUR_SECRET_KEY")
 
     Dim _paramdict As New Dictionary(Of String, String)
     Dim _targeturl As String

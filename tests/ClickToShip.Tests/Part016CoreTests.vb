@@ -198,4 +198,15 @@ Public Class Part016CoreTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SecurePageTransfer_ReadsALinkSignedWithTheKeySetInTheSettings()
+        ' App.config sets the site's key. (Only GetParameters is called: under Mono, System.Web's
+        ' HttpUtility swaps the test domain's appSettings for a web configuration.)
+        Dim plain = Text.Encoding.UTF8.GetBytes("account=100200&")
+        Using mac As New System.Security.Cryptography.MACTripleDES(System.Security.Cryptography.MD5.Create().ComputeHash(Text.Encoding.UTF8.GetBytes("test-site-key")))
+            Dim q = Convert.ToBase64String(plain) & "-" & Convert.ToBase64String(mac.ComputeHash(plain))
+            Assert.Equal("100200", SecurePageTransfer.GetParameters(q)("account"))
+        End Using
+    End Sub
+
 End Class
