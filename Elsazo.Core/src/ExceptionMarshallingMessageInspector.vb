@@ -23,8 +23,8 @@ Public Class ExceptionMarshallingMessageInspector
 
             Dim e = DirectCast(ReadFaultDetail(faultMessage), Exception)
             If e Is Nothing Then
-                ' If we didn't get an exception, throw a generic exception
-                Throw New Exception
+                ' If we didn't get an exception, the copy goes on and WCF raises the fault itself
+                Return
             Else
                 Throw e
             End If
@@ -50,9 +50,9 @@ Public Class ExceptionMarshallingMessageInspector
                     End If
                 End While
 
-                ' Fail early if we didn't find a valid fault
+                ' A fault without a 'Detail' node (a plain FaultException) carries no exception
                 If reader.NodeType <> XmlNodeType.Element Or String.Compare(reader.LocalName, "Detail", True) <> 0 Then
-                    Throw New Exception("Unable to find 'Detail' node in fault. " & sb.ToString)
+                    Return Nothing
                 End If
 
                 ' Move to the fault data and read using the NDC serializer

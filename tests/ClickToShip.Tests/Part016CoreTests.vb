@@ -209,4 +209,14 @@ Public Class Part016CoreTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ExceptionMarshallingMessageInspector_LeavesAPlainFaultForWcfToRaise()
+        ' The reply to a plain FaultException: a reason and no detail.
+        Dim reply = Channels.Message.CreateMessage(Channels.MessageVersion.Soap11, Channels.MessageFault.CreateFault(New FaultCode("Sender"), New FaultReason("no such queue")), Nothing)
+
+        Call New ExceptionMarshallingMessageInspector().AfterReceiveReply(reply, Nothing)
+
+        Assert.Equal("no such queue", Channels.MessageFault.CreateFault(reply, Integer.MaxValue).Reason.ToString())
+    End Sub
+
 End Class
