@@ -13,14 +13,15 @@ Public Class WcfExceptionLogging
     Implements IErrorHandler, IServiceBehavior
 
     ''' <summary>
-    ''' Set by ProvideFault and read by HandleError.
+    ''' The logger and action that ProvideFault captured for each error, read by HandleError, which
+    ''' Mono hands the error wrapped in a TargetInvocationException.
     ''' </summary>
-    Private _logger As ILogger
-    Private _action As ActionLog
+    Private ReadOnly _captured As New Runtime.CompilerServices.ConditionalWeakTable(Of Exception, Tuple(Of ILogger, ActionLog))
 
     Public Function HandleError([error] As Exception) As Boolean Implements IErrorHandler.HandleError
-        If _logger IsNot Nothing AndAlso _action IsNot Nothing Then
-            _logger.Warn(_action, [error])
+        Dim captured As Tuple(Of ILogger, ActionLog) = Nothing
+        If _captured.TryGetValue([error], captured) OrElse ([error].InnerException IsNot Nothing AndAlso _captured.TryGetValue([error].InnerException, captured)) Then
+            captured.Item1.Warn(captured.Item2, [error])
         End If
         ' False keeps WCF's default session handling; this handler only logs.
         Return False
@@ -34,14 +35,15 @@ Public Class WcfExceptionLogging
 
             ' The logger is named after the target address URI when one is present, otherwise
             ' after this type.
-            _logger = CoreLogger.Get(If(current Is Nothing OrElse current.IncomingMessageHeaders Is Nothing OrElse
+            Dim logger As ILogger = CoreLogger.Get(If(current Is Nothing OrElse current.IncomingMessageHeaders Is Nothing OrElse
                                         current.IncomingMessageHeaders.To Is Nothing, Me.[GetType](),
                                     current.IncomingMessageHeaders.To.AbsoluteUri))
-            _action = New ActionLog("Wcf", CallContext.Current)
+            Dim action = New ActionLog("Wcf", CallContext.Current)
 
             If current IsNot Nothing AndAlso current.IncomingMessageHeaders IsNot Nothing Then
-                _action.ActionName = current.IncomingMessageHeaders.Action
+                action.ActionName = current.IncomingMessageHeaders.Action
             End If
+            _captured.Add([error], Tuple.Create(logger, action))
 
         Catch ex As Exception
 

@@ -219,4 +219,29 @@ Public Class Part016CoreTests
         Assert.Equal("no such queue", Channels.MessageFault.CreateFault(reply, Integer.MaxValue).Reason.ToString())
     End Sub
 
+    <Fact>
+    Public Sub WcfExceptionLogging_LogsEachErrorWithWhatItsOwnFaultCaptured()
+        CoreLogger.Configure(New IO.MemoryStream(Text.Encoding.UTF8.GetBytes(
+            "<log4net><appender name=""m"" type=""log4net.Appender.MemoryAppender"" /><root><level value=""OFF"" /></root>" &
+            "<logger name=""Elsazo.Core.WcfExceptionLogging""><level value=""WARN"" /><appender-ref ref=""m"" /></logger></log4net>")))
+        Dim memory = log4net.LogManager.GetRepository().GetAppenders().OfType(Of log4net.Appender.MemoryAppender)().Single()
+        Dim slot = Threading.Thread.GetNamedDataSlot("callContext")
+        Try
+            ' One handler serves every dispatcher: a second request faults before the first error is handled.
+            Dim handler As New WcfExceptionLogging
+            Dim first As New Exception("first"), second As New Exception("second")
+            For Each e In {first, second}
+                Threading.Thread.SetData(slot, New CallContext With {.CorrelationId = e.Message})
+                handler.ProvideFault(e, Channels.MessageVersion.Soap11, Nothing)
+            Next
+            handler.HandleError(first)
+            handler.HandleError(second)
+
+            Assert.Equal({"first", "second"}, memory.GetEvents().Select(Function(l) DirectCast(l.MessageObject, ActionLog).CorrelationId))
+            Assert.Equal({"first", "second"}, memory.GetEvents().Select(Function(l) l.ExceptionObject.Message))
+        Finally
+            Threading.Thread.SetData(slot, Nothing)
+        End Try
+    End Sub
+
 End Class
