@@ -41,10 +41,8 @@ Public Class ExceptionMarshallingMessageInspector
 
     Private Shared Function ReadFaultDetail(reply As System.ServiceModel.Channels.Message) As Object
         Try
-            Dim sb As New System.Text.StringBuilder
             Using reader = reply.GetReaderAtBodyContents()
                 While reader.Read()
-                    sb.AppendLine(reader.Value)
                     If reader.NodeType = XmlNodeType.Element And String.Compare(reader.LocalName, "Detail", True) = 0 Then
                         Exit While
                     End If
