@@ -52,9 +52,10 @@ Public Class Service_5_0
                         AddAccountRecord.EXP_ARCC = oAddAccount.EXP_ARCC
                         AddAccountRecord.EXP_ASCC = oAddAccount.EXP_ASCC
                         AddAccountRecord.EXP_ThrdParty = oAddAccount.EXP_ThrdParty
-
+                        oResponse.Result = True
+                    Else
+                        oResponse.Description = "Customer could not be validated"
                     End If
-                    oResponse.Result = True
                     Return oResponse
                 Else
                     Throw New Exception("You need to check for upgrades")

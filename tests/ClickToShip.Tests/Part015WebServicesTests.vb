@@ -224,4 +224,16 @@ Public Class Part015WebServicesTests
         Assert.True(False, "the service log has no " & Message)
     End Sub
 
+    ''' <summary>
+    ''' The older contract's AddAccount for an installation the back office does not know adds no account,
+    ''' and says so.
+    ''' </summary>
+    <Fact>
+    Public Sub AddAccount_OfAnUnknownInstallation_IsReportedAsFailed()
+        Dim Client As New ClientInfo With {.RegistrationGuid = Guid.NewGuid(), .ApplicationVersion = 6048, .Entity = "AMM"}
+        Using V5 As New ServiceModel.ChannelFactory(Of CTSLib.Contract.IService_5_0)(New ServiceModel.BasicHttpBinding, "http://127.0.0.1/packcentral/Service_5_0.svc")
+            Assert.False(V5.CreateChannel().AddAccount(Client, "100300", "8765", "AMM", New AddAccountRecord With {.CountryCode = "JO"}).Result)
+        End Using
+    End Sub
+
 End Class
