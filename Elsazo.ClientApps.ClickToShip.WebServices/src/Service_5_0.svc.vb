@@ -716,7 +716,7 @@ Public Class Service_5_0
                     CalculateRateRecord.Amount = oPackRateCalculationRecords.Amount
                     CalculateRateRecord.Currency = oPackRateCalculationRecords.Currency
                     CalculateRateRecord.UsedAccountRate = oPackRateCalculationRecords.UsedAccountRate
-                    oResponse.Result = True
+                    oResponse.Result = oCallResponse.Result
                     oResponse.Description = oCallResponse.Description
                     Return oResponse
                 End Using
