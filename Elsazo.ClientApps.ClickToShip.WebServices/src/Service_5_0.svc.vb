@@ -691,15 +691,16 @@ Public Class Service_5_0
 
     Public Sub LogClientInfo(ClientInfo As BusinessEntities.ClientInfo, Activity As Integer)
         Try
-            Dim oClient As New Core.CoreClient(Of IClientService)
-            Dim oLogRecord = New PackClientInfoLogRecord
-            oLogRecord.Activity = Activity
-            oLogRecord.AppVersion = ClientInfo.ApplicationVersion
-            oLogRecord.Entity = ClientInfo.Entity
-            oLogRecord.OSVersion = ClientInfo.OSWindowsVersion
-            oLogRecord.RegGuid = ClientInfo.RegistrationGuid
-            oLogRecord.TS = System.DateTime.Now
-            oClient.Instance.LogClientInfo(oLogRecord)
+            Using oClient As New Core.CoreClient(Of IClientService)
+                Dim oLogRecord = New PackClientInfoLogRecord
+                oLogRecord.Activity = Activity
+                oLogRecord.AppVersion = ClientInfo.ApplicationVersion
+                oLogRecord.Entity = ClientInfo.Entity
+                oLogRecord.OSVersion = ClientInfo.OSWindowsVersion
+                oLogRecord.RegGuid = ClientInfo.RegistrationGuid
+                oLogRecord.TS = System.DateTime.Now
+                oClient.Instance.LogClientInfo(oLogRecord)
+            End Using
         Catch ex As Exception
             Helpers.LogExceptions("Log Client Info", ex.ToString, 5)
         End Try
