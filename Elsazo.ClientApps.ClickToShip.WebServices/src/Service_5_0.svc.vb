@@ -77,9 +77,10 @@ Public Class Service_5_0
     End Sub
 
     Private Function GetComponent(ClientInfo As BusinessEntities.ClientInfo, ComponentType As Integer) As AlbeRel.PackCentral.Contracts.PackClientComponentRecord
-        Dim oClient As New Core.CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService)
-        Dim oRecord As New AlbeRel.PackCentral.Contracts.PackClientComponentRecord
-        Return oClient.Instance.GetComponentRecord(ClientInfo.RegistrationGuid, ClientInfo.Entity, ComponentType)
+        Using oClient As New Core.CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService)
+            Dim oRecord As New AlbeRel.PackCentral.Contracts.PackClientComponentRecord
+            Return oClient.Instance.GetComponentRecord(ClientInfo.RegistrationGuid, ClientInfo.Entity, ComponentType)
+        End Using
     End Function
 
     Public Function CheckForUpdates(ClientInfo As BusinessEntities.ClientInfo, ByRef UpgradeTaskRecords As System.Collections.Generic.List(Of DataEntities.UpgradeTaskRecord)) As CallResponse Implements IService_5_0.CheckForUpdates
