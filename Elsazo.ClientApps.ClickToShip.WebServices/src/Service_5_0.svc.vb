@@ -71,9 +71,10 @@ Public Class Service_5_0
     End Function
 
     Public Sub CancelPickup(ClientInfo As BusinessEntities.ClientInfo, PickupRecord As DataEntities.PickupRecord) Implements IService_5_0.CancelPickup
-        Dim oClient As New Core.CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService)
-        LogClientInfo(ClientInfo, Activity.CancelPickup)
-        oClient.Instance.CancelPickup(ClientInfo.RegistrationGuid, PickupRecord.CollectionGUID, ClientInfo.Entity)
+        Using oClient As New Core.CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService)
+            LogClientInfo(ClientInfo, Activity.CancelPickup)
+            oClient.Instance.CancelPickup(ClientInfo.RegistrationGuid, PickupRecord.CollectionGUID, ClientInfo.Entity)
+        End Using
     End Sub
 
     Private Function GetComponent(ClientInfo As BusinessEntities.ClientInfo, ComponentType As Integer) As AlbeRel.PackCentral.Contracts.PackClientComponentRecord
@@ -358,13 +359,14 @@ Public Class Service_5_0
     End Function
 
     Public Sub RemoveAccount(ClientInfo As BusinessEntities.ClientInfo, AccountNumber As String) Implements IService_5_0.RemoveAccount
-        Dim oClient As New Core.CoreClient(Of IClientService)
-        Try
-            LogClientInfo(ClientInfo, Activity.RemoveAccount)
-            oClient.Instance.RemoveAccount(ClientInfo.RegistrationGuid, AccountNumber, ClientInfo.Entity)
-        Catch ex As Exception
-            Helpers.LogExceptions("Remove Account", ex.ToString, 5)
-        End Try
+        Using oClient As New Core.CoreClient(Of IClientService)
+            Try
+                LogClientInfo(ClientInfo, Activity.RemoveAccount)
+                oClient.Instance.RemoveAccount(ClientInfo.RegistrationGuid, AccountNumber, ClientInfo.Entity)
+            Catch ex As Exception
+                Helpers.LogExceptions("Remove Account", ex.ToString, 5)
+            End Try
+        End Using
     End Sub
 
     Public Function TrackWaybill(ClientInfo As BusinessEntities.ClientInfo, TrackRequestRecord As BusinessEntities.TrackRequestRecord, ByRef TrackResponseRecords As System.Collections.Generic.List(Of BusinessEntities.TrackResponseRecord)) As CallResponse Implements IService_5_0.TrackWaybill
@@ -454,6 +456,7 @@ Public Class Service_5_0
             oResult.Description = ex.Message
             Return oResult
         Finally
+            oClient.Dispose()
             If oAlbeRel IsNot Nothing Then
                 Marshal.FinalReleaseComObject(oAlbeRel)
             End If
@@ -660,34 +663,36 @@ Public Class Service_5_0
     Public Sub SendAddressBook(ClientInfo As BusinessEntities.ClientInfo, ZippedAddressBookDatabase() As Byte) Implements IService_5_0.SendAddressBook
         Try
 
-            Dim oClient As New Core.CoreClient(Of IClientService)
-            Dim oAddressBook As New PackClientAddressBookRecord
-            LogClientInfo(ClientInfo, Activity.SendAddressBook)
-            oAddressBook.AddressBook = ZippedAddressBookDatabase
-            oAddressBook.RegistrationGUID = ClientInfo.RegistrationGuid
-            oAddressBook.BackupReference = Guid.NewGuid
-            oClient.Instance.SendAddressBook(oAddressBook, ClientInfo.RegistrationGuid)
+            Using oClient As New Core.CoreClient(Of IClientService)
+                Dim oAddressBook As New PackClientAddressBookRecord
+                LogClientInfo(ClientInfo, Activity.SendAddressBook)
+                oAddressBook.AddressBook = ZippedAddressBookDatabase
+                oAddressBook.RegistrationGUID = ClientInfo.RegistrationGuid
+                oAddressBook.BackupReference = Guid.NewGuid
+                oClient.Instance.SendAddressBook(oAddressBook, ClientInfo.RegistrationGuid)
+            End Using
         Catch ex As Exception
             Helpers.LogExceptions("SendAddressBook", ex.ToString, 5)
         End Try
     End Sub
 
     Public Function GetAddressBook(ClientInfo As BusinessEntities.ClientInfo, RestoreReference As System.Guid, ByRef ZippedAddressBookDatabase() As Byte) As CallResponse Implements IService_5_0.GetAddressBook
-        Dim oClient As New Core.CoreClient(Of IClientService)
+        Using oClient As New Core.CoreClient(Of IClientService)
 
 
-        Dim oCallResponse As New Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse
-        Try
-            LogClientInfo(ClientInfo, Activity.GetAddressBook)
-            ZippedAddressBookDatabase = oClient.Instance.GetAddressBook(ClientInfo.RegistrationGuid, RestoreReference)
-            oCallResponse.Result = True
-            Return oCallResponse
-        Catch ex As Exception
-            Helpers.LogExceptions("GetAddressBook", ex.ToString, 5)
-            oCallResponse.Result = False
-            oCallResponse.Description = ex.Message
-            Return oCallResponse
-        End Try
+            Dim oCallResponse As New Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse
+            Try
+                LogClientInfo(ClientInfo, Activity.GetAddressBook)
+                ZippedAddressBookDatabase = oClient.Instance.GetAddressBook(ClientInfo.RegistrationGuid, RestoreReference)
+                oCallResponse.Result = True
+                Return oCallResponse
+            Catch ex As Exception
+                Helpers.LogExceptions("GetAddressBook", ex.ToString, 5)
+                oCallResponse.Result = False
+                oCallResponse.Description = ex.Message
+                Return oCallResponse
+            End Try
+        End Using
     End Function
 
     Public Sub LogClientInfo(ClientInfo As BusinessEntities.ClientInfo, Activity As Integer)
