@@ -52,9 +52,10 @@ Public Class Service_5_0
                         AddAccountRecord.EXP_ARCC = oAddAccount.EXP_ARCC
                         AddAccountRecord.EXP_ASCC = oAddAccount.EXP_ASCC
                         AddAccountRecord.EXP_ThrdParty = oAddAccount.EXP_ThrdParty
-
+                        oResponse.Result = True
+                    Else
+                        oResponse.Description = "Customer could not be validated"
                     End If
-                    oResponse.Result = True
                     Return oResponse
                 Else
                     Throw New Exception("You need to check for upgrades")
@@ -70,15 +71,17 @@ Public Class Service_5_0
     End Function
 
     Public Sub CancelPickup(ClientInfo As BusinessEntities.ClientInfo, PickupRecord As DataEntities.PickupRecord) Implements IService_5_0.CancelPickup
-        Dim oClient As New Core.CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService)
-        LogClientInfo(ClientInfo, Activity.CancelPickup)
-        oClient.Instance.CancelPickup(ClientInfo.RegistrationGuid, PickupRecord.CollectionGUID, ClientInfo.Entity)
+        Using oClient As New Core.CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService)
+            LogClientInfo(ClientInfo, Activity.CancelPickup)
+            oClient.Instance.CancelPickup(ClientInfo.RegistrationGuid, PickupRecord.CollectionGUID, ClientInfo.Entity)
+        End Using
     End Sub
 
     Private Function GetComponent(ClientInfo As BusinessEntities.ClientInfo, ComponentType As Integer) As AlbeRel.PackCentral.Contracts.PackClientComponentRecord
-        Dim oClient As New Core.CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService)
-        Dim oRecord As New AlbeRel.PackCentral.Contracts.PackClientComponentRecord
-        Return oClient.Instance.GetComponentRecord(ClientInfo.RegistrationGuid, ClientInfo.Entity, ComponentType)
+        Using oClient As New Core.CoreClient(Of AlbeRel.PackCentral.Contracts.IClientService)
+            Dim oRecord As New AlbeRel.PackCentral.Contracts.PackClientComponentRecord
+            Return oClient.Instance.GetComponentRecord(ClientInfo.RegistrationGuid, ClientInfo.Entity, ComponentType)
+        End Using
     End Function
 
     Public Function CheckForUpdates(ClientInfo As BusinessEntities.ClientInfo, ByRef UpgradeTaskRecords As System.Collections.Generic.List(Of DataEntities.UpgradeTaskRecord)) As CallResponse Implements IService_5_0.CheckForUpdates
@@ -356,13 +359,14 @@ Public Class Service_5_0
     End Function
 
     Public Sub RemoveAccount(ClientInfo As BusinessEntities.ClientInfo, AccountNumber As String) Implements IService_5_0.RemoveAccount
-        Dim oClient As New Core.CoreClient(Of IClientService)
-        Try
-            LogClientInfo(ClientInfo, Activity.RemoveAccount)
-            oClient.Instance.RemoveAccount(ClientInfo.RegistrationGuid, AccountNumber, ClientInfo.Entity)
-        Catch ex As Exception
-            Helpers.LogExceptions("Remove Account", ex.ToString, 5)
-        End Try
+        Using oClient As New Core.CoreClient(Of IClientService)
+            Try
+                LogClientInfo(ClientInfo, Activity.RemoveAccount)
+                oClient.Instance.RemoveAccount(ClientInfo.RegistrationGuid, AccountNumber, ClientInfo.Entity)
+            Catch ex As Exception
+                Helpers.LogExceptions("Remove Account", ex.ToString, 5)
+            End Try
+        End Using
     End Sub
 
     Public Function TrackWaybill(ClientInfo As BusinessEntities.ClientInfo, TrackRequestRecord As BusinessEntities.TrackRequestRecord, ByRef TrackResponseRecords As System.Collections.Generic.List(Of BusinessEntities.TrackResponseRecord)) As CallResponse Implements IService_5_0.TrackWaybill
@@ -452,6 +456,7 @@ Public Class Service_5_0
             oResult.Description = ex.Message
             Return oResult
         Finally
+            oClient.Dispose()
             If oAlbeRel IsNot Nothing Then
                 Marshal.FinalReleaseComObject(oAlbeRel)
             End If
@@ -658,47 +663,50 @@ Public Class Service_5_0
     Public Sub SendAddressBook(ClientInfo As BusinessEntities.ClientInfo, ZippedAddressBookDatabase() As Byte) Implements IService_5_0.SendAddressBook
         Try
 
-            Dim oClient As New Core.CoreClient(Of IClientService)
-            Dim oAddressBook As New PackClientAddressBookRecord
-            LogClientInfo(ClientInfo, Activity.SendAddressBook)
-            oAddressBook.AddressBook = ZippedAddressBookDatabase
-            oAddressBook.RegistrationGUID = ClientInfo.RegistrationGuid
-            oAddressBook.BackupReference = Guid.NewGuid
-            oClient.Instance.SendAddressBook(oAddressBook, ClientInfo.RegistrationGuid)
+            Using oClient As New Core.CoreClient(Of IClientService)
+                Dim oAddressBook As New PackClientAddressBookRecord
+                LogClientInfo(ClientInfo, Activity.SendAddressBook)
+                oAddressBook.AddressBook = ZippedAddressBookDatabase
+                oAddressBook.RegistrationGUID = ClientInfo.RegistrationGuid
+                oAddressBook.BackupReference = Guid.NewGuid
+                oClient.Instance.SendAddressBook(oAddressBook, ClientInfo.RegistrationGuid)
+            End Using
         Catch ex As Exception
             Helpers.LogExceptions("SendAddressBook", ex.ToString, 5)
         End Try
     End Sub
 
     Public Function GetAddressBook(ClientInfo As BusinessEntities.ClientInfo, RestoreReference As System.Guid, ByRef ZippedAddressBookDatabase() As Byte) As CallResponse Implements IService_5_0.GetAddressBook
-        Dim oClient As New Core.CoreClient(Of IClientService)
+        Using oClient As New Core.CoreClient(Of IClientService)
 
 
-        Dim oCallResponse As New Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse
-        Try
-            LogClientInfo(ClientInfo, Activity.GetAddressBook)
-            ZippedAddressBookDatabase = oClient.Instance.GetAddressBook(ClientInfo.RegistrationGuid, RestoreReference)
-            oCallResponse.Result = True
-            Return oCallResponse
-        Catch ex As Exception
-            Helpers.LogExceptions("GetAddressBook", ex.ToString, 5)
-            oCallResponse.Result = False
-            oCallResponse.Description = ex.Message
-            Return oCallResponse
-        End Try
+            Dim oCallResponse As New Elsazo.ClientApps.Lib.Framework.Common.Contracts.CallResponse
+            Try
+                LogClientInfo(ClientInfo, Activity.GetAddressBook)
+                ZippedAddressBookDatabase = oClient.Instance.GetAddressBook(ClientInfo.RegistrationGuid, RestoreReference)
+                oCallResponse.Result = True
+                Return oCallResponse
+            Catch ex As Exception
+                Helpers.LogExceptions("GetAddressBook", ex.ToString, 5)
+                oCallResponse.Result = False
+                oCallResponse.Description = ex.Message
+                Return oCallResponse
+            End Try
+        End Using
     End Function
 
     Public Sub LogClientInfo(ClientInfo As BusinessEntities.ClientInfo, Activity As Integer)
         Try
-            Dim oClient As New Core.CoreClient(Of IClientService)
-            Dim oLogRecord = New PackClientInfoLogRecord
-            oLogRecord.Activity = Activity
-            oLogRecord.AppVersion = ClientInfo.ApplicationVersion
-            oLogRecord.Entity = ClientInfo.Entity
-            oLogRecord.OSVersion = ClientInfo.OSWindowsVersion
-            oLogRecord.RegGuid = ClientInfo.RegistrationGuid
-            oLogRecord.TS = System.DateTime.Now
-            oClient.Instance.LogClientInfo(oLogRecord)
+            Using oClient As New Core.CoreClient(Of IClientService)
+                Dim oLogRecord = New PackClientInfoLogRecord
+                oLogRecord.Activity = Activity
+                oLogRecord.AppVersion = ClientInfo.ApplicationVersion
+                oLogRecord.Entity = ClientInfo.Entity
+                oLogRecord.OSVersion = ClientInfo.OSWindowsVersion
+                oLogRecord.RegGuid = ClientInfo.RegistrationGuid
+                oLogRecord.TS = System.DateTime.Now
+                oClient.Instance.LogClientInfo(oLogRecord)
+            End Using
         Catch ex As Exception
             Helpers.LogExceptions("Log Client Info", ex.ToString, 5)
         End Try
@@ -715,7 +723,7 @@ Public Class Service_5_0
                     CalculateRateRecord.Amount = oPackRateCalculationRecords.Amount
                     CalculateRateRecord.Currency = oPackRateCalculationRecords.Currency
                     CalculateRateRecord.UsedAccountRate = oPackRateCalculationRecords.UsedAccountRate
-                    oResponse.Result = True
+                    oResponse.Result = oCallResponse.Result
                     oResponse.Description = oCallResponse.Description
                     Return oResponse
                 End Using
