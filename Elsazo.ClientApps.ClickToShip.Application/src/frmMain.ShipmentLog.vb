@@ -75,7 +75,7 @@ Partial Public Class frmMain
             If Not (DefaultSelectRow Is Nothing) Then
                 ' A product matches if its trimmed name equals either the row's product text or
                 ' its product code.
-                Dim ProductLookup = _Products.Find(Function(Record) Record.Product_Code.Trim.EqualsAny(True, DefaultSelectRow.Product.Trim))
+                Dim ProductLookup = _Products.Find(Function(Record) Record.Product_Code.Trim.EqualsAny(True, DefaultSelectRow.Product?.Trim))
 
                 Dim ProductCommercial = False
                 ' Rows without a destination code or product never enable the invoice button.

@@ -402,6 +402,30 @@ Public Class Part011ShipmentEntryTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' frmMain's pending grid (started offline): focusing a shipment whose product is unset leaves
+    ''' the commercial invoice button off, as for any shipment without a product.
+    ''' </summary>
+    <Fact>
+    Public Sub PendingShipmentWithoutProduct_Selected_LeavesTheCommercialInvoiceOff()
+        Dim Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim Offline As Boolean = App.MainModule.IsOffline
+        App.MainModule.IsOffline = True
+        Try
+            Using Main As New App.frmMain()
+                GetType(App.frmMain).GetField("_Products", Flags).SetValue(Main, LookupListsService.GetAllProducts())
+                Main.grdShipmentEntry.DataSource = New List(Of App.PresentationEntities.WaybillRecordView) From {
+                    New App.PresentationEntities.WaybillRecordView With {.Dest_Code = "DXB", .Product_Group = "EXP", .Product = "PPX"},
+                    New App.PresentationEntities.WaybillRecordView With {.Dest_Code = "DXB", .Product_Group = "EXP"}}
+                Main.grdvShipmentEntry.FocusedRowHandle = 1
+                GetType(App.frmMain).GetMethod("grdvShipmentEntry_SelectionChanged", Flags).Invoke(Main, {Main.grdvShipmentEntry, Nothing})
+                Assert.False(Main.bbiShipmentEntryCommercialInvoice.Enabled)
+            End Using
+        Finally
+            App.MainModule.IsOffline = Offline
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>
