@@ -53,41 +53,41 @@ SQL
 sql sysdata <"$SYSDATA/schema.sql"
 sql sysdata <"$SYSDATA/seed.sql"
 
-if ! listening 8712; then
+if ! listening 8812; then
   setsid mono "$BACKOFFICES" "$RUN/backoffices" >"$RUN/backoffices.log" 2>&1 </dev/null &
   echo $! >"$RUN/backoffices.pid"
 fi
-for port in 8712 8713 8714 8715 8716; do wait_for $port "back-office stand-ins, see $RUN/backoffices.log"; done
+for port in 8812 8813 8814 8815 8816; do wait_for $port "back-office stand-ins, see $RUN/backoffices.log"; done
 
-if ! listening 8711; then
+if ! listening 8811; then
   setsid mono "$PACKCENTRAL" "$RUN/packcentral" >"$RUN/packcentral.log" 2>&1 </dev/null &
   echo $! >"$RUN/packcentral.pid"
 fi
-wait_for 8711 "PackCentral stand-in, see $RUN/packcentral.log"
+wait_for 8811 "PackCentral stand-in, see $RUN/packcentral.log"
 
 # The outbound e-mail stand-in (008's ISendEmailService): each message it is sent becomes a file in $RUN/mail.
 OUTBOUNDEMAIL="$ROOT/stubs/OutboundEmailService/bin/$CONFIGURATION/OutboundEmailService.exe"
-if ! listening 8718; then
+if ! listening 8818; then
   setsid mono "$OUTBOUNDEMAIL" "$RUN/mail" >"$RUN/outboundemail.log" 2>&1 </dev/null &
   echo $! >"$RUN/outboundemail.pid"
 fi
-wait_for 8718 "outbound e-mail stand-in, see $RUN/outboundemail.log"
+wait_for 8818 "outbound e-mail stand-in, see $RUN/outboundemail.log"
 
 # The account directory's REST search (web.config REACH_API) that SalesForceHelper posts to.
 REACHAPI="$ROOT/stubs/ReachApi/bin/$CONFIGURATION/ReachApi.exe"
-if ! listening 8717; then
+if ! listening 8817; then
   setsid mono "$REACHAPI" >"$RUN/reachapi.log" 2>&1 </dev/null &
   echo $! >"$RUN/reachapi.pid"
 fi
-wait_for 8717 "account search stand-in, see $RUN/reachapi.log"
+wait_for 8817 "account search stand-in, see $RUN/reachapi.log"
 
 # The short-code API that the desktop program's ShortCodeApiService calls (its ShortCodeApiUrl, GatewayApi_Endpoint).
 SHORTCODEAPI="$ROOT/stubs/ShortCodeApi/bin/$CONFIGURATION/ShortCodeApi.exe"
-if ! listening 8719; then
+if ! listening 8819; then
   setsid mono "$SHORTCODEAPI" >"$RUN/shortcodeapi.log" 2>&1 </dev/null &
   echo $! >"$RUN/shortcodeapi.pid"
 fi
-wait_for 8719 "short-code API stand-in, see $RUN/shortcodeapi.log"
+wait_for 8819 "short-code API stand-in, see $RUN/shortcodeapi.log"
 
 # Mono reads <hostingEnvironment> only from the configuration above the site's: a copy of Mono's configuration
 # whose root web.config keeps the site's assemblies in bin/ unshadowed, where Mono's CreateObject looks beside
@@ -118,6 +118,12 @@ http {
   fastcgi_read_timeout 600s;
   # Each answer closes its connection: Mono's web clients, reusing one that nginx had closed while idle, waited without end.
   keepalive_timeout 0;
+  # The stand-ins listen 100 above the ports that the configs name, and nginx passes the calls on: Mono's HttpListener
+  # also closes a connection idle for 15 s, and a Mono client reusing it just then was reset or waited 10 minutes.
+  proxy_read_timeout 600s;
+$(for port in 8711 8712 8713 8714 8715 8716 8717 8718 8719; do
+  echo "  server { listen 127.0.0.1:$port; location / { proxy_pass http://127.0.0.1:$((port + 100)); } }"
+done)
   server {
     listen 127.0.0.1:80;
     location /packcentral/ {
